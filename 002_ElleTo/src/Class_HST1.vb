@@ -1,0 +1,7 @@
+Public Class Class_HST1
+
+    Sub New()
+
+    End Sub
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class Ctrl_AlertPanel
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents BtnAlertReset As System.Windows.Forms.Button
+    Friend WithEvents chkVolumeAlarm As System.Windows.Forms.CheckBox
+    Friend WithEvents BtnNextPick As System.Windows.Forms.Button
+    Friend WithEvents BtnPrePick As System.Windows.Forms.Button
+    Friend WithEvents TabControlAlert As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_MyAlert As System.Windows.Forms.TabPage
+    Friend WithEvents BtnChangeParentWindow_AllAlert As System.Windows.Forms.Button
+    Friend WithEvents SplitContainer_MixAlert_Main As System.Windows.Forms.SplitContainer
+    Friend WithEvents SplitContainer_AlertUser_AlertPattern As System.Windows.Forms.SplitContainer
+    Friend WithEvents Dgv_MyAlert As DataGridView
+    Friend WithEvents Group_AlertUserSetting As System.Windows.Forms.GroupBox
+    Friend WithEvents Lbl_MyAlertCondition As System.Windows.Forms.Label
+    Friend WithEvents Lbl_MyAlertSymbol As System.Windows.Forms.Label
+    Friend WithEvents RtxtCondition_MyAlert As System.Windows.Forms.RichTextBox
+    Friend WithEvents Txt_Symbol_MyAlert As System.Windows.Forms.TextBox
+    Friend WithEvents Btn_MyAlert_SaveChange As System.Windows.Forms.Button
+    Friend WithEvents Btn_MyAlert_AddNew As System.Windows.Forms.Button
+    Friend WithEvents Btn_MyAlert_Remove As System.Windows.Forms.Button
+    Friend WithEvents TxtReason_MyAlert As System.Windows.Forms.TextBox
+    Friend WithEvents CmbScriptType_MyAlert As System.Windows.Forms.ComboBox
+    Friend WithEvents Lbl_MyAlertReason As System.Windows.Forms.Label
+    Friend WithEvents Btn_Setting_MyAlert As Button
+    Friend WithEvents TabControl_AlertPattern As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage_PatternAlert As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage_PatternHSTAlert As System.Windows.Forms.TabPage
+    Friend WithEvents BtnLoadHistoryPatternAlert As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog_PatterAlertHistory As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents TabPage_AllAlertMix As TabPage
+    Friend WithEvents Timer_LoopShow As System.Windows.Forms.Timer
+    Friend WithEvents Btn_LoopShow As Button
+    Friend WithEvents Txt_SearchSymbolHistory As TextBox
+    Friend WithEvents Btn_SearchSymbolAlert As Button
+    Friend WithEvents ContextMenu_GridAlerts As ContextMenuStrip
+    Friend WithEvents Menu_ShowInWindows_1 As ToolStripMenuItem
+    Friend WithEvents Menu_ShowInWindows_2 As ToolStripMenuItem
+    Friend WithEvents Menu_ShowInWindows_3 As ToolStripMenuItem
+    Friend WithEvents Menu_ResetSelectedAlarm As ToolStripMenuItem
+    Friend WithEvents Menu_ResetAllAlarms As ToolStripMenuItem
+    Friend WithEvents ToolTip_SeperateButton As ToolTip
+    Friend WithEvents Btn_ClosePatternAlertSetting As Button
+    Friend WithEvents Chk_PatternAlert_US As CheckBox
+    Friend WithEvents Chk_PatternAlert_CA As CheckBox
+    Friend WithEvents BtnSaveList_AllAlerts As Button
+    Friend WithEvents Chk_DU As CheckBox
+    Friend WithEvents Chk_5MinD As CheckBox
+End Class

@@ -1,0 +1,4 @@
+Partial Class Ctrl_DBSearch
+    Inherits System.Windows.Forms.UserControl
+
+End Class

@@ -1,0 +1,4 @@
+Partial Public Class Ctrl_TopList
+    Inherits System.Windows.Forms.UserControl
+
+End Class

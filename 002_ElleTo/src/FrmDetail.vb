@@ -1,0 +1,22 @@
+Public Class FrmDetail
+
+  Private Const cGrip As Integer = 16
+  Private Const cCaption As Integer = 32
+
+  Public Sub New()
+    InitializeComponent()
+  End Sub
+
+  Private Sub Lbl_CompanyName_Click(sender As Object, e As EventArgs)
+
+  End Sub
+
+  Private Sub FrmGroup_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    ' Every close request is cancelled, and this handler neither hides nor minimizes the form.
+    e.Cancel = True
+  End Sub
+
+  Private Sub FrmDetail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+  End Sub
+End Class

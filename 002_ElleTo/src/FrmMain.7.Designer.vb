@@ -1,0 +1,6 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabPage_Strategy As TabPage
+
+End Class
