@@ -162,7 +162,9 @@ Public Class SocketClient_Class
             ConnectTimes += 1
             ClientSocket = Nothing
             ClientSocket = New System.Net.Sockets.Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
-            Await ClientSocket.ConnectAsync(ipe, ct.Token)
+            Dim ConnectTask As Task = ClientSocket.ConnectAsync(ipe)
+            If Await Task.WhenAny(ConnectTask, Task.Delay(-1, ct.Token)) IsNot ConnectTask Then Throw New OperationCanceledException()
+            Await ConnectTask
             Dim NewMsgQ_Send As New BlockingCollection(Of String)
             Dim NewMsgQ_Rcv As New BlockingCollection(Of String)
             myThread_Rcv = Nothing

@@ -86,9 +86,9 @@ Module Broker_IB_AccountSummary
         End If
 
     End Sub
-    Public Sub ProcessAccountSummaryData_IB(e As IBApi.AccountSummaryEventArgs)
+    Public Sub ProcessAccountSummaryData_IB(e As AccountSummaryEventArgs)
     End Sub
-    Public Sub ProcessAccountSummaryEnd_IB(e As IBApi.AccountSummaryEndEventArgs)
+    Public Sub ProcessAccountSummaryEnd_IB(e As AccountSummaryEndEventArgs)
     End Sub
 
     ''' <summary>
@@ -194,7 +194,7 @@ Module Broker_IB_AccountSummary
     ''' and drops stale holdings. It then pushes every account's holdings to the trading
     ''' platform.
     ''' </summary>
-    Public Sub ProcessAccountValueUpdateEnd_IB(e As IBApi.AccountDownloadEndEventArgs)
+    Public Sub ProcessAccountValueUpdateEnd_IB(e As AccountDownloadEndEventArgs)
         Dim account As Class_Account
         Dim AccountNum = e.account
         Dim AccountName = "IB_" & AccountNum

@@ -3,7 +3,7 @@ Imports IBApi
 Module Broker_IB_Holdings
     Public HoldingInfoEnd_IB As Boolean = True
     Private myAccount As Class_Account
-    Private MyAccountInfo As AccountInfoCtrl.Ctrl_AccountInfo
+    Private MyAccountInfo As Ctrl_AccountInfo
     Private DgvholdingCurrent As DataGridView
 
 

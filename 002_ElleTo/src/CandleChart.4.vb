@@ -8,8 +8,6 @@ Imports AccountInfoCtrl
 Partial Public Class CandleChart
     Inherits UserControl
 
-    <DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-    Private Width_TxtSymbol As Integer
 
 #Region "绘制Price图形"
     Private Sub DrawKLines(ByRef g As Graphics)

@@ -50,7 +50,6 @@ Partial Public Class CandleChart
     ''' single-precision values.
     ''' </summary>
     Dim mLastPrice!    'K line last price for L1
-    Dim _BidPrice!, _AskPrice!
     Dim mChange!
 
     ''' <summary>

@@ -4,13 +4,6 @@ Imports ElleTo.PublicVar_C
 Partial Public Class Ctrl_Broker
     Inherits System.Windows.Forms.UserControl
 
-    Public Property BK As Class_Broker
-    Public Property HoldingOrderCheckIntervalMin As Integer
-    Public Property HoldingOrderCheckIntervalMax As Integer
-    Public Property AllAccountHoldingList_BK As MySortableBindingList(Of Class_Holding)
-    Public Property AllAccountOrderList_BK As MySortableBindingList(Of Class_Order)
-    Public Property AccountList_BK As Collection
-    Public Property AccountInfoList_BK As Hashtable
     Public WithEvents AccountInfoAll_BK As Ctrl_AccountInfo
 
     Private Sub CtrlBroker_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -33,6 +33,11 @@ Partial Public Class Ctrl_Broker
     ''' host attaches a handler throws no error.
     ''' </summary>
     Public Event PlaceOrder As PlaceOrderEventHandler
+    Public Delegate Sub PlaceOrderEventHandler(OrderMsg As String)
+
+    Private Sub AccountInfoAll_BK_PlaceOrder(OrderMsg As String) Handles AccountInfoAll_BK.PlaceOrder
+        RaiseEvent PlaceOrder(OrderMsg)
+    End Sub
 
 #Region "Other Variables"
 #End Region

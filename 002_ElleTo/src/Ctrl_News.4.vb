@@ -1,8 +1,6 @@
 Partial Public Class Ctrl_News
     Inherits System.Windows.Forms.UserControl
 
-    Public Property CurrentPanelNews As Ctrl_Grid_News
-
     Private Sub ProcessCurrentDgvSelected_US(DgvTag As String, RowNum As Integer) Handles PanelNewsUS.CurrentDgvRowSelected
 
         ' Set before the call so the pick buttons follow the grid that raised the event.

@@ -8,7 +8,6 @@ Partial Public Class Ctrl_TopList
     Public Labels_HotUSAH As New List(Of Label)
     Private WithEvents NewHotLabel As Label
 
-    Public Property SeparateWindow As Boolean
 
     ''' <summary>
     ''' Drags the parent window when the left button is held over this control. Parent must be set,
@@ -24,11 +23,6 @@ Partial Public Class Ctrl_TopList
         End If
     End Sub
 
-    ''' <summary>
-    ''' Auto lets the runtime choose the ANSI or Unicode entry point.
-    ''' </summary>
-    Declare Auto Function ReleaseCapture Lib "user32.dll" () As Boolean
-    Declare Auto Function SendMessage Lib "user32.dll" (hWnd As IntPtr, wMsg As Integer, wParam As Integer, lParam As Integer) As IntPtr
 
     Public Sub New()
         ' This call is required by the designer.
