@@ -52,7 +52,7 @@ Module AppAtmUpdate
         'unzip file
         If IO.File.Exists(ZipUpdaterPath) Then
             WaitForExit("ATMUpdater")   'wait for Updater exit
-            IO.Compression.ZipFile.ExtractToDirectory(ZipUpdaterPath, AppPath, overwriteFiles:=True)
+            ExtractZipOverwrite(ZipUpdaterPath, AppPath)
             IO.File.Delete(ZipUpdaterPath)
 
             Version_ATMUpdater = updater.ATMUpdater.version
@@ -75,7 +75,7 @@ Module AppAtmUpdate
         If String.IsNullOrWhiteSpace(expected) OrElse Not IO.File.Exists(filePath) Then Return False
         Dim actual As String
         Using fs As IO.FileStream = IO.File.OpenRead(filePath)
-            actual = Convert.ToHexString(System.Security.Cryptography.MD5.HashData(fs))
+            actual = BitConverter.ToString(System.Security.Cryptography.MD5.Create().ComputeHash(fs)).Replace("-", "")
         End Using
         Return String.Equals(actual, expected.Trim(), StringComparison.OrdinalIgnoreCase)
     End Function

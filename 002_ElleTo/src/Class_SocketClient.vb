@@ -213,7 +213,9 @@ Public Class Class_SocketClient
             ClientSocket = Nothing
             ClientSocket = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
 
-            Await ClientSocket.ConnectAsync(ServerEndPoint, Cts.Token)
+            Dim ConnectTask As Task = ClientSocket.ConnectAsync(ServerEndPoint)
+            If Await Task.WhenAny(ConnectTask, Task.Delay(-1, Cts.Token)) IsNot ConnectTask Then Throw New OperationCanceledException()
+            Await ConnectTask
             Dim MsgQ_Rcv As New BlockingCollection(Of String)
             Dim MsgQ_Send As New BlockingCollection(Of String)
             myThread_Rcv = Nothing

@@ -2,7 +2,7 @@ Module FD_C
     Public Sub ProcessFundamentalMsg_MultSymbol(ByVal MsgBody As String, ByVal IsSecList As Boolean)
         ' StringSplitOptions.None keeps empty pieces, such as one after a trailing delimiter.
         ' These are skipped below but still counted in the progress maximum.
-        Dim MsgLines() As String = MsgBody.Split("^^^^^", StringSplitOptions.None)
+        Dim MsgLines() As String = MsgBody.Split({"^^^^^"}, StringSplitOptions.None)
         Dim i As Integer
         If IsSecList Then
             ' The maximum is sent as a string through the sender argument.

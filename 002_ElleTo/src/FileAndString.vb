@@ -65,6 +65,18 @@ Module FileAndString
         End If
     End Function
 
+    ''' <summary>
+    ''' ZipFile.ExtractToDirectory with overwrite, which .NET Framework 4.8 lacks.
+    ''' </summary>
+    Public Sub ExtractZipOverwrite(ByVal ZipPath As String, ByVal DestDir As String)
+        Using Zip As IO.Compression.ZipArchive = IO.Compression.ZipFile.OpenRead(ZipPath)
+            For Each Entry As IO.Compression.ZipArchiveEntry In Zip.Entries
+                Dim EntryPath As String = IO.Path.GetFullPath(IO.Path.Combine(DestDir, Entry.FullName))
+                IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(EntryPath))
+                If Entry.Name <> "" Then IO.Compression.ZipFileExtensions.ExtractToFile(Entry, EntryPath, True)
+            Next
+        End Using
+    End Sub
     Public Function CompressString(InputStr As String) As String
         Dim compressedString As String = ""
         Using compressedStream As New IO.MemoryStream()

@@ -83,7 +83,7 @@ Module HotSector
                 bc = Color.Purple
                 fc = Color.White
             ElseIf Count = 9 Then
-                bc = Color.RebeccaPurple
+                bc = Color.FromArgb(&H66, &H33, &H99)
                 fc = Color.White
             ElseIf Count = 10 Then
                 bc = Color.Cyan
@@ -131,7 +131,7 @@ Module HotSector
                 bc = Color.Purple
                 fc = Color.White
             ElseIf Count = 25 Then
-                bc = Color.RebeccaPurple
+                bc = Color.FromArgb(&H66, &H33, &H99)
                 fc = Color.White
             ElseIf Count = 26 Then
                 bc = Color.Cyan

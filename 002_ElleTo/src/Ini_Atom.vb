@@ -82,7 +82,7 @@ Module Ini_Atom
     Public Sub DnLoadAtomDataFiles()
         If Not File.Exists(DataDir_C & "\PIC\Flag_CA.png") Then
             DnloadFileHttpClient(Dir_Data_Web & "/AtomTraderData.zip", "C:\Stock\AtomTraderData.zip")
-            ZipFile.ExtractToDirectory("C:\Stock\AtomTraderData.zip", "C:\Stock", True)
+            ExtractZipOverwrite("C:\Stock\AtomTraderData.zip", "C:\Stock")
         End If
     End Sub
 
@@ -96,7 +96,7 @@ Module Ini_Atom
         ' A.png acts as the marker for the whole logo set.
         If Not File.Exists(DataDir_C & "\PIC\LOGO\A.png") Then
             DnloadFileHttpClient(Dir_Data_Web & "/PIC/LOGO.zip", DataDir_C & "\PIC\LOGO.zip")
-            ZipFile.ExtractToDirectory(DataDir_C & "\PIC\LOGO.zip", DataDir_C & "\PIC", True)
+            ExtractZipOverwrite(DataDir_C & "\PIC\LOGO.zip", DataDir_C & "\PIC")
         End If
     End Sub
     Public Sub DnLoadDictionaryFile()
@@ -112,11 +112,11 @@ Module Ini_Atom
     Public Sub DnLoadSecListFile(ByVal DnLoadType As String)
         Try
             DnloadFileHttpClient(Dir_Data_Web & "/SecList/SecList.zip", DataDir_C & "\SecList.zip")
-            ZipFile.ExtractToDirectory(DataDir_C & "\SecList.zip", DataDir_C & "\SecList", True)
+            ExtractZipOverwrite(DataDir_C & "\SecList.zip", DataDir_C & "\SecList")
 
             If DnLoadType = "WithMoreInfo" Then
                 DnloadFileHttpClient(Dir_Data_Web & "/SecList/SecList_MoreInfo.zip", DataDir_C & "\SecList_MoreInfo.zip")
-                ZipFile.ExtractToDirectory(DataDir_C & "\SecList_MoreInfo.zip", DataDir_C & "\SecList_MoreInfo", True)
+                ExtractZipOverwrite(DataDir_C & "\SecList_MoreInfo.zip", DataDir_C & "\SecList_MoreInfo")
             End If
 
             CreateSecurityListFromTxtFile("CA")

@@ -41,7 +41,7 @@ Public Module MsgFromServer_DC
 
         ' The tree sorts by the current culture, so this sets the node order. The culture stays
         ' set on this thread afterwards.
-        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("zh-cn")
+        Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("zh-cn")
         Panel_WatchList.TreeView_SectorUser.Sort()
 
         If Not User.FrmsReady Then IniUI_ByUserInfo()

@@ -17,7 +17,7 @@ Module NewsProcess
         ProcessNewsMsg(NewsMsg, True)
     End Sub
     Public Sub ProcessNewsMsg(ByRef NewsMsg As String, IsNewNews As Boolean) 'will call ProcessNews in this sub; IsNewNews is only true when a new news is recocung from server
-        Dim MsgArray As String() = NewsMsg.Split("^^^", StringSplitOptions.None), MsgStr As String
+        Dim MsgArray As String() = NewsMsg.Split({"^^^"}, StringSplitOptions.None), MsgStr As String
         Dim NewsArray As String(), Symbol As String, NewsP As NewsClass, mLen As Integer
         Dim Ticker As String
         For n = 0 To MsgArray.Length - 1

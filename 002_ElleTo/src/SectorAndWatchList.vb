@@ -453,7 +453,7 @@ Module SectorAndWatchList
 
             ' " And " inside a sector string also counts as a separator, ignoring case. Example:
             ' "Energy And Mining" matches both "Energy" and "Mining".
-            SectorStr = SectorStr.Replace(" And ", "^^", StringComparison.CurrentCultureIgnoreCase)
+            SectorStr = Text.RegularExpressions.Regex.Replace(SectorStr, " And ", "^^", Text.RegularExpressions.RegexOptions.IgnoreCase)
             If NameExistInStr(SectorStr, SectorName, "^^") Then
                 bShowSym = True
             End If

@@ -20,7 +20,7 @@ Module TSC64
         Dim ZipFileName As String = SaveFolder & "\" & "tsc64.zip"
         DnloadFileHttpClient(ZipUrl, ZipFileName)
 
-        ZipFile.ExtractToDirectory(ZipFileName, DataDir_C + "\tsc64", True)
+        ExtractZipOverwrite(ZipFileName, DataDir_C + "\tsc64")
 
         Dim Proc As New System.Diagnostics.Process()
         With Proc

@@ -74,10 +74,10 @@ Module WebFunctions
 
     Public Function GenerateVerifyCode(ByVal CodeSize As Integer) As String
         Dim validChars As String = "abcdefghijklmnopqrstuvwxyz123456789"
-        Dim chars(CodeSize - 1) As Char
+        Dim chars(CodeSize - 1) As Char, Rng As RandomNumberGenerator = RandomNumberGenerator.Create(), RndBytes(3) As Byte
 
         For i As Integer = 0 To chars.Length - 1
-            chars(i) = validChars(RandomNumberGenerator.GetInt32(validChars.Length))
+            Rng.GetBytes(RndBytes) : chars(i) = validChars(CInt(BitConverter.ToUInt32(RndBytes, 0) Mod CUInt(validChars.Length)))
         Next
 
         Return New String(chars)
@@ -114,7 +114,7 @@ Module WebFunctions
             ElseIf hRsp.ContentEncoding.ToLower.Contains("deflate") Then
                 getStream = New System.IO.Compression.DeflateStream(getStream, System.IO.Compression.CompressionMode.Decompress)
             ElseIf hRsp.ContentEncoding.ToLower.Contains("br") Then
-                getStream = New System.IO.Compression.BrotliStream(getStream, System.IO.Compression.CompressionMode.Decompress)
+                getStream = New BrotliSharpLib.BrotliStream(getStream, System.IO.Compression.CompressionMode.Decompress)
             End If
 
             Dim theStreamReader As StreamReader = New System.IO.StreamReader(getStream, EnCodingType)
@@ -141,7 +141,7 @@ Module WebFunctions
         ElseIf EncodingType.Contains("deflate") Then
             RspStream = New System.IO.Compression.DeflateStream(RspStream, System.IO.Compression.CompressionMode.Decompress)
         ElseIf EncodingType.Contains("br") Then
-            RspStream = New IO.Compression.BrotliStream(RspStream, IO.Compression.CompressionMode.Decompress)
+            RspStream = New BrotliSharpLib.BrotliStream(RspStream, IO.Compression.CompressionMode.Decompress)
         End If
 
         Dim theStreamReader As IO.StreamReader = New IO.StreamReader(RspStream, System.Text.Encoding.GetEncoding("UTF-8"))

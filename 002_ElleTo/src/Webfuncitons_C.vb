@@ -18,9 +18,9 @@ Module Webfuncitons_C
     ''' </summary>
     Public Sub Ini_HttpHandler()
         Dim handler As HttpClientHandler = New HttpClientHandler
-        ' The handler decodes gzip, deflate and Brotli, so content read through this client
+        ' The handler decodes gzip and deflate, so content read through this client
         ' arrives already uncompressed.
-        handler.AutomaticDecompression = DecompressionMethods.GZip Or DecompressionMethods.Deflate Or DecompressionMethods.Brotli
+        handler.AutomaticDecompression = DecompressionMethods.GZip Or DecompressionMethods.Deflate
         handler.UseCookies = True
         MyHttpClient_C = New HttpClient(handler)
         ' HttpClient cancels a request that runs past ten seconds with an exception; no partial
