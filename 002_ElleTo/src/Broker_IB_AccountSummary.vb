@@ -96,7 +96,7 @@ Module Broker_IB_AccountSummary
     ''' keys not listed below change nothing else. An unknown account is created here so its
     ''' values are kept.
     ''' </summary>
-    Public Sub ProcessAccountValueUpdate_IB(e As IBApi.UpdateAccountValueEventArgs)
+    Public Sub ProcessAccountValueUpdate_IB(e As UpdateAccountValueEventArgs)
         Dim account As Class_Account
         Dim Key As String = e.key
 

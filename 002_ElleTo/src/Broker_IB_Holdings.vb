@@ -105,7 +105,7 @@ Module Broker_IB_Holdings
         Next
     End Sub
 
-    Public Sub UpdateAllAccountPosition_IB(ByRef e As IBApi.PositionEventArgs)
+    Public Sub UpdateAllAccountPosition_IB(ByRef e As PositionEventArgs)
 
     End Sub
 
