@@ -596,7 +596,7 @@ Module DataCommWithServer_DC
         Dim account As String
         ' The text is split on the whole "~^^~" sequence. With fewer than two parts the message is
         ' ignored, and only the text between the first and second separator is shown.
-        Dim msgBody() As String = msg.Split("~^^~")
+        Dim msgBody() As String = Split(msg, "~^^~")
         If msgBody.Length < 2 Then Exit Sub
         account = msgBody(0)
         msg = msgBody(1)

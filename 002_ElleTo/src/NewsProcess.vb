@@ -732,4 +732,16 @@ NextN:
     End Sub
 
 
+    ''' <summary>
+    ''' Start-up step after the watch lists: the saved news and key words are loaded, then the
+    ''' server is asked for the news after the last id held (LastNewsId_CA, then _US).
+    ''' </summary>
+    Public Sub LoadLocalNewsInfoFromFile(sender As Object, e As EventArgs)
+        LoadNewsAlertKeyWords()
+        LoadNewsFromFile("CA")
+        LoadNewsFromFile("US")
+        LoadNewsFromFile("Important")
+        SendLastNewsIDToServer_DC()
+    End Sub
+
 End Module
