@@ -25,7 +25,7 @@ Namespace Microsoft.Web.WebView2.WinForms
         Private Initializing As Boolean
         Private ReadOnly History As New List(Of String)
         Private HistoryIndex As Integer = -1
-        Private ReadOnly PageText As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill}
+        Private ReadOnly PageText As New RichTextBox With {.ReadOnly = True, .Dock = DockStyle.Fill}
 
         Public Sub New()
             Controls.Add(PageText)
@@ -62,7 +62,7 @@ Namespace Microsoft.Web.WebView2.WinForms
                 History.Add(Url)
                 HistoryIndex = History.Count - 1
             End If
-            PageText.Text = Text.Replace(vbLf, vbCrLf)
+            PageText.Text = Text
             RaiseEvent NavigationCompleted(Me, New CoreWebView2NavigationCompletedEventArgs(IsSuccess))
         End Sub
 
