@@ -23,7 +23,7 @@
 ''' NewsProcessed|CA,newsId  (or US)            -> NewsProcessed_S|CA,newsId to every client
 ''' ReqAlertTrendHST_Sym|SYM                    -> AlertTrendHST|date,SYM,price,endtime^^…
 ''' ReqAlertTrendHST_Date|yyyyMMdd              -> AlertTrendHST|…
-''' TopInsiderStr|html                          -> InsiderTopFilers|… to every client
+''' TopInsiderStr|html                          -> (none; the server keeps it)
 ''' UpdateSecInfo|FD record                     -> FD|rec to every client
 ''' InfoFeedBack|text                           -> (none)
 ''' The other texts the program sends stand where they are sent: ReqL1|, CancelL1|, ReqL2|, CancelL2|, ReqTrades|,

@@ -1,0 +1,300 @@
+' Stand-in for ElleTo's own data server (DC, TCP) and history server (HS, HTTP), on 127.0.0.1.
+' Answers the requests listed in ElleTo's MsgSendToServer_DC from the files in Data/ beside it:
+' users, fundamentals records (FD.txt), bars, news and their contents, alerts, insider filers,
+' sector and watch lists. Quotes move on a timer from the FD last prices; top lists, trades and
+' bars are computed from them and the bar files. Chat is relayed to every connected client.
+' Start: mono DataServer.exe [dcPort] [hsPort]   (defaults 5120 and 5121)
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+
+Module DataServer
+    Const EOM As String = "<EOF Msg>"
+    Dim DataDir As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data")
+    Dim Clients As New List(Of Client)
+    Dim FD As New Dictionary(Of String, String())           ' symbol -> record fields
+    Dim Quotes As New Dictionary(Of String, Quote)
+    Dim Rnd As New Random
+    Dim Lock As New Object
+
+    Class Client
+        Public Sock As Socket
+        Public User As String = ""
+        Public LoggedIn As Boolean
+        Public DPScan As Boolean
+        Public L1 As New HashSet(Of String)
+        Public Sub Send(Iden As String, Body As String)
+            Dim Bytes = Encoding.UTF8.GetBytes("0,X|" & Iden & "|" & Body & EOM)
+            Try
+                SyncLock Me
+                    Sock.Send(Bytes)
+                End SyncLock
+            Catch ex As Exception
+            End Try
+        End Sub
+    End Class
+
+    Class Quote
+        Public Symbol As String
+        Public PreClose, Last, Open, High, Low As Single
+        Public Volume As Long
+        Public Trades As New List(Of String)
+    End Class
+
+    Sub Main(args As String())
+        Dim DcPort As Integer = If(args.Length > 0, CInt(args(0)), 5120)
+        Dim HsPort As Integer = If(args.Length > 1, CInt(args(1)), 5121)
+        For Each LineStr In File.ReadAllLines(Path.Combine(DataDir, "FD.txt"))
+            Dim f = LineStr.Split(","c)
+            If f.Length < 96 Then Continue For
+            FD(f(0)) = f
+            Dim Pc As Single = CSng(f(11))
+            Quotes(f(0)) = New Quote With {.Symbol = f(0), .PreClose = Pc, .Last = CSng(f(9)), .Open = Pc, .High = Math.Max(Pc, CSng(f(9))), .Low = Math.Min(Pc, CSng(f(9))), .Volume = CLng(f(10))}
+        Next
+        Dim Hs As New Threading.Thread(Sub() ServeHistory(HsPort)) With {.IsBackground = True}
+        Hs.Start()
+        Dim Tick As New Threading.Timer(AddressOf OnTimer, Nothing, 3000, 3000)
+        Dim Listener As New TcpListener(IPAddress.Loopback, DcPort)
+        Listener.Start()
+        Console.WriteLine("DataServer: DC 127.0.0.1:" & DcPort & ", HS http://127.0.0.1:" & HsPort & "/")
+        While True
+            Dim c As New Client With {.Sock = Listener.AcceptSocket()}
+            SyncLock Lock
+                Clients.Add(c)
+            End SyncLock
+            Dim t As New Threading.Thread(Sub() Receive(c)) With {.IsBackground = True}
+            t.Start()
+        End While
+    End Sub
+
+    Sub Receive(c As Client)
+        Dim Buf(65535) As Byte, Pending As String = ""
+        Try
+            While True
+                Dim n = c.Sock.Receive(Buf)
+                If n = 0 Then Exit While
+                Pending &= Encoding.UTF8.GetString(Buf, 0, n)
+                Dim i = Pending.IndexOf(EOM)
+                While i >= 0
+                    Dim Msg = Pending.Substring(0, i)
+                    Pending = Pending.Substring(i + EOM.Length)
+                    Try
+                        Handle(c, Msg)
+                    Catch ex As Exception
+                        Console.WriteLine("error on " & Msg & ": " & ex.Message)
+                    End Try
+                    i = Pending.IndexOf(EOM)
+                End While
+            End While
+        Catch ex As Exception
+        End Try
+        SyncLock Lock
+            Clients.Remove(c)
+        End SyncLock
+    End Sub
+
+    ' Msg is "UserName||Cmd|args".
+    Sub Handle(c As Client, Msg As String)
+        Dim p = Msg.IndexOf("||")
+        If p < 0 Then Exit Sub
+        Dim Payload = Msg.Substring(p + 2)
+        Dim Cmd = Payload, Args = ""
+        Dim j = Payload.IndexOf("|")
+        If j >= 0 Then Cmd = Payload.Substring(0, j) : Args = Payload.Substring(j + 1)
+        If Cmd <> "HeartBeat" Then Console.WriteLine(Msg.Substring(0, p) & ": " & Left(Payload, 120))
+        If Cmd = "Connect" Then Login(c, Args) : Exit Sub
+        If Not c.LoggedIn Then Exit Sub
+        Select Case Cmd
+            Case "ReqUserInfo"
+                c.Send("SectorAtomList", ReadText("SectorAtomList.txt"))
+                c.Send("SectorServerList_CA", ReadText("SectorServerList_CA.txt"))
+                c.Send("SectorServerList_US", ReadText("SectorServerList_US.txt"))
+                c.Send("UserInfo", c.User)
+            Case "ReqSecListCount"
+                c.Send("SecListCount_" & Args, FDRecords(Args).Count.ToString)
+            Case "ReqSecList"
+                Dim Exch = Args.Split("|"c)(0), Recs = FDRecords(Exch)
+                For k = 0 To (Recs.Count - 1) \ 50
+                    c.Send("SecList_" & Exch & "_" & k, String.Join("^^^^^", Recs.Skip(k * 50).Take(50)))
+                Next
+                c.Send("SecList_" & Exch & "_Complete", "")
+            Case "ReqVolAlerts" : c.Send("Alert_AllVolAlerts", String.Join("^^^", ReadLines("VolAlerts.txt")))
+            Case "ReqPatternAlerts" : c.Send("Alert_AllPatternAlerts", String.Join("^^^", ReadLines("PatternAlerts.txt")))
+            Case "ReqNewsSymbolChg"
+                For Each LineStr In ReadLines("NewsSymbolChg.txt") : c.Send("Alert_NewsSymbolChg", LineStr) : Next
+            Case "ReqTopLists" : SendTopLists(c)
+            Case "ReqInsiderTopFilers" : c.Send("InsiderTopFilers", String.Join("|", ReadLines("InsiderTopFilers.txt")))
+            Case "ReqNewStockList"
+                For Each LineStr In ReadLines("WatchLists.txt")
+                    Dim k = LineStr.IndexOf("|")
+                    c.Send(LineStr.Substring(0, k), LineStr.Substring(k + 1))
+                Next
+                c.Send("AlertListsSent", "")
+            Case "LastNewsID_CA", "LastNewsID_US"
+                c.Send("AllNews_" & Cmd.Substring(11), String.Join("^^^", NewsAfter(Cmd.Substring(11), Args)))
+            Case "ReqDPScanList"
+                c.DPScan = True
+                c.Send("FearGreedIndex", ReadText("FearGreed.txt"))
+            Case "ReqFD"
+                Dim Recs As New List(Of String)
+                For Each Sym In Args.Split("/"c, ","c)
+                    If Sym.Length = 0 Then Continue For
+                    Recs.Add(If(FD.ContainsKey(Sym), String.Join(",", FD(Sym)), Sym & ",Not Found"))
+                Next
+                c.Send("FD", String.Join("^^^^^", Recs))
+            Case "ReqNewsContent"
+                Dim f = Split(Args, "^^^")
+                Dim FileName = Path.Combine(DataDir, "NewsContent", f(2).Replace(":", "_") & ".html")
+                Dim Content = If(File.Exists(FileName), File.ReadAllText(FileName), "<html><body>No content for " & f(2) & "</body></html>")
+                c.Send("NewsContent", f(3) & "^^^" & f(1) & "^^^" & Content)
+            Case "NewsProcessed" : Broadcast("NewsProcessed_S", Args)
+            Case "ReqAlertTrendHST_Sym", "ReqAlertTrendHST_Date"
+                Dim Col = If(Cmd.EndsWith("Sym"), 1, 0)
+                c.Send("AlertTrendHST", String.Join("^^", ReadLines("AlertTrendHST.txt").Where(Function(l) l.Split(","c)(Col) = Args)))
+            Case "UpdateSecInfo"
+                Dim f = Args.Split(","c)
+                If f.Length >= 96 AndAlso FD.ContainsKey(f(0)) Then FD(f(0)) = f : Broadcast("FD", Args)
+            Case "TopInsiderStr", "InfoFeedBack"
+                File.AppendAllText(Path.Combine(DataDir, "Received_" & Cmd & ".txt"), Args & vbLf)
+            Case "ReqL1"
+                For Each Sym In Args.Split(","c)
+                    If Not Quotes.ContainsKey(Sym) Then Continue For
+                    c.L1.Add(Sym)
+                    c.Send("L1", L1Line(Quotes(Sym)))
+                Next
+            Case "CancelL1"
+                For Each Sym In Args.Split(","c) : c.L1.Remove(Sym) : Next
+            Case "ReqTrades"
+                If Quotes.ContainsKey(Args) Then
+                    SyncLock Lock
+                        c.Send("TH_Msg", Args & "|" & String.Join("^^", Quotes(Args).Trades))
+                    End SyncLock
+                End If
+            Case "ReqSecInsiderInfo_CAInsider", "ReqSecInsiderInfo_InsiderScreener"
+                Dim Host = Cmd.Substring(18)
+                Dim Info = ReadLines("SecInsiderInfo.txt").FirstOrDefault(Function(l) l.StartsWith(Host & "," & Args & ","))
+                c.Send("SecInsiderInfo", If(Info, Host & "," & Args & ",No insider info for last 6 months."))
+            Case "Chat"
+                Dim Text = Args, k = Args.IndexOf("~~^~^~~")
+                If k >= 0 Then Text = Args.Substring(k + 7)
+                Broadcast("Chat", c.User & "~^^~" & Text)
+            Case "Exit" : c.LoggedIn = False
+        End Select
+    End Sub
+
+    ' Args is "user/password:ip_RT"; users.txt holds "user,password" lines.
+    Sub Login(c As Client, Args As String)
+        Dim User = Args.Split("/"c)(0)
+        Dim Pw = Mid(Args, User.Length + 2)
+        Pw = Pw.Substring(0, Math.Max(0, Pw.LastIndexOf(":")))
+        Dim Known = ReadLines("users.txt").Select(Function(l) l.Split(","c)).FirstOrDefault(Function(u) u(0) = User)
+        If Known Is Nothing Then c.Send("Invalid user logIn!", "") : Exit Sub
+        If Known(1) <> Pw Then c.Send("Wrong PassWord!", "") : Exit Sub
+        SyncLock Lock
+            If Clients.Any(Function(o) o IsNot c AndAlso o.LoggedIn AndAlso o.User = User) Then c.Send("User logged in already!", "") : Exit Sub
+        End SyncLock
+        c.User = User : c.LoggedIn = True
+        c.Send("Connected", "")
+    End Sub
+
+    Function ReadLines(Name As String) As String()
+        Dim FileName = Path.Combine(DataDir, Name)
+        If Not File.Exists(FileName) Then Return {}
+        Return File.ReadAllLines(FileName).Where(Function(l) l.Trim.Length > 0).ToArray
+    End Function
+
+    Function ReadText(Name As String) As String
+        Return String.Join("", ReadLines(Name))
+    End Function
+
+    Function FDRecords(Exch As String) As List(Of String)
+        Return FD.Where(Function(kv) kv.Key.StartsWith(Exch & ".")).Select(Function(kv) String.Join(",", kv.Value)).ToList
+    End Function
+
+    ' News.txt: NewsID|Symbol|ExChange|NewsTimePrice|TimePublished|TimeReceived|Title|Link|Processed, oldest first.
+    Function NewsAfter(Exch As String, LastId As String) As List(Of String)
+        Dim All = ReadLines("News.txt").Where(Function(l) l.Split("|"c)(2) = Exch).ToList
+        Dim k = All.FindIndex(Function(l) l.Split("|"c)(0) = LastId)
+        Return All.Skip(k + 1).ToList
+    End Function
+
+    Sub Broadcast(Iden As String, Body As String)
+        For Each o In LoggedInClients()
+            o.Send(Iden, Body)
+        Next
+    End Sub
+
+    Function LoggedInClients() As List(Of Client)
+        SyncLock Lock
+            Return Clients.Where(Function(o) o.LoggedIn).ToList
+        End SyncLock
+    End Function
+
+    ' P,SYM,last,size,tradeTime,vol,chg,bid,bidSz,ask,askSz,open,high,low,prevClose,tick,info,52wH,52wL,closeCurDay,chgExt,chgPctExt,updTime
+    Function L1Line(q As Quote) As String
+        Dim f = FD(q.Symbol)
+        Dim Now_ = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Return String.Join(",", {"P", q.Symbol, q.Last.ToString("0.###"), "100", Now_, q.Volume.ToString, (q.Last - q.PreClose).ToString("0.###"),
+            (q.Last - 0.01).ToString("0.###"), "500", (q.Last + 0.01).ToString("0.###"), "500", q.Open.ToString("0.###"), q.High.ToString("0.###"),
+            q.Low.ToString("0.###"), q.PreClose.ToString("0.###"), "0", "", f(81), f(82), "0", "0", "0", Now_})
+    End Function
+
+    ' Every 3 s each quote moves; subscribers get the new L1 line. Every 15 s: the clock (SC),
+    ' and for ReqDPScanList clients the top lists and pre-market lists.
+    Dim Ticks As Integer
+    Sub OnTimer(state As Object)
+        Ticks += 1
+        Dim Clist = LoggedInClients()
+        SyncLock Lock
+            For Each q In Quotes.Values
+                Dim Size = Rnd.Next(1, 50) * 100
+                q.Last = Math.Max(0.01F, q.Last * (1 + CSng(Rnd.Next(-100, 101)) / 100000))
+                q.High = Math.Max(q.High, q.Last) : q.Low = Math.Min(q.Low, q.Last) : q.Volume += Size
+                q.Trades.Add(String.Join(",", {"x", q.Last.ToString("0.###"), (q.Last - q.PreClose).ToString("0.###"), Size.ToString, DateTime.Now.ToString("HH:mm:ss"), "1", "2", "TSX", "0"}))
+                If q.Trades.Count > 200 Then q.Trades.RemoveAt(0)
+            Next
+        End SyncLock
+        For Each o In Clist
+            For Each Sym In o.L1.ToArray
+                o.Send("L1", L1Line(Quotes(Sym)))
+            Next
+            If Ticks Mod 5 = 0 Then
+                o.Send("SC", DateTime.Now.ToString("HH:mm:ss"))
+                If o.DPScan Then SendTopLists(o) : SendPreMarket(o)
+            End If
+        Next
+    End Sub
+
+    ' ScanTopList|exch|scan|row##row; exch 0 CA, 1 US; scan 0 gainers, 1 active, 2 losers.
+    ' Row: x,SYM,x,x,bid,ask,bidSz,askSz,last,chg,vol,trades,$vol,high,low,x,time,open,52wH,52wL
+    Sub SendTopLists(c As Client)
+        For Exch = 0 To 1
+            Dim Qs = Quotes.Values.Where(Function(q) q.Symbol.StartsWith(If(Exch = 0, "CA.", "US."))).ToList
+            For Scan = 0 To 2
+                Dim Sorted As IEnumerable(Of Quote)
+                If Scan = 0 Then
+                    Sorted = Qs.OrderByDescending(Function(q) q.Last / q.PreClose)
+                ElseIf Scan = 1 Then
+                    Sorted = Qs.OrderByDescending(Function(q) q.Volume)
+                Else
+                    Sorted = Qs.OrderBy(Function(q) q.Last / q.PreClose)
+                End If
+                Dim Rows = Sorted.Take(20).Select(Function(q, i) String.Join(",", {(i + 1).ToString, q.Symbol, "", "", (q.Last - 0.01).ToString("0.###"), (q.Last + 0.01).ToString("0.###"), "500", "500",
+                    q.Last.ToString("0.###"), (q.Last - q.PreClose).ToString("0.###"), q.Volume.ToString, (q.Trades.Count).ToString, CLng(q.Volume * q.Last).ToString,
+                    q.High.ToString("0.###"), q.Low.ToString("0.###"), "", DateTime.Now.ToString("HH:mm:ss"), q.Open.ToString("0.###"), FD(q.Symbol)(81), FD(q.Symbol)(82)}))
+                c.Send("ScanTopList", Exch & "|" & Scan & "|" & String.Join("##", Rows))
+            Next
+        Next
+    End Sub
+
+    ' PreMKTTopGain_CA etc.: SYM,price,chg,chg%,totalVol,preVol,L1Info,status joined by "^".
+    Sub SendPreMarket(c As Client)
+        Dim Qs = Quotes.Values.Where(Function(q) q.Symbol.StartsWith("CA.")).ToList
+        Dim Row As Func(Of Quote, String) = Function(q) String.Join(",", {q.Symbol, q.Last.ToString("0.###"), (q.Last - q.PreClose).ToString("0.###"),
+            ((q.Last / q.PreClose - 1) * 100).ToString("0.##"), q.Volume.ToString, q.Volume.ToString, "", "PreMKT"})
+        c.Send("PreMKTTopGain_CA", String.Join("^", Qs.Where(Function(q) q.Last > q.PreClose).Select(Row)))
+        c.Send("PreMKTTopLoss_CA", String.Join("^", Qs.Where(Function(q) q.Last < q.PreClose).Select(Row)))
+        c.Send("PreMKTTopActive_CA", String.Join("^", Qs.OrderByDescending(Function(q) q.Volume).Select(Row)))
+    End Sub
+End Module
