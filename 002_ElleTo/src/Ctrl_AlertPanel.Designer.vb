@@ -142,6 +142,8 @@ Partial Class Ctrl_AlertPanel
         Me.Btn_LoopShow = New Windows.Forms.Button()
         Me.ToolTip_SeperateButton = New Windows.Forms.ToolTip(Me.components)
         Me.SplitContainer_PanelAlertMain = New Windows.Forms.SplitContainer()
+        Me.SplitContainer_MixAlert_Main = New Windows.Forms.SplitContainer()
+        Me.SplitContainer_AlertUser_AlertPattern = New Windows.Forms.SplitContainer()
         Me.TabControlAlert.SuspendLayout()
         Me.TabPage_MyAlert.SuspendLayout()
         CType(Me.Dgv_MyAlert, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1488,6 +1490,14 @@ Partial Class Ctrl_AlertPanel
         Me.SplitContainer_PanelAlertMain.Size = New Drawing.Size(769, 1294)
         Me.SplitContainer_PanelAlertMain.SplitterDistance = 348
         Me.SplitContainer_PanelAlertMain.TabIndex = 136
+        '
+        'SplitContainer_MixAlert_Main
+        '
+        Me.SplitContainer_MixAlert_Main.Name = "SplitContainer_MixAlert_Main"
+        '
+        'SplitContainer_AlertUser_AlertPattern
+        '
+        Me.SplitContainer_AlertUser_AlertPattern.Name = "SplitContainer_AlertUser_AlertPattern"
         '
         'Ctrl_AlertPanel
         '

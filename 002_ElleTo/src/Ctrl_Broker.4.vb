@@ -519,6 +519,18 @@ Partial Public Class Ctrl_Broker
         AddHandler WebView2_Broker.CoreWebView2.WebResourceResponseReceived, AddressOf CoreWebView2_WebResourceResponseReceived
     End Sub
 
+    ''' <summary>
+    ''' Each answer from the broker's site refreshes BK's cookies from the browser session, so the
+    ''' broker's own HTTP requests (BK.CookieStr) go out with the login made in the browser.
+    ''' </summary>
+    Private Sub CoreWebView2_WebResourceResponseReceived(sender As Object, e As CoreWebView2WebResourceResponseReceivedEventArgs)
+        If Not e.Response Is Nothing Then
+            If InStr(e.Request.Uri, BK.Domain) > 0 AndAlso e.Response.StatusCode = 200 Then
+                GetCookies_WebView2_Broker(e.Request.Uri)
+            End If
+        End If
+    End Sub
+
     Private Sub WebView2_Broker_WebMessageReceived(sender As Object, e As CoreWebView2WebMessageReceivedEventArgs) Handles WebView2_Broker.WebMessageReceived
         If WebView2_Broker.CoreWebView2.Source = "https://dashboard.virtualbrokers.com/vbdsapi/dsapi/VBLogin" Then
             iiii = 1

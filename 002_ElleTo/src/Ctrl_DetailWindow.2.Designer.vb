@@ -612,19 +612,31 @@ Partial Class Ctrl_DetailWindow
         SplitContainer_Level2_TradesAccount.Location = New Point(0, 0)
         SplitContainer_Level2_TradesAccount.Name = "SplitContainer_Level2_TradesAccount"
         SplitContainer_Level2_TradesAccount.Orientation = Orientation.Horizontal
+        SplitContainer_Level2_TradesAccount.Panel1.Controls.Add(Level2Control1)
         SplitContainer_Level2_TradesAccount.Panel2.Controls.Add(SplitContainer_Trades_Account)
         SplitContainer_Level2_TradesAccount.Size = New Size(313, 859)
         SplitContainer_Level2_TradesAccount.SplitterDistance = 322
         SplitContainer_Level2_TradesAccount.SplitterWidth = 1
         SplitContainer_Level2_TradesAccount.TabIndex = 0
+        Level2Control1.Dock = DockStyle.Fill
+        Level2Control1.Location = New Point(0, 0)
+        Level2Control1.Name = "Level2Control1"
+        Level2Control1.Size = New Size(313, 322)
+        Level2Control1.TabIndex = 0
         SplitContainer_Trades_Account.Dock = DockStyle.Fill
         SplitContainer_Trades_Account.Location = New Point(0, 0)
         SplitContainer_Trades_Account.Name = "SplitContainer_Trades_Account"
         SplitContainer_Trades_Account.Orientation = Orientation.Horizontal
+        SplitContainer_Trades_Account.Panel1.Controls.Add(TradesControl)
         SplitContainer_Trades_Account.Panel2.Controls.Add(SplitContainer_Account)
         SplitContainer_Trades_Account.Size = New Size(313, 536)
         SplitContainer_Trades_Account.SplitterDistance = 52
         SplitContainer_Trades_Account.TabIndex = 0
+        TradesControl.Dock = DockStyle.Fill
+        TradesControl.Location = New Point(0, 0)
+        TradesControl.Name = "TradesControl"
+        TradesControl.Size = New Size(313, 52)
+        TradesControl.TabIndex = 0
         SplitContainer_Account.Dock = DockStyle.Fill
         SplitContainer_Account.Location = New Point(0, 0)
         SplitContainer_Account.Name = "SplitContainer_Account"

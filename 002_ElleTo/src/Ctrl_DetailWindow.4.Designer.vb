@@ -382,12 +382,21 @@ Partial Class Ctrl_DetailWindow
         '
         'TabPage_Related
         '
+        Me.TabPage_Related.Controls.Add(Me.CtrlGrid_Related)
         Me.TabPage_Related.Location = New System.Drawing.Point(4, 30)
         Me.TabPage_Related.Name = "TabPage_Related"
         Me.TabPage_Related.Size = New System.Drawing.Size(313, 1108)
         Me.TabPage_Related.TabIndex = 8
         Me.TabPage_Related.Text = "Related"
         Me.TabPage_Related.UseVisualStyleBackColor = True
+        '
+        'CtrlGrid_Related
+        '
+        Me.CtrlGrid_Related.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.CtrlGrid_Related.Location = New System.Drawing.Point(0, 0)
+        Me.CtrlGrid_Related.Name = "CtrlGrid_Related"
+        Me.CtrlGrid_Related.Size = New System.Drawing.Size(313, 1108)
+        Me.CtrlGrid_Related.TabIndex = 0
         '
         'TabPage_Properties
         '

@@ -109,6 +109,38 @@ Partial Public Class Ctrl_DetailWindow
     ''' Backing field. It is 0 until assigned.
     ''' </summary>
     Private m_ChartNum As Integer
+    ''' <summary>
+    ''' How many of the four charts show, 1 to 4, top to bottom. The first setting creates the
+    ''' charts in the four chart panels.
+    ''' </summary>
+    Public Property ChartNum As Integer
+        Get
+            Return m_ChartNum
+        End Get
+        Set(value As Integer)
+            m_ChartNum = value
+            If CandleChart Is Nothing Then
+                ReDim CandleChart(3)
+                Dim ChartPanels As SplitterPanel() = {SplitContainer_Chart_1_2.Panel1, SplitContainer_Chart_1_2.Panel2, SplitContainer_Chart_3_4.Panel1, SplitContainer_Chart_3_4.Panel2}
+                For j = 0 To 3
+                    CandleChart(j) = New CandleChart
+                    With CandleChart(j)
+                        .Parent = ChartPanels(j)
+                        .Dock = DockStyle.Fill
+                        AddHandler .ReqDataAndRedraw, AddressOf ChartDrawing.ReloadChartData
+                        AddHandler .GotNewsLink, AddressOf NewsProcess.GotChartNewsLink
+                        AddHandler .Lbl_Insider_Clicked, AddressOf InsiderTrading.ReqSecInsiderTrades
+                        AddHandler .AddChartSymbolToWatchListOrMySector, AddressOf WatchList.AddChartSymbolToWatchList
+                        AddHandler .NewOrderFromChart, AddressOf OrderProcess.NewOrderFromChartOrList
+                        AddHandler .GotMousePrice, AddressOf GotChartMousePositionPrice_DetailWindow
+                    End With
+                Next
+            End If
+            SplitContainer_Chart_1_2.Panel2Collapsed = (m_ChartNum <= 1)
+            SplitContainer_Chart.Panel2Collapsed = (m_ChartNum <= 2)
+            SplitContainer_Chart_3_4.Panel2Collapsed = (m_ChartNum <= 3)
+        End Set
+    End Property
 
 
     Dim myStockRegion As String

@@ -161,6 +161,7 @@ Module PublicVar_C
     Public ServerIP_ASM_1 As String = ""
 
     Public DataDir_C As String = ""
+    Public DataDir_Broker As String = ""
     Public Dir_ASM_ShareFiles As String = ""
     Public Dir_Data_Web As String = ""
 

@@ -178,23 +178,21 @@ Module ini_5_FormsAfterLogin
         ' With two or fewer detail windows allowed, the third "show in window" entry is hidden on
         ' every list.
         If PublicVar_C.User.FormDetailNum <= 2 Then
-            With PublicVar_C
-                .Panel_WatchList.CtrlSector.Menu_ShowInWindows_3.Visible = False
-                .Ctrl_InsiderBuy_CA.Menu_ShowInWindows_3.Visible = False
-                .Ctrl_InsiderBuy_US.Menu_ShowInWindows_3.Visible = False
-                .Ctrl_InsiderSell_CA.Menu_ShowInWindows_3.Visible = False
-                .Ctrl_InsiderSell_US.Menu_ShowInWindows_3.Visible = False
-                .Panel_Alert.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_CAGainer.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_CAActive.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_CALooser.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_USGainer.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_USActive.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_USLooser.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_USGainerAH.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_USActiveAH.Menu_ShowInWindows_3.Visible = False
-                .Panel_TopList.Ctrl_USLooserAH.Menu_ShowInWindows_3.Visible = False
-            End With
+            PublicVar_C.Panel_WatchList.CtrlSector.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Ctrl_InsiderBuy_CA.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Ctrl_InsiderBuy_US.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Ctrl_InsiderSell_CA.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Ctrl_InsiderSell_US.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_Alert.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_CAGainer.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_CAActive.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_CALooser.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_USGainer.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_USActive.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_USLooser.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_USGainerAH.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_USActiveAH.Menu_ShowInWindows_3.Visible = False
+            PublicVar_C.Panel_TopList.Ctrl_USLooserAH.Menu_ShowInWindows_3.Visible = False
         End If
 
         If PublicVar_C.User.UserName.ToLower = "masteruser01" Then
