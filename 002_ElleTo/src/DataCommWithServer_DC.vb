@@ -438,7 +438,7 @@ Module DataCommWithServer_DC
             ' The collection is rebuilt from scratch on each message. A repeated name is skipped
             ' because Collection.Add throws on an existing key.
             mySectorList.Clear()
-            Dim s() As String = msgBody.Split("^^")
+            Dim s() As String = Split(msgBody, "^^")
             ' Duplicates are checked after translation, so two server names with the same Chinese
             ' name keep a single entry.
             If User.Language = "Chinese" Then
@@ -611,7 +611,7 @@ Module DataCommWithServer_DC
     Public Sub ProcessServerNoticeMsg(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim msg As String = sender.ToString.Trim
         Dim account As String
-        Dim msgBody() As String = msg.Split("~^^~")
+        Dim msgBody() As String = Split(msg, "~^^~")
         If msgBody.Length < 2 Then Exit Sub
         account = msgBody(0)
         msg = msgBody(1)

@@ -165,7 +165,7 @@ Module HotSector
                 fc = Color.White
             End If
 
-            DatainArray = SecInfoArr(Count).Split("^^")
+            DatainArray = Split(SecInfoArr(Count), "^^")
 
             Dgv_HotSector.Rows.Add(New Object() {DatainArray(0), DatainArray(1), DatainArray(2), DatainArray(3)})
 

@@ -6,7 +6,7 @@ Public Module Translation_SectorServer
         Dim tempStr As String
         Dim Field() As String
         If InStr(SectorName, "^^") > 0 Then
-            Field = SectorName.Split("^^")
+            Field = Split(SectorName, "^^")
             For i = 0 To Field.Length - 1
                 Field(i) = Field(i).Trim
                 If Dic_Sector_EnglishToChinese.ContainsKey(Field(i)) Then
