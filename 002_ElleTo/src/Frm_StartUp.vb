@@ -1,0 +1,69 @@
+''' <summary>
+''' The start-up and login form. Its Load runs the start-up chain in order and builds FrmMain
+''' behind it; the login then reaches the ASM server and starts the program.
+''' </summary>
+Public Class Frm_StartUp
+
+    Private Sub Frm_StartUp_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Ini_Others_C()
+        Ini_DPI_C()
+        Ini_TimeZoneAndClock()
+        Ini_Dir_C()
+        Ini_IP_C()
+        Webfuncitons_C.Ini_HttpHandler()
+        Load_Ver_ATM_FromFile()
+        Load_IP_ASM_FromFile()
+        LoadUserInfoFromFile()
+
+        ' The update check needs the version and the data folder loaded above. A failed check
+        ' leaves the installed version running.
+        Try
+            CheckAndUpdateApp()
+        Catch ex As Exception
+            ShowErrorMsg("CheckAndUpdateApp" & vbCrLf & ex.Message)
+        End Try
+        ' The script control is fetched from the ASM file server, so ServerIP_ASM must be loaded.
+        CheckTSC64()
+
+        Ini_Controls()
+        Ini_FormsPreLogIn()
+    End Sub
+
+    ''' <summary>
+    ''' The ASM server at the chosen IP serves both the requests (Url_ASM) and the data files
+    ''' (Dir_Data_Web) on port 188. An empty reply means the server could not be reached, and the
+    ''' button is enabled again for another try.
+    ''' </summary>
+    Private Sub Btn_LogIn_Click(sender As Object, e As EventArgs) Handles Btn_LogIn.Click
+        Btn_LogIn.Enabled = False
+        With User
+            .UserName = txtAtomUsername.Text.Trim
+            .PassWord = txtAtomPassword.Text.Trim
+            .DnLoadSecList = Chk_DnLoadSecList.Checked
+            .UseAutoIP = Chk_UseAutoIP.Checked
+            .PlayStartUpMusic = Chk_PlayStartUpMusic.Checked
+            .ShowCompanyLogo = Chk_ShowCompanyLogo.Checked
+            If IsALLNum(Cmb_MultiChartNum.Text.Trim) Then .ChartMultiNum = CInt(Cmb_MultiChartNum.Text.Trim)
+        End With
+        ServerIP_ASM = cmbSvrIP.Text.Trim
+        Url_ASM = "http://" & ServerIP_ASM & ":188/"
+        Dir_Data_Web = "http://" & ServerIP_ASM & ":188/ShareFiles/Stock/AtomTraderData"
+        ' The address this machine has; one equal to a server's IP_W means the server is on this
+        ' network (ReqAppList).
+        MyIP_Public = MyIP_Private
+
+        lblLoadProgress.Text = "LogIn..."
+        Application.DoEvents()
+        If AuthUser() = "" Then
+            lblLoadProgress.Text = ""
+            MessageBox.Show("Cannot connect to ASM. Please try later.")
+            Btn_LogIn.Enabled = True
+            Exit Sub
+        End If
+        SaveUserInfoToFile()
+
+        DnLoadAtomDataFiles()
+        DnLoadWindowsResetFile()
+        InitializeProgram()
+    End Sub
+End Class
