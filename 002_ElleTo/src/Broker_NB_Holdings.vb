@@ -44,7 +44,7 @@ Module Broker_NB_Holdings
                 End If
 
                 Dim URL As String
-                URL = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/accounts/assetsDetail?" & AccountNumList & "&realtimePrice=true"
+                URL = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/accounts/assetsDetail?" & AccountNumList & "&realtimePrice=true"
                 ' The headers live on the shared client, so each call clears and rebuilds the full
                 ' set. Every request from this client carries these headers until the next Clear.
                 With Webfuncitons_C.MyHttpClient_C.DefaultRequestHeaders
@@ -268,7 +268,7 @@ Module Broker_NB_Holdings
             End If
             Dim URL As String
             ' Unlike the all-accounts request, this URL has no realtimePrice parameter.
-            URL = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/accounts/assetsDetail?acctNo=" & ACN
+            URL = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/accounts/assetsDetail?acctNo=" & ACN
             With Webfuncitons_C.MyHttpClient_C.DefaultRequestHeaders
                 .Clear()
                 .Add("Accept", "application/json, text/plain, */*")

@@ -190,7 +190,7 @@ Module Broker_NB_OrderProcess
 
                 '---------- PlaceOrder Validation
 
-                Dim MyUrl_Validation As String = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/stock-orders/validation"
+                Dim MyUrl_Validation As String = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/stock-orders/validation"
                 Dim myOrder3 As Class_Order = NewOrder
 
                 myOrder3.OrderAction = myOrder3.OrderAction.ToUpper
@@ -389,7 +389,7 @@ Module Broker_NB_OrderProcess
 
                     '-------------------------------
 
-                    Dim MyUrl As String = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/stock-orders"
+                    Dim MyUrl As String = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/stock-orders"
                     ' From here on, the send step needs "data.stockOrder" in the validation
                     ' reply. If it is missing, Item returns Nothing, the next call throws, and
                     ' the Catch handles it.
@@ -674,7 +674,7 @@ Module Broker_NB_OrderProcess
 
                 '---------- PlaceOrder Validation
 
-                Dim MyUrl_Validation As String = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/stock-orders/validation"
+                Dim MyUrl_Validation As String = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/stock-orders/validation"
                 Dim myOrder3 As Class_Order = NewOrder
 
                 myOrder3.OrderAction = myOrder3.OrderAction.ToUpper
@@ -819,7 +819,7 @@ Module Broker_NB_OrderProcess
 
                     '-------------------------------
 
-                    Dim MyUrl As String = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/stock-orders"
+                    Dim MyUrl As String = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/stock-orders"
                     Dim myOrder1 As Class_Order = NewOrder
 
 
@@ -1049,7 +1049,7 @@ Module Broker_NB_OrderProcess
 
         '--------- Send cancel order
 
-        Dim url As String = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/stock-orders/" & ToCancelOrder.OrderIdBroker
+        Dim url As String = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/stock-orders/" & ToCancelOrder.OrderIdBroker
 
         Dim req = DirectCast(HttpWebRequest.Create(url), HttpWebRequest)
 
@@ -1106,7 +1106,7 @@ Module Broker_NB_OrderProcess
 
             BK.HttpRspStr_Other = MyResponseString
             iiii = 1
-            url = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/stock-orders/" & ToCancelOrder.OrderIdBroker
+            url = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/stock-orders/" & ToCancelOrder.OrderIdBroker
 
             headers = MyHttpClient_C.DefaultRequestHeaders
             headers.Clear()

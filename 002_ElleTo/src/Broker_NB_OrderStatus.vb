@@ -226,7 +226,7 @@ Module Broker_NB_OrderStatus
 
             If reqStr.Length <= 0 Then GoTo Line_Exit
 
-            Dim requrl = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/orders?" & reqStr
+            Dim requrl = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/orders?" & reqStr
 
             ' The client is shared, so its default headers are cleared and rebuilt before each
             ' request with the current cookie and token.
@@ -309,7 +309,7 @@ Line_Exit:
         AccNum = AccountName.Replace("NB_", "")
         If AccNum Is Nothing Then AccNum = ""
 
-        Dim requrl = "https://iiroc.investments.apis.bnc.ca/orion-api/v1/1/orders?acctNo=" & AccNum
+        Dim requrl = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/orders?acctNo=" & AccNum
 
         With Webfuncitons_C.MyHttpClient_C.DefaultRequestHeaders
             .Clear()

@@ -3,8 +3,8 @@ Imports AccountInfoCtrl
 
 Module Broker_QT
     Sub GetCookies_WebView2_QT()
-        C_QT.GetCookies_WebView2_Broker("https://login.questrade.com/Account/Login?")
-        C_QT.GetCookies_WebView2_Broker("https://myportal.questrade.com/investing/summary")
+        C_QT.GetCookies_WebView2_Broker(My.Settings.BrokerSite_QT & "/Account/Login?")
+        C_QT.GetCookies_WebView2_Broker(My.Settings.BrokerSite_QT_Portal & "/investing/summary")
     End Sub
 
     Async Function RestRequest_Get_QT(Url As String) As Task(Of String)

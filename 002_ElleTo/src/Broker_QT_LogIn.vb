@@ -8,7 +8,7 @@ Module Broker_QT_LogIn
     ''' </summary>
     Sub GetAccessToken_QT(ByRef BK As Class_Broker)
         Dim api As String
-        api = "https://login.questrade.com/oauth2/token?grant_type=refresh_token" & "&refresh_token=" & BK.Token_Refresh
+        api = My.Settings.BrokerSite_QT & "/oauth2/token?grant_type=refresh_token" & "&refresh_token=" & BK.Token_Refresh
         Dim Rsp As HttpResponseMessage
 
         MyHttpClient_C.DefaultRequestHeaders.Clear()

@@ -166,9 +166,9 @@ Partial Public Class Ctrl_Broker
 
             With BK
                 If .BrokerName = "NB" Then
-                    .Url_Login = "https://client.bnc.ca/nbdb/login"
-                    .Url_Holding = "https://client.bnc.ca/nbdb/accounts/holdings"
-                    .Url_OrderStatus = "https://client.bnc.ca/nbdb/activity/orders"
+                    .Url_Login = My.Settings.BrokerSite_NB & "/nbdb/login"
+                    .Url_Holding = My.Settings.BrokerSite_NB & "/nbdb/accounts/holdings"
+                    .Url_OrderStatus = My.Settings.BrokerSite_NB & "/nbdb/activity/orders"
                     .Domain = ".bnc.ca"
 
                     ' Random.Next excludes its upper bound, so this gives 600 to 719 s, i.e.
@@ -176,30 +176,30 @@ Partial Public Class Ctrl_Broker
                     Timer_Login.Interval = RndTimerLogin_BK.Next(600, 720) * 1000
 
                 ElseIf .BrokerName = "DJ" Then
-                    .Url_Login = "https://www.disnat.com/en"
-                    .Url_Holding = "https://tmw.secure.vmd.ca/s9web/secure/portfolio"
-                    .Url_OrderStatus = "https://tmw.secure.vmd.ca/s9web/secure/portfolio"
+                    .Url_Login = My.Settings.BrokerSite_DJ & "/en"
+                    .Url_Holding = My.Settings.BrokerSite_DJ_Secure & "/s9web/secure/portfolio"
+                    .Url_OrderStatus = My.Settings.BrokerSite_DJ_Secure & "/s9web/secure/portfolio"
 
                     .Domain = ".vmd.ca"
                     .Domain_1 = ".disnat.com"
                     Timer_Login.Interval = RndTimerLogin_BK.Next(600, 720) * 1000
 
                 ElseIf .BrokerName = "QT" Then
-                    .Url_Login = "https://login.questrade.com/Account/Login?"
-                    .Url_Holding = "https://myportal.questrade.com/investing/summary"
-                    .Url_OrderStatus = "https://myportal.questrade.com/investing/summary"
+                    .Url_Login = My.Settings.BrokerSite_QT & "/Account/Login?"
+                    .Url_Holding = My.Settings.BrokerSite_QT_Portal & "/investing/summary"
+                    .Url_OrderStatus = My.Settings.BrokerSite_QT_Portal & "/investing/summary"
                     .Domain = ".questrade.com"
 
                 ElseIf .BrokerName = "TDUS" Then
-                    .Url_Login = "https://www.tdameritrade.com/"
+                    .Url_Login = My.Settings.BrokerSite_TDUS & "/"
                     .Domain = ".ameritrade.com"
                     ' Next(40, 55) gives 40 to 54 minutes, e.g. 40 * 60 * 1000 = 2400000 ms.
                     Timer_Login.Interval = RndTimerLogin_BK.Next(40, 55) * 60 * 1000
                 ElseIf .BrokerName = "TDCA" Then
-                    .Url_Login = "https://webbroker.td.com/waw/idp/login.htm"
+                    .Url_Login = My.Settings.BrokerSite_TDCA & "/waw/idp/login.htm"
                     .Domain = ".td.com"
                 ElseIf .BrokerName = "CI" Then
-                    .Url_Login = "https://dashboard.virtualbrokers.com/"
+                    .Url_Login = My.Settings.BrokerSite_CI & "/"
                     .Domain = ".virtualbrokers.com"
 
                 ElseIf .BrokerName = "IB" Then
@@ -326,7 +326,7 @@ Partial Public Class Ctrl_Broker
     Private Sub RefreshWebView2_Broker()
 
         ' An empty Url_Last or the orders page leads to holdings. Anything else leads to orders.
-        If Url_Last = "" Or Url_Last = "https://client.bnc.ca/nbdb/activity/orders" Then Url_Last = "https://client.bnc.ca/nbdb/accounts/holdings" Else Url_Last = "https://client.bnc.ca/nbdb/activity/orders"
+        If Url_Last = "" Or Url_Last = My.Settings.BrokerSite_NB & "/nbdb/activity/orders" Then Url_Last = My.Settings.BrokerSite_NB & "/nbdb/accounts/holdings" Else Url_Last = My.Settings.BrokerSite_NB & "/nbdb/activity/orders"
         WebView2_Broker.Source = New Uri(Url_Last)
         BK.WebRefreshTimes += 1
         TssLbl_WebRefreshTimes.Text = "WebRefresh:" + BK.WebRefreshTimes.ToString

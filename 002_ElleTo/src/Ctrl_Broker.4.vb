@@ -532,7 +532,7 @@ Partial Public Class Ctrl_Broker
     End Sub
 
     Private Sub WebView2_Broker_WebMessageReceived(sender As Object, e As CoreWebView2WebMessageReceivedEventArgs) Handles WebView2_Broker.WebMessageReceived
-        If WebView2_Broker.CoreWebView2.Source = "https://dashboard.virtualbrokers.com/vbdsapi/dsapi/VBLogin" Then
+        If WebView2_Broker.CoreWebView2.Source = My.Settings.BrokerSite_CI & "/vbdsapi/dsapi/VBLogin" Then
             iiii = 1
         End If
 
