@@ -71,8 +71,9 @@ Module FileAndString
     Public Sub ExtractZipOverwrite(ByVal ZipPath As String, ByVal DestDir As String)
         Using Zip As IO.Compression.ZipArchive = IO.Compression.ZipFile.OpenRead(ZipPath)
             For Each Entry As IO.Compression.ZipArchiveEntry In Zip.Entries
-                Dim EntryPath As String = IO.Path.GetFullPath(IO.Path.Combine(DestDir, Entry.FullName))
-                IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(EntryPath))
+                ' Joined with "\" like every other path of the program.
+                Dim EntryPath As String = DestDir & "\" & Entry.FullName.Replace("/", "\")
+                IO.Directory.CreateDirectory(EntryPath.Substring(0, EntryPath.LastIndexOf("\")))
                 If Entry.Name <> "" Then IO.Compression.ZipFileExtensions.ExtractToFile(Entry, EntryPath, True)
             Next
         End Using

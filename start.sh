@@ -1,0 +1,26 @@
+#!/bin/bash
+# Builds ElleTo and starts it under Mono (under Xvfb where there is no display), in a run folder
+# that holds what a Windows machine would have:
+# - C:\Stock\ (PublicVar_C.AppPath): Mono takes the program's backslash paths as plain file names,
+#   so they all lie in the run folder (no MONO_IOMAP: Mono 6.8 maps it for opening files only, not
+#   for File.Exists or folders);
+# - the time zone "Eastern Standard Time" (Ini_TimeZoneAndClock): TZDIR with that name for New York;
+# - the registry key HKCU\Control Panel\Desktop\WindowMetrics that Ini_DPI_C opens, and the
+#   script control registered as CheckTSC64 looks for it (stubs/MSScriptControl is the control);
+# - Setting\ServerIPSettings.txt pointing at the ASM server on 127.0.0.1, unless it is there.
+set -euo pipefail
+cd "$(dirname "$0")"
+Root=$PWD
+Run=${ELLETO_RUN:-$Root/run}
+dotnet build 002_ElleTo/src/ElleTo.vbproj -nologo -v q
+Key="$Run/registry/LocalMachine/software/classes/msscriptcontrol.scriptcontrol"
+mkdir -p "$Run/zoneinfo" "$Key" "$HOME/.mono/registry/CurrentUser/control panel/desktop/windowmetrics"
+ln -sfn /usr/share/zoneinfo/* "$Run/zoneinfo/"
+ln -sfn /usr/share/zoneinfo/America/New_York "$Run/zoneinfo/Eastern Standard Time"
+printf '<values>\n<value name=""\ntype="string">Tablacus Script Control 64</value>\n</values>\n' > "$Key/values.xml"
+IPFile="$Run/C:\\Stock\\AtomTraderData\\Setting\\ServerIPSettings.txt"
+[ -e "$IPFile" ] || printf '\n127.0.0.1\n' > "$IPFile"
+cd "$Run"
+export TZDIR=$Run/zoneinfo MONO_REGISTRY_PATH=$Run/registry
+Exe=$Root/002_ElleTo/src/bin/Debug/net48/ElleTo.exe
+if [ -n "${DISPLAY:-}" ]; then exec mono "$Exe" "$@"; else exec xvfb-run -a mono "$Exe" "$@"; fi
