@@ -385,7 +385,7 @@ Partial Public Class Ctrl_DBSearch
 
 
     Private Sub Ctrl_DBSearch_Load(sender As Object, e As EventArgs)
-        DBufferDataGridView(DgvSecList_DB, True)
+        Ctrl_AccountInfo.DBufferDataGridView(DgvSecList_DB, True)
         DgvSecList_DB.Tag = "Dgv_SecSearch"
 
 

@@ -12,7 +12,7 @@ Public Class Ctrl_Grid_General
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
 
-        DBufferDataGridView(MyDgv, True)
+        Ctrl_AccountInfo.DBufferDataGridView(MyDgv, True)
         MyDgv.ShowCellToolTips = False
 
         ' Designer widths are overridden here and scaled by the screen ratio. For example, a ratio

@@ -4,7 +4,7 @@ Imports SharedLibrary.ShowMsgFrm
 Partial Public Class Ctrl_Grid_Insider
 
     Private Sub Ctrl_Grid_Insider_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        SharedFuncitons.DBufferDataGridView(DgvInsider, True)
+        Ctrl_AccountInfo.DBufferDataGridView(DgvInsider, True)
         SetDgvColWidth(DgvInsider)
         DgvInsider.ShowCellToolTips = False
     End Sub

@@ -8,7 +8,7 @@ Public Class Ctrl_Grid_News
 
         Me.InitializeComponent()
         ' DgvNews exists only after InitializeComponent, so double buffering has to follow it.
-        Call SharedFuncitons.DBufferDataGridView(DgvNews, True)
+        Call Ctrl_AccountInfo.DBufferDataGridView(DgvNews, True)
         ' Hover text goes through PublicVar_C.ToolTip_Text and the main form's delay timer in
         ' CellMouseMove, and the grid's own tooltips stay off.
         DgvNews.ShowCellToolTips = False

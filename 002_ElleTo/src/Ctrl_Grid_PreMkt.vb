@@ -5,7 +5,7 @@
 Public Class Ctrl_Grid_PreMkt
     Sub New()
         InitializeComponent()
-        DBufferDataGridView(Dgv_Alert_PreMKT, True)
+        Ctrl_AccountInfo.DBufferDataGridView(Dgv_Alert_PreMKT, True)
         AllAlertList.Add(Dgv_Alert_PreMKT)
         ' Runs after InitializeComponent because it sets widths by column index, so the columns
         ' must already exist.

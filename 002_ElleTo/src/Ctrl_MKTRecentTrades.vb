@@ -22,7 +22,7 @@ Public Class Ctrl_MKTRecentTrades
         InitializeComponent()
 
         ''add any initialization after the InitializeComponent() call.
-        DBufferDataGridView(Grid_Exc, True)
+        Ctrl_AccountInfo.DBufferDataGridView(Grid_Exc, True)
         SetDgvColWidth(Grid_Exc)
 
         RowBackColor(0) = Color.FromArgb(255, 255, 255, 0)

@@ -38,7 +38,7 @@ Partial Public Class Ctrl_News
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        DBufferDataGridView(GridNewsSymbolChg, True)
+        Ctrl_AccountInfo.DBufferDataGridView(GridNewsSymbolChg, True)
         ' The settings group is reparented to the control itself, so showing it does not depend on
         ' which panel is in front.
         GrpNewsSetting.Parent = Me

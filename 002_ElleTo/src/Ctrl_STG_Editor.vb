@@ -2,7 +2,7 @@ Public Class Ctrl_STG_Editor
 
 
     Private Sub Ctrl_STG_Editor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        SharedFuncitons.DBufferDataGridView(Dgv_StrategyList, True)
+        Ctrl_AccountInfo.DBufferDataGridView(Dgv_StrategyList, True)
 
     End Sub
 

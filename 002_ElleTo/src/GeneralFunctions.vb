@@ -378,7 +378,7 @@ Module GeneralFunctions
         Dim ExChange As String
         SearchUrl = "https://www.stockwatch.com/utilit/utilit_snapsh_result.aspx?action=go&symbol=" &
                 SearchSymbol & "&region=C&lookup=symbol&snapshot=default"
-        ss = GetWebSource(SearchUrl, mSWCookieContainer, True, "", "", "UTF-8", "")
+        ss = GetWebSourceSW(SearchUrl, mSWCookieContainer, True, "", "", "UTF-8", "")
         ' Scrapes the public result page. The symbol sits between the first ">" and "</A>" in a
         ' 60-character window around the first match, and the exchange letter comes just before
         ' "</NOBR>".

@@ -132,8 +132,8 @@ Public Class Level2Control
     Public Property mSecurity() As SecurityClass
 
     Private Sub Level2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        SharedFuncitons.DBufferDataGridView(Grid_Ask, True)
-        SharedFuncitons.DBufferDataGridView(Grid_Bid, True)
+        Ctrl_AccountInfo.DBufferDataGridView(Grid_Ask, True)
+        Ctrl_AccountInfo.DBufferDataGridView(Grid_Bid, True)
 
         RowBackColor(0) = System.Drawing.Color.FromArgb(255, 255, 255, 0)
         RowBackColor(1) = System.Drawing.Color.FromArgb(255, 0, 255, 0)

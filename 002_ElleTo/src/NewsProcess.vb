@@ -105,11 +105,11 @@ NextN:
                     If InStr(News.NewsTitle, "Sedar", CompareMethod.Text) <= 0 Then
                         If IsNewNews = True Then
                             If InStr(News.NewsLink, "stockwatch.com") > 0 Then
-                                NewsBody = GetWebSource(News.NewsLink, Nothing, True, "", "", "UTF-8", "")
+                                NewsBody = GetWebSourceSW(News.NewsLink, Nothing, True, "", "", "UTF-8", "")
                                 iPos = InStr(NewsBody, "MainContent_NewsMembers")
                                 If iPos > 0 Then NewsBody = Get_Value2(NewsBody, "MainContent_NewsMembers", "</div>", 0).Trim
                             Else
-                                NewsBody = GetWebSource(News.NewsLink, Nothing, False, "", "", "UTF-8", "")
+                                NewsBody = GetWebSourceSW(News.NewsLink, Nothing, False, "", "", "UTF-8", "")
                                 iPos = InStr(NewsBody, ">Press Releases<")
                                 If iPos > 0 Then
                                     NewsBody = Get_Value2(NewsBody, ">Press Releases</span>", "<h4>", 0)

@@ -65,6 +65,15 @@ Module PublicVar_C
     Public CharUnit As String = Chr(31)
     Public CharRecord As String = Chr(30)
     Public CharGroup As String = Chr(29)
+    ''' <summary>
+    ''' Ends the prefix of a trading-platform message (Ctrl_Broker.ProcessRTDataMsg).
+    ''' </summary>
+    Public s_nl As String = vbLf
+    ''' <summary>
+    ''' Separates the fields of a server top-list message (exchange, list, rows), as in the IB relay
+    ''' "ScanTopList_IB|1|...".
+    ''' </summary>
+    Public Const ATOM_DELIMITER As String = "|"
 
     Public AllHSTList As Collection = New Collection()
     Public allChartList As Collection = New Collection()
@@ -118,6 +127,7 @@ Module PublicVar_C
 
     Public htmlPropertyMapTemplate As String
     Public MainForm_ATM As FrmMain
+    Public m_utils As New Utils
     Public MsgBrokerClient As String = ""
     Public CandleChartStudy As CandleChart
     Public CtrlChartStudy As Ctrl_ChartStudy

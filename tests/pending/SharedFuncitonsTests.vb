@@ -1,0 +1,41 @@
+' Kept out of Tests.vbproj's build until ElleTo compiles: move it up to tests/, add a
+' ProjectReference to 002_ElleTo/src/ElleTo.vbproj and let ElleTo's Friend modules be seen by the
+' tests (InternalsVisibleTo("Tests")).
+Imports ElleTo
+Imports Xunit
+
+Public Class SharedFuncitonsTests
+    <Fact>
+    Public Sub EachUserIsCountedOnceAndTheLastRemovalEmptiesTheList()
+        ' L1_C/L2_C keep the users of a quote subscription this way and cancel it when "" is left.
+        Dim Users As String = ""
+        Users = SharedFuncitons.AddNameToString(Users, "Chart1", ",")
+        Users = SharedFuncitons.AddNameToString(Users, "Chart1", ",")
+        Users = SharedFuncitons.AddNameToString(Users, "L2", ",")
+        Assert.Equal("Chart1,L2", Users)
+        Users = SharedFuncitons.RemoveNameFromString(Users, "Chart1", ",")
+        Assert.True(SharedFuncitons.NameExistInStr(Users, "L2", ","))
+        Assert.Equal("", SharedFuncitons.RemoveNameFromString(Users, "L2", ","))
+    End Sub
+
+    <Fact>
+    Public Sub SedarFilingsAreToldFromNewsByTheirTitle()
+        Assert.True(SharedFuncitons.IsSedar("SEDAR: Interim financial statements"))
+        Assert.False(SharedFuncitons.IsSedar("Abc Mining drills 10 m of 5 g/t"))
+    End Sub
+
+    <Fact>
+    Public Sub PricesBelowOneDollarKeepTheHalfCent()
+        Assert.Equal(Format(0.035, "0.000"), SharedFuncitons.FormatPrice("0.035"))
+        Assert.Equal(Format(12.3, "0.00"), SharedFuncitons.FormatPrice("12.3"))
+    End Sub
+
+    <Fact>
+    Public Sub TheSymbolCellGivesTheSymbolWithoutTheCompanyName()
+        Dim Dgv As New DataGridView
+        Dgv.Columns.Add("ColSymbol", "Symbol")
+        Dgv.Rows.Add("CA.ABC" & vbCrLf & "Abc Mining")
+        Assert.Equal(0, SharedFuncitons.Get_ColumnNum("symbol", Dgv))
+        Assert.Equal("CA.ABC", SharedFuncitons.GetCellContentInDgvRow(Dgv, 0, "Symbol"))
+    End Sub
+End Class
