@@ -1,8 +1,8 @@
-' Kept out of Tests.vbproj's build until ElleTo compiles: move it up to tests/, add a
-' ProjectReference to 002_ElleTo/src/ElleTo.vbproj and let ElleTo's Friend modules be seen by the
-' tests (InternalsVisibleTo("Tests")).
 Imports ElleTo
 Imports Xunit
+
+' Needs ElleTo compiled: kept out of the test build (tests/*.vb only) until then. SharedFuncitons
+' is a Friend module, so ElleTo must let the tests see it (InternalsVisibleTo("Tests")).
 
 Public Class SharedFuncitonsTests
     <Fact>
