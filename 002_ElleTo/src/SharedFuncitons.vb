@@ -90,7 +90,7 @@ Module SharedFuncitons
         For Each Item As String In Split(NameList, Separator)
             If Item <> Name And Item.Length > 0 Then Kept.Add(Item)
         Next
-        Return Join(Kept.ToArray, Separator)
+        Return String.Join(Separator, Kept)
     End Function
 
     Public Function NameExistInStr(ByVal NameList As String, ByVal Name As String, ByVal Separator As String) As Boolean
