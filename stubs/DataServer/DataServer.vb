@@ -3,7 +3,8 @@
 ' users, fundamentals records (FD.txt), bars, news and their contents, alerts, insider filers,
 ' sector and watch lists. Quotes move on a timer from the FD last prices; top lists, trades and
 ' bars are computed from them and the bar files. Chat is relayed to every connected client.
-' Start: mono DataServer.exe [dcPort] [hsPort]   (defaults 5120 and 5121)
+' The account server and its file share are in ASM.vb.
+' Start: mono DataServer.exe [dcPort] [hsPort] [asmPort]   (defaults 5120, 5121 and 188)
 Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
@@ -45,6 +46,7 @@ Module DataServer
     Sub Main(args As String())
         Dim DcPort As Integer = If(args.Length > 0, CInt(args(0)), 5120)
         Dim HsPort As Integer = If(args.Length > 1, CInt(args(1)), 5121)
+        Dim AsmPort As Integer = If(args.Length > 2, CInt(args(2)), 188)
         For Each LineStr In File.ReadAllLines(Path.Combine(DataDir, "FD.txt"))
             Dim f = LineStr.Split(","c)
             If f.Length < 96 Then Continue For
@@ -54,10 +56,12 @@ Module DataServer
         Next
         Dim Hs As New Threading.Thread(Sub() ServeHistory(HsPort)) With {.IsBackground = True}
         Hs.Start()
+        Dim Asm As New Threading.Thread(Sub() ServeASM(AsmPort, DcPort, HsPort)) With {.IsBackground = True}
+        Asm.Start()
         Dim Tick As New Threading.Timer(AddressOf OnTimer, Nothing, 3000, 3000)
         Dim Listener As New TcpListener(IPAddress.Loopback, DcPort)
         Listener.Start()
-        Console.WriteLine("DataServer: DC 127.0.0.1:" & DcPort & ", HS http://127.0.0.1:" & HsPort & "/")
+        Console.WriteLine("DataServer: DC 127.0.0.1:" & DcPort & ", HS http://127.0.0.1:" & HsPort & "/, ASM and files http://127.0.0.1:" & AsmPort & "/")
         While True
             Dim c As New Client With {.Sock = Listener.AcceptSocket()}
             SyncLock Lock
@@ -183,20 +187,28 @@ Module DataServer
         End Select
     End Sub
 
-    ' Args is "user/password:ip_RT"; users.txt holds "user,password" lines.
+    ' Args is "user/password:ip_RT".
     Sub Login(c As Client, Args As String)
         Dim User = Args.Split("/"c)(0)
         Dim Pw = Mid(Args, User.Length + 2)
         Pw = Pw.Substring(0, Math.Max(0, Pw.LastIndexOf(":")))
-        Dim Known = ReadLines("users.txt").Select(Function(l) l.Split(","c)).FirstOrDefault(Function(u) u(0) = User)
-        If Known Is Nothing Then c.Send("Invalid user logIn!", "") : Exit Sub
-        If Known(1) <> Pw Then c.Send("Wrong PassWord!", "") : Exit Sub
-        SyncLock Lock
-            If Clients.Any(Function(o) o IsNot c AndAlso o.LoggedIn AndAlso o.User = User) Then c.Send("User logged in already!", "") : Exit Sub
-        End SyncLock
+        Dim Refusal = CheckUser(User, Pw, c)
+        If Refusal <> "" Then c.Send(Refusal, "") : Exit Sub
         c.User = User : c.LoggedIn = True
         c.Send("Connected", "")
     End Sub
+
+    ' The refusal ElleTo shows for a login, or "" to let it in. users.txt holds "user,password"
+    ' lines; a user logged in to the data server by another client than c is refused.
+    Function CheckUser(User As String, Pw As String, c As Client) As String
+        Dim Known = ReadLines("users.txt").Select(Function(l) l.Split(","c)).FirstOrDefault(Function(u) u(0) = User)
+        If Known Is Nothing Then Return "Invalid user logIn!"
+        If Known(1) <> Pw Then Return "Wrong PassWord!"
+        SyncLock Lock
+            If Clients.Any(Function(o) o IsNot c AndAlso o.LoggedIn AndAlso o.User = User) Then Return "User logged in already!"
+        End SyncLock
+        Return ""
+    End Function
 
     Function ReadLines(Name As String) As String()
         Dim FileName = Path.Combine(DataDir, Name)

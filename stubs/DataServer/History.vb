@@ -24,10 +24,7 @@ Module History
             Catch ex As Exception
                 Console.WriteLine("HS error: " & ex.Message)
             End Try
-            Dim Bytes = Text.Encoding.UTF8.GetBytes(Reply)
-            Ctx.Response.ContentLength64 = Bytes.Length
-            Ctx.Response.OutputStream.Write(Bytes, 0, Bytes.Length)
-            Ctx.Response.Close()
+            Respond(Ctx, Text.Encoding.UTF8.GetBytes(Reply))
         End While
     End Sub
 
