@@ -1,3 +1,4 @@
+Imports ElleTo
 Imports System.ComponentModel
 Imports System.Windows.Forms
 Imports Xunit

@@ -19,7 +19,7 @@ Public Class ScriptControlTests
         Dim Shown As String = Nothing
         Dim Closer As New Timer With {.Interval = 200}
         AddHandler Closer.Tick, Sub()
-                                    For Each Box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                    For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) F.GetType().Name = "MessageBoxForm").ToList()
                                         Shown = CStr(Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box))
                                         Box.Close()
                                     Next
