@@ -8,8 +8,8 @@ Imports ElleTo
 Imports Xunit
 
 ' Job J59 (Interactive Brokers TWS link) through the program's own IB code, against stubs/TwsStandIn.
-' Joins the test build with ElleTo; it also needs a ProjectReference to stubs/TwsStandIn (TwsStandIn.exe and TwsData.txt land beside
-' Tests.dll) and ElleTo's internals visible to Tests.
+' Joins the test build with ElleTo; it also needs a ProjectReference to stubs/TwsStandIn (TwsStandIn.exe and
+' TwsData.txt land beside Tests.dll) and ElleTo's internals visible to Tests (InternalsVisibleTo).
 Public Class IBJobTests
     Private Shared Sub WaitFor(Done As Func(Of Boolean), What As String)
         Dim Watch = Stopwatch.StartNew()
@@ -42,6 +42,9 @@ Public Class IBJobTests
                     End Function, "the TWS stand-in")
             AtomSettings.BrokerSettings.IP_IB = "127.0.0.1"
             AtomSettings.BrokerSettings.Port_IB = Port
+            ' Account summaries are handed to the main window, which must have its window handle.
+            MainForm_ATM = New FrmMain
+            Dim MainHandle = MainForm_ATM.Handle
             C_IB = New Ctrl_Broker With {.Name = "Ctrl_IB"}
             C_IB.BKName = "IB"
             Host.Controls.Add(C_IB)
