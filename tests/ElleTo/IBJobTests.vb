@@ -8,8 +8,7 @@ Imports ElleTo
 Imports Xunit
 
 ' Job J59 (Interactive Brokers TWS link) through the program's own IB code, against stubs/TwsStandIn.
-' Joins the test build with ElleTo; it also needs a ProjectReference to stubs/TwsStandIn (TwsStandIn.exe and
-' TwsData.txt land beside Tests.dll) and ElleTo's internals visible to Tests (InternalsVisibleTo).
+' Tests.vbproj references stubs/TwsStandIn, so TwsStandIn.exe and TwsData.txt land beside Tests.dll.
 Public Class IBJobTests
     Private Shared Sub WaitFor(Done As Func(Of Boolean), What As String)
         Dim Watch = Stopwatch.StartNew()
