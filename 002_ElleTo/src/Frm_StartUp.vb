@@ -15,18 +15,19 @@ Public Class Frm_StartUp
         Load_IP_ASM_FromFile()
         LoadUserInfoFromFile()
 
-        ' The update check needs the version and the data folder loaded above. A failed check
-        ' leaves the installed version running.
-        Try
-            CheckAndUpdateApp()
-        Catch ex As Exception
-            ShowErrorMsg("CheckAndUpdateApp" & vbCrLf & ex.Message)
-        End Try
         ' The script control is fetched from the ASM file server, so ServerIP_ASM must be loaded.
         CheckTSC64()
 
         Ini_Controls()
         Ini_FormsPreLogIn()
+
+        ' The update check needs the version and the data folder loaded above. A failed check
+        ' leaves the installed version running; its message goes to the main form's alert.
+        Try
+            CheckAndUpdateApp()
+        Catch ex As Exception
+            ShowErrorMsg("CheckAndUpdateApp" & vbCrLf & ex.Message)
+        End Try
     End Sub
 
     ''' <summary>
