@@ -17,6 +17,17 @@ Partial Public Class FrmMain
     Private components As System.ComponentModel.IContainer
 
     ''' <summary>
+    ''' .NET Framework calls an EventHandler given to BeginInvoke with one argument as
+    ''' (argument, EventArgs.Empty) and with none as (the form, EventArgs.Empty); Mono passes the
+    ''' arguments as they are, so they are completed here the same way for the callers'
+    ''' BeginInvoke(New EventHandler(...), msg).
+    ''' </summary>
+    Public Shadows Function BeginInvoke(ByVal Method As [Delegate], ByVal ParamArray Args() As Object) As IAsyncResult
+        If TypeOf Method Is EventHandler AndAlso (Args Is Nothing OrElse Args.Length < 2) Then Args = {If(Args Is Nothing OrElse Args.Length = 0, Me, Args(0)), EventArgs.Empty}
+        Return MyBase.BeginInvoke(Method, Args)
+    End Function
+
+    ''' <summary>
     ''' These nodes are Public, unlike the Friend controls, so code outside this assembly can reach
     ''' them. Each is Nothing until assigned.
     ''' </summary>

@@ -32,8 +32,7 @@ Public Class Frm_StartUp
 
     ''' <summary>
     ''' The ASM server at the chosen IP serves both the requests (Url_ASM) and the data files
-    ''' (Dir_Data_Web) on port 188. An empty reply means the server could not be reached, and the
-    ''' button is enabled again for another try.
+    ''' (Dir_Data_Web) on port 188. A failed login enables the button again for another try.
     ''' </summary>
     Private Sub Btn_LogIn_Click(sender As Object, e As EventArgs) Handles Btn_LogIn.Click
         Btn_LogIn.Enabled = False
@@ -55,9 +54,12 @@ Public Class Frm_StartUp
 
         lblLoadProgress.Text = "LogIn..."
         Application.DoEvents()
-        If AuthUser() = "" Then
+        ' The ASM answers each command with its name first ("UserLogIn|..."); a refusal comes as
+        ' its text, e.g. "Wrong PassWord!".
+        Dim LogInRsp As String = AuthUser()
+        If Not LogInRsp.StartsWith("UserLogIn") Then
             lblLoadProgress.Text = ""
-            MessageBox.Show("Cannot connect to ASM. Please try later.")
+            MessageBox.Show(If(LogInRsp = "", "Cannot connect to ASM. Please try later.", LogInRsp))
             Btn_LogIn.Enabled = True
             Exit Sub
         End If
