@@ -74,6 +74,11 @@ Partial Public Class Ctrl_DetailWindow
     ''' enumerated. Only LinkLabel items can be added.
     ''' </summary>
     Public Lbl_SectorS_List As List(Of LinkLabel)
+    ' The six sector labels in their order on the panel; Lbl_Related is the fourth.
+    Public Sub New()
+        InitializeComponent()
+        Lbl_SectorS_List = New List(Of LinkLabel) From {Lbl_Sector_0, Lbl_Sector_1, Lbl_Sector_2, Lbl_Related, Lbl_Sector_4, Lbl_Sector_5}
+    End Sub
     ''' <summary>
     ''' Nothing until a grid is assigned.
     ''' </summary>
