@@ -66,9 +66,10 @@ Module PublicVar_C
     Public CharRecord As String = Chr(30)
     Public CharGroup As String = Chr(29)
     ''' <summary>
-    ''' Ends the prefix of a trading-platform message (Ctrl_Broker.ProcessRTDataMsg).
+    ''' Ends the sender's name before a trading-platform message ("user|NewOrder,...", as
+    ''' SendMsgToBrokerClient hands it to Ctrl_Broker.ProcessRTDataMsg).
     ''' </summary>
-    Public s_nl As String = vbLf
+    Public s_nl As String = "|"
     ''' <summary>
     ''' Separates the fields of a server top-list message (exchange, list, rows), as in the IB relay
     ''' "ScanTopList_IB|1|...".
