@@ -7,12 +7,30 @@
 # - the time zone "Eastern Standard Time" (Ini_TimeZoneAndClock): TZDIR with that name for New York;
 # - the registry key HKCU\Control Panel\Desktop\WindowMetrics that Ini_DPI_C opens, and the
 #   script control registered as CheckTSC64 looks for it (stubs/MSScriptControl is the control);
-# - Setting\ServerIPSettings.txt pointing at the ASM server on 127.0.0.1, unless it is there.
+# - Setting\ServerIPSettings.txt pointing at the ASM server on 127.0.0.1, unless it is there;
+# - ElleTo.exe.config's applicationSettings pointing My.Settings' sites at the stand-ins.
 set -euo pipefail
 cd "$(dirname "$0")"
 Root=$PWD
 Run=${ELLETO_RUN:-$Root/run}
 dotnet build 002_ElleTo/src/ElleTo.vbproj -nologo -v q
+# My.Settings' sites point at the stand-ins: stubs/BrokerSites on 8400 (each site under its real host's
+# name) and the update site on the account server's file share.
+python3 - 002_ElleTo/src/MySettings.vb 002_ElleTo/src/bin/Debug/net48/ElleTo.exe.config <<'PY'
+import re, sys
+Src, Config = sys.argv[1:]
+Sites = re.findall(r'DefaultSettingValueAttribute\("https://([^"]+)"\)>\s*Public Property (\w+)', open(Src).read())
+Rows = "".join(f'<setting name="{Name}" serializeAs="String"><value>'
+               + ("http://127.0.0.1:188/ShareFiles" if Name == "UpdateSite" else f"http://127.0.0.1:8400/{Host}")
+               + '</value></setting>' for Host, Name in Sites)
+Text = open(Config).read()
+if "<applicationSettings>" not in Text:
+    Group = ('<configSections><sectionGroup name="applicationSettings" type="System.Configuration.ApplicationSettingsGroup, System">'
+             '<section name="ElleTo.My.MySettings" type="System.Configuration.ClientSettingsSection, System" /></sectionGroup></configSections>')
+    Text = Text.replace("<configuration>", "<configuration>" + Group + "<applicationSettings><ElleTo.My.MySettings>" + Rows
+                        + "</ElleTo.My.MySettings></applicationSettings>", 1)
+    open(Config, "w").write(Text)
+PY
 Key="$Run/registry/LocalMachine/software/classes/msscriptcontrol.scriptcontrol"
 mkdir -p "$Run/zoneinfo" "$Key" "$HOME/.mono/registry/CurrentUser/control panel/desktop/windowmetrics"
 ln -sfn /usr/share/zoneinfo/* "$Run/zoneinfo/"

@@ -21,7 +21,7 @@ Module AppAtmUpdate
     Public Class UpdateManager
 
         Public Shared Function CheckUpdate() As UpdaterInfo
-            Dim json As String = (New System.Net.WebClient).DownloadString("https://download.updates.example/client-download/Version_ElleTo.json?" & Now.Ticks.ToString())
+            Dim json As String = (New System.Net.WebClient).DownloadString(My.Settings.UpdateSite & "/client-download/Version_ElleTo.json?" & Now.Ticks.ToString())
             Dim result As UpdaterInfo = JsonConvert.DeserializeObject(Of UpdaterInfo)(json)
             Return result
         End Function

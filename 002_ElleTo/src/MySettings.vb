@@ -1,6 +1,7 @@
-' My.Settings: the program's own settings. The broker web sites' addresses (scheme and host, no
-' trailing slash) default to the brokers' real sites; a run on this machine sets them to the
-' stand-in (stubs/BrokerSites) in ElleTo.exe.config's userSettings section or through My.Settings.
+' My.Settings: the program's own settings. The broker web sites' and the update site's addresses
+' (scheme and host, no trailing slash) default to the real sites; a run on this machine sets them to the
+' stand-ins (stubs/BrokerSites, stubs/DataServer) in ElleTo.exe.config's applicationSettings section
+' (start.sh does) or through My.Settings.
 Namespace My
 
     Partial Friend NotInheritable Class MySettings
@@ -14,7 +15,7 @@ Namespace My
             End Get
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://client.bnc.ca")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://client.bnc.ca")>
         Public Property BrokerSite_NB() As String
             Get
                 Return CType(Me("BrokerSite_NB"), String)
@@ -24,7 +25,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://iiroc.investments.apis.bnc.ca")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://iiroc.investments.apis.bnc.ca")>
         Public Property BrokerSite_NB_Api() As String
             Get
                 Return CType(Me("BrokerSite_NB_Api"), String)
@@ -34,7 +35,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://login.questrade.com")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://login.questrade.com")>
         Public Property BrokerSite_QT() As String
             Get
                 Return CType(Me("BrokerSite_QT"), String)
@@ -44,7 +45,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://myportal.questrade.com")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://myportal.questrade.com")>
         Public Property BrokerSite_QT_Portal() As String
             Get
                 Return CType(Me("BrokerSite_QT_Portal"), String)
@@ -54,7 +55,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://www.disnat.com")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://www.disnat.com")>
         Public Property BrokerSite_DJ() As String
             Get
                 Return CType(Me("BrokerSite_DJ"), String)
@@ -64,7 +65,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://tmw.secure.vmd.ca")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://tmw.secure.vmd.ca")>
         Public Property BrokerSite_DJ_Secure() As String
             Get
                 Return CType(Me("BrokerSite_DJ_Secure"), String)
@@ -74,7 +75,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://www.tdameritrade.com")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://www.tdameritrade.com")>
         Public Property BrokerSite_TDUS() As String
             Get
                 Return CType(Me("BrokerSite_TDUS"), String)
@@ -84,7 +85,7 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://webbroker.td.com")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://webbroker.td.com")>
         Public Property BrokerSite_TDCA() As String
             Get
                 Return CType(Me("BrokerSite_TDCA"), String)
@@ -94,13 +95,23 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://dashboard.virtualbrokers.com")>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://dashboard.virtualbrokers.com")>
         Public Property BrokerSite_CI() As String
             Get
                 Return CType(Me("BrokerSite_CI"), String)
             End Get
             Set
                 Me("BrokerSite_CI") = Value
+            End Set
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://download.updates.example")>
+        Public Property UpdateSite() As String
+            Get
+                Return CType(Me("UpdateSite"), String)
+            End Get
+            Set
+                Me("UpdateSite") = Value
             End Set
         End Property
     End Class
