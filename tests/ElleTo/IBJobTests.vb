@@ -13,13 +13,21 @@ Imports Xunit
 ' Jobs J59 (Interactive Brokers TWS link), J60 (IB data shared with the data server) and J64 (auto-trade
 ' orders) through the program's own IB code, against stubs/TwsStandIn.
 ' Tests.vbproj references stubs/TwsStandIn, so TwsStandIn.exe and TwsData.txt land beside Tests.dll.
-' The tests that use the main window (MainForm_ATM) share one collection, so they never run at once.
+' The program keeps its state in modules (the user, the main window, the server links), so no two
+' tests run at once; the tests that use the main window share it through one collection.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 <Collection("Main window")>
 Public Class IBJobTests
     Implements IDisposable
+    Private ReadOnly UI As MainWindow
     Private Tws As Process
     Private ReadOnly TwsLog As New StringBuilder
     Private Data As String
+
+    Public Sub New(UI As MainWindow)
+        Me.UI = UI
+    End Sub
 
     Public Shared Sub WaitFor(Done As Func(Of Boolean), What As String)
         Dim Watch = Stopwatch.StartNew()
@@ -43,29 +51,12 @@ Public Class IBJobTests
     End Function
 
     ''' <summary>
-    ''' The main window as the program's start makes it (Ini_Controls, then FrmMain shown: its Load
-    ''' builds the broker tabs into CtrlBrokerList) and the detail windows the login adds, before any
-    ''' account is known.
-    ''' </summary>
-    Public Shared Sub OpenMainWindow()
-        Ini_Controls()
-        AccountList_ATM.Clear()
-        CtrlBrokerList.Clear()
-        MainForm_ATM = New FrmMain
-        MainForm_ATM.Show()
-        For i = 0 To User.FormDetailNum - 1
-            CtrlDetailWindow(i) = New Ctrl_DetailWindow
-        Next
-    End Sub
-
-    ''' <summary>
     ''' The main window with its IB tab on screen (the tab's Load shows Frm_IB once and lists
     ''' "Ctrl_IB" as a broker client), pointed at 127.0.0.1:Port.
     ''' </summary>
     Private Sub OpenIBTab(Port As Integer)
         AtomSettings.BrokerSettings.IP_IB = "127.0.0.1"
         AtomSettings.BrokerSettings.Port_IB = Port
-        OpenMainWindow()
         MainForm_ATM.TabControl_Brokers.SelectedTab = MainForm_ATM.TabPage_IB
         WaitFor(Function() BrokerClientList.ContainsKey("Ctrl_IB"), "the IB tab")
     End Sub
@@ -99,6 +90,8 @@ Public Class IBJobTests
     End Function
 
     Private Sub ConnectIB()
+        ' What an earlier test's connection left in the tab's order list goes first.
+        C_IB.AllAccountOrderList_BK.Clear()
         IB_ConnectToTWS()
         ' Accounts, then the account's values and holdings, then its open orders.
         WaitFor(Function() C_IB.AllAccountOrderList_BK.Count = 1, "the open orders")
@@ -106,69 +99,226 @@ Public Class IBJobTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         ' The next test's connection logs in again only once this one is logged out.
-        If API IsNot Nothing AndAlso API.IsConnected Then API.eDisconnect(True)
-        WaitFor(Function() Not User.IBLoggedIn, "the disconnect")
+        UI.Run(Sub()
+                   If API IsNot Nothing AndAlso API.IsConnected Then API.eDisconnect(True)
+                   WaitFor(Function() Not User.IBLoggedIn, "the disconnect")
+               End Sub)
         If Tws IsNot Nothing Then Tws.Kill()
         If Data IsNot Nothing Then File.Delete(Data)
     End Sub
 
     <Fact>
     Public Sub ConnectFillsAccountsHoldingsOrdersThenTheTabsButtonsAndABuyFromADetailWindowWork()
-        Dim Port = FreePort()
-        OpenIBTab(Port)
-        ' Nothing listens yet: the error is shown and the connect returns.
-        IB_ConnectToTWS()
-        WaitFor(Function() Application.OpenForms.OfType(Of Dlg_AlertMsg).Any(Function(F) F.Lbl_AlertMsg.Text.Contains("Couldn't connect to TWS at 127.0.0.1:" & Port)), "the connect error")
-        Assert.False(User.IBLoggedIn)
+        UI.Run(Sub()
+            Dim Port = FreePort()
+            OpenIBTab(Port)
+            ' Nothing listens yet: the error is shown and the connect returns.
+            IB_ConnectToTWS()
+            WaitFor(Function() Application.OpenForms.OfType(Of Dlg_AlertMsg).Any(Function(F) F.Lbl_AlertMsg.Text.Contains("Couldn't connect to TWS at 127.0.0.1:" & Port)), "the connect error")
+            Assert.False(User.IBLoggedIn)
 
-        StartTws(Port)
-        ConnectIB()
-        Assert.True(User.IBLoggedIn)
-        Dim Account As Class_Account = C_IB.AccountList_BK("IB_DU1000001")
-        Assert.Equal(52935.0, CDbl(Account.NetEquity))
-        Assert.Equal({"US.AAPL", "US.F"}, Account.AccountHoldingList.Select(Function(H) H.Symbol).OrderBy(Function(S) S).ToArray())
-        Assert.Same(Account.AccountHoldingList, C_IB.GetAccountInfoTab("IB_DU1000001").DgvHolding.DataSource)
+            StartTws(Port)
+            ConnectIB()
+            Assert.True(User.IBLoggedIn)
+            Dim Account As Class_Account = C_IB.AccountList_BK("IB_DU1000001")
+            Assert.Equal(52935.0, CDbl(Account.NetEquity))
+            Assert.Equal({"US.AAPL", "US.F"}, Account.AccountHoldingList.Select(Function(H) H.Symbol).OrderBy(Function(S) S).ToArray())
+            Assert.Same(Account.AccountHoldingList, C_IB.GetAccountInfoTab("IB_DU1000001").DgvHolding.DataSource)
 
-        ' The IB tab's buttons ask again and what comes back fills in again.
-        C_IB.Cmb_Account_NewOrder.Items.Clear()
-        Click(C_IB.Btn_GetAccountNum_IB)
-        WaitFor(Function() C_IB.Cmb_Account_NewOrder.Items.Contains("IB_DU1000001"), "the account number")
-        Account.NetEquity = 0
-        Click(C_IB.Btn_GetAccountInfo_IB)
-        WaitFor(Function() CDbl(Account.NetEquity) = 52935.0, "the account info")
-        C_IB.AllAccountOrderList_BK.Clear()
-        Click(C_IB.Btn_GetAllOpenOrders_IB)
-        WaitFor(Function() C_IB.AllAccountOrderList_BK.Count = 1, "the open orders again")
-        Click(C_IB.Btn_GetAllPosition_IB)
-        WaitFor(Function() TwsGot("reqPositions"), "the positions request")
+            ' The IB tab's buttons ask again and what comes back fills in again.
+            C_IB.Cmb_Account_NewOrder.Items.Clear()
+            Click(C_IB.Btn_GetAccountNum_IB)
+            WaitFor(Function() C_IB.Cmb_Account_NewOrder.Items.Contains("IB_DU1000001"), "the account number")
+            Account.NetEquity = 0
+            Click(C_IB.Btn_GetAccountInfo_IB)
+            WaitFor(Function() CDbl(Account.NetEquity) = 52935.0, "the account info")
+            C_IB.AllAccountOrderList_BK.Clear()
+            Click(C_IB.Btn_GetAllOpenOrders_IB)
+            WaitFor(Function() C_IB.AllAccountOrderList_BK.Count = 1, "the open orders again")
+            Click(C_IB.Btn_GetAllPosition_IB)
+            WaitFor(Function() TwsGot("reqPositions"), "the positions request")
 
-        ' A buy below the last price from a detail window goes by the main window's order path to the
-        ' IB tab and on to TWS; it stays open and its status comes back into both order grids.
-        AtomSettings.OrderSettings.OrderLMTNeedConfirmation = False
-        Dim Detail = CtrlDetailWindow(0)
-        Detail.Cmb_Account.Text = "IB_DU1000001"
-        Detail.Cmb_Symbol.Text = "US.MSFT"
-        Detail.Cmb_OrderType.Text = "LMT"
-        Detail.Txt_OrderPrice.Text = "390"
-        Detail.Txt_OrderQty.Text = "5"
-        Click(Detail.Btn_Buy)
-        Dim Placed As Class_Order = Nothing
-        WaitFor(Function()
-                    Placed = C_IB.AllAccountOrderList_BK.FirstOrDefault(Function(O) O.QtyOrder = "5" AndAlso O.Symbol = "US.MSFT")
-                    Return Placed IsNot Nothing AndAlso Placed.OrderStatus = "Submitted"
-                End Function, "the placed order")
-        Assert.Contains(Account.AccountOrderList, Function(O) O.OrderIdBroker = Placed.OrderIdBroker)
-        WaitFor(Function() Account_ATM_Order(Placed.OrderIdBroker)?.OrderStatus = "Submitted", "the order in the main window")
+            ' A buy below the last price from a detail window goes by the main window's order path to the
+            ' IB tab and on to TWS; it stays open and its status comes back into both order grids.
+            AtomSettings.OrderSettings.OrderLMTNeedConfirmation = False
+            Dim Detail = CtrlDetailWindow(0)
+            Detail.Cmb_Account.Text = "IB_DU1000001"
+            Detail.Cmb_Symbol.Text = "US.MSFT"
+            Detail.Cmb_OrderType.Text = "LMT"
+            Detail.Txt_OrderPrice.Text = "390"
+            Detail.Txt_OrderQty.Text = "5"
+            Click(Detail.Btn_Buy)
+            Dim Placed As Class_Order = Nothing
+            WaitFor(Function()
+                        Placed = C_IB.AllAccountOrderList_BK.FirstOrDefault(Function(O) O.QtyOrder = "5" AndAlso O.Symbol = "US.MSFT")
+                        Return Placed IsNot Nothing AndAlso Placed.OrderStatus = "Submitted"
+                    End Function, "the placed order")
+            Assert.Contains(Account.AccountOrderList, Function(O) O.OrderIdBroker = Placed.OrderIdBroker)
+            WaitFor(Function() Account_ATM_Order(Placed.OrderIdBroker)?.OrderStatus = "Submitted", "the order in the main window")
 
-        PlaceCancelOrder_IB(Placed.OrderIdBroker)
-        WaitFor(Function() Placed.OrderStatus = "Cancelled", "the cancel")
+            PlaceCancelOrder_IB(Placed.OrderIdBroker)
+            WaitFor(Function() Placed.OrderStatus = "Cancelled", "the cancel")
 
-        Click(C_IB.Btn_DisconnectTWS)
-        WaitFor(Function() Not User.IBLoggedIn, "the disconnect")
-        Assert.False(API.IsConnected)
+            Click(C_IB.Btn_DisconnectTWS)
+            WaitFor(Function() Not User.IBLoggedIn, "the disconnect")
+            Assert.False(API.IsConnected)
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub IBLoginSharesScannersAndAskedHistoryWithTheDataServer()
+        UI.Run(Sub()
+            Dim Port = FreePort()
+            StartTws(Port)
+            OpenIBTab(Port)
+            ' The data server's side of the program's data-server link is this test.
+            Dim Listener As New TcpListener(IPAddress.Loopback, 0)
+            Listener.Start()
+            CommWith_Servers.DC.IP_W = "127.0.0.1"
+            CommWith_Servers.DC.Port_User_Tcp = CType(Listener.LocalEndpoint, IPEndPoint).Port
+            PublicVar_C.myIp = IPAddress.Loopback
+            InitializeSocket_DC()
+            DataSocket_RT.DoExit = False
+            DataSocket_RT.ConnectToServer()
+            Dim Got As New ConcurrentQueue(Of String)
+            Using Server = Listener.AcceptSocket()
+                Dim Reader As New Thread(Sub()
+                                             Dim Buffer(65535) As Byte, Pending = ""
+                                             Try
+                                                 Do
+                                                     Dim Len = Server.Receive(Buffer)
+                                                     If Len = 0 Then Exit Do
+                                                     Dim Parts = (Pending & Encoding.UTF8.GetString(Buffer, 0, Len)).Split({"<EOF Msg>"}, StringSplitOptions.None)
+                                                     For i = 0 To Parts.Length - 2
+                                                         Got.Enqueue(Parts(i))
+                                                     Next
+                                                     Pending = Parts(Parts.Length - 1)
+                                                 Loop
+                                             Catch ex As SocketException
+                                             End Try
+                                         End Sub) With {.IsBackground = True}
+                Reader.Start()
+                Try
+                    User.UserName = "u1"
+                    User.ShareData_IB = True
+                    WaitFor(Function() User.LoggedIn_DC, "the data-server link")
+                    ConnectIB()
+                    WaitFor(Function() Got.Contains("u1||IBLoggedIn"), "the IB login notice")
+                    ' Most active US stocks priced 0.05-200 with volume over 100000, by volume.
+                    WaitFor(Function() Got.Contains("u1||ScanTopList_IB|1|1|0,AAPL^1,F^2,PLUG^3,SIRI"), "the most-active scan")
+                    ' The server asks for AAPL's 5-minute bars of the last 2 days for user bob.
+                    Server.Send(Encoding.UTF8.GetBytes("0,S|ReqHST_IB|1,US.AAPL,STK,,,m5,,,2,,bob<EOF Msg>"))
+                    Dim Hst As String = Nothing
+                    WaitFor(Function()
+                                Hst = Got.FirstOrDefault(Function(M) M.StartsWith("u1||HST_Msg_IB|"))
+                                Return Hst IsNot Nothing
+                            End Function, "the history")
+                    ' The stand-in's 1-minute bars of its last two trading days, joined into 5-minute bars.
+                    Assert.Equal("u1||HST_Msg_IB|bob|US.AAPL|m5|20240112 15:55:00,185.8,186.2,185.7,186.1,495300,3863,186.0325" & vbCrLf &
+                                 "20240115 09:30:00,186.5,187.9,186.4,187.85,1033800,8084,187.2101" & vbCrLf &
+                                 "20240115 09:35:00,187.85,188,187.6,187.7,150600,1180,187.7667" & vbCrLf & "!ENDHSTMSG!", Hst)
+                Finally
+                    User.ShareData_IB = False
+                    DataSocket_RT.DoExit = True
+                    DataSocket_RT.CloseSockets()
+                    Listener.Stop()
+                End Try
+            End Using
+        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AutoOrderGoesToIBWhenAQuoteMakesItsConditionTrue()
+        UI.Run(Sub()
+            Dim Port = FreePort()
+            StartTws(Port)
+            OpenIBTab(Port)
+            ConnectIB()
+            PublicVar_C.DataDir_C = Path.Combine(Path.GetTempPath(), "ElleTo-IBJobTests")
+            Directory.CreateDirectory(Path.Combine(PublicVar_C.DataDir_C, "AutoTrade"))
+            ' The security list has the symbol; auto trading is a paid entitlement, set by this test.
+            GetSecurityFromSymbol("US.MSFT", True)
+            User.CanAutoTrade = "T"
+            Try
+                With MainForm_ATM.Panel_AutoTrade
+                    .CmbAccount_AutoOrder.Text = "IB_DU1000001"
+                    .TxtSymbol_AutoOrder.Text = "US.MSFT"
+                    .CmbAction_AutoOrder.Text = "BUY"
+                    .CmbExChange_AutoOrder.Text = "US"
+                    .TxtShares_AutoOrder.Text = "3"
+                    .CmbOrderType_AutoOrder.Text = "LMT"
+                    .TxtOrderPrice_AutoOrder.Text = "395"
+                    .RtxtAutoOrderOpenCondition.Text = "S.AskPrice > 0 And S.AskPrice < 396"
+                    .CmbScriptType_AutoTrade.Text = "VBScript"
+                    Click(.Btn_AutoOrder_Add)
+                End With
+                Dim AutoOrder = AutoTradeList.Last()
+                Assert.False(AutoOrder.Submitted)
+                ' The quote's ask of 395.90 makes the condition True: the order is sent once.
+                L1_C.ProcessL1Msg("Q,US.MSFT,395.5,100,395.9,200,09:30:01")
+                WaitFor(Function() C_IB.AllAccountOrderList_BK.Any(Function(O) O.QtyOrder = "3" AndAlso O.Symbol = "US.MSFT" AndAlso O.OrderStatus = "Submitted"), "the auto order at TWS")
+                Assert.True(AutoOrder.Submitted)
+            Finally
+                User.CanAutoTrade = "F"
+            End Try
+        End Sub)
     End Sub
 
     Private Shared Function Account_ATM_Order(OrderIdBroker As String) As Class_Order
         Return CType(AccountList_ATM("IB_DU1000001"), Class_Account).AccountOrderList.FirstOrDefault(Function(O) O.OrderIdBroker = OrderIdBroker)
     End Function
+End Class
+
+''' <summary>
+''' The program's main window, made once as the program's start makes it (Ini_Controls, then FrmMain
+''' shown: its Load builds the broker tabs into CtrlBrokerList; then the detail windows of the login),
+''' on one thread that also runs each test's body, as the program has one user-interface thread and
+''' its start fills lists that take each entry once.
+''' </summary>
+Public Class MainWindow
+    Implements IDisposable
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+
+    Public Sub New()
+        Dim UIThread As New Thread(Sub()
+                                       For Each A In Work.GetConsumingEnumerable()
+                                           A()
+                                       Next
+                                   End Sub) With {.IsBackground = True}
+        UIThread.SetApartmentState(ApartmentState.STA)
+        UIThread.Start()
+        Run(Sub()
+                Ini_Controls()
+                CtrlBrokerList.Clear()
+                MainForm_ATM = New FrmMain
+                MainForm_ATM.Show()
+                For i = 0 To User.FormDetailNum - 1
+                    CtrlDetailWindow(i) = New Ctrl_DetailWindow
+                Next
+            End Sub)
+    End Sub
+
+    Public Sub Run(Body As Action)
+        Dim Failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Dim Done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         Body()
+                     Catch ex As Exception
+                         Failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                     End Try
+                     Done.Set()
+                 End Sub)
+        Done.Wait()
+        If Failure IsNot Nothing Then Failure.Throw()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Work.CompleteAdding()
+    End Sub
+End Class
+
+<CollectionDefinition("Main window")>
+Public Class MainWindowCollection
+    Implements ICollectionFixture(Of MainWindow)
 End Class
