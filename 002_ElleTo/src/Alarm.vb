@@ -61,6 +61,9 @@ Public Module Alarm
                 ' Sound plays only when some flag is set and a check has chosen a file.
                 If AlarmNeed = True And AlarmSoundFile IsNot Nothing Then
                     mySoundPlayer = New SoundPlayer(AlarmSoundFile)
+                    ' Mono's Play loads on a pool thread, where a missing file ends the program: Load here
+                    ' throws into the Catch below, as .NET's Play does.
+                    mySoundPlayer.Load()
                     mySoundPlayer.Play()
                 Else
                     ' The file is cleared so the next pass starts without a stale sound.

@@ -258,7 +258,15 @@ Module PublicVar_C
     Public Const SC_MOVE As Integer = &HF010
     Public Const HTCAPTION As Integer = &H2
 
-    Public Declare Function PlaySound Lib "winmm.dll" Alias "PlaySoundA" (ByVal lpszSoundName As String, ByVal hModule As Integer, ByVal dwFlags As Integer) As Long
+    ' winmm.dll is not to be had under Mono: PlaySound plays through SoundPlayer (flag 8 loops; Nothing stops).
+    Private PlaySoundPlayer As New System.Media.SoundPlayer
+    Public Function PlaySound(ByVal lpszSoundName As String, ByVal hModule As Integer, ByVal dwFlags As Integer) As Long
+        PlaySoundPlayer.Stop()
+        If lpszSoundName Is Nothing OrElse Not IO.File.Exists(lpszSoundName) Then Return 0
+        PlaySoundPlayer.SoundLocation = lpszSoundName
+        If (dwFlags And 8) <> 0 Then PlaySoundPlayer.PlayLooping() Else PlaySoundPlayer.Play()
+        Return 1
+    End Function
 
 
     ''' <summary>
