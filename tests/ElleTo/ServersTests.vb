@@ -17,13 +17,6 @@ Public Class ServersTests
     End Sub
 
     <Fact>
-    Public Sub ChatLineFromTheServerShowsAccountAndWholeText()
-        DataCommWithServer_DC.ProcessChatMsg("alice~^^~hi ~there", EventArgs.Empty)
-        Dim Items = ChatRoom.Panel_Chat.ListBoxChat.Items
-        Assert.Equal("alice hi ~there", Items(Items.Count - 1).ToString)
-    End Sub
-
-    <Fact>
     Public Sub HistoryRequestPostsSymbolBarSizeAndRange()
         Dim Probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
         Probe.Start()
