@@ -17,8 +17,9 @@ Public Module ProgramWindow
     Public Sub Ready(UI As MainWindow)
         UI.Run(Sub()
                    DataCommWithServer_DC.DataSocket_RT.CommandSeprator = PublicVar_C.z
-                   If Closer IsNot Nothing Then Return
                    PublicVar_C.AppPath = Path.Combine(Path.GetTempPath(), "ElleTo-JobsB-" & Process.GetCurrentProcess().Id) & "/"
+                   PublicVar_C.DataDir_C = PublicVar_C.AppPath & "AtomTraderData"
+                   If Closer IsNot Nothing Then Return
                    Ini_Others_C()
                    Ini_Dir_C()
                    Closer = New Timer With {.Interval = 100}

@@ -1,10 +1,16 @@
-Imports System.Reflection
-Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
 ' User scripts through the program's own calls, run by stubs/MSScriptControl.
+<Collection("Main window")>
 Public Class ScriptControlTests
+    Private ReadOnly UI As MainWindow
+
+    Public Sub New(UI As MainWindow)
+        Me.UI = UI
+        ProgramWindow.Ready(UI)
+    End Sub
+
     <Fact>
     Public Sub AlertConditionOnTheSecurityIsValid()
         Dim Sec As New SecurityClass With {.Symbol = "US.ABC", .LastPrice = 2}
@@ -16,19 +22,13 @@ Public Class ScriptControlTests
     <Fact>
     Public Sub UnparsableConditionShowsTheErrorAndIsInvalid()
         Dim Sec As New SecurityClass With {.Symbol = "US.ABC", .LastPrice = 2}
-        Dim Shown As String = Nothing
-        Dim Closer As New Timer With {.Interval = 200}
-        AddHandler Closer.Tick, Sub()
-                                    For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(F) F.GetType().Name = "MessageBoxForm").ToList()
-                                        Shown = CStr(Box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Box))
-                                        Box.Close()
-                                    Next
-                                End Sub
-        Closer.Start()
-        Dim Result = ScriptModule.ChkScriptAlertCondition(Sec, "S.LastPrice >", "VBScript")
-        Closer.Stop()
-        Assert.Equal("False:Invalid", Result)
-        Assert.Equal("LastPrice = 2" & vbCrLf & "Error in Function ChkScriptAlertCondition:" & vbCrLf & "S.LastPrice >" & vbCrLf & "Expression expected.", Shown)
+        ' The box shows on the main window's thread, where ProgramWindow's timer closes it (a form made
+        ' on the runner's thread keeps later tests' socket connects from completing under Mono).
+        UI.Run(Sub()
+                   Boxes.Clear()
+                   Assert.Equal("False:Invalid", ScriptModule.ChkScriptAlertCondition(Sec, "S.LastPrice >", "VBScript"))
+                   Assert.Equal("LastPrice = 2" & vbCrLf & "Error in Function ChkScriptAlertCondition:" & vbCrLf & "S.LastPrice >" & vbCrLf & "Expression expected.", Boxes.Single())
+               End Sub)
     End Sub
 
     <Fact>
