@@ -34,4 +34,15 @@ Public Class Jobs_Lists
                    End With
                End Sub)
     End Sub
+    ' J46: the top insider filers from the data server fill the buy and sell grids, the biggest
+    ' volume first.
+    <Fact>
+    Public Sub TopInsiderFilersFillTheBuyAndSellGridsBiggestFirst()
+        UI.Run(Sub()
+                   FromServer("InsiderTopFilers", "0^^1^^CA.INSA^^300|0^^1^^CA.INSB^^900|1^^1^^CA.INSC^^-500|6^^1^^US.INSD^^100")
+                   Assert.Equal({"CA.INSB", "CA.INSA"}, Symbols(Ctrl_InsiderBuy_CA.DgvInsider))
+                   Assert.Equal({"CA.INSC"}, Symbols(Ctrl_InsiderSell_CA.DgvInsider))
+                   Assert.Equal({"US.INSD"}, Symbols(Ctrl_InsiderBuy_US.DgvInsider))
+               End Sub)
+    End Sub
 End Class
