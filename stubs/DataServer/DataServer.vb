@@ -225,10 +225,19 @@ Module DataServer
     End Function
 
     ' News.txt: NewsID|Symbol|ExChange|NewsTimePrice|TimePublished|TimeReceived|Title|Link|Processed, oldest first.
+    ' The times are moved by whole days so that the newest news of the file falls on today, as
+    ' ElleTo shows the news of the last days only (NewsShowDateDiff).
     Function NewsAfter(Exch As String, LastId As String) As List(Of String)
-        Dim All = ReadLines("News.txt").Where(Function(l) l.Split("|"c)(2) = Exch).ToList
+        Dim Lines = ReadLines("News.txt")
+        Dim Shift = (DateTime.Today - Lines.Max(Function(l) CDate(l.Split("|"c)(4)).Date)).Days
+        Dim All = Lines.Where(Function(l) l.Split("|"c)(2) = Exch).ToList
         Dim k = All.FindIndex(Function(l) l.Split("|"c)(0) = LastId)
-        Return All.Skip(k + 1).ToList
+        Return All.Skip(k + 1).Select(Function(l)
+                                          Dim f = l.Split("|"c)
+                                          f(4) = CDate(f(4)).AddDays(Shift).ToString("yyyy-MM-dd HH:mm:ss")
+                                          f(5) = CDate(f(5)).AddDays(Shift).ToString("yyyy-MM-dd HH:mm:ss")
+                                          Return String.Join("|", f)
+                                      End Function).ToList
     End Function
 
     Sub Broadcast(Iden As String, Body As String)
