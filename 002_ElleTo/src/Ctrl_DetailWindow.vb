@@ -74,10 +74,13 @@ Partial Public Class Ctrl_DetailWindow
     ''' enumerated. Only LinkLabel items can be added.
     ''' </summary>
     Public Lbl_SectorS_List As List(Of LinkLabel)
-    ' The six sector labels in their order on the panel; Lbl_Related is the fourth.
+    ' The six sector labels in their order on the panel; Lbl_Related is the fourth. The fonts of
+    ' the price box Pic_L1Info (106x26): the price, and the change and percent stacked beside it.
     Public Sub New()
         InitializeComponent()
         Lbl_SectorS_List = New List(Of LinkLabel) From {Lbl_Sector_0, Lbl_Sector_1, Lbl_Sector_2, Lbl_Related, Lbl_Sector_4, Lbl_Sector_5}
+        Font_LastPrice = New Font("Microsoft YaHei UI", 11, FontStyle.Bold)
+        Font_Chg = New Font("Microsoft YaHei UI", 7)
     End Sub
     ''' <summary>
     ''' Nothing until a grid is assigned.
