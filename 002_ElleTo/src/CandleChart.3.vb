@@ -10,6 +10,9 @@ Partial Public Class CandleChart
     Public Sub New()
         InitializeComponent()
         Ini_ColorPenAndBrush()
+        ' The fonts of the price and volume labels and of the chart's info line, Arial 9 as the
+        ' chart's other texts.
+        PriceFont = New Font("Arial", 9) : VolumeFont = New Font("Arial", 9) : BarInfoFont = New Font("Arial", 9)
         PicChartInfo.Visible = True
         PicChartInfo.BringToFront()
         PicBarInfo.Parent = Me
