@@ -44,6 +44,7 @@ Public Class Frm_StartUp
             .PlayStartUpMusic = Chk_PlayStartUpMusic.Checked
             .ShowCompanyLogo = Chk_ShowCompanyLogo.Checked
             If IsALLNum(Cmb_MultiChartNum.Text.Trim) Then .ChartMultiNum = CInt(Cmb_MultiChartNum.Text.Trim)
+            If IsALLNum(Txt_ChartIndexNum.Text.Trim) Then .ChartIndexNum = CInt(Txt_ChartIndexNum.Text.Trim)
         End With
         ServerIP_ASM = cmbSvrIP.Text.Trim
         Url_ASM = "http://" & ServerIP_ASM & ":188/"
@@ -67,6 +68,8 @@ Public Class Frm_StartUp
 
         DnLoadAtomDataFiles()
         DnLoadWindowsResetFile()
+        InitializeIndexChartForm()
+        InitializeMultiChart()
         InitializeProgram()
     End Sub
 End Class
