@@ -58,6 +58,7 @@ Module ini_1_Dir
         CreateDirByName(DataDir_C & "\Broker\DJ")
         CreateDirByName(DataDir_C & "\Broker\QT")
         CreateDirByName(DataDir_C & "\Broker\VB")
+        CreateDirByName(DataDir_C & "\Broker\CI")
         CreateDirByName(DataDir_C & "\Broker\IB")
         CreateDirByName(DataDir_C & "\Broker\TDCA")
         CreateDirByName(DataDir_C & "\Broker\TDUS")

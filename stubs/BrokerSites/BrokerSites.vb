@@ -18,8 +18,11 @@ Partial Module BrokerSites
 
     ReadOnly Hosts As New Dictionary(Of String, String) From {
         {"client.bnc.ca", "NB"}, {"iiroc.investments.apis.bnc.ca", "NB"}, {"login.questrade.com", "QT"}, {"myportal.questrade.com", "QT"},
-        {"api.questrade.com", "QT"}, {"www.disnat.com", "DJ"}, {"tmw.secure.vmd.ca", "DJ"}, {"www.tdameritrade.com", "TDUS"},
+        {"api.questrade.com", "QT"}, {"www.disnat.com", "DJ"}, {"tmw.secure.vmd.ca", "DJ"}, {"www.tdameritrade.com", "TDUS"}, {"invest.ameritrade.com", "TDUS"},
         {"webbroker.td.com", "TDCA"}, {"dashboard.virtualbrokers.com", "CI"}}
+    ' Sites whose login leads on to their logged-in site (whose domain the tab checks).
+    ReadOnly AfterLogin As New Dictionary(Of String, String) From {
+        {"www.disnat.com", "tmw.secure.vmd.ca/s9web/secure/portfolio"}, {"www.tdameritrade.com", "invest.ameritrade.com/"}}
     ' Where each site's account API starts (after the host).
     ReadOnly ApiRoots As New Dictionary(Of String, String) From {
         {"api.questrade.com", "v1/"}, {"tmw.secure.vmd.ca", "s9web/secure/api/"}, {"www.tdameritrade.com", "api/v1/"},
@@ -102,6 +105,11 @@ Partial Module BrokerSites
                 Sessions(Session) = BK
                 Extra = "Set-Cookie: " & BK & "_Session=" & Session & "; Path=/; HttpOnly" & vbCrLf
                 LoggedIn = True
+                If AfterLogin.ContainsKey(Host) Then
+                    Status = "302 Found"
+                    Extra &= "Location: http://127.0.0.1:" & Port & "/" & AfterLogin(Host) & vbCrLf
+                    Return ""
+                End If
             Else
                 Return Page(BK, False, "The user name or password is wrong.", ContentType)
             End If
@@ -211,13 +219,7 @@ Partial Module BrokerSites
                 Return New JObject From {{"perCurrencyBalances", New JArray(New JObject From {{"currency", Acc("Currency")}, {"cash", Acc("Cash")},
                     {"buyingPower", Acc("BuyingPower")}, {"marketValue", MV}, {"totalEquity", CDbl(Acc("Cash")) + MV}})}}.ToString
             Case "positions"
-                Dim List As New JArray
-                For Each Pos As JObject In Acc("Positions")
-                    List.Add(New JObject From {{"symbol", Pos("Symbol")}, {"symbolId", Math.Abs(Pos("Symbol").ToString.GetHashCode)}, {"description", Pos("Description")},
-                        {"openQuantity", Pos("Quantity")}, {"averageEntryPrice", Pos("AvgCost")}, {"currentPrice", Pos("Price")},
-                        {"currentMarketValue", CDbl(Pos("Quantity")) * CDbl(Pos("Price"))}})
-                Next
-                Return New JObject From {{"positions", List}}.ToString
+                Return New JObject From {{"positions", PositionsJson(Acc)}}.ToString
             Case "orders"
                 If Method = "GET" Then
                     Dim List As New JArray
@@ -255,10 +257,21 @@ Partial Module BrokerSites
         Return "{""message"":""Not found""}"
     End Function
 
+    ' An account with its balances and positions (DJ's portfolio reads both from the list).
     Function AccountJson(A As JObject) As JObject
         Dim MV As Double = MarketValue(A)
         Return New JObject From {{"number", A("Number")}, {"type", A("Type")}, {"currency", A("Currency")}, {"cash", A("Cash")},
-            {"buyingPower", A("BuyingPower")}, {"marketValue", MV}, {"totalEquity", CDbl(A("Cash")) + MV}}
+            {"buyingPower", A("BuyingPower")}, {"marketValue", MV}, {"totalEquity", CDbl(A("Cash")) + MV}, {"positions", PositionsJson(A)}}
+    End Function
+
+    Function PositionsJson(A As JObject) As JArray
+        Dim List As New JArray
+        For Each Pos As JObject In A("Positions")
+            List.Add(New JObject From {{"symbol", Pos("Symbol")}, {"symbolId", Math.Abs(Pos("Symbol").ToString.GetHashCode)}, {"description", Pos("Description")},
+                {"openQuantity", Pos("Quantity")}, {"averageEntryPrice", Pos("AvgCost")}, {"currentPrice", Pos("Price")},
+                {"currentMarketValue", CDbl(Pos("Quantity")) * CDbl(Pos("Price"))}})
+        Next
+        Return List
     End Function
 
     Function FindOrder(Acc As JObject, Id As String) As JObject
