@@ -41,6 +41,10 @@ Public Class ASMStandIn
     End Sub
 End Class
 
+' In the main window's collection, so the main window's thread has made its forms first: under Mono
+' the first thread to use WinForms takes the shared WindowsFormsSynchronizationContext control, and
+' the security list download here would then keep IBJobTests' data-server connect from completing.
+<Collection("Main window")>
 Public Class ASMTests
     Implements IClassFixture(Of ASMStandIn)
     Private ReadOnly StandIn As ASMStandIn
