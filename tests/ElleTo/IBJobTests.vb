@@ -179,7 +179,8 @@ Public Class IBJobTests
             PublicVar_C.myIp = IPAddress.Loopback
             InitializeSocket_DC()
             DataSocket_RT.DoExit = False
-            DataSocket_RT.ConnectToServer()
+            ' Connected from a pool thread: Mono posts the connect's continuation to the thread that first made a control.
+            Task.Run(Sub() DataSocket_RT.ConnectToServer())
             Dim Got As New ConcurrentQueue(Of String)
             Using Server = Listener.AcceptSocket()
                 Dim Reader As New Thread(Sub()
