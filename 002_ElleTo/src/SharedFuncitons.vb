@@ -110,7 +110,7 @@ Module SharedFuncitons
     ''' </summary>
     Public Function GetSectorS(ByVal mSecurity As SecurityClass) As String
         If mSecurity.SectorServer Is Nothing Then Return ""
-        Return Replace(Replace(mSecurity.SectorServer, "^^", ","), "~", ",")
+        Return mSecurity.SectorServer.Replace("^^", ",").Replace("~", ",")
     End Function
 
     ''' <summary>
