@@ -1,4 +1,6 @@
 Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
@@ -6,11 +8,40 @@ Imports Xunit
 ' own code, in the shared main window.
 <Collection("Main window")>
 Public Class Jobs_Lists
+    Implements IDisposable
     Private ReadOnly UI As MainWindow
 
     Public Sub New(UI As MainWindow)
         Me.UI = UI
         ProgramWindow.Ready(UI)
+        ' The flags the login loads from the data archive (the sector grids tell rows apart by them).
+        PublicVar_C.Flag_CA = New Drawing.Bitmap(1, 1)
+        PublicVar_C.Flag_US = New Drawing.Bitmap(1, 1)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        PublicVar_C.Flag_CA = Nothing
+        PublicVar_C.Flag_US = Nothing
+    End Sub
+
+    ' The watch-list panel on screen with the list the user picks (the pick loads it once the
+    ' start is over); then the watch list again, without the test's user sectors.
+    Private Shared Sub PickList(Name As String)
+        PublicVar_C.InitializeFinished = True
+        Press(MainForm_ATM.Btn_WatchList)
+        Panel_WatchList.Cmb_WatchListSector.Text = Name
+    End Sub
+
+    Private Shared Sub PutListBack()
+        Panel_WatchList.Cmb_WatchListSector.Text = "WatchList"
+        PublicVar_C.InitializeFinished = False
+        File.Delete(PublicVar_C.DataDir_C & "\Sector\SectorUser.txt")
+    End Sub
+
+    Private Shared Sub ClickNode(Node As TreeNode)
+        Dim Tree = Node.TreeView
+        GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(Tree, {New TreeNodeMouseClickEventArgs(Node, MouseButtons.Left, 1, Node.Bounds.X + 2, Node.Bounds.Y + 2)})
     End Sub
 
     ' J51 and J52: a filter typed in the screener finds the listed securities it fits, keeps it in
@@ -43,6 +74,186 @@ Public Class Jobs_Lists
                    Assert.Equal({"CA.INSB", "CA.INSA"}, Symbols(Ctrl_InsiderBuy_CA.DgvInsider))
                    Assert.Equal({"CA.INSC"}, Symbols(Ctrl_InsiderSell_CA.DgvInsider))
                    Assert.Equal({"US.INSD"}, Symbols(Ctrl_InsiderBuy_US.DgvInsider))
+               End Sub)
+    End Sub
+
+    ' A top-list row as the data server sends it:
+    ' x,SYM,x,x,bid,ask,bidSz,askSz,last,chg,vol,trades,$vol,high,low,x,time,open,52wH,52wL.
+    Private Shared Function ScanRow(Symbol As String, Last As Single, Chg As Single) As String
+        Return String.Join(",", {1, Symbol, "", "", Last - 0.01, Last + 0.01, 500, 500, Last, Chg, 500000, 40, 500000 * Last, Last, Last - Chg, "", "09:45:00", Last - Chg, 0, 0})
+    End Function
+
+    ' J43: a minimum price applied in the scan settings is saved, read back, and keeps a cheaper
+    ' gainer of the data server's list out of the CA gainers grid.
+    <Fact>
+    Public Sub TopGainersHonourTheAppliedScanSettings()
+        UI.Run(Sub()
+                   If Not TopListInitialized Then InitializeSWScannerObjects_User()
+                   Press(MainForm_ATM.Btn_TopList)
+                   With Panel_TopList
+                       Dim MinPrice = .Txt_TopGainMinPrice_CA.Text
+                       .Txt_TopGainMinPrice_CA.Text = "1"
+                       Try
+                           Press(.BtnTopScanSettingApply_CA)
+                           .Txt_TopGainMinPrice_CA.Text = ""
+                           LoadTopScanSetting()
+                           Assert.Equal("1", .Txt_TopGainMinPrice_CA.Text)
+                           FromServer("ScanTopList", "0|0|" & ScanRow("CA.TGA", 2, 0.5) & "##" & ScanRow("CA.TGB", 0.5, 0.2))
+                           Assert.Equal({"CA.TGA"}, Symbols(.Ctrl_CAGainer.MyDgv))
+                       Finally
+                           .Txt_TopGainMinPrice_CA.Text = MinPrice
+                           Press(.BtnTopScanSettingApply_CA)
+                       End Try
+                   End With
+               End Sub)
+    End Sub
+
+    ' J44: the pre-market gainers fill their grid, biggest change first; the most active list is
+    ' shown only with the paid CanPreMktVol.
+    <Fact>
+    Public Sub PreMarketListsFillTheirGridsAndActiveNeedsItsEntitlement()
+        UI.Run(Sub()
+                   Dim GotAll = User.GotAllAlertLists
+                   User.GotAllAlertLists = True
+                   Try
+                       FromServer("PreMKTTopGain_CA", "CA.PMA,1.1,0.1,0.1,90000,90000,,PreMKT^CA.PMB,2.5,0.5,0.25,80000,80000,,PreMKT")
+                       Assert.Equal({"CA.PMB", "CA.PMA"}, Symbols(iniCtrls.Ctrl_PMktTopGain_CA.Dgv_Alert_PreMKT))
+                       Dim Active = iniCtrls.Ctrl_PMktTopActive_CA.Dgv_Alert_PreMKT
+                       Active.Rows.Clear()
+                       FromServer("PreMKTTopActive_CA", "CA.PMA,1.1,0.1,0.1,90000,90000,,PreMKT")
+                       Assert.Empty(Symbols(Active))
+                       User.CanPreMktVol = "T"
+                       FromServer("PreMKTTopActive_CA", "CA.PMA,1.1,0.1,0.1,90000,90000,,PreMKT")
+                       Assert.Equal({"CA.PMA"}, Symbols(Active))
+                   Finally
+                       Free()
+                       User.GotAllAlertLists = GotAll
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J45: the sectors of the top gainers become the hot sector labels, the most frequent first;
+    ' a click on a label lists the sector's securities.
+    <Fact>
+    Public Sub HotSectorsFromTheGainersAndALabelClickListsTheSector()
+        UI.Run(Sub()
+                   If Not TopListInitialized Then InitializeSWScannerObjects_User()
+                   Press(MainForm_ATM.Btn_TopList)
+                   For Each S In {"CA.HSA^HsGold", "CA.HSB^HsGold^^HsSilver", "CA.HSC^HsSilver", "CA.HSD^HsGold"}
+                       Dim P = S.Split({"^"c}, 2)
+                       GetSecurityFromSymbol(P(0), True).SectorServer = P(1)
+                   Next
+                   FromServer("ScanTopList", "0|0|" & ScanRow("CA.HSA", 2, 0.6) & "##" & ScanRow("CA.HSB", 2, 0.4) & "##" & ScanRow("CA.HSC", 2, 0.3) & "##" & ScanRow("CA.HSE", 2, 0.3))
+                   Dim Label = Panel_TopList.Labels_HotCA(0)
+                   Assert.Equal("2*HsGold", Label.Text)
+                   Panel_TopList.Lbl_Hot_Click(Label, EventArgs.Empty)
+                   Assert.Equal({"CA.HSA", "CA.HSB", "CA.HSD"}, Symbols(HotSector.GridHotSector.MyDgv).OrderBy(Function(x) x))
+               End Sub)
+    End Sub
+
+    ' J47: a symbol's insider trades from the data server show in the news window; asked again,
+    ' they show from what the security keeps.
+    <Fact>
+    Public Sub InsiderTradesOfASymbolShowInTheNewsWindow()
+        UI.Run(Sub()
+                   Dim Sec = GetSecurityFromSymbol("CA.INSX", True)
+                   Dim News = ElleTo.My.MyProject.Forms.Frm_NewsContent
+                   FromServer("SecInsiderInfo", "CAInsider,CA.INSX,<mtr>2024-01-05</td><td>Director</td><td>Buy</td><td>120^^000</td><me>")
+                   Dim Page = News.WebView2_NewsContent.Controls(0)
+                   Assert.Equal("CA.INSX - InsideTrades", News.Text)
+                   IBJobTests.WaitFor(Function() Page.Text.Contains("120,000"), "the insider trades")
+                   News.Text = ""
+                   ReqSecInsiderTrades("CA.INSX", Sec, "Left")
+                   Assert.Equal("CA.INSX - InsideTrades", News.Text)
+                   News.Close()
+               End Sub)
+    End Sub
+
+    ' J48: the user sectors of SectorUser.txt make the tree; a click on a sector lists its symbols
+    ' and its sub-sector's; a symbol deleted from the grid leaves the file.
+    <Fact>
+    Public Sub UserSectorListsItsSymbolsAndADeletedOneLeavesTheFile()
+        UI.Run(Sub()
+                   Dim SectorFile = PublicVar_C.DataDir_C & "\Sector\SectorUser.txt"
+                   File.WriteAllText(SectorFile, "Mine^^^^CA.WLA|CA.WLB" & vbCrLf & "Mine\Sub^^^^CA.WLC" & vbCrLf)
+                   For Each Sym In {"CA.WLA", "CA.WLB", "CA.WLC"}
+                       GetSecurityFromSymbol(Sym, True)
+                   Next
+                   Try
+                       PickList("SectorUser")
+                       With Panel_WatchList
+                           Dim Mine = .TreeView_SectorUser.Nodes(0)
+                           Assert.Equal({"Mine", "Sub"}, {Mine.Text, Mine.Nodes(0).Text})
+                           ClickNode(Mine)
+                           Assert.Equal({"CA.WLA", "CA.WLB", "CA.WLC"}, Symbols(.Dgv_Sector).OrderBy(Function(x) x))
+                           Dim Row = .Dgv_Sector.Rows.Cast(Of DataGridViewRow).First(Function(R) Symbols(.Dgv_Sector)(R.Index) = "CA.WLB")
+                           .Dgv_Sector.ClearSelection()
+                           Row.Selected = True
+                           .CtrlSector.Menu_DeleteSymbol.PerformClick()
+                           Assert.Equal({"CA.WLA", "CA.WLC"}, Symbols(.Dgv_Sector).OrderBy(Function(x) x))
+                       End With
+                       Assert.Equal("Mine^^^^CA.WLA", File.ReadAllLines(SectorFile)(0))
+                   Finally
+                       PutListBack()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J49: the server's sector names make the tree of ServerSector_CA; a click lists the securities
+    ' of that sector; deleting a symbol from a server sector is refused.
+    <Fact>
+    Public Sub ServerSectorListsItsSecuritiesAndRefusesADelete()
+        UI.Run(Sub()
+                   GetSecurityFromSymbol("CA.SVA", True).SectorServer = "SvMetals^^SvOil"
+                   GetSecurityFromSymbol("CA.SVB", True).SectorServer = "SvOil"
+                   FromServer("SectorServerList_CA", "SvMetals^^SvOil")
+                   Try
+                       PickList("ServerSector_CA")
+                       With Panel_WatchList
+                           Assert.Equal({"SvMetals", "SvOil"}, .TreeView_SectorUser.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text))
+                           ClickNode(.TreeView_SectorUser.Nodes(0))
+                           Assert.Equal({"CA.SVA"}, Symbols(.Dgv_Sector))
+                           .Dgv_Sector.ClearSelection()
+                           .Dgv_Sector.Rows(0).Selected = True
+                           Boxes.Clear()
+                           .CtrlSector.Menu_DeleteSymbol.PerformClick()
+                           IBJobTests.WaitFor(Function() Boxes.Count > 0, "the refusal")
+                           Assert.Equal("User cannot Delete Symbol from a Server Sector!", Boxes.Single())
+                           Assert.Equal({"CA.SVA"}, Symbols(.Dgv_Sector))
+                       End With
+                   Finally
+                       PutListBack()
+                       SectorServerList_CA.Clear()
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J50: "Add to MySector" on a list row shows the watch-list panel on the user sectors; OK adds
+    ' the symbol to the chosen sector's grid and file.
+    <Fact>
+    Public Sub AddToMySectorFromAListPutsTheSymbolInTheChosenSector()
+        UI.Run(Sub()
+                   Dim SectorFile = PublicVar_C.DataDir_C & "\Sector\SectorUser.txt"
+                   File.WriteAllText(SectorFile, "Picks^^^^CA.ADA" & vbCrLf)
+                   GetSecurityFromSymbol("CA.ADB", True)
+                   PublicVar_C.InitializeFinished = True
+                   Try
+                       ' The row under the pointer (Ctrl_Grid_General's cell mouse-enter).
+                       PublicVar_C.ChartAbrSymbol = "CA.ADB"
+                       Panel_TopList.Ctrl_CAGainer.TSMenu_AddToMySector.PerformClick()
+                       With Panel_WatchList
+                           Assert.True(.Visible)
+                           Assert.True(.Btn_AddToWatchList_OK.Visible)
+                           Assert.Equal("SectorUser", .Cmb_WatchListSector.Text)
+                           .TreeView_SectorUser.SelectedNode = .TreeView_SectorUser.Nodes(0)
+                           Press(.Btn_AddToWatchList_OK)
+                           Assert.Contains("CA.ADB", Symbols(.Dgv_Sector))
+                           Assert.False(.Btn_AddToWatchList_OK.Visible)
+                       End With
+                       Assert.Equal("Picks^^^^CA.ADA|CA.ADB", File.ReadAllLines(SectorFile)(0))
+                   Finally
+                       PutListBack()
+                   End Try
                End Sub)
     End Sub
 End Class
