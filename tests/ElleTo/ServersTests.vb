@@ -3,6 +3,7 @@ Imports ElleTo
 Imports Xunit
 
 ' Needs ElleTo compiled: kept out of the test build (tests/*.vb only) until then.
+<Collection("Main window")>
 Public Class ServersTests
     <Fact>
     Public Sub OrderExpiryStepsBackOverWeekendsAndBothMarketsHolidays()

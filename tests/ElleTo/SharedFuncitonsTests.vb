@@ -4,6 +4,7 @@ Imports Xunit
 ' Needs ElleTo compiled: kept out of the test build (tests/*.vb only) until then. SharedFuncitons
 ' is a Friend module, so ElleTo must let the tests see it (InternalsVisibleTo("Tests")).
 
+<Collection("Main window")>
 Public Class SharedFuncitonsTests
     <Fact>
     Public Sub EachUserIsCountedOnceAndTheLastRemovalEmptiesTheList()
