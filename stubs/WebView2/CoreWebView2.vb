@@ -25,7 +25,7 @@ Namespace Microsoft.Web.WebView2.Core
         End Sub
 
         Private Async Sub Fetch(Url As Uri)
-            If Url.AbsoluteUri = "about:blank" Then Show(Url.AbsoluteUri, "", True) : Return
+            If Url.Scheme = "about" Then Show(Url.AbsoluteUri, "", True) : Return
             Dim Rsp As WebResponse = Nothing, IsSuccess As Boolean = False
             Dim Body As New MemoryStream, Status As Integer = 200, FinalUrl As String
             Try
