@@ -217,5 +217,5 @@ Partial Class Ctrl_DBSearch
     Friend WithEvents Btn_HideGrpSearchHistory_DB As Button
     Friend WithEvents Txt_SearchHistory As RichTextBox
     Friend WithEvents Btn_ShowSearchHistory As Button
-    Public StopWatch_DBSearch As Stopwatch
+    Public StopWatch_DBSearch As New Stopwatch
 End Class
