@@ -114,6 +114,14 @@ Partial Public Class Ctrl_DetailWindow
         Txt_OrderPrice.Text = OrderPrice
     End Sub
 
+    Private Sub Level2Control1_ReqL2(L2Handle As String) Handles Level2Control1.ReqL2
+        ReloadL2Data(L2Handle)
+    End Sub
+
+    Private Sub TradesControl_reqTrades(MyHandle As String) Handles TradesControl.reqTrades
+        ReloadTradesData(MyHandle)
+    End Sub
+
     Private Sub btnEdit_Click(sender As Object, e As EventArgs) Handles btnEdit.Click
         With Frm_EditSecInfo
             .Show()
