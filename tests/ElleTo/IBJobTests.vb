@@ -183,21 +183,7 @@ Public Class IBJobTests
             Task.Run(Sub() DataSocket_RT.ConnectToServer())
             Dim Got As New ConcurrentQueue(Of String)
             Using Server = Listener.AcceptSocket()
-                Dim Reader As New Thread(Sub()
-                                             Dim Buffer(65535) As Byte, Pending = ""
-                                             Try
-                                                 Do
-                                                     Dim Len = Server.Receive(Buffer)
-                                                     If Len = 0 Then Exit Do
-                                                     Dim Parts = (Pending & Encoding.UTF8.GetString(Buffer, 0, Len)).Split({"<EOF Msg>"}, StringSplitOptions.None)
-                                                     For i = 0 To Parts.Length - 2
-                                                         Got.Enqueue(Parts(i))
-                                                     Next
-                                                     Pending = Parts(Parts.Length - 1)
-                                                 Loop
-                                             Catch ex As SocketException
-                                             End Try
-                                         End Sub) With {.IsBackground = True}
+                Dim Reader As New Thread(Sub() Jobs_Data.DataLink.Read(Server, AddressOf Got.Enqueue)) With {.IsBackground = True}
                 Reader.Start()
                 Try
                     User.UserName = "u1"
@@ -293,9 +279,7 @@ Public Class MainWindow
                 CtrlBrokerList.Clear()
                 MainForm_ATM = New FrmMain
                 MainForm_ATM.Show()
-                For i = 0 To User.FormDetailNum - 1
-                    CtrlDetailWindow(i) = New Ctrl_DetailWindow
-                Next
+                InitializeCtrlDetailWindow()
             End Sub)
     End Sub
 

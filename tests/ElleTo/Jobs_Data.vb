@@ -1,0 +1,301 @@
+Imports System.Collections.Concurrent
+Imports System.Drawing
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Text
+Imports System.Threading
+Imports System.Windows.Forms
+Imports ElleTo
+Imports Xunit
+
+' Jobs of sections A and B (the data-server link, reference data, the detail window, level 2 and
+' trades) through the program's own code, in the shared main window. The data server's end of the
+' link is played by the test on a free port (DataLink); its answers go through the program's own
+' dispatch (ProgramWindow.FromServer). The file share is stubs/DataServer's (ASMStandIn).
+<Collection("Main window")>
+Public Class Jobs_Data
+    Implements IClassFixture(Of ASMStandIn)
+    Private ReadOnly UI As MainWindow
+
+    Public Sub New(UI As MainWindow, StandIn As ASMStandIn)
+        Me.UI = UI
+        ProgramWindow.Ready(UI)
+    End Sub
+
+    ''' <summary>
+    ''' The data server's end of the program's data link: takes each connection the program makes
+    ''' (numbered from 1) and keeps what comes over it as "n:message".
+    ''' </summary>
+    Friend Class DataLink
+        Implements IDisposable
+        Private ReadOnly Listener As New TcpListener(IPAddress.Loopback, 0)
+        Private ReadOnly Links As New List(Of Socket)
+        Private ReadOnly Got As New ConcurrentQueue(Of String)
+        Private ReadOnly UserName As String = User.UserName
+
+        Public Sub New()
+            Listener.Start()
+            Dim Acceptor As New Thread(AddressOf Accept) With {.IsBackground = True}
+            Acceptor.Start()
+            CommWith_Servers.DC.IP_W = "127.0.0.1"
+            CommWith_Servers.DC.Port_User_Tcp = CType(Listener.LocalEndpoint, IPEndPoint).Port
+            PublicVar_C.myIp = IPAddress.Loopback
+            User.UserName = "u1"
+            InitializeSocket_DC()
+            DataSocket_RT.DoExit = False
+            DataSocket_RT.ConnectToServer()
+            WaitFor(1, "u1||Connect|u1/" & User.PassWord & ":127.0.0.1_RT")
+        End Sub
+
+        Private Sub Accept()
+            Try
+                Do
+                    Dim Link = Listener.AcceptSocket()
+                    SyncLock Links
+                        Links.Add(Link)
+                    End SyncLock
+                    Dim n = Links.Count
+                    Dim Reader As New Thread(Sub() Read(Link, Sub(Msg) Got.Enqueue(n & ":" & Msg))) With {.IsBackground = True}
+                    Reader.Start()
+                Loop
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        ''' <summary>Hands each message that comes over Link to Take, until the link closes.</summary>
+        Friend Shared Sub Read(Link As Socket, Take As Action(Of String))
+            Dim Buffer(65535) As Byte, Pending = ""
+            Try
+                Do
+                    Dim Len = Link.Receive(Buffer)
+                    If Len = 0 Then Exit Do
+                    Dim Parts = (Pending & Encoding.UTF8.GetString(Buffer, 0, Len)).Split({"<EOF Msg>"}, StringSplitOptions.None)
+                    For i = 0 To Parts.Length - 2
+                        Take(Parts(i))
+                    Next
+                    Pending = Parts(Parts.Length - 1)
+                Loop
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        ''' <summary>Waits until connection n has brought Msg.</summary>
+        Public Sub WaitFor(n As Integer, Msg As String)
+            IBJobTests.WaitFor(Function() Got.Contains(n & ":" & Msg), Msg & " on link " & n)
+        End Sub
+
+        ''' <summary>A message of the server over the newest connection, in the server's form.</summary>
+        Public Sub Send(Iden As String, Body As String)
+            SyncLock Links
+                Links.Last().Send(Encoding.UTF8.GetBytes("0,X|" & Iden & "|" & Body & "<EOF Msg>"))
+            End SyncLock
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            DataSocket_RT.DoExit = True
+            DataSocket_RT.CloseSockets()
+            Listener.Stop()
+            SyncLock Links
+                For Each Link In Links
+                    Link.Close()
+                Next
+            End SyncLock
+            User.UserName = UserName
+        End Sub
+    End Class
+
+    ' A key typed into a control, as the user types it.
+    Private Shared Sub Type(Ctrl As Object, Key As Char)
+        Ctrl.GetType().GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctrl, {New KeyPressEventArgs(Key)})
+        Application.DoEvents()
+    End Sub
+
+    ' J02: the server ends the session: the status turns red and the connect button comes back; the
+    ' button makes the link again and the server's Connected turns the status green.
+    <Fact>
+    Public Sub ConnectButtonMakesTheLinkAgainAfterTheServerEndedIt()
+        UI.Run(Sub()
+                   Using Link As New DataLink
+                       Link.Send("Connected", "")
+                       IBJobTests.WaitFor(Function() Not MainForm_ATM.btn_RTConnect.Enabled, "the login")
+                       Link.Send("Exit", "")
+                       IBJobTests.WaitFor(Function() MainForm_ATM.btn_RTConnect.Enabled, "the logout")
+                       Assert.Equal(Color.Red, MainForm_ATM.LblRTStatus.ForeColor)
+                       Assert.False(DataSocket_RT.IsConnected)
+
+                       Press(MainForm_ATM.btn_RTConnect)
+                       Link.WaitFor(2, "u1||Connect|u1/" & User.PassWord & ":127.0.0.1_RT")
+                       Link.Send("Connected", "")
+                       IBJobTests.WaitFor(Function() Not MainForm_ATM.btn_RTConnect.Enabled, "the second login")
+                       Assert.Equal(Color.Green, MainForm_ATM.LblRTStatus.ForeColor)
+                       Assert.True(User.LoggedIn_DC)
+                   End Using
+               End Sub)
+    End Sub
+
+    ' J03: the server's clock gets a heartbeat back; when the clock stays away past the time-out,
+    ' the heartbeat timer's next tick makes the link again.
+    <Fact>
+    Public Sub ServerClockGetsAHeartBeatAndASilentServerIsConnectedAgain()
+        UI.Run(Sub()
+                   Using Link As New DataLink
+                       Link.Send("SC", "09:30:15")
+                       Link.WaitFor(1, "u1||HeartBeat|" & MySetting.EasternTime.ToString("ss"))
+                       Assert.InRange(Environment.TickCount \ 1000 - User.HeartBeatTick, -1, 2)
+
+                       ' The start-up is done, and the server has been silent too long.
+                       DataSocket_RT.IsFirstTimeConnect = False
+                       User.HeartBeatTick -= ReConnection_DC.HeartBeatTimeOut + 1
+                       With MainForm_ATM.Timer_HeartBeat
+                           .Interval = 100
+                           .Enabled = True
+                           Try
+                               Link.WaitFor(2, "u1||Connect|u1/" & User.PassWord & ":127.0.0.1_RT")
+                           Finally
+                               .Enabled = False
+                               .Interval = 30000
+                           End Try
+                       End With
+                       Assert.Contains(MainForm_ATM.ListBox_RT_Send.Items.Cast(Of Object), Function(o) o.ToString.EndsWith(" HeartBeat missed, reconnecting..."))
+                       Link.Send("Connected", "")
+                       IBJobTests.WaitFor(Function() Not DataSocket_RT.InReconnetting, "the login")
+                   End Using
+               End Sub)
+    End Sub
+
+    ' J05: the search panel's download button fills the security lists with their more-info columns;
+    ' the company logos and the sector dictionary of the login come from the same file share.
+    <Fact>
+    Public Sub DownloadButtonFillsTheListsWithMoreInfoAndLogosAndDictionaryArrive()
+        UI.Run(Sub()
+                   Press(MainForm_ATM.Panel_Search.Btn_DBDnLoad)
+                   Dim TD = SecurityList_CA("CA.TD")
+                   Assert.StartsWith("Toronto-Dominion Bank sample company record", TD.Description)
+                   Assert.Equal("555-0100", TD.PhoneNum)
+                   Assert.True(TD.Got_FDDetail_Info)
+                   Assert.NotEmpty(SecurityList_US)
+                   Application.DoEvents()
+                   Assert.StartsWith("数据库更新完成，用时", PopUps()(0))
+
+                   DnLoadLogoFiles()
+                   DnLoadDictionaryFile()
+                   Assert.True(File.Exists(DataDir_C & "\PIC\LOGO\A.png"))
+                   Assert.True(File.Exists(DataDir_C & "\Sector\Sector_English_Chinese.csv"))
+               End Sub)
+    End Sub
+
+    ' J06: the search panel's renew button asks the data server for both lists; their records build
+    ' the lists, and the end shows the time it took.
+    <Fact>
+    Public Sub RenewButtonRebuildsTheListsFromTheDataServer()
+        UI.Run(Sub()
+                   Dim FD = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/DataServer/Data/FD.txt"))
+                   Dim CA = FD.First(Function(L) L.StartsWith("CA.TD,")).Replace("CA.TD,", "CA.RNEW,")
+                   Dim US = FD.First(Function(L) L.StartsWith("US.")).Replace("US.", "US.RNEW")
+                   Using Link As New DataLink
+                       Boxes.Clear()
+                       Press(MainForm_ATM.Panel_Search.Btn_DBRenew)
+                       Link.WaitFor(1, "u1||ReqSecListCount|CA")
+                       FromServer("SecListCount_CA", "1")
+                       Link.WaitFor(1, "u1||ReqSecList|CA|True")
+                       FromServer("SecList_CA_0", CA)
+                       FromServer("SecList_CA_Complete", "")
+                       Link.WaitFor(1, "u1||ReqSecListCount|US")
+                       FromServer("SecListCount_US", "1")
+                       FromServer("SecList_US_0", US)
+                       FromServer("SecList_US_Complete", "")
+                       IBJobTests.WaitFor(Function() Boxes.Any(Function(B) B.StartsWith("更新数据库完成, 用时")), "the end of the renew")
+                   End Using
+                   Assert.Equal("Toronto-Dominion Bank", SecurityList_CA("CA.RNEW").CompanyName)
+                   Assert.Contains(SecurityList_US.Keys, Function(S) S.StartsWith("US.RNEW"))
+                   Assert.False(ElleTo.My.MyProject.Forms.dlgStatus.Visible)
+                   Assert.False(DnLoadSecList_ForSearch)
+               End Sub)
+    End Sub
+
+    ' J10: the screen update timer's tick blinks the socket indicator while messages arrive and
+    ' shows the message counters.
+    <Fact>
+    Public Sub UpdateTimerBlinksTheSocketIndicatorAndCountsMessages()
+        UI.Run(Sub()
+                   Dim Blink = MainForm_ATM.Lbl_CheckCommRcv.BackColor
+                   With MainForm_ATM.Timer_UpdateUI
+                       .Enabled = True
+                       Try
+                           FromServer("L1", L1Line("CA.TD", 60))
+                           IBJobTests.WaitFor(Function() MainForm_ATM.Lbl_CheckCommRcv.BackColor <> Blink, "the socket indicator")
+                           IBJobTests.WaitFor(Function() MainForm_ATM.Lbl_MsgRcv_Num.Text.StartsWith("MsgL1_Num: " & MsgL1_Num & vbCrLf), "the counters")
+                       Finally
+                           .Enabled = False
+                       End Try
+                   End With
+               End Sub)
+    End Sub
+
+    ' J11: a symbol typed into a detail window's symbol box with Enter: the window shows it and asks
+    ' the data server for its quote, fundamentals and level 2.
+    <Fact>
+    Public Sub SymbolTypedWithEnterShowsInTheDetailWindowAndIsAskedFor()
+        UI.Run(Sub()
+                   GetSecurityFromSymbol("CA.SHOW", True)
+                   Using Link As New DataLink
+                       Dim Detail = CtrlDetailWindow(1)
+                       Detail.Cmb_Symbol.Text = "CA.SHOW"
+                       Type(Detail.Cmb_Symbol, ControlChars.Cr)
+                       Assert.Equal("CA.SHOW", Detail.MySymbol)
+                       Assert.Contains("CA.SHOW", Detail.Cmb_Symbol.Items.Cast(Of Object).Select(Function(o) o.ToString))
+                       Assert.Equal("CA.SHOW", Detail.Level2Control1.Symbol)
+                       Assert.Equal("CA.SHOW", Detail.TradesControl.Symbol)
+                       Link.WaitFor(1, "u1||ReqFD|CA.SHOW")
+                       Link.WaitFor(1, "u1||ReqL2|CA.SHOW")
+                   End Using
+               End Sub)
+    End Sub
+
+    ' J13: a symbol entered in a detail window's level-2 box asks the server for its book; the
+    ' by-price book the server sends shows in the bid and ask grids.
+    <Fact>
+    Public Sub Level2SymbolIsAskedForAndItsBookShows()
+        UI.Run(Sub()
+                   Using Link As New DataLink
+                       Dim L2 = CtrlDetailWindow(1).Level2Control1
+                       L2.txt_Symbol.Text = "CA.LTWO"
+                       Type(L2.txt_Symbol, ControlChars.Cr)
+                       Link.WaitFor(1, "u1||ReqL2|CA.LTWO")
+                       ' x,ticker,exchange,x,orders,start, five bids and five asks as price,shares,orders.
+                       FromServer("L2_P", "P,LTWO,CA,0,10,0," &
+                                  "1.25,500,2,1.24,300,1,1.23,200,1,1.22,100,1,1.21,100,1," &
+                                  "1.26,400,3,1.27,100,1,1.28,100,1,1.29,100,1,1.3,100,1")
+                       Assert.Equal({"1.25", "500", "2"}, {1, 2, 3}.Select(Function(c) CStr(L2.Grid_BidByPrice.Item(c, 0).Value)))
+                       Assert.Equal({"1.26", "400", "3"}, {1, 2, 3}.Select(Function(c) CStr(L2.Grid_AskByPrice.Item(c, 0).Value)))
+                       Assert.Equal("1.3", CStr(L2.Grid_AskByPrice.Item(1, 4).Value))
+                   End Using
+               End Sub)
+    End Sub
+
+    ' J14: the trades button of a detail window asks the server for the symbol's recent trades; the
+    ' trades the server sends show, newest first, at the next screen update.
+    <Fact>
+    Public Sub TradesButtonAsksForTheTradesAndTheyShowNewestFirst()
+        UI.Run(Sub()
+                   Using Link As New DataLink
+                       Dim Trades = CtrlDetailWindow(1).TradesControl
+                       Trades.Symbol = "CA.TRDS"
+                       Press(Trades.btn_Trades)
+                       Link.WaitFor(1, "u1||ReqTrades|CA.TRDS")
+                       FromServer("TH_Msg", "CA.TRDS|x,1.1,0.1,500,093001,1,2,TSX,0^^x,1.2,0.2,300,093005,3,4,TSX,0")
+                       With MainForm_ATM.Timer_UpdateUI
+                           .Enabled = True
+                           Try
+                               IBJobTests.WaitFor(Function() CStr(Trades.Grid_Exc.Item(1, 0).Value) = "1.20", "the trades")
+                           Finally
+                               .Enabled = False
+                           End Try
+                       End With
+                       Assert.Equal("1.10", CStr(Trades.Grid_Exc.Item(1, 1).Value))
+                   End Using
+               End Sub)
+    End Sub
+End Class
