@@ -19,7 +19,7 @@ Partial Public Class CandleChart
 
     Public Property HST As Class_HST
     Public Property ExtHrs As Boolean
-    Public Property STG_List As List(Of Class_Strategy)
+    Public Property STG_List As New List(Of Class_Strategy)
 
     Public Property PopUpAlert As Boolean
     Public Property SoundAlert As Boolean
