@@ -171,16 +171,7 @@ Public Class IBJobTests
             Dim Port = FreePort()
             StartTws(Port)
             OpenIBTab(Port)
-            ' The data server's side of the program's data-server link is this test.
-            Dim Listener As New TcpListener(IPAddress.Loopback, 0)
-            Listener.Start()
-            CommWith_Servers.DC.IP_W = "127.0.0.1"
-            CommWith_Servers.DC.Port_User_Tcp = CType(Listener.LocalEndpoint, IPEndPoint).Port
-            PublicVar_C.myIp = IPAddress.Loopback
-            InitializeSocket_DC()
-            DataSocket_RT.DoExit = False
-            ' Connected from a pool thread: Mono posts the connect's continuation to the thread that first made a control.
-            Task.Run(Sub() DataSocket_RT.ConnectToServer())
+            Dim Listener = Jobs_Workspace.DataServerSide()
             Dim Got As New ConcurrentQueue(Of String)
             Using Server = Listener.AcceptSocket()
                 Dim Reader As New Thread(Sub() Jobs_Data.DataLink.Read(Server, AddressOf Got.Enqueue)) With {.IsBackground = True}
@@ -206,9 +197,7 @@ Public Class IBJobTests
                                  "20240115 09:35:00,187.85,188,187.6,187.7,150600,1180,187.7667" & vbCrLf & "!ENDHSTMSG!", Hst)
                 Finally
                     User.ShareData_IB = False
-                    DataSocket_RT.DoExit = True
-                    DataSocket_RT.CloseSockets()
-                    Listener.Stop()
+                    Jobs_Workspace.CloseDataServerSide(Listener)
                 End Try
             End Using
         End Sub)

@@ -1,4 +1,8 @@
 Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Text
 Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
@@ -14,6 +18,27 @@ Public Class Jobs_Workspace
         ProgramWindow.Ready(UI)
     End Sub
 
+    ' The data server's side of the program's data-server link is the test's listener; the link
+    ' connects from a pool thread (Mono posts the connect's continuation to the thread that first
+    ' made a control).
+    Public Shared Function DataServerSide() As TcpListener
+        Dim Listener As New TcpListener(IPAddress.Loopback, 0)
+        Listener.Start()
+        CommWith_Servers.DC.IP_W = "127.0.0.1"
+        CommWith_Servers.DC.Port_User_Tcp = CType(Listener.LocalEndpoint, IPEndPoint).Port
+        PublicVar_C.myIp = IPAddress.Loopback
+        InitializeSocket_DC()
+        DataSocket_RT.DoExit = False
+        Task.Run(Sub() DataSocket_RT.ConnectToServer())
+        Return Listener
+    End Function
+
+    Public Shared Sub CloseDataServerSide(Listener As TcpListener)
+        DataSocket_RT.DoExit = True
+        DataSocket_RT.CloseSockets()
+        Listener.Stop()
+    End Sub
+
     ' J73: a chat line from the data server shows the account and the whole text (also "~").
     ' It runs on the window's thread, where the program makes its panels (made on the runner's
     ' thread, the chat panel kept a later test's socket connect from completing).
@@ -23,6 +48,258 @@ Public Class Jobs_Workspace
                    FromServer("Chat", "alice~^^~hi ~there")
                    Dim Items = ChatRoom.Panel_Chat.ListBoxChat.Items
                    Assert.Equal("alice hi ~there", Items(Items.Count - 1).ToString)
+               End Sub)
+    End Sub
+
+    ' J65: a strategy made in the editor is listed and saved (encrypted); loaded back it is listed
+    ' again, and a click on its row shows it in the editor.
+    <Fact>
+    Public Sub StrategySavedInTheEditorLoadsBackAndShowsOnClick()
+        UI.Run(Sub()
+                   Dim STGFile = PublicVar_C.DataDir_C & "\Strategy\StrategyList.txt"
+                   Press(MainForm_ATM.Btn_Strategy)
+                   With Panel_STG
+                       Try
+                           Press(.Btn_AddNewStrategy)
+                           .Txt_STG_Name.Text = "UpDayWs"
+                           .Txt_StrategyOpenCondition.Text = "C(n) > O(n)"
+                           Press(.Btn_SaveSTG)
+                           Assert.Equal("UpDayWs", .Dgv_StrategyList.Item(1, 0).Value)
+                           Assert.DoesNotContain("C(n) > O(n)", File.ReadAllText(STGFile))
+
+                           Press(.Btn_LoadSTGList)
+                           Assert.Equal("C(n) > O(n)", StrategyList("UpDayWs").OpenConditionStr)
+                           Press(.Btn_AddNewStrategy)
+                           GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(.Dgv_StrategyList, {New DataGridViewCellEventArgs(1, 0)})
+                           Assert.Equal({"UpDayWs", "C(n) > O(n)"}, {.Txt_STG_Name.Text, .Txt_StrategyOpenCondition.Text})
+                       Finally
+                           StrategyList.Clear()
+                           .Dgv_StrategyList.Rows.Clear()
+                           File.Delete(STGFile)
+                           Press(.Btn_CloseStrategy)
+                       End Try
+                   End With
+               End Sub)
+    End Sub
+
+    ' J66: a strategy added to a chart from its menu is kept in the chart's strategy file and comes
+    ' back with it; removed, it leaves both.
+    <Fact>
+    Public Sub StrategyAddedToAChartIsSavedLoadedAndRemoved()
+        UI.Run(Sub()
+                   Dim Chart = allChartList.Cast(Of CandleChart).First()
+                   Dim STGFile = PublicVar_C.DataDir_C & "\Setting\Setting_Chart\ChartStrategy.txt"
+                   StrategyList.Add("UpDayCh", New Class_Strategy With {.STGName = "UpDayCh", .OpenConditionStr = "C(n) > O(n)"})
+                   Try
+                       Chart.MenuSTG.PerformClick()
+                       Chart.ListBox_STGAvailable.SelectedItem = "UpDayCh"
+                       Press(Chart.Btn_AddSTGtoChart)
+                       Assert.Equal(Chart.Tag.ToString & "|UpDayCh|", File.ReadAllText(STGFile).Substring(0, Chart.Tag.ToString.Length + 9))
+                       Chart.ListBox_STGAdded.Items.Clear()
+                       Chart.STG_List.Clear()
+                       LoadChartsSTG()
+                       Assert.Equal({"UpDayCh"}, Chart.ListBox_STGAdded.Items.Cast(Of String))
+                       Assert.Same(StrategyList("UpDayCh"), Chart.STG_List.Single())
+                       Chart.ListBox_STGAdded.SelectedItem = "UpDayCh"
+                       Press(Chart.Btn_RemoveSTGFromChart)
+                       Assert.Empty(Chart.STG_List)
+                       Assert.DoesNotContain("UpDayCh", File.ReadAllText(STGFile))
+                   Finally
+                       StrategyList.Remove("UpDayCh")
+                       Press(Chart.Btn_CloseStrategy)
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J67: the default layout keeps where the main window was; Restore puts it back there, and
+    ' Reset All Windows moves every window to 100,100.
+    <Fact>
+    Public Sub DefaultLayoutRestoresTheMainWindowAndResetMovesWindows()
+        UI.Run(Sub()
+                   With MainForm_ATM
+                       Dim Was = .Location
+                       Try
+                           .Location = New Drawing.Point(140, 70)
+                           Press(.Btn_SaveDefaultSetting)
+                           .Location = New Drawing.Point(300, 200)
+                           Press(.Btn_RestoreUI)
+                           Assert.Equal(New Drawing.Point(140, 70), .Location)
+                           Press(.Btn_ResetAllWindows)
+                           Assert.Equal(New Drawing.Point(100, 100), .Location)
+                       Finally
+                           .Location = Was
+                           File.Delete(PublicVar_C.DataDir_C & "\Setting\WindowSettingsDefault.txt")
+                       End Try
+                   End With
+               End Sub)
+    End Sub
+
+    ' J68: the pin of the top list moves it into its own window and back into the main window.
+    <Fact>
+    Public Sub TopListPinSeparatesAndMergesItsWindow()
+        UI.Run(Sub()
+                   Dim Own = ElleTo.My.MyProject.Forms.FrmTopList
+                   Press(MainForm_ATM.Btn_TopList)
+                   Press(Panel_TopList.Btn_ChangeParentWindow_TopList)
+                   Assert.Same(Own, Panel_TopList.Parent)
+                   Assert.True(Own.Visible)
+                   Press(Panel_TopList.Btn_ChangeParentWindow_TopList)
+                   Assert.Same(MainForm_ATM.Panel_Main, Panel_TopList.Parent)
+                   Assert.False(Own.Visible)
+               End Sub)
+    End Sub
+
+    ' J69: row height and cell colours applied in the settings reach the grids; saved, reset and
+    ' loaded back, the row height returns.
+    <Fact>
+    Public Sub GridRowHeightAndColoursApplySaveAndLoadBack()
+        UI.Run(Sub()
+                   Dim Grid = Panel_Alert.Dgv_Alert_Vol
+                   With MainForm_ATM
+                       Dim Back = .Lbl_CellBackColor.BackColor, Height = .Txt_GridRowHeight.Text
+                       Dim InPoint = RowHeightInPoint_GridGeneral, Scaled = RowHeight_GridGeneral
+                       Try
+                           .Txt_GridRowHeight.Text = "31"
+                           .Lbl_CellBackColor.BackColor = Drawing.Color.Navy
+                           Press(.Btn_RowHeightApply)
+                           Assert.Equal(Drawing.Color.Navy, Grid.RowsDefaultCellStyle.BackColor)
+                           Assert.Equal(CInt(31 * MySetting.ScreenRatio), Grid.RowTemplate.Height)
+                           SaveGridSettings()
+                           Press(.Btn_GridSettingReset)
+                           Assert.Equal(26, Grid.RowTemplate.Height)
+                           LoadGridSettings()
+                           Assert.Equal(CInt(31 * MySetting.ScreenRatio), Grid.RowTemplate.Height)
+                       Finally
+                           .Txt_GridRowHeight.Text = Height
+                           .Lbl_CellBackColor.BackColor = Back
+                           Press(.Btn_RowHeightApply)
+                           RowHeightInPoint_GridGeneral = InPoint : RowHeight_GridGeneral = Scaled
+                           File.Delete(PublicVar_C.DataDir_C & "\Setting\Setting_Grid\GridSettings.txt")
+                       End Try
+                   End With
+               End Sub)
+    End Sub
+
+    ' J70: a symbol added to the ticker bar gets its label with price and change and is saved;
+    ' removed, its label goes.
+    <Fact>
+    Public Sub TickerBarShowsAnAddedSymbolAndDropsARemovedOne()
+        UI.Run(Sub()
+                   Dim Sec = GetSecurityFromSymbol("US.TKRA", True)
+                   Sec.LastPrice = 2 : Sec.Change = 0.1
+                   With MainForm_ATM
+                       .txt_SymbolScrollScreen.Text = "TKRA"
+                       Press(.Btn_AddScrollScreenSymbol)
+                       Assert.Equal({"TKRA: 2.00  +0.100  +5.3%"}, Lbls_ScrollScreen.Select(Function(L) L.Text))
+                       Assert.Same(.Panel_ScrollScreen, Lbls_ScrollScreen(0).Parent)
+                       Assert.Equal({"US.TKRA"}, File.ReadAllLines(PublicVar_C.DataDir_C & "\Setting\Setting_ScrollScreen\ScrollScreenSymbols.txt"))
+                       .ListBox_SymbolScrollScreen.SelectedItem = "US.TKRA"
+                       Press(.Btn_RemoveScrollScreenSymbol)
+                       Assert.Empty(Lbls_ScrollScreen)
+                       Assert.Empty(.Panel_ScrollScreen.Controls.OfType(Of Label).Where(Function(L) L.Text.StartsWith("TKRA")))
+                   End With
+               End Sub)
+    End Sub
+
+    ' J72: the local property maps of at least 1 KB make the Local branch of the Maps tree; a click
+    ' on one opens it in the news window.
+    <Fact>
+    Public Sub LocalPropertyMapsMakeTheTreeAndAClickOpensOne()
+        UI.Run(Sub()
+                   Dim Dir = Path.Combine(PublicVar_C.DataDir_C & "\PropertyMap", "Yukon")
+                   Directory.CreateDirectory(Dir)
+                   File.WriteAllText(Path.Combine(Dir, "Claims.html"), "<html><body>" & New String("x"c, 1500) & "</body></html>")
+                   File.WriteAllBytes(Path.Combine(Dir, "Tiny.png"), New Byte(99) {})
+                   Try
+                       With MainForm_ATM
+                           Press(.Btn_PropertyMap)
+                           Dim Yukon = .TreeViewSectorMap.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(N) N.Text = "Yukon")
+                           Assert.Equal({"Claims.html"}, Yukon.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text))
+                           Dim Leaf = Yukon.Nodes(0)
+                           Cursor.Position = .TreeViewSectorMap.PointToScreen(New Drawing.Point(Leaf.Bounds.X + 3, Leaf.Bounds.Y + 3))
+                           GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+                               Invoke(.TreeViewSectorMap, {New TreeNodeMouseClickEventArgs(Leaf, MouseButtons.Left, 1, Leaf.Bounds.X + 3, Leaf.Bounds.Y + 3)})
+                       End With
+                       Dim News = ElleTo.My.MyProject.Forms.Frm_NewsContent
+                       IBJobTests.WaitFor(Function() News.WebView2_NewsContent.Source IsNot Nothing AndAlso News.WebView2_NewsContent.Source.ToString.EndsWith("Claims.html"), "the map")
+                       News.TopMost = False
+                       News.Close()
+                   Finally
+                       Directory.Delete(Dir, True)
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J74: the help links hand the file share's help addresses to the browser (here a stand-in
+    ' for explorer.exe that notes what it gets); feedback goes to the data server with thanks.
+    <Fact>
+    Public Sub HelpLinksHandOnTheHelpAddressesAndFeedbackReachesTheServer()
+        UI.Run(Sub()
+                   Dim Bin = Path.Combine(PublicVar_C.AppPath, "bin")
+                   Dim Opened = Path.Combine(Bin, "opened.txt")
+                   Directory.CreateDirectory(Bin)
+                   File.WriteAllText(Path.Combine(Bin, "explorer.exe"), "#!/bin/sh" & vbLf & "echo ""$@"" >> '" & Opened & "'" & vbLf)
+                   Process.Start("chmod", "+x " & Path.Combine(Bin, "explorer.exe")).WaitForExit()
+                   Dim OldPath = Environment.GetEnvironmentVariable("PATH"), OldIP = PublicVar_C.ServerIP_ASM
+                   Environment.SetEnvironmentVariable("PATH", Bin & ":" & OldPath)
+                   PublicVar_C.ServerIP_ASM = "127.0.0.1"
+                   Try
+                       Press(MainForm_ATM.Btn_Help)
+                       For Each Link In {MainForm_ATM.LnkLbl_HowToInstallElleTo, MainForm_ATM.LnkLbl_HowToUseElleTo}
+                           GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).
+                               Invoke(Link, {New LinkLabelLinkClickedEventArgs(Link.Links(0))})
+                       Next
+                       IBJobTests.WaitFor(Function() File.Exists(Opened) AndAlso File.ReadAllLines(Opened).Length = 2, "the browser")
+                       Assert.Equal({"http://127.0.0.1:188/ShareFiles/Help/ElleToInstallation.pdf", "http://127.0.0.1:188/ShareFiles/Help/Video/"}, File.ReadAllLines(Opened).OrderBy(Function(L) L))
+                   Finally
+                       Environment.SetEnvironmentVariable("PATH", OldPath)
+                       PublicVar_C.ServerIP_ASM = OldIP
+                       Directory.Delete(Bin, True)
+                   End Try
+
+                   Dim Listener = DataServerSide()
+                   Using Server = Listener.AcceptSocket()
+                       Try
+                           IBJobTests.WaitFor(Function() User.LoggedIn_DC, "the data-server link")
+                           Boxes.Clear()
+                           MainForm_ATM.Txt_InfoFeedBack.Text = "Charts are great"
+                           Press(MainForm_ATM.Btn_SendInfoFeedBack)
+                           Dim Got = "", Buffer(4095) As Byte
+                           Server.ReceiveTimeout = 5000
+                           Do Until Got.Contains("InfoFeedBack")
+                               Got &= Encoding.UTF8.GetString(Buffer, 0, Server.Receive(Buffer))
+                           Loop
+                           Assert.Contains(User.UserName & "||InfoFeedBack|Charts are great<EOF Msg>", Got)
+                           IBJobTests.WaitFor(Function() Boxes.Count > 0, "the thanks")
+                           Assert.Equal("Thanks for your feedback!", Boxes.Single())
+                           Assert.Equal("", MainForm_ATM.Txt_InfoFeedBack.Text)
+                       Finally
+                           CloseDataServerSide(Listener)
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    ' J75: on the Advanced tab (its button is for every user; the start shows more to masteruser01)
+    ' the server messages are logged while the box is checked, and Clear empties the log.
+    <Fact>
+    Public Sub AdvancedTabLogsServerMessagesAndClears()
+        UI.Run(Sub()
+                   With MainForm_ATM
+                       Press(.Btn_Advanced)
+                       Assert.True(.Panel_Advanced.Visible)
+                       .ListBox_RT_Rcv.Items.Clear()
+                       .ChkShowMsgFromServer.Checked = True
+                       Try
+                           FromServer("ReqL1KeepAlive", "")
+                       Finally
+                           .ChkShowMsgFromServer.Checked = False
+                       End Try
+                       FromServer("ReqL1KeepAlive", "2")
+                       Assert.Equal({"FromServer_DC: X|ReqL1KeepAlive|"}, .ListBox_RT_Rcv.Items.Cast(Of String))
+                       Press(.BtnClrListBox_HST)
+                       Assert.Empty(.ListBox_RT_Rcv.Items)
+                   End With
                End Sub)
     End Sub
 End Class
