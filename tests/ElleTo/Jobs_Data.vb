@@ -192,8 +192,10 @@ Public Class Jobs_Data
     Public Sub RenewButtonRebuildsTheListsFromTheDataServer()
         UI.Run(Sub()
                    Dim FD = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/DataServer/Data/FD.txt"))
-                   Dim CA = FD.First(Function(L) L.StartsWith("CA.TD,")).Replace("CA.TD,", "CA.RNEW,")
-                   Dim US = FD.First(Function(L) L.StartsWith("US.")).Replace("US.", "US.RNEW")
+                   ' The stand-in's records of CA.TD and of its first US symbol, under new symbols.
+                   Dim CA = FD.First(Function(L) L.StartsWith("CA.TD,")), US = FD.First(Function(L) L.StartsWith("US."))
+                   CA = "CA.RNEW" & CA.Substring(CA.IndexOf(","))
+                   US = "US.RNEW" & US.Substring(US.IndexOf(","))
                    Using Link As New DataLink
                        Boxes.Clear()
                        Press(MainForm_ATM.Panel_Search.Btn_DBRenew)
@@ -209,16 +211,16 @@ Public Class Jobs_Data
                        IBJobTests.WaitFor(Function() Boxes.Any(Function(B) B.StartsWith("更新数据库完成, 用时")), "the end of the renew")
                    End Using
                    Assert.Equal("Toronto-Dominion Bank", SecurityList_CA("CA.RNEW").CompanyName)
-                   Assert.Contains(SecurityList_US.Keys, Function(S) S.StartsWith("US.RNEW"))
+                   Assert.True(SecurityList_US.ContainsKey("US.RNEW"))
                    Assert.False(ElleTo.My.MyProject.Forms.dlgStatus.Visible)
                    Assert.False(DnLoadSecList_ForSearch)
                End Sub)
     End Sub
 
     ' J10: the screen update timer's tick blinks the socket indicator while messages arrive and
-    ' shows the message counters.
+    ' shows the message counters; the clock timer's tick shows the Eastern time.
     <Fact>
-    Public Sub UpdateTimerBlinksTheSocketIndicatorAndCountsMessages()
+    Public Sub UpdateTimersBlinkTheSocketIndicatorCountMessagesAndShowTheClock()
         UI.Run(Sub()
                    Dim Blink = MainForm_ATM.Lbl_CheckCommRcv.BackColor
                    With MainForm_ATM.Timer_UpdateUI
@@ -231,6 +233,21 @@ Public Class Jobs_Data
                            .Enabled = False
                        End Try
                    End With
+
+                   ' The clock timer's tick puts the Eastern time into the title and the status bar.
+                   ' (The start-up's "Eastern Standard Time" is New York's zone; a run gets it through TZDIR.)
+                   MySetting.EasternZone = TimeZoneInfo.FindSystemTimeZoneById("America/New_York")
+                   With MainForm_ATM.TimerClock
+                       .Enabled = True
+                       Try
+                           IBJobTests.WaitFor(Function() MainForm_ATM.TSSL_LocalClock.Text = MySetting.EasternTime.ToString("HH:mm:ss"), "the clock")
+                       Finally
+                           .Enabled = False
+                           MySetting.EasternZone = Nothing
+                       End Try
+                   End With
+                   Assert.InRange((TimeZoneInfo.ConvertTimeFromUtc(Date.UtcNow, TimeZoneInfo.FindSystemTimeZoneById("America/New_York")) - MySetting.EasternTime).TotalSeconds, 0, 5)
+                   Assert.Equal("ElleTo - V" & Version_Atom & "    " & MySetting.EasternTime.ToString("yyyy-MM-dd HH:mm:ss"), MainForm_ATM.Text)
                End Sub)
     End Sub
 
@@ -271,6 +288,10 @@ Public Class Jobs_Data
                        Assert.Equal({"1.25", "500", "2"}, {1, 2, 3}.Select(Function(c) CStr(L2.Grid_BidByPrice.Item(c, 0).Value)))
                        Assert.Equal({"1.26", "400", "3"}, {1, 2, 3}.Select(Function(c) CStr(L2.Grid_AskByPrice.Item(c, 0).Value)))
                        Assert.Equal("1.3", CStr(L2.Grid_AskByPrice.Item(1, 4).Value))
+                       ' A click on the best bid puts its price into the window's order box.
+                       Dim Cell = L2.Grid_BidByPrice.GetCellDisplayRectangle(1, 0, False)
+                       GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(L2.Grid_BidByPrice, {New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 2, Cell.Y + 2, 0)})
+                       Assert.Equal("1.25", CtrlDetailWindow(1).Txt_OrderPrice.Text)
                    End Using
                End Sub)
     End Sub
