@@ -1,7 +1,6 @@
 Imports System.Collections.Concurrent
 Imports System.Drawing
 Imports System.IO
-Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Text
@@ -30,22 +29,16 @@ Public Class Jobs_Data
     ''' </summary>
     Friend Class DataLink
         Implements IDisposable
-        Private ReadOnly Listener As New TcpListener(IPAddress.Loopback, 0)
+        Private ReadOnly Listener As TcpListener
         Private ReadOnly Links As New List(Of Socket)
         Private ReadOnly Got As New ConcurrentQueue(Of String)
         Private ReadOnly UserName As String = User.UserName
 
         Public Sub New()
-            Listener.Start()
+            User.UserName = "u1"
+            Listener = Jobs_Workspace.DataServerSide()
             Dim Acceptor As New Thread(AddressOf Accept) With {.IsBackground = True}
             Acceptor.Start()
-            CommWith_Servers.DC.IP_W = "127.0.0.1"
-            CommWith_Servers.DC.Port_User_Tcp = CType(Listener.LocalEndpoint, IPEndPoint).Port
-            PublicVar_C.myIp = IPAddress.Loopback
-            User.UserName = "u1"
-            InitializeSocket_DC()
-            DataSocket_RT.DoExit = False
-            DataSocket_RT.ConnectToServer()
             WaitFor(1, "u1||Connect|u1/" & User.PassWord & ":127.0.0.1_RT")
         End Sub
 
@@ -94,9 +87,7 @@ Public Class Jobs_Data
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            DataSocket_RT.DoExit = True
-            DataSocket_RT.CloseSockets()
-            Listener.Stop()
+            Jobs_Workspace.CloseDataServerSide(Listener)
             SyncLock Links
                 For Each Link In Links
                     Link.Close()
