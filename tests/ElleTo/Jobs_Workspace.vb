@@ -2,7 +2,6 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
-Imports System.Text
 Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
@@ -257,25 +256,14 @@ Public Class Jobs_Workspace
                        Directory.Delete(Bin, True)
                    End Try
 
-                   Dim Listener = DataServerSide()
-                   Using Server = Listener.AcceptSocket()
-                       Try
-                           IBJobTests.WaitFor(Function() User.LoggedIn_DC, "the data-server link")
-                           Boxes.Clear()
-                           MainForm_ATM.Txt_InfoFeedBack.Text = "Charts are great"
-                           Press(MainForm_ATM.Btn_SendInfoFeedBack)
-                           Dim Got = "", Buffer(4095) As Byte
-                           Server.ReceiveTimeout = 5000
-                           Do Until Got.Contains("InfoFeedBack")
-                               Got &= Encoding.UTF8.GetString(Buffer, 0, Server.Receive(Buffer))
-                           Loop
-                           Assert.Contains(User.UserName & "||InfoFeedBack|Charts are great<EOF Msg>", Got)
-                           IBJobTests.WaitFor(Function() Boxes.Count > 0, "the thanks")
-                           Assert.Equal("Thanks for your feedback!", Boxes.Single())
-                           Assert.Equal("", MainForm_ATM.Txt_InfoFeedBack.Text)
-                       Finally
-                           CloseDataServerSide(Listener)
-                       End Try
+                   Using Link As New Jobs_Data.DataLink
+                       Boxes.Clear()
+                       MainForm_ATM.Txt_InfoFeedBack.Text = "Charts are great"
+                       Press(MainForm_ATM.Btn_SendInfoFeedBack)
+                       Link.WaitFor(1, "u1||InfoFeedBack|Charts are great")
+                       IBJobTests.WaitFor(Function() Boxes.Count > 0, "the thanks")
+                       Assert.Equal("Thanks for your feedback!", Boxes.Single())
+                       Assert.Equal("", MainForm_ATM.Txt_InfoFeedBack.Text)
                    End Using
                End Sub)
     End Sub
