@@ -110,6 +110,37 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
+    ' J66: a strategy that opens on today's last bar of a chart's history pops up its alert for the
+    ' chart that runs it (strategies run with the paid CanSTG_Chart, set in this call only).
+    <Fact>
+    Public Sub StrategyOpeningOnTodaysBarPopsUpForItsChart()
+        UI.Run(Sub()
+                   Dim Chart = allChartList.Cast(Of CandleChart).First()
+                   Dim Symbol = Chart.Symbol, BarSize = Chart.BarSize
+                   Dim STG As New Class_Strategy With {.STGName = "UpPop", .Direction = "BUY", .ScriptLanguage = "VBScript", .MaxBarNumBeforeN = 1, .OpenConditionStr = "C(n) > O(n)"}
+                   Dim HST As New Class_HST With {.Symbol = "US.STGP", .ReqUser = Chart.Tag.ToString}
+                   HST.STG_List.Add(STG)
+                   AllHSTList.Add(HST, "US.STGP^^^D")
+                   Chart.Symbol = "US.STGP" : Chart.BarSize = "D"
+                   Chart.STG_List.Add(STG)
+                   Chart.Chk_PopUpAlert.Checked = True
+                   Dim Today = PublicVar_C.CurrentDateLong.ToString
+                   Dim Bars = {"20200102", "20200103", Today}.Select(Function(D) New Class_BarData With {.StartTime = D, .Open = 10, .Close = 11, .High = 12, .Low = 8, .Volume = 300}).ToList()
+                   User.CanSTG_Chart = "T"
+                   Try
+                       HST_Module.TransferBarListToHST(Bars, New List(Of Class_Restruct), New List(Of NewsClass), New List(Of String), GetSecurityFromSymbol("US.STGP", True), "D", "")
+                       Application.DoEvents()
+                       Assert.Equal("US.STGP  BUY STG:UpPop Source:" & Chart.Tag.ToString & " BarSize=D BarStartTime=" & Today, PopUps()(0))
+                   Finally
+                       Free()
+                       AllHSTList.Remove("US.STGP^^^D")
+                       Chart.STG_List.Clear()
+                       Chart.Chk_PopUpAlert.Checked = False
+                       Chart.Symbol = Symbol : Chart.BarSize = BarSize
+                   End Try
+               End Sub)
+    End Sub
+
     ' J67: the default layout keeps where the main window was; Restore puts it back there, and
     ' Reset All Windows moves every window to 100,100.
     <Fact>
