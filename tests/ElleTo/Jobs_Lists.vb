@@ -10,6 +10,7 @@ Imports Xunit
 Public Class Jobs_Lists
     Implements IDisposable
     Private ReadOnly UI As MainWindow
+    Private ReadOnly Flags As Drawing.Image() = {PublicVar_C.Flag_CA, PublicVar_C.Flag_US}
 
     Public Sub New(UI As MainWindow)
         Me.UI = UI
@@ -20,8 +21,8 @@ Public Class Jobs_Lists
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        PublicVar_C.Flag_CA = Nothing
-        PublicVar_C.Flag_US = Nothing
+        PublicVar_C.Flag_CA = Flags(0)
+        PublicVar_C.Flag_US = Flags(1)
     End Sub
 
     ' The watch-list panel on screen with the list the user picks (the pick loads it once the
