@@ -13,6 +13,9 @@ Partial Public Class CandleChart
         ' The fonts of the price and volume labels and of the chart's info line, Arial 9 as the
         ' chart's other texts.
         PriceFont = New Font("Arial", 9) : VolumeFont = New Font("Arial", 9) : BarInfoFont = New Font("Arial", 9)
+        ' The bar width and gap the alert panel's and thumbnail's charts are given; nothing else sets
+        ' them, and a zero bar distance made PreDraw overflow, so no chart showed its bars.
+        BarWidth = 3 : BarGap = BarWidth * 2 / 5
         PicChartInfo.Visible = True
         PicChartInfo.BringToFront()
         PicBarInfo.Parent = Me

@@ -391,7 +391,7 @@ Partial Public Class CandleChart
 
     Private Sub PicPrice_MouseEnter(sender As Object, e As EventArgs) Handles PicPrice.MouseEnter
         ' When BarSize starts with "m", the time tag is widened to 110. Otherwise it is 90.
-        If BarSize.Substring(0, 1) = "m" Then
+        If Strings.Left(BarSize, 1) = "m" Then
             lblTimeTag.Width = 110
         Else
             lblTimeTag.Width = 90
