@@ -1,8 +1,9 @@
 ' Stand-in for ElleTo's own data server (DC, TCP) and history server (HS, HTTP), on 127.0.0.1.
 ' Answers the requests listed in ElleTo's MsgSendToServer_DC from the files in Data/ beside it:
 ' users, fundamentals records (FD.txt), bars, news and their contents, alerts, insider filers,
-' sector and watch lists. Quotes move on a timer from the FD last prices; top lists, trades and
-' bars are computed from them and the bar files. Chat is relayed to every connected client.
+' sector and watch lists. Quotes move on a timer from the FD last prices; top lists, trades, the
+' order book by price (ReqL2) and bars are computed from them and the bar files. Chat is relayed
+' to every connected client.
 ' The account server and its file share are in ASM.vb.
 ' Start: mono DataServer.exe [dcPort] [hsPort] [asmPort]   (defaults 5120, 5121 and 188)
 Imports System.IO
@@ -25,6 +26,7 @@ Module DataServer
         Public LoggedIn As Boolean
         Public DPScan As Boolean
         Public L1 As New HashSet(Of String)
+        Public L2 As New HashSet(Of String)
         Public Sub Send(Iden As String, Body As String)
             Dim Bytes = Encoding.UTF8.GetBytes("0,X|" & Iden & "|" & Body & EOM)
             Try
@@ -169,6 +171,9 @@ Module DataServer
                 Next
             Case "CancelL1"
                 For Each Sym In Args.Split(","c) : c.L1.Remove(Sym) : Next
+            Case "ReqL2"
+                If Quotes.ContainsKey(Args) Then c.L2.Add(Args) : c.Send("L2_P", L2Line(Quotes(Args)))
+            Case "CancelL2" : c.L2.Remove(Args)
             Case "ReqTrades"
                 If Quotes.ContainsKey(Args) Then
                     SyncLock Lock
@@ -261,7 +266,19 @@ Module DataServer
             q.Low.ToString("0.###"), q.PreClose.ToString("0.###"), "0", "", f(81), f(82), "0", "0", "0", Now_})
     End Function
 
-    ' Every 3 s each quote moves; subscribers get the new L1 line. Every 15 s: the clock (SC),
+    ' The book by price around the quote: P,SYM,exch,time,levels,start,then five bid and five ask
+    ' levels as price,shares,orders; the best bid and ask are the L1 line's.
+    Function L2Line(q As Quote) As String
+        Dim f As New List(Of String) From {"P", q.Symbol, q.Symbol.Substring(0, 2), DateTime.Now.ToString("HH:mm:ss"), "5", "0"}
+        For Side = -1 To 1 Step 2
+            For k = 1 To 5
+                f.AddRange({Math.Max(0.001F, q.Last + Side * 0.01F * k).ToString("0.###"), (If(k = 1, 500, Rnd.Next(1, 100) * 100)).ToString, Rnd.Next(1, 10).ToString})
+            Next
+        Next
+        Return String.Join(",", f)
+    End Function
+
+    ' Every 3 s each quote moves; subscribers get the new L1 line and book. Every 15 s: the clock (SC),
     ' and for ReqDPScanList clients the top lists and pre-market lists.
     Dim Ticks As Integer
     Sub OnTimer(state As Object)
@@ -279,6 +296,9 @@ Module DataServer
         For Each o In Clist
             For Each Sym In o.L1.ToArray
                 o.Send("L1", L1Line(Quotes(Sym)))
+            Next
+            For Each Sym In o.L2.ToArray
+                o.Send("L2_P", L2Line(Quotes(Sym)))
             Next
             If Ticks Mod 5 = 0 Then
                 o.Send("SC", DateTime.Now.ToString("HH:mm:ss"))
