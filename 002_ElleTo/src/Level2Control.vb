@@ -60,14 +60,15 @@ Public Class Level2Control
 
     ''' <summary>
     ''' Scales the first three column widths and the row height by ScreenRatio. Row height at ratio
-    ''' 1 is 15, at 1.5 it is 15 + 10 * 0.5 = 20.
+    ''' 1 is 17, at 1.5 it is 17 + 10 * 0.5 = 22 (under Mono a row under 17 draws no text in the
+    ''' grids' 7.5 pt font).
     ''' </summary>
     Private Sub SetDgvColWidth(ByRef Dgv As DataGridView)
         Dgv.Columns(0).MinimumWidth = 25.0! * PublicVar_C.MySetting.ScreenRatio
         Dgv.Columns(0).Width = 25.0! * PublicVar_C.MySetting.ScreenRatio
         Dgv.Columns(1).Width = 45.0! * PublicVar_C.MySetting.ScreenRatio
         Dgv.Columns(2).Width = 45.0! * PublicVar_C.MySetting.ScreenRatio
-        Dgv.RowTemplate.Height = 15.0! + 10.0! * (PublicVar_C.MySetting.ScreenRatio - 1.0!)
+        Dgv.RowTemplate.Height = 17.0! + 10.0! * (PublicVar_C.MySetting.ScreenRatio - 1.0!)
     End Sub
 
     ''' <summary>
