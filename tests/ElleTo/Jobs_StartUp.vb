@@ -39,7 +39,16 @@ Public Class Jobs_StartUp
             DnLoadWindowsResetFile()
             IndexCharts()
             ElleTo.My.MyProject.Forms.FrmChartIndex.Show() : ElleTo.My.MyProject.Forms.FrmChartIndex.Hide()
-            LoadFormAndControlSettings(Reset, "ALL")
+            ' The detail windows are the shared main window's: the layout's lines for them are left
+            ' out (their forms taken out of the collection the load walks, then put back in place).
+            Dim Details = Enumerable.Range(0, FormsCollection.Forms.Count).Where(Function(i) CType(FormsCollection.Forms(i), Form).Name.StartsWith("FormDetailGroup_")).ToList()
+            Dim Held = Details.Select(Function(i) FormsCollection.Forms(i)).ToList()
+            For Each F In Held : FormsCollection.Forms.Remove(F) : Next
+            Try
+                LoadFormAndControlSettings(Reset, "ALL")
+            Finally
+                For k = 0 To Details.Count - 1 : FormsCollection.Forms.Insert(Details(k), Held(k)) : Next
+            End Try
             ShowChartIndex("")
             IBJobTests.WaitFor(Function() Enumerable.Range(0, User.ChartIndexNum).All(Function(i) Filled(ChartIndex_1(i), "D")), "the index charts' bars")
             Assert.Equal({"US.SPY", "US.QQQ", "CA.TD", "CA.SHOP"}, Enumerable.Range(0, User.ChartIndexNum).Select(Function(i) ChartIndex_1(i).Symbol))
