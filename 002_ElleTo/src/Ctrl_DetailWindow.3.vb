@@ -158,12 +158,12 @@ Partial Public Class Ctrl_DetailWindow
     End Sub
 #Region "Add property"
 
-    Private Sub BtnPropertyCancel_Click(sender As Object, e As EventArgs)
+    Private Sub BtnPropertyCancel_Click(sender As Object, e As EventArgs) Handles BtnPropertyCancel.Click
         clearPropertyTxt()
         groupProperty.Visible = False
     End Sub
 
-    Private Sub btnPropertySave_Click(sender As Object, e As EventArgs)
+    Private Sub btnPropertySave_Click(sender As Object, e As EventArgs) Handles btnPropertySave.Click
 
         Dim mAPickProperty As New MiningPropertyClass
         Dim mSym As String

@@ -1,0 +1,43 @@
+Imports System.Windows.Forms
+Imports ElleTo
+Imports Xunit
+
+' Parts of jobs that nothing hooked up or made: a button whose handler had no Handles, a generator
+' never made. Each goes through the program's own controls in the shared main window.
+<Collection("Main window")>
+Public Class Jobs_Wiring
+    Private ReadOnly UI As MainWindow
+
+    Public Sub New(UI As MainWindow)
+        Me.UI = UI
+        ProgramWindow.Ready(UI)
+    End Sub
+
+    ' J19: a property added from the detail window's property menu is saved into its grid and the
+    ' security's list; Cancel empties the boxes.
+    <Fact>
+    Public Sub MiningPropertyAddedInTheDetailWindowIsSavedAndCancelEmptiesTheBoxes()
+        UI.Run(Sub()
+                   Dim Sec = GetSecurityFromSymbol("CA.PROP", True)
+                   With CtrlDetailWindow(1)
+                       .Cmb_Symbol.Text = "CA.PROP"
+                       .AddNewToolStripMenuItem.PerformClick()
+                       .txtPropertyName.Text = "Gold Hill"
+                       .txtJV.Text = "50/50"
+                       Try
+                           Press(.btnPropertySave)
+                           Assert.Equal("GOLD HILL", .GridProperties.Rows(0).Cells(0).Value)
+                           Assert.Equal("50/50", Sec.PropertyList.Single().JV)
+                           Assert.True(allPropertyList.Contains("CA.PROP:GOLD HILL"))
+                       Finally
+                           If allPropertyList.Contains("CA.PROP:GOLD HILL") Then allPropertyList.Remove("CA.PROP:GOLD HILL")
+                           Sec.PropertyList.Clear()
+                       End Try
+
+                       .txtPropertyName.Text = "Cancelled"
+                       Press(.btnPropertyCancel)
+                       Assert.Equal("", .txtPropertyName.Text)
+                   End With
+               End Sub)
+    End Sub
+End Class
