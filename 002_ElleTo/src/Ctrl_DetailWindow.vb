@@ -94,10 +94,7 @@ Partial Public Class Ctrl_DetailWindow
     ''' </summary>
     Dim RowClicked As Integer
     Dim ColClicked As Integer
-    ''' <summary>
-    ''' Nothing until a Random is created. Calling Next before then throws NullReferenceException.
-    ''' </summary>
-    Dim MyRndTest As Random
+    Dim MyRndTest As New Random
     Dim TestEnable As Boolean
     ''' <summary>
     ''' Nothing until a tab page is stored, so check it before use.

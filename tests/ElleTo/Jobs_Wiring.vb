@@ -40,4 +40,31 @@ Public Class Jobs_Wiring
                    End With
                End Sub)
     End Sub
+
+    ' J75: testuser01's test feed in a detail window showing CA.TD runs: each tick sends a made-up
+    ' trade and draws the next delay (20 to 90 ms).
+    <Fact>
+    Public Sub TestFeedOfTestUserTicks()
+        UI.Run(Sub()
+                   Dim UserName = User.UserName
+                   User.UserName = "testuser01"
+                   With CtrlDetailWindow(1)
+                       Dim Symbol = .MySymbol, Sec = .MySecurity
+                       .MySymbol = "CA.TD"
+                       .MySecurity = New SecurityClass With {.Symbol = "CA.TD"}
+                       Try
+                           Press(.BtnTestTInfo)
+                           Assert.True(.TimerTInfoTest.Enabled)
+                           IBJobTests.WaitFor(Function() .TimerTInfoTest.Interval < 100, "the test feed's tick")
+                       Finally
+                           If .TimerTInfoTest.Enabled Then Press(.BtnTestTInfo)
+                           .TimerTInfoTest.Interval = 500
+                           .MySymbol = Symbol
+                           .MySecurity = Sec
+                           User.UserName = UserName
+                       End Try
+                       Assert.False(.TimerTInfoTest.Enabled)
+                   End With
+               End Sub)
+    End Sub
 End Class
