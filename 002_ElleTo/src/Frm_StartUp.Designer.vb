@@ -207,7 +207,7 @@ Partial Class Frm_StartUp
         Me.Controls.Add(Me.lblSvrIP)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.MaximizeBox = False
-        Me.Name = "Frm_StartUp"
+        Me.Name = "Frm_Startup"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "ElleTo"
         Me.TopMost = True
