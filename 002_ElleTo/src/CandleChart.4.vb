@@ -433,7 +433,9 @@ Partial Public Class CandleChart
                 If i > 1 Then
                     If CLng(Mid(HST.Bars(i).StartTime, 1, 8)) > CLng(Mid(HST.Bars(i - 1).EndTime, 1, 8)) Then
                         Temp = 3
-                        g.DrawLine(Pen_DaySplit, barCentre - BarDistance / 2, 0, barCentre - BarDistance / 2, VolumeRangeHigh)
+                        ' A filled one-pixel column: under Mono a line stroked in this pane's volume scale
+                        ' came out as a band many bars wide.
+                        g.FillRectangle(Pen_DaySplit.Brush, barCentre - BarDistance / 2, 0, 1, VolumeRangeHigh)
                         Temp = 4
                     End If
                 End If
