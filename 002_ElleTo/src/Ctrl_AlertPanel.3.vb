@@ -495,7 +495,7 @@ Partial Public Class Ctrl_AlertPanel
         If IsNumeric(Txt_PatternAlertPriceMin_US.Text.Trim()) AndAlso IsNumeric(Txt_PatternAlertPriceMax_US.Text.Trim()) AndAlso IsNumeric(Txt_PatternAlertPriceMin_CA.Text.Trim()) AndAlso IsNumeric(Txt_PatternAlertPriceMax_CA.Text.Trim()) Then
             With Settings_Atom.AtomSettings.ALertSettings
                 .Alert_Pattern_US = Chk_PatternAlert_US.Checked
-                .Alert_Pattern_CA = Chk_PatternAlert_US.Checked
+                .Alert_Pattern_CA = Chk_PatternAlert_CA.Checked
                 .PatternAlertPriceMin_US = CSng(Txt_PatternAlertPriceMin_US.Text.Trim())
                 .PatternAlertPriceMax_US = CSng(Txt_PatternAlertPriceMax_US.Text.Trim())
                 .PatternAlertPriceMin_CA = CSng(Txt_PatternAlertPriceMin_CA.Text.Trim())

@@ -1,9 +1,11 @@
 Imports System.Windows.Forms
 Imports ElleTo
+Imports Newtonsoft.Json
 Imports Xunit
 
-' Parts of jobs that nothing hooked up or made: a button whose handler had no Handles, a generator
-' never made. Each goes through the program's own controls in the shared main window.
+' Parts of jobs that nothing hooked up or made, or that read a value under the wrong name: a button
+' whose handler had no Handles, a generator never made, a setting taken from the other market's box.
+' Each goes through the program's own controls in the shared main window.
 <Collection("Main window")>
 Public Class Jobs_Wiring
     Private ReadOnly UI As MainWindow
@@ -65,6 +67,31 @@ Public Class Jobs_Wiring
                        End Try
                        Assert.False(.TimerTInfoTest.Enabled)
                    End With
+               End Sub)
+    End Sub
+
+    ' J36: the pattern alert settings keep each market's own switch: CA on and US off shows a CA
+    ' pattern alert.
+    <Fact>
+    Public Sub PatternAlertSettingsKeepTheCanadianSwitch()
+        UI.Run(Sub()
+                   Dim Saved = AtomSettings.ALertSettings
+                   AtomSettings.ALertSettings = JsonConvert.DeserializeObject(Of Settings_Alert.Class_AlertSetting)(JsonConvert.SerializeObject(Saved))
+                   Try
+                       With Panel_Alert
+                           .Chk_PatternAlert_CA.Checked = True
+                           .Chk_PatternAlert_US.Checked = False
+                           .Txt_PatternAlertPriceMin_CA.Text = "0" : .Txt_PatternAlertPriceMax_CA.Text = "1000"
+                           .Txt_PatternAlertPriceMin_US.Text = "0" : .Txt_PatternAlertPriceMax_US.Text = "1000"
+                           Press(.Btn_PatternAlertSetting_Apply)
+                           FromServer("Alert_AllPatternAlerts", "P_60mU,CA.PSET,2.5,20240102 09:45:00,a,b,c,d,0,0")
+                           Dim Row = .Dgv_Alert_Pattern.Rows(Array.IndexOf(Symbols(.Dgv_Alert_Pattern), "CA.PSET"))
+                           Assert.True(Row.Visible)
+                       End With
+                   Finally
+                       AtomSettings.ALertSettings = Saved
+                       Settings_Alert.LoadAlertSettings()
+                   End Try
                End Sub)
     End Sub
 End Class
