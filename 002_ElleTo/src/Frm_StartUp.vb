@@ -14,6 +14,8 @@ Public Class Frm_StartUp
         Load_Ver_ATM_FromFile()
         Load_IP_ASM_FromFile()
         LoadUserInfoFromFile()
+        ' With no layout saved yet (the first start), the login loads the share's reset layout.
+        Chk_ResetLayOut.Checked = Not IO.File.Exists(DataDir_C & "\Setting\WindowSettings.txt")
 
         ' The script control is fetched from the ASM file server, so ServerIP_ASM must be loaded.
         CheckTSC64()
