@@ -88,6 +88,7 @@ Namespace Microsoft.Web.WebView2.Core
                     Case 10 : B.Append("\n")
                     Case 12 : B.Append("\f")
                     Case 13 : B.Append("\r")
+                    Case 60 : B.Append("\u003C") ' as the browser's JSON writer does (ElleTo's news search reads "\u003C")
                     Case Is < 32 : B.Append("\u").Append(AscW(C).ToString("x4"))
                     Case Else : B.Append(C)
                 End Select
