@@ -1,0 +1,375 @@
+Imports System.Collections.Concurrent
+Imports System.IO
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports System.Windows.Forms
+Imports ElleTo
+Imports Xunit
+
+' Jobs of section D (news) through the program's own code, in the shared main window. News comes
+' from the data server live (Alert_News, after the start-up's AllNews_US). The stockwatch pages
+' (J32's search, J33's quote page, J34's 1-year list) are at fixed outside addresses: no test
+' goes there.
+<Collection("Main window")>
+Public Class Jobs_News
+    Implements IDisposable, IClassFixture(Of Jobs_News.Server)
+    Private ReadOnly UI As MainWindow
+    Private ReadOnly Fixture As Server
+
+    Public Sub New(UI As MainWindow, Fixture As Server)
+        Me.UI = UI
+        Me.Fixture = Fixture
+        ProgramWindow.Ready(UI)
+        ' Live news is taken once the start-up has had the whole US list.
+        PublicVar_C.User.GotAllNews_US = True
+    End Sub
+
+    ' The program's news as the test found it: none.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI.Run(Sub()
+                   PublicVar_C.User.GotAllNews_US = False
+                   For Each L In {AllNewsList_CA, AllNewsList_US, AllNewsList_Important, AllSedarList_CA, AllSedarList_US, NewsSearchList}
+                       L.Clear()
+                   Next
+                   With Panel_News
+                       For Each P In {.PanelNewsCA, .PanelNewsUS, .PanelNewsImportant, .PanelNewsSedarCA, .PanelNewsSedarUS, .PanelNewsSearch}
+                           P.DgvNews.Rows.Clear()
+                       Next
+                       .GridNewsSymbolChg.Rows.Clear()
+                   End With
+                   NewsProcess.UnReadNewsNum_CA = 0 : NewsProcess.UnReadNewsNum_US = 0
+                   NewsProcess.UnReadSedarNum_CA = 0 : NewsProcess.UnReadSedarNum_US = 0
+                   ElleTo.My.MyProject.Forms.Frm_NewsContent.Visible = False
+               End Sub)
+    End Sub
+
+    ' A news record as the data server sends it: NewsID|Symbol|ExChange|Price|Published|Received|Title|Link|Processed.
+    Private Shared Function News(Id As String, Ticker As String, Price As String, Title As String) As String
+        Dim Now_ = Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Return String.Join("|", {Id, Ticker, Id.Substring(3, 2), Price, Now_, Now_, Title, "https://www.stockwatch.com/News/Item/Z-C!" & Id.Substring(6), "False"})
+    End Function
+
+    Private Shared Function Cell(P As Ctrl_Grid_News, Row As Integer, Col As String) As Object
+        Return P.DgvNews(SharedFuncitons.Get_ColumnNum(Col, P.DgvNews), Row).Value
+    End Function
+
+    Private Shared Sub SelectRow(P As Ctrl_Grid_News, Row As Integer)
+        P.DgvNews.ClearSelection()
+        P.DgvNews.Rows(Row).Selected = True
+    End Sub
+
+    ' The news window with its browser opened on an empty page, as the start-up leaves it. The page is
+    ' set from a pool thread: the browser starts after an await, whose continuation Mono posts to the
+    ' thread that first made a control, not always this one in the test run.
+    Private Shared Function NewsBrowser() As Frm_NewsContent
+        NewsBrowser = ElleTo.My.MyProject.Forms.Frm_NewsContent
+        Dim View = NewsBrowser.WebView2_NewsContent
+        If View.CoreWebView2 IsNot Nothing Then Return NewsBrowser
+        Task.Run(Sub() View.Source = New Uri("about:blank")).Wait()
+        IBJobTests.WaitFor(Function() View.CoreWebView2 IsNot Nothing, "the news browser")
+    End Function
+
+    ' A mouse click on a grid cell, as the user gives it.
+    Private Shared Sub ClickCell(Dgv As DataGridView, Row As Integer, Col As Integer, Optional Button As MouseButtons = MouseButtons.Left)
+        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(Dgv, {New DataGridViewCellMouseEventArgs(Col, Row, 0, 0, New MouseEventArgs(Button, 1, 0, 0, 0))})
+        Application.DoEvents()
+    End Sub
+
+    ' J28: live news from the data server goes to the CA, US and SEDAR grids, unread counted; the
+    ' save button keeps it in the news files.
+    <Fact>
+    Public Sub LiveNewsFillsTheCaUsAndSedarGridsAndTheSaveKeepsIt()
+        UI.Run(Sub()
+                   FromServer("Alert_News", News("SW_CA:91001", "LNA", "1.50", "Lna Mining Drills 10 m") & "^^^" &
+                                             News("SW_CA:91002", "LNB", "0.80", "Interim Financial Statements - Sedar") & "^^^" &
+                                             News("SW_US:91003", "LNC", "1.20", "Lnc Inc Signs Deal"))
+                   With Panel_News
+                       Assert.Equal({"CA.LNB", "CA.LNA"}, Symbols(.PanelNewsCA.DgvNews))
+                       Assert.False(.PanelNewsCA.DgvNews.Rows(0).Visible)
+                       Assert.Equal("Lna Mining Drills 10 m", Cell(.PanelNewsCA, 1, "Title"))
+                       Assert.Equal("UnRead:1", .PanelNewsCA.lbl_UnRead.Text)
+                       Assert.Equal({"CA.LNB"}, Symbols(.PanelNewsSedarCA.DgvNews))
+                       Assert.Equal({"US.LNC"}, Symbols(.PanelNewsUS.DgvNews))
+                       Assert.Equal("UnRead:1", .PanelNewsUS.lbl_UnRead.Text)
+                       Press(.Btn_SaveNews)
+                   End With
+                   Assert.Contains("SW_CA:91001|CA.LNA|CA|1.5|SW_CA|", File.ReadAllText(PublicVar_C.DataDir_C & "\News\News_CA.txt"))
+                   Assert.Contains("SW_US:91003|US.LNC|", File.ReadAllText(PublicVar_C.DataDir_C & "\News\News_US.txt"))
+               End Sub)
+    End Sub
+    ' J29: a left click on a news row marks it read and asks the data server for its content, which
+    ' the news window shows with the user's key words marked.
+    <Fact>
+    Public Sub ClickOnANewsRowMarksItReadAndShowsTheContentTheServerSends()
+        UI.Run(Sub()
+                   Dim Frm = NewsBrowser()
+                   ' The start-up loads the key words.
+                   Dim Keys = NewsProcess.NewsKeyWords
+                   NewsProcess.NewsKeyWords = {"gold"}
+                   Try
+                       Call Link()
+                       FromServer("Alert_News", News("SW_CA:92001", "RDA", "1.00", "Rda Finds Gold"))
+                       With Panel_News.PanelNewsCA
+                           Dim Title = SharedFuncitons.Get_ColumnNum("Title", .DgvNews)
+                           Assert.Equal("UnRead:1", .lbl_UnRead.Text)
+                           ClickCell(.DgvNews, 0, Title)
+                           Assert.Equal("UnRead:0", .lbl_UnRead.Text)
+                           Assert.Equal(Drawing.Color.FromArgb(128, 0, 128), .DgvNews.Rows(0).Cells(Title).Style.ForeColor)
+                       End With
+                       Assert.Equal("ReqNewsContent|CA^^^SW_CA^^^SW_CA:92001^^^Panel_News^^^News^^^https://www.stockwatch.com/News/Item/Z-C!92001", Link().Request("ReqNewsContent|CA^^^SW_CA^^^SW_CA:92001"))
+                       Link().Send("NewsContent", "Panel_News^^^SW_CA^^^<html><body><p>Rda drills gold at depth.</p></body></html>")
+                       Dim Shown = ""
+                       IBJobTests.WaitFor(Function()
+                                              Shown = Regex.Unescape(Frm.WebView2_NewsContent.CoreWebView2.ExecuteScriptAsync("document.body.innerHTML").Result)
+                                              Return Shown.Contains("Rda drills")
+                                          End Function, "the news content")
+                       Assert.True(Frm.Visible)
+                       Assert.Contains("background-color: #ffff00;"">gold</span> at depth.", Shown)
+                   Finally
+                       NewsProcess.NewsKeyWords = Keys
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J30: the grid's menu marks a row read, sets and cancels it important, hides its symbol's news
+    ' and marks all read.
+    <Fact>
+    Public Sub NewsMenuMarksReadSetsImportantHidesSymbolAndMarksAllRead()
+        UI.Run(Sub()
+                   FromServer("Alert_News", News("SW_US:93001", "HKA", "1.00", "Hka Corp Update") & "^^^" &
+                                             News("SW_US:93002", "HKB", "1.10", "Hkb Corp Update") & "^^^" &
+                                             News("SW_US:93003", "HKC", "1.20", "Hkc Corp Update"))
+                   With Panel_News.PanelNewsUS
+                       Assert.Equal({"US.HKC", "US.HKB", "US.HKA"}, Symbols(.DgvNews))
+                       Assert.Equal("UnRead:3", .lbl_UnRead.Text)
+                       SelectRow(Panel_News.PanelNewsUS, 2)
+                       .ToolStripMenuItemNewsRead.PerformClick()
+                       Assert.Equal("UnRead:2", .lbl_UnRead.Text)
+                       ' Saved: NewsId|Symbol|ExChange|Price|Source|Published|Received|Title|Link|Read|...
+                       Assert.Equal("True", File.ReadAllLines(PublicVar_C.DataDir_C & "\News\News_US.txt").Single(Function(L) L.StartsWith("SW_US:93001|")).Split("|"c)(9))
+
+                       SelectRow(Panel_News.PanelNewsUS, 1)
+                       .ToolStripMenuItemNewsImportant.PerformClick()
+                       Assert.Equal({"US.HKB"}, Symbols(Panel_News.PanelNewsImportant.DgvNews))
+                       SelectRow(Panel_News.PanelNewsImportant, 0)
+                       Panel_News.PanelNewsImportant.ToolStripMenuItemCancelImportant.PerformClick()
+                       Assert.Empty(Symbols(Panel_News.PanelNewsImportant.DgvNews))
+                       Assert.False(CType(AllNewsList_US("US.HKB|SW_US:93002"), NewsClass).Important)
+
+                       SelectRow(Panel_News.PanelNewsUS, 0)
+                       .ToolStripMenuItemNewsFiltSymbol.PerformClick()
+                       Assert.False(.DgvNews.Rows(0).Visible)
+                       Assert.False(GetSecurityFromSymbol("US.HKC", False).NewsEnable)
+                       Assert.Equal("UnRead:1", .lbl_UnRead.Text)
+
+                       .ToolStripMenuItemAllSetRead.PerformClick()
+                       Assert.Equal("UnRead:0", .lbl_UnRead.Text)
+                       Assert.All(AllNewsList_US.Cast(Of NewsClass), Sub(N) Assert.True(N.Read))
+                   End With
+               End Sub)
+    End Sub
+
+    ' J30: "processed" on a row goes to the data server, whose notice ticks the row for every user.
+    <Fact>
+    Public Sub ProcessedNewsGoesToTheServerAndItsNoticeTicksTheRow()
+        UI.Run(Sub()
+                   Call Link()
+                   FromServer("Alert_News", News("SW_CA:94001", "PRA", "1.00", "Pra Corp Update"))
+                   SelectRow(Panel_News.PanelNewsCA, 0)
+                   Panel_News.PanelNewsCA.TSMItem_ProcessSedarNews.PerformClick()
+                   ' The editor of the security opens beside it.
+                   ElleTo.My.MyProject.Forms.Frm_EditSecInfo.Close()
+                   Assert.Equal("NewsProcessed|CA,SW_CA:94001", Link().Request("NewsProcessed|"))
+                   Link().Send("NewsProcessed_S", "CA,SW_CA:94001")
+                   IBJobTests.WaitFor(Function() Equals(Cell(Panel_News.PanelNewsCA, 0, "P"), CheckState.Checked), "the processed tick")
+                   Assert.True(CType(AllNewsList_CA("CA.PRA|SW_CA:94001"), NewsClass).Processed)
+               End Sub)
+    End Sub
+
+    ' J31: the settings' price range and key-word-only switch hide the news outside them and are
+    ' saved; a key word added is saved and marks the live news whose title has it (a paid
+    ' entitlement, set here).
+    <Fact>
+    Public Sub KeyWordsMarkNewsAndTheSettingsHideWhatIsOutside()
+        UI.Run(Sub()
+                   Dim Saved = (NewsProcess.NewsCA_PriceMax, NewsProcess.NewsAlertKeyWords, NewsProcess.NewsKeyWords)
+                   PublicVar_C.User.CanNewsKeyWord = "T"
+                   Try
+                       With Panel_News
+                           .txtKeyWords.Text = "lithium"
+                           Press(.BtnAddKeyWords)
+                           Assert.Contains("lithium", .ListBoxKeyWords.Items.Cast(Of String))
+                           Assert.Contains("lithium", File.ReadAllText(PublicVar_C.DataDir_C & "\News\News_KeyWords.txt"))
+                           ' The client reads each new item's page for key words; nothing listens at this link.
+                           Dim Off = "http://127.0.0.1:" & IBJobTests.FreePort() & "/"
+                           FromServer("Alert_News", String.Join("^^^", {News("SW_CA:96001", "KWA", "0.50", "Kwa Lithium Find"),
+                                                                        News("SW_CA:96002", "KWB", "1.50", "Kwb Corp Update"),
+                                                                        News("SW_CA:96003", "KWC", "0.60", "Kwc Corp Update")}.Select(Function(N) N.Replace("https://www.stockwatch.com/News/Item/Z-C!", Off))))
+                           Assert.Equal("[lithium]Kwa Lithium Find", Cell(.PanelNewsCA, 2, "Title"))
+
+                           Press(.BtnNewsSetting)
+                           Assert.True(.GrpNewsSetting.Visible)
+                           .TxtNewsCAPriceMax.Text = "1"
+                           .Chk_OnlyShowNewsWithKeyWords_CA.Checked = True
+                           Press(.BtnApplyNewsPrice)
+                           Assert.False(.GrpNewsSetting.Visible)
+                           Assert.Equal({True, False, False}, .PanelNewsCA.DgvNews.Rows.Cast(Of DataGridViewRow).Reverse().Select(Function(R) R.Visible))
+                           Assert.Equal("1", File.ReadAllLines(PublicVar_C.DataDir_C & "\Setting\AtomUserSettings.txt")(10))
+                           .ListBoxKeyWords.Items.Remove("lithium")
+                       End With
+                   Finally
+                       PublicVar_C.User.CanNewsKeyWord = "F"
+                       NewsProcess.OnlyShowNewsWithKeyWords_CA = False
+                       NewsProcess.NewsCA_PriceMax = Saved.Item1
+                       NewsProcess.NewsAlertKeyWords = Saved.Item2
+                       NewsProcess.NewsKeyWords = Saved.Item3
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J32: the symbols of a stockwatch key-word search, read from the page the browser holds, fill
+    ' the search grid (the search itself goes to stockwatch's fixed address; here the page is given
+    ' to the browser as it comes).
+    <Fact>
+    Public Sub SymbolsHarvestedFromTheSearchPageFillTheSearchGrid()
+        UI.Run(Sub()
+                   Dim Frm = NewsBrowser()
+                   GetSecurityFromSymbol("CA.HVA", True)
+                   GetSecurityFromSymbol("US.HVB", True)
+                   Dim Row = vbLf & vbTab & vbTab & vbTab & vbTab & "<td>{0}</td><td><a href=""/Quote/Detail?{1}"">{2}</a></td><td>x</td><td>y</td><td><a href=""/News/Item/{3}?a=1&amp;b=2"">{4}</a></td></tr>"
+                   Frm.WebView2_NewsContent.CoreWebView2.NavigateToString("<html><body><h1>Keyword Search Results</h1><table><tr><th>Date</th><th>Synopsis</th></tr><tr>" &
+                       String.Format(Row, "2024-01-02", "C:HVA", "HVA", "Z-C!1", "Hva Finds Lithium") & "<tr>" &
+                       String.Format(Row, "2024-01-03", "U:HVB", "HVB", "Z-U!2", "Hvb Lithium Deal") & "</table></body></html>")
+                   With Panel_News
+                       Press(.BtnGetSecList)
+                       Assert.Equal({"CA.HVA", "US.HVB"}, Symbols(.PanelNewsSearch.DgvNews))
+                       Assert.Equal("Hva Finds Lithium", Cell(.PanelNewsSearch, 0, "Title"))
+                       Assert.Equal("https://www.stockwatch.com/News/Item/Z-C!1?a=1&b=2", Cell(.PanelNewsSearch, 0, "Link"))
+                       Press(.BtnClearSymbolList)
+                       Assert.Empty(Symbols(.PanelNewsSearch.DgvNews))
+                   End With
+               End Sub)
+    End Sub
+
+    ' J33: a symbol-change notice from the data server is listed for the editors (a paid
+    ' entitlement, set here). Its fix opens stockwatch's quote page at a fixed address: not tested.
+    <Fact>
+    Public Sub SymbolChangeNoticeIsListed()
+        UI.Run(Sub()
+                   PublicVar_C.User.CanModifySInfo = "T"
+                   Try
+                       FromServer("Alert_NewsSymbolChg", String.Join("|", {"CA.OLDN", "0.55", "CA", "2024-01-02 09:30:00", "2024-01-02 09:30:05", "SW_CA", "Oldn Corp Changes Name", "https://www.stockwatch.com/News/Item/Z-C!97001", "SW_CA:97001"}))
+                       With Panel_News.GridNewsSymbolChg
+                           Assert.Equal(1, .Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow))
+                           Assert.Equal("CA.OLDN", .Item(1, 0).Value)
+                           Assert.Equal("Oldn Corp Changes Name", .Item(6, 0).Value)
+                       End With
+                   Finally
+                       PublicVar_C.User.CanModifySInfo = "F"
+                   End Try
+               End Sub)
+    End Sub
+
+    ' J34: a row of a detail window's 1-year news list asks the data server for the item's content.
+    ' The list comes from stockwatch's search page at a fixed address: here it is as that fetch
+    ' leaves it.
+    <Fact>
+    Public Sub OneYearNewsRowAsksTheServerForItsContent()
+        UI.Run(Sub()
+                   Call Link()
+                   Dim Sec = GetSecurityFromSymbol("CA.YRA", True)
+                   Sec.RecentNewsList.Add(New NewsClass With {.TimePublished = "2024-01-02 09:30", .NewsTimePrice = 1.25F, .NewsTitle = "Yra Annual Results", .NewsLink = "https://www.stockwatch.com/News/Item/Z-C!98001/C/YRA"})
+                   Dim Detail = CtrlDetailWindow(0)
+                   Dim Was = Detail.MySymbol
+                   Detail.MySymbol = Sec.Symbol
+                   Detail.MySecurity = Sec
+                   Try
+                       PutSec1YearNewsInGrid(Sec)
+                       Assert.Equal("01-02 09:30", Detail.DgvRecentNewsList(0, 0).Value)
+                       ClickCell(Detail.DgvRecentNewsList, 0, 2)
+                       Assert.Equal("ReqNewsContent|CA^^^SW_CA^^^Z-C!98001^^^" & Detail.Name & "^^^News^^^https://www.stockwatch.com/News/Item/Z-C!98001/C/YRA", Link().Request("ReqNewsContent|CA^^^SW_CA^^^Z-C!98001"))
+                   Finally
+                       Detail.DgvRecentNewsList.Rows.Clear()
+                       Detail.MySymbol = Was
+                   End Try
+               End Sub)
+    End Sub
+
+    ' One data link for the tests of the class, made by the first that needs it (on the window's
+    ' thread) and closed after the last: a link closed and made again raises the old link's error
+    ' on the new one.
+    Public Class Server
+        Implements IDisposable
+        Friend Link As DataLink
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Link IsNot Nothing Then Link.Dispose()
+        End Sub
+    End Class
+
+    Private Function Link() As DataLink
+        If Fixture.Link Is Nothing Then Fixture.Link = New DataLink
+        Return Fixture.Link
+    End Function
+
+    ' The data server's end of the program's data link, on a free port: what the program sends, and
+    ' messages to it. The link is made from a pool thread (see IBJobTests).
+    Friend Class DataLink
+        Implements IDisposable
+        Private ReadOnly Listener As New TcpListener(IPAddress.Loopback, 0)
+        Private ReadOnly Server As Socket
+        Private ReadOnly Got As New ConcurrentQueue(Of String)
+
+        Public Sub New()
+            Listener.Start()
+            CommWith_Servers.DC.IP_W = "127.0.0.1"
+            CommWith_Servers.DC.Port_User_Tcp = CType(Listener.LocalEndpoint, IPEndPoint).Port
+            PublicVar_C.myIp = IPAddress.Loopback
+            InitializeSocket_DC()
+            DataSocket_RT.DoExit = False
+            Task.Run(Sub() DataSocket_RT.ConnectToServer())
+            IBJobTests.WaitFor(Function() Listener.Pending, "the program's connect")
+            Server = Listener.AcceptSocket()
+            Call New Threading.Thread(AddressOf Receive) With {.IsBackground = True}.Start()
+            IBJobTests.WaitFor(Function() PublicVar_C.User.LoggedIn_DC, "the data link")
+        End Sub
+
+        Private Sub Receive()
+            Dim Buffer(65535) As Byte, Pending = ""
+            Try
+                Do
+                    Dim Len = Server.Receive(Buffer)
+                    If Len = 0 Then Exit Do
+                    Dim Parts = (Pending & Encoding.UTF8.GetString(Buffer, 0, Len)).Split({"<EOF Msg>"}, StringSplitOptions.None)
+                    For i = 0 To Parts.Length - 2
+                        Got.Enqueue(Parts(i).Substring(Parts(i).IndexOf("||") + 2))
+                    Next
+                    Pending = Parts(Parts.Length - 1)
+                Loop
+            Catch ex As Exception
+            End Try
+        End Sub
+
+        ' The next message sent that starts with Start.
+        Public Function Request(Start As String) As String
+            Dim Found As String = ""
+            IBJobTests.WaitFor(Function() Got.TryDequeue(Found) AndAlso Found.StartsWith(Start), Start)
+            Return Found
+        End Function
+
+        Public Sub Send(Iden As String, Body As String)
+            Server.Send(Encoding.UTF8.GetBytes("0,X|" & Iden & "|" & Body & "<EOF Msg>"))
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            DataSocket_RT.DoExit = True
+            DataSocket_RT.CloseSockets()
+            Server.Close()
+            Listener.Stop()
+        End Sub
+    End Class
+End Class
