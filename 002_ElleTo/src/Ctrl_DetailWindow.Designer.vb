@@ -467,7 +467,7 @@ Partial Class Ctrl_DetailWindow
         Btn_LoopShow.Name = "Btn_LoopShow"
         Btn_LoopShow.Size = New Size(33, 19)
         Btn_LoopShow.TabIndex = 147
-        Btn_LoopShow.Text = ">>"
+        Btn_LoopShow.Text = ">"
         Btn_LoopShow.UseVisualStyleBackColor = True
         ' 
         ' BtnShowAccount

@@ -94,4 +94,25 @@ Public Class Jobs_Wiring
                    End Try
                End Sub)
     End Sub
+
+    ' J17: the first detail window's loop button starts the loop over the chosen list at the first
+    ' click and stops it at the second.
+    <Fact>
+    Public Sub DetailWindowLoopButtonStartsAndStopsTheLoop()
+        UI.Run(Sub()
+                   Dim Chosen = CurrentDgv_LoopShow
+                   FromServer("Alert_AllPatternAlerts", "P_60mU,CA.LOOP,2.5,20240102 09:45:00,a,b,c,d,0,0")
+                   CurrentDgv_LoopShow = Panel_Alert.Dgv_Alert_Pattern
+                   CurrentDgv_LoopShow.Rows(0).Selected = True
+                   Try
+                       Press(CtrlDetailWindow(0).Btn_LoopShow)
+                       Assert.True(Panel_Alert.Timer_LoopShow.Enabled)
+                       Press(CtrlDetailWindow(0).Btn_LoopShow)
+                       Assert.False(Panel_Alert.Timer_LoopShow.Enabled)
+                   Finally
+                       Panel_Alert.Timer_LoopShow.Enabled = False
+                       CurrentDgv_LoopShow = Chosen
+                   End Try
+               End Sub)
+    End Sub
 End Class
