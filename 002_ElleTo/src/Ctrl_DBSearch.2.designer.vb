@@ -562,7 +562,7 @@ Partial Class Ctrl_DBSearch
         '
         Me.Cmb_DB_3.Font = New System.Drawing.Font("Segoe UI", 8.25!)
         Me.Cmb_DB_3.FormattingEnabled = True
-        Me.Cmb_DB_3.Items.AddRange(New Object() {">", "<", ">=", "<=", "<>", "like ‘%"})
+        Me.Cmb_DB_3.Items.AddRange(New Object() {">", "<", ">=", "<=", "<>", "like '%"})
         Me.Cmb_DB_3.Location = New System.Drawing.Point(185, 34)
         Me.Cmb_DB_3.Name = "Cmb_DB_3"
         Me.Cmb_DB_3.Size = New System.Drawing.Size(41, 21)

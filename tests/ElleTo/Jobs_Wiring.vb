@@ -115,4 +115,26 @@ Public Class Jobs_Wiring
                    End Try
                End Sub)
     End Sub
+
+    ' J51: a condition built in the screener's form with the list's "like" operator finds the
+    ' securities whose name holds the word.
+    <Fact>
+    Public Sub ScreenerLikeConditionFromTheFormFindsTheName()
+        UI.Run(Sub()
+                   For Each S As SecurityClass In {New SecurityClass With {.Symbol = "CA.LKG", .CompanyName = "Lk Gold Corp"},
+                                  New SecurityClass With {.Symbol = "CA.LKS", .CompanyName = "Lk Silver Corp"}}
+                       SecurityList_CA(S.Symbol) = S
+                   Next
+                   With MainForm_ATM.Panel_Search
+                       .Cmb_SecSearch_ExChange.Text = "CA"
+                       .Txt_SQL.Text = "Symbol LIKE 'CA.LK%'"
+                       .CMB_DB1.Text = "" : .Cmb_DB2.Text = "AND" : .CmbColumns_DB.Text = "CompanyName"
+                       .Cmb_DB_3.SelectedIndex = .Cmb_DB_3.Items.Count - 1
+                       .Cmb_DB_4.Text = "Gold" : .Txt_DB_2.Text = "%'"
+                       Press(.BtnAddPre_DB)
+                       Press(.Btn_DB_SearchDB)
+                       Assert.Equal({"CA.LKG"}, Symbols(.DgvSecList_DB))
+                   End With
+               End Sub)
+    End Sub
 End Class
