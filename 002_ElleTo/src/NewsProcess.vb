@@ -97,7 +97,7 @@ NextN:
                 If SecurityList.ContainsKey(.Symbol) Then
                     mSecurity = SecurityList(.Symbol)
                 Else
-                    mSecurity = New SecurityClass() With {.Symbol = .Symbol, .ExChange = .ExChange}
+                    mSecurity = New SecurityClass() With {.Symbol = News.Symbol, .ExChange = News.ExChange}
                     SecurityList.TryAdd(.Symbol, mSecurity)
                 End If
                 NewsBody = ""

@@ -135,6 +135,23 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
+    ' J29: a left click on the news of a row in the mixed alert grid asks the data server for that
+    ' news item's content. The symbol is not in the security list: its news made a security that
+    ' had no symbol, and no row.
+    <Fact>
+    Public Sub ClickOnTheNewsOfAnAlertRowAsksTheServerForItsContent()
+        UI.Run(Sub()
+                   Call Link()
+                   Dim Was = AtomSettings.ALertSettings.MixAlert_CA_News
+                   AtomSettings.ALertSettings.MixAlert_CA_News = True
+                   FromServer("Alert_News", News("SW_CA:99001", "AMA", "1.00", "Ama Corp Drills"))
+                   AtomSettings.ALertSettings.MixAlert_CA_News = Was
+                   Dim Row = Array.IndexOf(Symbols(Dgv_AlertMix), "CA.AMA")
+                   ClickCell(Dgv_AlertMix, Row, SharedFuncitons.Get_ColumnNum("News", Dgv_AlertMix))
+                   Assert.Equal("ReqNewsContent|CA^^^SW_CA^^^Z-C!99001^^^Dgv_Alert_Mix^^^News^^^https://www.stockwatch.com/News/Item/Z-C!99001", Link().Request("ReqNewsContent|CA^^^SW_CA^^^Z-C!99001"))
+               End Sub)
+    End Sub
+
     ' J30: the grid's menu marks a row read, sets and cancels it important, hides its symbol's news
     ' and marks all read.
     <Fact>
