@@ -79,10 +79,9 @@ Public Class Jobs_News
         Application.DoEvents()
     End Sub
 
-    ' J28: live news from the data server goes to the CA, US and SEDAR grids, unread counted; the
-    ' save button keeps it in the news files.
+    ' J28: live news from the data server goes to the CA, US and SEDAR grids, unread counted.
     <Fact>
-    Public Sub LiveNewsFillsTheCaUsAndSedarGridsAndTheSaveKeepsIt()
+    Public Sub LiveNewsFillsTheCaUsAndSedarGrids()
         UI.Run(Sub()
                    FromServer("Alert_News", News("SW_CA:91001", "LNA", "1.50", "Lna Mining Drills 10 m") & "^^^" &
                                              News("SW_CA:91002", "LNB", "0.80", "Interim Financial Statements - Sedar") & "^^^" &
@@ -95,12 +94,42 @@ Public Class Jobs_News
                        Assert.Equal({"CA.LNB"}, Symbols(.PanelNewsSedarCA.DgvNews))
                        Assert.Equal({"US.LNC"}, Symbols(.PanelNewsUS.DgvNews))
                        Assert.Equal("UnRead:1", .PanelNewsUS.lbl_UnRead.Text)
-                       Press(.Btn_SaveNews)
                    End With
-                   Assert.Contains("SW_CA:91001|CA.LNA|CA|1.5|SW_CA|", File.ReadAllText(PublicVar_C.DataDir_C & "\News\News_CA.txt"))
-                   Assert.Contains("SW_US:91003|US.LNC|", File.ReadAllText(PublicVar_C.DataDir_C & "\News\News_US.txt"))
                End Sub)
     End Sub
+
+    ' J28 at start-up: the news kept from the last session is loaded, the data server is asked for
+    ' the CA news after the last CA id kept, and its CA list brings the ask for the US news after the
+    ' last US id.
+    <Fact>
+    Public Sub StartUpLoadsTheKeptNewsThenAsksTheServerForTheNewsAfterIt()
+        UI.Run(Sub()
+                   Dim Keys = (NewsProcess.NewsAlertKeyWords, NewsProcess.NewsKeyWords, Panel_News.ListBoxKeyWords.Items.Cast(Of Object).ToArray())
+                   Try
+                       Call Link()
+                       ' The last session's news, kept by the save button.
+                       FromServer("Alert_News", News("SW_CA:90001", "STA", "1.00", "Sta Corp Update") & "^^^" & News("SW_US:90002", "STB", "1.00", "Stb Corp Update"))
+                       Press(Panel_News.Btn_SaveNews)
+                       AllNewsList_CA.Clear() : AllNewsList_US.Clear()
+
+                       NewsProcess.LoadLocalNewsInfoFromFile(Nothing, EventArgs.Empty)
+                       Assert.Equal("Sta Corp Update", CType(AllNewsList_CA("CA.STA|SW_CA:90001"), NewsClass).NewsTitle)
+                       Assert.Equal("Stb Corp Update", CType(AllNewsList_US("US.STB|SW_US:90002"), NewsClass).NewsTitle)
+                       Assert.Equal("LastNewsID_CA|SW_CA:90001", Link().Request("LastNewsID_CA|"))
+                       FromServer("AllNews_CA", News("SW_CA:90003", "STC", "1.00", "Stc Corp Update"))
+                       Assert.Equal("LastNewsID_US|SW_US:90002", Link().Request("LastNewsID_US|"))
+                       Assert.True(AllNewsList_CA.Contains("CA.STC|SW_CA:90003"))
+                   Finally
+                       PublicVar_C.User.GotAllNews_CA = False
+                       PublicVar_C.User.LastNewsId_CA = "" : PublicVar_C.User.LastNewsId_US = ""
+                       NewsProcess.NewsAlertKeyWords = Keys.Item1
+                       NewsProcess.NewsKeyWords = Keys.Item2
+                       Panel_News.ListBoxKeyWords.Items.Clear()
+                       Panel_News.ListBoxKeyWords.Items.AddRange(Keys.Item3)
+                   End Try
+               End Sub)
+    End Sub
+
     ' J29: a left click on a news row marks it read and asks the data server for its content, which
     ' the news window shows with the user's key words marked.
     <Fact>
