@@ -73,9 +73,9 @@ Public Class Jobs_News
     End Function
 
     ' A mouse click on a grid cell, as the user gives it.
-    Private Shared Sub ClickCell(Dgv As DataGridView, Row As Integer, Col As Integer, Optional Button As MouseButtons = MouseButtons.Left)
+    Private Shared Sub ClickCell(Dgv As DataGridView, Row As Integer, Col As Integer)
         GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(Dgv, {New DataGridViewCellMouseEventArgs(Col, Row, 0, 0, New MouseEventArgs(Button, 1, 0, 0, 0))})
+            Invoke(Dgv, {New DataGridViewCellMouseEventArgs(Col, Row, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
         Application.DoEvents()
     End Sub
 
@@ -236,9 +236,9 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J31: the settings' price range and key-word-only switch hide the news outside them and are
-    ' saved; a key word added is saved and marks the live news whose title has it (a paid
-    ' entitlement, set here).
+    ' J31: a key word added is saved and marks the live news whose title has it (a paid entitlement,
+    ' set here); the settings' price range and key-word-only switch hide the news outside them and
+    ' are saved; the key word removed is gone from the file.
     <Fact>
     Public Sub KeyWordsMarkNewsAndTheSettingsHideWhatIsOutside()
         UI.Run(Sub()
@@ -265,7 +265,10 @@ Public Class Jobs_News
                            Assert.False(.GrpNewsSetting.Visible)
                            Assert.Equal({True, False, False}, .PanelNewsCA.DgvNews.Rows.Cast(Of DataGridViewRow).Reverse().Select(Function(R) R.Visible))
                            Assert.Equal("1", File.ReadAllLines(PublicVar_C.DataDir_C & "\Setting\AtomUserSettings.txt")(10))
-                           .ListBoxKeyWords.Items.Remove("lithium")
+                           .ListBoxKeyWords.SelectedItem = "lithium"
+                           Press(.BtnRemoveKeyWords)
+                           Assert.DoesNotContain("lithium", .ListBoxKeyWords.Items.Cast(Of String))
+                           Assert.DoesNotContain("lithium", File.ReadAllText(PublicVar_C.DataDir_C & "\News\News_KeyWords.txt"))
                        End With
                    Finally
                        PublicVar_C.User.CanNewsKeyWord = "F"
