@@ -11,6 +11,8 @@ Namespace Microsoft.Web.WebView2.Core
 
         Private ReadOnly View As WinForms.WebView2
         Private Html As String = ""
+        ' Counts navigations: as in the browser, a new one replaces the one still loading.
+        Private Navigation As Integer
 
         Friend Sub New(View As WinForms.WebView2)
             Me.View = View
@@ -21,10 +23,13 @@ Namespace Microsoft.Web.WebView2.Core
         End Sub
 
         Public Sub NavigateToString(htmlContent As String)
+            Navigation += 1
             Show("about:blank", htmlContent, True)
         End Sub
 
         Private Async Sub Fetch(Url As Uri)
+            Navigation += 1
+            Dim Mine As Integer = Navigation
             If Url.Scheme = "about" Then Show(Url.AbsoluteUri, "", True) : Return
             Dim Rsp As WebResponse = Nothing, IsSuccess As Boolean = False
             Dim Body As New MemoryStream, Status As Integer = 200, FinalUrl As String
@@ -44,9 +49,10 @@ Namespace Microsoft.Web.WebView2.Core
                 End Using
             Catch ex As Exception
                 ' The page that failed shows why.
-                Show(Url.AbsoluteUri, WebUtility.HtmlEncode(ex.Message), False)
+                If Mine = Navigation Then Show(Url.AbsoluteUri, WebUtility.HtmlEncode(ex.Message), False)
                 Return
             End Try
+            If Mine <> Navigation Then Return
             RaiseEvent WebResourceResponseReceived(Me, New CoreWebView2WebResourceResponseReceivedEventArgs(FinalUrl, Status, Body.ToArray))
             Show(FinalUrl, Text.Encoding.UTF8.GetString(Body.ToArray), IsSuccess)
         End Sub
