@@ -1,0 +1,217 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Net
+Imports System.Threading
+Imports System.Windows.Forms
+Imports ElleTo
+Imports Xunit
+
+' Jobs J53-J58, J62 and J63 (jobs.md section H) through the web broker tabs' own code, against
+' stubs/BrokerSites on a free port (its users are "<bk>user"/"<bk>pass", BrokerSites.json).
+Public Class BrokerSitesStandIn
+    Implements IDisposable
+    Public ReadOnly Proc As Process
+    Public ReadOnly Tabs As New Dictionary(Of String, Ctrl_Broker)
+    ' Set by the tests: the main window, where the tabs are put back at the end.
+    Public UI As MainWindow
+    ReadOnly DataDir As String = PublicVar_C.DataDir_C, Zone As TimeZoneInfo = PublicVar_C.EasternZone
+    ReadOnly ConfirmLMT As Boolean = AtomSettings.OrderSettings.OrderLMTNeedConfirmation, ConfirmCancel As Boolean = AtomSettings.OrderSettings.OrderCancelNeedConfirmation
+
+    Public Sub New()
+        Dim Port = IBJobTests.FreePort()
+        Dim Exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/BrokerSites/bin/Debug/net48/BrokerSites.exe"))
+        Proc = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Port) With {.UseShellExecute = False})
+        IBJobTests.WaitFor(Function()
+                               Try
+                                   Using Client As New Sockets.TcpClient("127.0.0.1", Port)
+                                       Return True
+                                   End Using
+                               Catch ex As Sockets.SocketException
+                                   Return False
+                               End Try
+                           End Function, "the broker sites")
+        Dim Site = "http://127.0.0.1:" & Port & "/"
+        With Global.ElleTo.My.MySettings.Default
+            .BrokerSite_NB = Site & "client.bnc.ca" : .BrokerSite_NB_Api = Site & "iiroc.investments.apis.bnc.ca"
+            .BrokerSite_QT = Site & "login.questrade.com" : .BrokerSite_QT_Portal = Site & "myportal.questrade.com"
+            .BrokerSite_DJ = Site & "www.disnat.com" : .BrokerSite_DJ_Secure = Site & "tmw.secure.vmd.ca"
+            .BrokerSite_TDUS = Site & "www.tdameritrade.com" : .BrokerSite_TDCA = Site & "webbroker.td.com" : .BrokerSite_CI = Site & "dashboard.virtualbrokers.com"
+        End With
+        PublicVar_C.DataDir_C = Path.Combine(Path.GetTempPath(), "ElleTo-Brokers-" & Port)
+        For Each BKName In {"NB", "DJ", "QT", "CI", "TDUS", "TDCA"}
+            Directory.CreateDirectory(Path.Combine(PublicVar_C.DataDir_C, "Broker", BKName))
+        Next
+        ' The NB order body the program fills from the validated order, from the program's data archive.
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/DataServer/Data/ShareFiles/Stock/AtomTraderData/Broker/NB/Template_OrderSetOrder.txt"),
+            Path.Combine(PublicVar_C.DataDir_C, "Broker", "NB", "Template_OrderSetOrder.txt"), True)
+    End Sub
+
+    Public Shared Function PageText(C As Ctrl_Broker) As String
+        Return C.WebView2_Broker.Controls(0).Text
+    End Function
+
+    ' The user signs in on the tab's browser page (the stand-in's login form sends user and
+    ' password as a query) after typing them into the tab's boxes, which the tab saves.
+    Public Sub Go(C As Ctrl_Broker, Password As String)
+        Dim Url = C.BK.Url_Login
+        C.Txt_BrokerUserName.Text = C.BKName.ToLower & "user"
+        C.Txt_BrokerPassword.Text = Password
+        MainForm_ATM.TabControl_Brokers.SelectedTab = CType(C.Parent, TabPage)
+        C.WebView2_Broker.Source = New Uri(Url & If(Url.Contains("?"), "&", "?") & "user=" & C.Txt_BrokerUserName.Text & "&password=" & Password)
+    End Sub
+
+    ' The tabs stop their timers, log out and take their addresses again from the settings, which go back.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        UI?.Run(Sub()
+                    Global.ElleTo.My.MySettings.Default.Reload()
+                    For Each C In Tabs.Values
+                        C.Timer_Login.Enabled = False : C.Timer_ChkHolding.Enabled = False : C.Timer_ChkOrderStatus.Enabled = False
+                        C.BK.IsLoggedIn = False
+                        C.BKName = C.BKName
+                    Next
+                    PublicVar_C.DataDir_C = DataDir : PublicVar_C.EasternZone = Zone
+                    AtomSettings.OrderSettings.OrderLMTNeedConfirmation = ConfirmLMT : AtomSettings.OrderSettings.OrderCancelNeedConfirmation = ConfirmCancel
+                End Sub)
+        Proc.Kill()
+    End Sub
+End Class
+
+<Collection("Main window")>
+Public Class Jobs_Brokers
+    Implements IClassFixture(Of BrokerSitesStandIn)
+    Private ReadOnly S As BrokerSitesStandIn
+    Private Shared LoggedIn As Boolean
+
+    Private ReadOnly UI As MainWindow
+
+    Public Sub New(UI As MainWindow, StandIn As BrokerSitesStandIn)
+        S = StandIn
+        Me.UI = UI
+        S.UI = UI
+        UI.Run(AddressOf LogInAll)
+    End Sub
+
+    ' The main window's web broker tabs, their addresses taken again from the settings (as when a tab
+    ' is made) now that these point at the stand-in; a tab's control loads (and starts its browser)
+    ' when the user first opens it.
+    Private Sub OpenTabs()
+        PublicVar_C.EasternZone = TimeZoneInfo.FindSystemTimeZoneById("America/New_York")
+        Webfuncitons_C.Ini_HttpHandler()
+        ini_1_WebView2.InitializeWebView2()
+        S.Tabs("NB") = C_NB : S.Tabs("DJ") = C_DJ : S.Tabs("QT") = C_QT : S.Tabs("CI") = C_CI : S.Tabs("TDUS") = C_TDUS : S.Tabs("TDCA") = C_TDCA
+        For Each C In S.Tabs.Values
+            C.BKName = C.BKName
+            MainForm_ATM.TabControl_Brokers.SelectedTab = CType(C.Parent, TabPage)
+            Application.DoEvents()
+            IBJobTests.WaitFor(Function() C.WebView2_Broker.CoreWebView2?.Source = C.WebView2_Broker.Source.AbsoluteUri, C.BKName & "'s first page")
+        Next
+    End Sub
+
+    ' J53: on every web broker tab a wrong password stays on the login page, logged out; the right
+    ' one reaches the page the tab takes as logged in, and the tab reads its accounts.
+    Private Sub LogInAll()
+        If LoggedIn Then Return
+        OpenTabs()
+        For Each C In S.Tabs.Values
+            S.Go(C, "wrong")
+        Next
+        For Each C In S.Tabs.Values
+            IBJobTests.WaitFor(Function() BrokerSitesStandIn.PageText(C).Contains("password is wrong"), C.BKName & "'s refusal " & BrokerSitesStandIn.PageText(C) & " " & C.WebView2_Broker.Source.ToString & " " & C.Txt_Url_Broker.Text)
+        Next
+        Thread.Sleep(600)
+        Application.DoEvents()
+        Assert.DoesNotContain(S.Tabs.Values, Function(C) C.BK.IsLoggedIn)
+        S.Tabs("QT").Txt_Token.Text = "qt-refresh-1"
+        For Each C In S.Tabs.Values
+            S.Go(C, C.BKName.ToLower & "pass")
+        Next
+        For Each BKName In {"NB", "DJ", "QT", "CI", "TDUS"}
+            Dim C = S.Tabs(BKName)
+            IBJobTests.WaitFor(Function() C.AllAccountHoldingList_BK.Count > 0 AndAlso C.AccountList_BK.Cast(Of Class_Account).All(Function(A) A.OrderScanned), BKName & "'s accounts")
+        Next
+        IBJobTests.WaitFor(Function() S.Tabs("TDCA").BK.IsLoggedIn, "TDCA's login")
+        LoggedIn = True
+    End Sub
+
+    <Fact>
+    Public Sub J53_J54_LogInFillsAccountsHoldingsAndOrders()
+        UI.Run(Sub()
+            Dim NB = S.Tabs("NB")
+            Assert.True(NB.AccountList_BK.Contains("NB_12345-A"))
+            Assert.Contains(NB.AllAccountHoldingList_BK, Function(H) H.Symbol = "CA.SU" AndAlso H.TotalQty = "100")
+            Assert.Contains(NB.AllAccountOrderList_BK, Function(O) O.OrderIdBroker = "5001")
+            Assert.Contains(S.Tabs("QT").AllAccountHoldingList_BK, Function(H) H.AccountName = "QT_51234567" AndAlso H.Symbol = "CA.RY")
+            Assert.Contains(S.Tabs("DJ").AllAccountHoldingList_BK, Function(H) H.AccountName = "DJ_7D1234" AndAlso H.Symbol = "CA.ENB")
+            Assert.Contains(S.Tabs("TDUS").AllAccountHoldingList_BK, Function(H) H.AccountName = "TDUS_866123456" AndAlso H.Symbol = "US.AAPL")
+            Assert.Contains(S.Tabs("CI").AllAccountHoldingList_BK, Function(H) H.AccountName = "VB_1000000001" AndAlso H.Symbol = "CA.BCE")
+               End Sub)
+    End Sub
+
+    ' J55: what the tabs read reaches the consolidated accounts, holdings and orders.
+    <Fact>
+    Public Sub J55_ConsolidatedViewShowsEveryWebBrokersAccounts()
+        UI.Run(Sub()
+            For Each Name In {"NB_12345-A", "QT_51234567", "DJ_7D1234", "TDUS_866123456", "VB_1000000001"}
+                IBJobTests.WaitFor(Function() AccountList_ATM.Contains(Name) AndAlso AllAccountHoldingList_ATM.Any(Function(H) H.AccountName = Name), Name & " in the consolidated view")
+                Assert.Equal("Ctrl_" & If(Name.StartsWith("VB"), "CI", Name.Split("_"c)(0)), CType(AccountList_ATM(Name), Class_Account).HostID)
+            Next
+            Assert.Equal("18040", CType(AccountList_ATM("DJ_7D1234"), Class_Account).NetEquity)
+            Assert.Contains(AllAccountOrderList_ATM, Function(O) O.AccountName = "NB_12345-A" AndAlso O.OrderIdBroker = "5001")
+               End Sub)
+    End Sub
+
+    ' A limit buy as the detail window sends it (OrderProcess.PlaceOrder), back in the tab's and the
+    ' consolidated order grids with the broker's order id.
+    Private Function Place(Account As String, Symbol As String, Price As String) As Class_Order
+        AtomSettings.OrderSettings.OrderLMTNeedConfirmation = False
+        Dim Tab = S.Tabs(If(Account.StartsWith("VB"), "CI", Account.Split("_"c)(0)))
+        Dim Known = Tab.AllAccountOrderList_BK.Select(Function(O) O.OrderIdBroker).ToList
+        PlaceOrder(New Class_Order With {.AccountName = Account, .Symbol = Symbol, .ExChange = Symbol.Substring(0, 2), .OrderAction = "BUY",
+            .OrderType = "LMT", .OrderPrice = Price, .QtyOrder = "10", .Duration = "DAY", .OrderSubmitTime = Now.ToString("yyyyMMddHHmmssfff"), .OrderIdAtom = "A1"}, "New")
+        Dim Placed As Class_Order = Nothing
+        IBJobTests.WaitFor(Function()
+                                       Placed = Tab.AllAccountOrderList_BK.FirstOrDefault(Function(O) Not Known.Contains(O.OrderIdBroker) AndAlso O.AccountName = Account)
+                                       Return Placed IsNot Nothing AndAlso AllAccountOrderList_ATM.Any(Function(O) O.OrderIdBroker = Placed.OrderIdBroker)
+                                   End Function, "the order placed on " & Account)
+        Assert.Equal({Symbol, "10", Price}, {Placed.Symbol, Placed.QtyOrder, CDbl(Placed.OrderPrice).ToString})
+        Return Placed
+    End Function
+
+    <Fact>
+    Public Sub J56_AnOrderPlacedOnAWebBrokerComesBackInTheOrderGrids()
+        UI.Run(Sub()
+            For Each A In {"NB_12345-A", "QT_51234567", "DJ_7D1234", "TDUS_866123456"}
+                Dim O = Place(A, If(A.StartsWith("TDUS"), "US.AAPL", "CA.ENB"), "40")
+                Assert.Contains(O.OrderStatus.ToUpper, {"OPEN", "OUVERT"})
+            Next
+            ' TDCA's tab sends its own orders (its accounts are never read, so none is in the grids).
+            Dim TDCA = S.Tabs("TDCA")
+            TDCA.Cmb_Account_NewOrder.Text = "4TD5678" : TDCA.Txt_Symbol_NewOrder.Text = "CA.TD" : TDCA.Txt_Qty_NewOrder.Text = "10"
+            TDCA.Txt_OrderPrice_NewOrder.Text = "70" : TDCA.Cmb_Action_NewOrder.Text = "BUY" : TDCA.Cmb_OrderType_NewOrder.Text = "LMT"
+            IBJobTests.Click(TDCA.Btn_SendOrder_NewOrder)
+            IBJobTests.WaitFor(Function() TDCA.BK.HttpRspStr_Order.Contains("orderId"), "TDCA's order")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J57_ModifyOnDJReplacesTheOrdersPrice()
+        UI.Run(Sub()
+            Dim O = Place("DJ_7D1234", "CA.ENB", "41")
+            O.OrderPrice = "42"
+            PlaceOrder(O, "Modify")
+            IBJobTests.WaitFor(Function() S.Tabs("DJ").AllAccountOrderList_BK.Any(Function(X) X.OrderIdBroker = O.OrderIdBroker AndAlso CDbl(X.OrderPrice) = 42), "the modified price")
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J58_CancelOnNBDJAndTDUSComesBackCancelled()
+        UI.Run(Sub()
+            AtomSettings.OrderSettings.OrderCancelNeedConfirmation = False
+            For Each A In {"NB_12345-A", "DJ_7D1234", "TDUS_866123456"}
+                Dim O = Place(A, If(A.StartsWith("TDUS"), "US.AAPL", "CA.ENB"), "39")
+                PlaceOrder(O, "Cancel")
+                IBJobTests.WaitFor(Function() AllAccountOrderList_ATM.Any(Function(X) X.OrderIdBroker = O.OrderIdBroker AndAlso {"CANCELLED", "ANNULE"}.Contains(X.OrderStatus.ToUpper)), "the cancel on " & A)
+            Next
+               End Sub)
+    End Sub
+End Class
