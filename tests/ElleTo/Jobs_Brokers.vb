@@ -215,3 +215,84 @@ Public Class Jobs_Brokers
                End Sub)
     End Sub
 End Class
+
+' J62 (broker credentials kept in the tab's folder) and J63 (order confirmation settings) through
+' the main window's own code; no broker site is needed.
+<Collection("Main window")>
+Public Class Jobs_BrokerSettings
+    Private ReadOnly UI As MainWindow
+
+    Public Sub New(UI As MainWindow)
+        Me.UI = UI
+    End Sub
+
+    ' J62: what the user typed on the CI tab is saved encrypted in the tab's folder and read back
+    ' into the tab's broker when the tab is set up again (as at the next start).
+    <Fact>
+    Public Sub J62_BrokerInfoIsSavedEncryptedAndReadBackIntoTheTab()
+        UI.Run(Sub()
+            Dim C = C_CI, Found = C.BK, DataDir = PublicVar_C.DataDir_C
+            Dim Boxes = {C.Txt_BrokerUserName, C.Txt_BrokerPassword, C.Txt_PhoneNum_NewOrder, C.Txt_MaxExpireDays_CA, C.Txt_MaxExpireDays_US, C.Txt_Token}
+            Dim Typed = Boxes.Select(Function(B) B.Text).ToArray()
+            PublicVar_C.DataDir_C = Path.Combine(Path.GetTempPath(), "ElleTo-J62-" & Process.GetCurrentProcess().Id)
+            Directory.CreateDirectory(Path.Combine(PublicVar_C.DataDir_C, "Broker", "CI"))
+            Try
+                C.BK = New Class_Broker
+                C.BKName = "CI"
+                Dim Values = {"ciuser", "s3cret", "5145550100", "30", "20", "refresh-1"}
+                For i = 0 To 5 : Boxes(i).Text = Values(i) : Next
+                C.SaveBrokerInfoToFile(C.BK)
+                Assert.DoesNotContain("s3cret", File.ReadAllText(C.BK.DataDir & "\BrokerInfo_CI.txt"))
+                C.BK = New Class_Broker
+                C.Txt_Token.Text = ""
+                C.BKName = "CI"
+                Assert.Equal(Values, {C.BK.UserName, C.BK.Password, C.BK.MyPhoneNum, CStr(C.BK.MaxExpireDays_CA), CStr(C.BK.MaxExpireDays_US), C.Txt_Token.Text})
+            Finally
+                Directory.Delete(PublicVar_C.DataDir_C, True)
+                PublicVar_C.DataDir_C = DataDir
+                C.BK = Found
+                For i = 0 To 5 : Boxes(i).Text = Typed(i) : Next
+            End Try
+           End Sub)
+    End Sub
+
+    ' J63: Settings ▸ Order's confirm button sets the four confirmation flags from their boxes and
+    ' sends all settings to the account server (here a listener on a free port).
+    <Fact>
+    Public Sub J63_ConfirmOrdersSetsTheFlagsAndSendsThemToTheAccountServer()
+        UI.Run(Sub()
+            Dim Port = IBJobTests.FreePort(), Url = CommWith_ASM.Url_ASM, UserName = User.UserName
+            Dim S = AtomSettings.OrderSettings
+            Dim Found = {S.OrderMKTNeedConfirmation, S.OrderLMTNeedConfirmation, S.OrderCancelNeedConfirmation, S.AutoTradeNeedConfirmation}
+            Using Listener As New HttpListener
+                Listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+                Listener.Start()
+                Try
+                    CommWith_ASM.Url_ASM = "http://127.0.0.1:" & Port & "/"
+                    Webfuncitons_C.Ini_HttpHandler()
+                    User.UserName = "u1"
+                    Dim Got = Task.Run(Function()
+                                           Dim Ctx = Listener.GetContext()
+                                           Dim Body = New StreamReader(Ctx.Request.InputStream).ReadToEnd()
+                                           Ctx.Response.Close()
+                                           Return Body
+                                       End Function)
+                    With MainForm_ATM
+                        .Chk_ConfirmMKTOrder.Checked = True : .Chk_ConfirmLMTOrder.Checked = False
+                        .Chk_ConfirmCancelOrder.Checked = False : .Chk_ConfirmAutoOrder.Checked = True
+                        ProgramWindow.Press(.Btn_ConfirmOrders)
+                    End With
+                    Assert.Equal({True, False, False, True}, {S.OrderMKTNeedConfirmation, S.OrderLMTNeedConfirmation, S.OrderCancelNeedConfirmation, S.AutoTradeNeedConfirmation})
+                    Dim Sent = Got.Result
+                    Assert.StartsWith("u1||UpdateUserSettings||{", Sent)
+                    Assert.Contains("""OrderMKTNeedConfirmation"":true,""OrderLMTNeedConfirmation"":false,""OrderCancelNeedConfirmation"":false,""AutoTradeNeedConfirmation"":true", Sent)
+                Finally
+                    S.OrderMKTNeedConfirmation = Found(0) : S.OrderLMTNeedConfirmation = Found(1)
+                    S.OrderCancelNeedConfirmation = Found(2) : S.AutoTradeNeedConfirmation = Found(3)
+                    LoadOrderSettings()
+                    CommWith_ASM.Url_ASM = Url : User.UserName = UserName
+                End Try
+            End Using
+           End Sub)
+    End Sub
+End Class
