@@ -27,6 +27,9 @@ Partial Public Class Ctrl_DetailWindow
                             .FileName = website,
                             .UseShellExecute = True
                         }
+                    ' Under Mono on Linux, shell execute runs a web address as a program; the desktop's
+                    ' opener (xdg-open) hands it to the default browser.
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then PSI.FileName = "xdg-open" : PSI.Arguments = website
                     Process.Start(PSI)
                 End If
                 Exit Sub
