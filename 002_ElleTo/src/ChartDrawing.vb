@@ -33,7 +33,8 @@ Module ChartDrawing
         Chart.DataReady = False
         Chart.InUpDating = True
         With MyHST
-            .Tag = Chart.Tag.ToString
+            ' The thumbnail's chart gets its tag when its form loads, after its first request.
+            .Tag = CStr(Chart.Tag)
             .ExtMKT = Chart.ExtHrs
             .InUpdating = True
             .IsRealTime = Chart.UpDateEnable
