@@ -31,7 +31,7 @@ Public Class Jobs_Data
         Implements IDisposable
         Private ReadOnly Listener As TcpListener
         Private ReadOnly Links As New List(Of Socket)
-        Private ReadOnly Got As New ConcurrentQueue(Of String)
+        Friend ReadOnly Got As New ConcurrentQueue(Of String)
         Private ReadOnly UserName As String = User.UserName
 
         Public Sub New()
