@@ -63,8 +63,7 @@ Public Class Ctrl_ChartMulti
             LastRowNum = DgvChartListGrid.Rows.Count - 1
         End If
         row = 0
-        ' With only one row, LastRowNum is 0 and every chart keeps its previous content.
-        If LastRowNum > 0 Then
+        If LastRowNum >= 0 Then
             For VisibleRowNum = 0 To LastRowNum
                 If VisibleRowNum >= 0 And VisibleRowNum <= DgvChartListGrid.Rows.Count - 1 Then
                     If DgvChartListGrid.Rows(VisibleRowNum).Visible = True Then
