@@ -315,7 +315,7 @@ Public Class Jobs_Charts
     End Sub
 
     ' J23: "Show in ChartMulti" of a list shows its symbols in the multi-chart grid, each with its
-    ' history; the next page button is off while the list fits one page.
+    ' history; the next page button is off while the list fits one page; a one-symbol list too.
     <Fact>
     Public Sub ListShownInChartMultiChartsItsSymbols()
         UI.Run(Sub()
@@ -333,6 +333,11 @@ Public Class Jobs_Charts
                                        HistoryIn(ChartMulti(1))
                                        Assert.Equal({"CA.ABX", "CA.NXE", ""}, {ChartMulti(0).Symbol, ChartMulti(1).Symbol, ChartMulti(2).Symbol})
                                        Assert.False(Panel_ChartMulti.btnNextPage.Enabled)
+                                       ' A list of one symbol is charted as well.
+                                       FromServer("InsiderTopFilers", "1^^1^^CA.GGG^^-100")
+                                       Ctrl_InsiderSell_CA.Menu_ChartMulti.PerformClick()
+                                       HistoryIn(ChartMulti(0))
+                                       Assert.Equal({"CA.GGG", ""}, {ChartMulti(0).Symbol, ChartMulti(1).Symbol})
                                    Finally
                                        FrmChartListLoaded = Loaded
                                        Panel_ChartMulti.Timer_UpdateListCharts.Enabled = False
