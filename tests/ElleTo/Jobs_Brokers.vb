@@ -207,10 +207,10 @@ Public Class Jobs_Brokers
     Public Sub J58_CancelOnNBDJAndTDUSComesBackCancelled()
         UI.Run(Sub()
             AtomSettings.OrderSettings.OrderCancelNeedConfirmation = False
-            For Each A In {"NB_12345-A", "DJ_7D1234", "TDUS_866123456"}
-                Dim O = Place(A, If(A.StartsWith("TDUS"), "US.AAPL", "CA.ENB"), "39")
+            ' NB's open order from the site, and an order placed on DJ and on TDUS.
+            For Each O In {AllAccountOrderList_ATM.First(Function(X) X.OrderIdBroker = "5001"), Place("DJ_7D1234", "CA.ENB", "39"), Place("TDUS_866123456", "US.AAPL", "39")}
                 PlaceOrder(O, "Cancel")
-                IBJobTests.WaitFor(Function() AllAccountOrderList_ATM.Any(Function(X) X.OrderIdBroker = O.OrderIdBroker AndAlso {"CANCELLED", "ANNULE"}.Contains(X.OrderStatus.ToUpper)), "the cancel on " & A)
+                IBJobTests.WaitFor(Function() AllAccountOrderList_ATM.Any(Function(X) X.OrderIdBroker = O.OrderIdBroker AndAlso {"CANCELLED", "ANNULE"}.Contains(X.OrderStatus.ToUpper)), "the cancel on " & O.AccountName)
             Next
                End Sub)
     End Sub
