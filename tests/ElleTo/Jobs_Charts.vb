@@ -59,6 +59,18 @@ Public Class Jobs_Charts
         IBJobTests.WaitFor(Function() Chart.DataReady AndAlso Chart.HST IsNot Nothing AndAlso Chart.HST.Bars.Count > 0, "the history of " & Chart.Symbol)
     End Sub
 
+    ' The study chart in the main window, where the saved layout puts it (LoadFormAndControlSettings).
+    Private Shared Function StudyChart() As CandleChart
+        With CtrlChartStudy
+            .SeparateWindow = False
+            .Parent = MainForm_ATM.Panel_Main
+            .Dock = DockStyle.Fill
+            .BringToFront()
+        End With
+        Application.DoEvents()
+        Return CandleChartStudy
+    End Function
+
     Private Shared Function Listed(Symbol As String, Name As String) As SecurityClass
         Dim S = GetSecurityFromSymbol(Symbol, True)
         S.CompanyName = Name
@@ -253,7 +265,7 @@ Public Class Jobs_Charts
     Public Sub ChartLoadsHistoryForATypedSymbolAndALiveTradeAddsABar()
         UI.Run(Sub()
                    WithHistory(Sub()
-                                   Dim Chart = CandleChartStudy
+                                   Dim Chart = StudyChart()
                                    Chart.BarSize = "D"
                                    TypeEnter(Chart.txtSymbol, "CA.TD")
                                    HistoryIn(Chart)
@@ -394,13 +406,13 @@ Public Class Jobs_Charts
     End Sub
 
     ' J26: from a chart: the trade button opens the new-order window on its symbol, a click on the
-    ' price pane puts that price in the order, and "Add to WatchList" offers the symbol to the watch
-    ' list panel.
+    ' price pane puts that price in the order, "Add to WatchList" offers the symbol to the watch
+    ' list panel, and a click on a news mark asks for the news.
     <Fact>
-    Public Sub ChartTradeButtonPriceClickAndAddToWatchList()
+    Public Sub ChartTradeButtonPriceClickAddToWatchListAndNewsMark()
         UI.Run(Sub()
                    WithHistory(Sub()
-                                   Dim Chart = CandleChartStudy
+                                   Dim Chart = StudyChart()
                                    Chart.BarSize = "D"
                                    TypeEnter(Chart.txtSymbol, "CA.SHOP")
                                    HistoryIn(Chart)
@@ -421,6 +433,18 @@ Public Class Jobs_Charts
                                            Assert.Equal("WatchList", .Cmb_WatchListSector.Text)
                                            Press(.Btn_AddToWatchList_Cancel)
                                        End With
+
+                                       ' A left click on a bar's news mark (the top row of the price pane) asks
+                                       ' the data server for that news.
+                                       Forms.Frm_NewsContent.Show() : Forms.Frm_NewsContent.Hide()
+                                       Using Link As New Jobs_Data.DataLink
+                                           Dim i = Chart.HST.Bars.FindLastIndex(Function(B) B.HasNews)
+                                           Dim Field = Function(Name As String) CSng(GetType(CandleChart).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Chart))
+                                           Dim X = CInt(Chart.BarGap + Chart.BarWidth / 2 + Field("BarDistance") * (i - Field("StartBarNum")))
+                                           Raise(Chart.PicPrice, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, X, 3, 0))
+                                           Raise(Chart.PicPrice, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, X, 3, 0))
+                                           IBJobTests.WaitFor(Function() Link.Got.Any(Function(M) M.StartsWith("1:u1||ReqNewsContent|CA^^^SW_CA^^^") AndAlso M.EndsWith("/C/SHOP")), "the news request")
+                                       End Using
                                    Finally
                                        Forms.Frm_NewOrder.TopMost = False
                                        Forms.Frm_NewOrder.Hide()
