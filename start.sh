@@ -8,7 +8,9 @@
 # - the registry key HKCU\Control Panel\Desktop\WindowMetrics that Ini_DPI_C opens, and the
 #   script control registered as CheckTSC64 looks for it (stubs/MSScriptControl is the control);
 # - Setting\ServerIPSettings.txt pointing at the ASM server on 127.0.0.1, unless it is there;
-# - ElleTo.exe.config's applicationSettings pointing My.Settings' sites at the stand-ins.
+# - ElleTo.exe.config's applicationSettings pointing My.Settings' sites at the stand-ins;
+# - explorer.exe, which the program starts with a link to open it in the web browser: a script on
+#   PATH that hands the link to the desktop's browser (xdg-open).
 set -euo pipefail
 cd "$(dirname "$0")"
 Root=$PWD
@@ -32,13 +34,14 @@ if "<applicationSettings>" not in Text:
     open(Config, "w").write(Text)
 PY
 Key="$Run/registry/LocalMachine/software/classes/msscriptcontrol.scriptcontrol"
-mkdir -p "$Run/zoneinfo" "$Key" "$HOME/.mono/registry/CurrentUser/control panel/desktop/windowmetrics"
+mkdir -p "$Run/zoneinfo" "$Key" "$Run/bin" "$HOME/.mono/registry/CurrentUser/control panel/desktop/windowmetrics"
 ln -sfn /usr/share/zoneinfo/* "$Run/zoneinfo/"
 ln -sfn /usr/share/zoneinfo/America/New_York "$Run/zoneinfo/Eastern Standard Time"
 printf '<values>\n<value name=""\ntype="string">Tablacus Script Control 64</value>\n</values>\n' > "$Key/values.xml"
 IPFile="$Run/C:\\Stock\\AtomTraderData\\Setting\\ServerIPSettings.txt"
 [ -e "$IPFile" ] || printf '\n127.0.0.1\n' > "$IPFile"
+printf '#!/bin/sh\nexec xdg-open "$@"\n' > "$Run/bin/explorer.exe" && chmod +x "$Run/bin/explorer.exe"
 cd "$Run"
-export TZDIR=$Run/zoneinfo MONO_REGISTRY_PATH=$Run/registry
+export TZDIR=$Run/zoneinfo MONO_REGISTRY_PATH=$Run/registry PATH=$Run/bin:$PATH
 Exe=$Root/002_ElleTo/src/bin/Debug/net48/ElleTo.exe
 if [ -n "${DISPLAY:-}" ]; then exec mono "$Exe" "$@"; else exec xvfb-run -a mono "$Exe" "$@"; fi
