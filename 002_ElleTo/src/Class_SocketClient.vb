@@ -52,8 +52,10 @@ Public Class Class_SocketClient
     ''' </summary>
     Public ReadOnly Property IsConnected As Boolean
         Get
-            If ClientSocket Is Nothing Then Return False
-            Return ClientSocket.Connected
+            ' One read of the field: CloseSockets on another thread may clear it between two.
+            Dim Sock As Socket = ClientSocket
+            If Sock Is Nothing Then Return False
+            Return Sock.Connected
         End Get
     End Property
 
