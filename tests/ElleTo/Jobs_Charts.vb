@@ -59,8 +59,9 @@ Public Class Jobs_Charts
         IBJobTests.WaitFor(Function() Chart.DataReady AndAlso Chart.HST IsNot Nothing AndAlso Chart.HST.Bars.Count > 0, "the history of " & Chart.Symbol)
     End Sub
 
-    ' The study chart in the main window, where the saved layout puts it (LoadFormAndControlSettings).
-    Private Shared Function StudyChart() As CandleChart
+    ' The study chart in the main window, where the saved layout puts it (LoadFormAndControlSettings),
+    ' with the daily bars of a symbol typed into it.
+    Private Shared Function StudyChart(Symbol As String) As CandleChart
         With CtrlChartStudy
             .SeparateWindow = False
             .Parent = MainForm_ATM.Panel_Main
@@ -68,7 +69,10 @@ Public Class Jobs_Charts
             .BringToFront()
         End With
         Application.DoEvents()
-        Return CandleChartStudy
+        StudyChart = CandleChartStudy
+        StudyChart.BarSize = "D"
+        TypeEnter(StudyChart.txtSymbol, Symbol)
+        HistoryIn(StudyChart)
     End Function
 
     Private Shared Function Listed(Symbol As String, Name As String) As SecurityClass
@@ -265,10 +269,7 @@ Public Class Jobs_Charts
     Public Sub ChartLoadsHistoryForATypedSymbolAndALiveTradeAddsABar()
         UI.Run(Sub()
                    WithHistory(Sub()
-                                   Dim Chart = StudyChart()
-                                   Chart.BarSize = "D"
-                                   TypeEnter(Chart.txtSymbol, "CA.TD")
-                                   HistoryIn(Chart)
+                                   Dim Chart = StudyChart("CA.TD")
                                    Assert.Equal("CA.TD", Chart.HST.Symbol)
                                    Dim Last = Chart.HST.Bars.Last()
                                    Assert.Equal(59.55F, CSng(Last.Close))
@@ -412,10 +413,7 @@ Public Class Jobs_Charts
     Public Sub ChartTradeButtonPriceClickAddToWatchListAndNewsMark()
         UI.Run(Sub()
                    WithHistory(Sub()
-                                   Dim Chart = StudyChart()
-                                   Chart.BarSize = "D"
-                                   TypeEnter(Chart.txtSymbol, "CA.SHOP")
-                                   HistoryIn(Chart)
+                                   Dim Chart = StudyChart("CA.SHOP")
                                    Try
                                        Press(Chart.Btn_TradeChart)
                                        Assert.True(Forms.Frm_NewOrder.Visible)

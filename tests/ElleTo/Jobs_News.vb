@@ -1,9 +1,5 @@
-Imports System.Collections.Concurrent
 Imports System.IO
-Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
-Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Windows.Forms
 Imports ElleTo
@@ -115,9 +111,10 @@ Public Class Jobs_News
                        NewsProcess.LoadLocalNewsInfoFromFile(Nothing, EventArgs.Empty)
                        Assert.Equal("Sta Corp Update", CType(AllNewsList_CA("CA.STA|SW_CA:90001"), NewsClass).NewsTitle)
                        Assert.Equal("Stb Corp Update", CType(AllNewsList_US("US.STB|SW_US:90002"), NewsClass).NewsTitle)
-                       Assert.Equal("LastNewsID_CA|SW_CA:90001", Link().Request("LastNewsID_CA|"))
+                       Link().WaitFor(1, "u1||LastNewsID_CA|SW_CA:90001")
+                       Assert.DoesNotContain("1:u1||LastNewsID_US|SW_US:90002", Link().Got)
                        FromServer("AllNews_CA", News("SW_CA:90003", "STC", "1.00", "Stc Corp Update"))
-                       Assert.Equal("LastNewsID_US|SW_US:90002", Link().Request("LastNewsID_US|"))
+                       Link().WaitFor(1, "u1||LastNewsID_US|SW_US:90002")
                        Assert.True(AllNewsList_CA.Contains("CA.STC|SW_CA:90003"))
                    Finally
                        PublicVar_C.User.GotAllNews_CA = False
@@ -149,7 +146,7 @@ Public Class Jobs_News
                            Assert.Equal("UnRead:0", .lbl_UnRead.Text)
                            Assert.Equal(Drawing.Color.FromArgb(128, 0, 128), .DgvNews.Rows(0).Cells(Title).Style.ForeColor)
                        End With
-                       Assert.Equal("ReqNewsContent|CA^^^SW_CA^^^SW_CA:92001^^^Panel_News^^^News^^^https://www.stockwatch.com/News/Item/Z-C!92001", Link().Request("ReqNewsContent|CA^^^SW_CA^^^SW_CA:92001"))
+                       Link().WaitFor(1, "u1||ReqNewsContent|CA^^^SW_CA^^^SW_CA:92001^^^Panel_News^^^News^^^https://www.stockwatch.com/News/Item/Z-C!92001")
                        Link().Send("NewsContent", "Panel_News^^^SW_CA^^^<html><body><p>Rda drills gold at depth.</p></body></html>")
                        Dim Shown = ""
                        IBJobTests.WaitFor(Function()
@@ -177,7 +174,7 @@ Public Class Jobs_News
                    AtomSettings.ALertSettings.MixAlert_CA_News = Was
                    Dim Row = Array.IndexOf(Symbols(Dgv_AlertMix), "CA.AMA")
                    ClickCell(Dgv_AlertMix, Row, SharedFuncitons.Get_ColumnNum("News", Dgv_AlertMix))
-                   Assert.Equal("ReqNewsContent|CA^^^SW_CA^^^Z-C!99001^^^Dgv_Alert_Mix^^^News^^^https://www.stockwatch.com/News/Item/Z-C!99001", Link().Request("ReqNewsContent|CA^^^SW_CA^^^Z-C!99001"))
+                   Link().WaitFor(1, "u1||ReqNewsContent|CA^^^SW_CA^^^Z-C!99001^^^Dgv_Alert_Mix^^^News^^^https://www.stockwatch.com/News/Item/Z-C!99001")
                End Sub)
     End Sub
 
@@ -229,7 +226,7 @@ Public Class Jobs_News
                    Panel_News.PanelNewsCA.TSMItem_ProcessSedarNews.PerformClick()
                    ' The editor of the security opens beside it.
                    ElleTo.My.MyProject.Forms.Frm_EditSecInfo.Close()
-                   Assert.Equal("NewsProcessed|CA,SW_CA:94001", Link().Request("NewsProcessed|"))
+                   Link().WaitFor(1, "u1||NewsProcessed|CA,SW_CA:94001")
                    Link().Send("NewsProcessed_S", "CA,SW_CA:94001")
                    IBJobTests.WaitFor(Function() Equals(Cell(Panel_News.PanelNewsCA, 0, "P"), CheckState.Checked), "the processed tick")
                    Assert.True(CType(AllNewsList_CA("CA.PRA|SW_CA:94001"), NewsClass).Processed)
@@ -340,7 +337,7 @@ Public Class Jobs_News
                        PutSec1YearNewsInGrid(Sec)
                        Assert.Equal("01-02 09:30", Detail.DgvRecentNewsList(0, 0).Value)
                        ClickCell(Detail.DgvRecentNewsList, 0, 2)
-                       Assert.Equal("ReqNewsContent|CA^^^SW_CA^^^Z-C!98001^^^" & Detail.Name & "^^^News^^^https://www.stockwatch.com/News/Item/Z-C!98001/C/YRA", Link().Request("ReqNewsContent|CA^^^SW_CA^^^Z-C!98001"))
+                       Link().WaitFor(1, "u1||ReqNewsContent|CA^^^SW_CA^^^Z-C!98001^^^" & Detail.Name & "^^^News^^^https://www.stockwatch.com/News/Item/Z-C!98001/C/YRA")
                    Finally
                        Detail.DgvRecentNewsList.Rows.Clear()
                        Detail.MySymbol = Was
@@ -353,72 +350,15 @@ Public Class Jobs_News
     ' on the new one.
     Public Class Server
         Implements IDisposable
-        Friend Link As DataLink
+        Friend Link As Jobs_Data.DataLink
 
         Public Sub Dispose() Implements IDisposable.Dispose
             If Link IsNot Nothing Then Link.Dispose()
         End Sub
     End Class
 
-    Private Function Link() As DataLink
-        If Fixture.Link Is Nothing Then Fixture.Link = New DataLink
+    Private Function Link() As Jobs_Data.DataLink
+        If Fixture.Link Is Nothing Then Fixture.Link = New Jobs_Data.DataLink
         Return Fixture.Link
     End Function
-
-    ' The data server's end of the program's data link, on a free port: what the program sends, and
-    ' messages to it. The link is made from a pool thread (see IBJobTests).
-    Friend Class DataLink
-        Implements IDisposable
-        Private ReadOnly Listener As New TcpListener(IPAddress.Loopback, 0)
-        Private ReadOnly Server As Socket
-        Private ReadOnly Got As New ConcurrentQueue(Of String)
-
-        Public Sub New()
-            Listener.Start()
-            CommWith_Servers.DC.IP_W = "127.0.0.1"
-            CommWith_Servers.DC.Port_User_Tcp = CType(Listener.LocalEndpoint, IPEndPoint).Port
-            PublicVar_C.myIp = IPAddress.Loopback
-            InitializeSocket_DC()
-            DataSocket_RT.DoExit = False
-            Task.Run(Sub() DataSocket_RT.ConnectToServer())
-            IBJobTests.WaitFor(Function() Listener.Pending, "the program's connect")
-            Server = Listener.AcceptSocket()
-            Call New Threading.Thread(AddressOf Receive) With {.IsBackground = True}.Start()
-            IBJobTests.WaitFor(Function() PublicVar_C.User.LoggedIn_DC, "the data link")
-        End Sub
-
-        Private Sub Receive()
-            Dim Buffer(65535) As Byte, Pending = ""
-            Try
-                Do
-                    Dim Len = Server.Receive(Buffer)
-                    If Len = 0 Then Exit Do
-                    Dim Parts = (Pending & Encoding.UTF8.GetString(Buffer, 0, Len)).Split({"<EOF Msg>"}, StringSplitOptions.None)
-                    For i = 0 To Parts.Length - 2
-                        Got.Enqueue(Parts(i).Substring(Parts(i).IndexOf("||") + 2))
-                    Next
-                    Pending = Parts(Parts.Length - 1)
-                Loop
-            Catch ex As Exception
-            End Try
-        End Sub
-
-        ' The next message sent that starts with Start.
-        Public Function Request(Start As String) As String
-            Dim Found As String = ""
-            IBJobTests.WaitFor(Function() Got.TryDequeue(Found) AndAlso Found.StartsWith(Start), Start)
-            Return Found
-        End Function
-
-        Public Sub Send(Iden As String, Body As String)
-            Server.Send(Encoding.UTF8.GetBytes("0,X|" & Iden & "|" & Body & "<EOF Msg>"))
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            DataSocket_RT.DoExit = True
-            DataSocket_RT.CloseSockets()
-            Server.Close()
-            Listener.Stop()
-        End Sub
-    End Class
 End Class
