@@ -162,13 +162,13 @@ Module Broker_NB_OrderProcess
 
                 End If
 
-                ' The LIMIT test below is case-sensitive. Only "LIMIT", or "LMT" in any case,
-                ' sets the specific price and the default expiry.
+                ' "LIMIT" or "LMT" in any case (the accounts page's order panel gives "Limit") sets
+                ' the specific price and the default expiry.
                 If NewOrder.OrderType.ToUpper = "LMT" Then
                     NewOrder.OrderType = "LIMIT"
                 End If
 
-                If myOrder2.OrderType = "LIMIT" Then
+                If myOrder2.OrderType.ToUpper = "LIMIT" Then
                     OrderPriceType = "SPECIFIC"
                     OrderPrice = myOrder2.OrderPrice
                     ' A limit order with no expiry date gets BK.MaxExpireDate_CA in yyyy-MM-dd
