@@ -190,6 +190,12 @@ Public Class Jobs_Brokers
             TDCA.Txt_OrderPrice_NewOrder.Text = "70" : TDCA.Cmb_Action_NewOrder.Text = "BUY" : TDCA.Cmb_OrderType_NewOrder.Text = "LMT"
             IBJobTests.Click(TDCA.Btn_SendOrder_NewOrder)
             IBJobTests.WaitFor(Function() TDCA.BK.HttpRspStr_Order.Contains("orderId"), "TDCA's order")
+            ' NB's tab sends one from its order panel, whose order type reads "Limit".
+            Dim NB = S.Tabs("NB"), Count = NB.AllAccountOrderList_BK.Count
+            NB.Cmb_Account_NewOrder.Text = "12345-A" : NB.Txt_Symbol_NewOrder.Text = "ENB" : NB.Txt_Qty_NewOrder.Text = "10"
+            NB.Txt_OrderPrice_NewOrder.Text = "40" : NB.Cmb_Action_NewOrder.Text = "Buy" : NB.Cmb_OrderType_NewOrder.Text = "Limit"
+            IBJobTests.Click(NB.Btn_SendOrder_NewOrder)
+            IBJobTests.WaitFor(Function() NB.AllAccountOrderList_BK.Count > Count, "NB's order from its panel")
                End Sub)
     End Sub
 
