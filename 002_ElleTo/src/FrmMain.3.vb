@@ -4,7 +4,7 @@ Imports System.Text
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Async Sub TreeViewSector_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeViewSectorMap.NodeMouseClick
+    Private Sub TreeViewSector_NodeMouseClick(sender As Object, e As TreeNodeMouseClickEventArgs) Handles TreeViewSectorMap.NodeMouseClick
         Try
             ' The node is looked up from the current cursor position, not from e.Node, so a
             ' pointer that has moved since the click finds a different node or none.
@@ -33,8 +33,8 @@ Partial Public Class FrmMain
                                 .Visible = True
                                 .TopMost = True
                                 .Btn_RefreshUrl.BringToFront()
-                                ' The control starts its core only when asked (or given a Source).
-                                If .WebView2_NewsContent.CoreWebView2 Is Nothing Then Await .WebView2_NewsContent.EnsureCoreWebView2Async()
+                                ' CoreWebView2 stays Nothing until the WebView2 control has
+                                ' finished initializing, so a click before then ends in the Catch.
                                 .WebView2_NewsContent.CoreWebView2.Navigate(str)
                             End With
                         End If

@@ -25,7 +25,7 @@ Public Class Frm_NewsContent
         Panel_News.GetWebView2Content()
     End Sub
 
-    Public Async Sub ShowHtmlText(FormTitle As String, ShowStr As String) ' 顯示新聞，HTML文字
+    Public Sub ShowHtmlText(FormTitle As String, ByRef ShowStr As String) ' 顯示新聞，HTML文字
         Me.Text = FormTitle
         ' Centred on the screen under the cursor only when hidden; an already visible window keeps
         ' its place. Example: bounds left 0, width 1920, form width 800 gives Left 560.
@@ -37,8 +37,6 @@ Public Class Frm_NewsContent
             Me.Visible = True
         End If
         Me.BringToFront()
-        ' The control starts its core only when asked (or given a Source).
-        If WebView2_NewsContent.CoreWebView2 Is Nothing Then Await WebView2_NewsContent.EnsureCoreWebView2Async()
         WebView2_NewsContent.CoreWebView2.NavigateToString(ShowStr)
     End Sub
 

@@ -237,7 +237,7 @@ Module InsiderTrading
                 bResult & vbCrLf & "<br />" & OutItemsList & vbCrLf &
                 "</BODY>" & vbCrLf &
                 "</HTML>"
-            Frm_NewsContent.WebView2_NewsContent.CoreWebView2?.NavigateToString("No insider info for last 6 months.")
+            Frm_NewsContent.WebView2_NewsContent.NavigateToString("No insider info for last 6 months.")
 
             Frm_NewsContent.ShowHtmlText(ttSec.Symbol & " - InsideTrades", bResult)
         End With

@@ -269,6 +269,9 @@ Public Class MainWindow
                 MainForm_ATM = New FrmMain
                 MainForm_ATM.Show()
                 InitializeCtrlDetailWindow()
+                ' The news viewer starts on an empty page, as Ini_FormsPreLogIn starts it (its core runs from then on).
+                ElleTo.My.MyProject.Forms.Frm_NewsContent.WebView2_NewsContent.Source = New Uri("about:blank")
+                Application.DoEvents()
             End Sub)
     End Sub
 
