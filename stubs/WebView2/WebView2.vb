@@ -48,17 +48,11 @@ Namespace Microsoft.Web.WebView2.WinForms
         ' Like the real control, the core is ready only after the caller has returned to the message loop.
         Private Async Sub InitializeCoreWebView2()
             Initializing = True
-            Await EnsureCoreWebView2Async()
-            CoreWebView2.Navigate(_Source.AbsoluteUri)
-        End Sub
-
-        ' The explicit start of the core, without a page.
-        Public Async Function EnsureCoreWebView2Async(Optional environment As CoreWebView2Environment = Nothing) As Task
             Await Task.Yield()
-            If CoreWebView2 IsNot Nothing Then Return
             _CoreWebView2 = New CoreWebView2(Me)
             RaiseEvent CoreWebView2InitializationCompleted(Me, New CoreWebView2InitializationCompletedEventArgs)
-        End Function
+            CoreWebView2.Navigate(_Source.AbsoluteUri)
+        End Sub
 
         ' Called by CoreWebView2 when a page has been fetched (or failed) or given as a string.
         Friend Sub Navigated(Url As String, Text As String, IsSuccess As Boolean)
