@@ -278,7 +278,9 @@ Module DataServer
         Return String.Join(",", f)
     End Function
 
-    ' Every 3 s each quote moves; subscribers get the new L1 line and book. Every 15 s: the clock (SC),
+    ' Every 3 s each quote moves with a trade (x,price,chg,shares,Unix seconds,buyer,seller,exch,tick);
+    ' subscribers get the new L1 line, and L2 subscribers the book and the trade as a TL line (its
+    ' fields after "TL,SYM", then three empty ones: the program takes lines of 13 fields). Every 15 s: the clock (SC),
     ' and for ReqDPScanList clients the top lists and pre-market lists.
     Dim Ticks As Integer
     Sub OnTimer(state As Object)
@@ -289,7 +291,7 @@ Module DataServer
                 Dim Size = Rnd.Next(1, 50) * 100
                 q.Last = Math.Max(0.01F, q.Last * (1 + CSng(Rnd.Next(-100, 101)) / 100000))
                 q.High = Math.Max(q.High, q.Last) : q.Low = Math.Min(q.Low, q.Last) : q.Volume += Size
-                q.Trades.Add(String.Join(",", {"x", q.Last.ToString("0.###"), (q.Last - q.PreClose).ToString("0.###"), Size.ToString, DateTime.Now.ToString("HH:mm:ss"), "1", "2", "TSX", "0"}))
+                q.Trades.Add(String.Join(",", {"x", q.Last.ToString("0.###"), (q.Last - q.PreClose).ToString("0.###"), Size.ToString, DateTimeOffset.UtcNow.ToUnixTimeSeconds.ToString, "1", "2", "TSX", "0"}))
                 If q.Trades.Count > 200 Then q.Trades.RemoveAt(0)
             Next
         End SyncLock
@@ -299,6 +301,7 @@ Module DataServer
             Next
             For Each Sym In o.L2.ToArray
                 o.Send("L2_P", L2Line(Quotes(Sym)))
+                o.Send("TL", "TL," & Sym & Quotes(Sym).Trades.Last.Substring(1) & ",,,")
             Next
             If Ticks Mod 5 = 0 Then
                 o.Send("SC", DateTime.Now.ToString("HH:mm:ss"))

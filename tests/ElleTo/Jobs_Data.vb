@@ -1,6 +1,7 @@
 Imports System.Collections.Concurrent
 Imports System.Drawing
 Imports System.IO
+Imports System.Net
 Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Text
@@ -17,9 +18,11 @@ Imports Xunit
 Public Class Jobs_Data
     Implements IClassFixture(Of ASMStandIn)
     Private ReadOnly UI As MainWindow
+    Private ReadOnly StandIn As ASMStandIn
 
     Public Sub New(UI As MainWindow, StandIn As ASMStandIn)
         Me.UI = UI
+        Me.StandIn = StandIn
         ProgramWindow.Ready(UI)
     End Sub
 
@@ -33,6 +36,7 @@ Public Class Jobs_Data
         Private ReadOnly Links As New List(Of Socket)
         Friend ReadOnly Got As New ConcurrentQueue(Of String)
         Private ReadOnly UserName As String = User.UserName
+        Private StandInSide As Socket
 
         Public Sub New()
             User.UserName = "u1"
@@ -50,11 +54,36 @@ Public Class Jobs_Data
                         Links.Add(Link)
                     End SyncLock
                     Dim n = Links.Count
-                    Dim Reader As New Thread(Sub() Read(Link, Sub(Msg) Got.Enqueue(n & ":" & Msg))) With {.IsBackground = True}
+                    Dim Reader As New Thread(Sub() Read(Link, Sub(Msg)
+                                                                  Got.Enqueue(n & ":" & Msg)
+                                                                  If StandInSide IsNot Nothing Then StandInSide.Send(Encoding.UTF8.GetBytes(Msg & "<EOF Msg>"))
+                                                              End Sub)) With {.IsBackground = True}
                     Reader.Start()
                 Loop
             Catch ex As Exception
             End Try
+        End Sub
+
+        ''' <summary>
+        ''' The link passed on to stubs/DataServer's data server on Port, logged in there as demo:
+        ''' what the program sends from now on goes there, and its answers and pushes come back
+        ''' over the program's link.
+        ''' </summary>
+        Public Sub New(Port As Integer)
+            Me.New()
+            Dim Side As New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
+            Side.Connect(IPAddress.Loopback, Port)
+            Side.Send(Encoding.UTF8.GetBytes("demo||Connect|demo/demo123:127.0.0.1_RT<EOF Msg>"))
+            Dim LoggedIn As New ManualResetEventSlim
+            Dim Reader As New Thread(Sub() Read(Side, Sub(Msg)
+                                                          If Msg = "0,X|Connected|" Then LoggedIn.Set() : Return
+                                                          SyncLock Links
+                                                              Links.Last().Send(Encoding.UTF8.GetBytes(Msg & "<EOF Msg>"))
+                                                          End SyncLock
+                                                      End Sub)) With {.IsBackground = True}
+            Reader.Start()
+            Assert.True(LoggedIn.Wait(10000), "the login to the stand-in")
+            StandInSide = Side
         End Sub
 
         ''' <summary>Hands each message that comes over Link to Take, until the link closes.</summary>
@@ -88,6 +117,7 @@ Public Class Jobs_Data
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Jobs_Workspace.CloseDataServerSide(Listener)
+            If StandInSide IsNot Nothing Then StandInSide.Close()
             SyncLock Links
                 For Each Link In Links
                     Link.Close()
@@ -307,6 +337,35 @@ Public Class Jobs_Data
                            End Try
                        End With
                        Assert.Equal("1.10", CStr(Trades.Grid_Exc.Item(1, 1).Value))
+                   End Using
+               End Sub)
+    End Sub
+
+    ' J14 from stubs/DataServer: the trades button of a detail window showing a symbol fills the
+    ' grid with the server's trades at the program's clock, and the trades it streams add rows.
+    <Fact>
+    Public Sub TradesButtonFillsTheGridFromTheDataServerAndItGrows()
+        UI.Run(Sub()
+                   Using Link As New DataLink(StandIn.DcPort)
+                       Dim Detail = CtrlDetailWindow(1)
+                       Detail.Cmb_Symbol.Text = "US.PNY"
+                       Type(Detail.Cmb_Symbol, ControlChars.Cr)
+                       Link.WaitFor(1, "u1||ReqL2|US.PNY")
+                       Dim Trades = Detail.TradesControl
+                       Dim Shown = Function() Enumerable.Range(0, Trades.Grid_Exc.RowCount).Count(Function(i) CStr(Trades.Grid_Exc.Item(1, i).Value) <> "")
+                       Press(Trades.btn_Trades)
+                       With MainForm_ATM.Timer_UpdateUI
+                           .Enabled = True
+                           Try
+                               IBJobTests.WaitFor(Function() Shown() > 0, "the trades")
+                               Dim First = Shown()
+                               IBJobTests.WaitFor(Function() Shown() > First, "a streamed trade")
+                           Finally
+                               .Enabled = False
+                           End Try
+                       End With
+                       Dim Clock = TimeZoneInfo.ConvertTimeFromUtc(Date.UtcNow, TimeZoneInfo.FindSystemTimeZoneById("America/New_York"))
+                       Assert.Contains(CStr(Trades.Grid_Exc.Item(3, 0).Value), {Clock.ToString("HH:mm"), Clock.AddMinutes(-1).ToString("HH:mm")})
                    End Using
                End Sub)
     End Sub
