@@ -215,6 +215,13 @@ Module DataServer
         Return ""
     End Function
 
+    ' The program's clock (Eastern time), whatever the zone of this machine: quotes, trades' books,
+    ' top lists and the server clock are stamped with it.
+    Dim Eastern As TimeZoneInfo = TimeZoneInfo.FindSystemTimeZoneById("America/New_York")
+    Function EasternNow() As Date
+        Return TimeZoneInfo.ConvertTimeFromUtc(DateTime.UtcNow, Eastern)
+    End Function
+
     Function ReadLines(Name As String) As String()
         Dim FileName = Path.Combine(DataDir, Name)
         If Not File.Exists(FileName) Then Return {}
@@ -234,7 +241,7 @@ Module DataServer
     ' ElleTo shows the news of the last days only (NewsShowDateDiff).
     Function NewsAfter(Exch As String, LastId As String) As List(Of String)
         Dim Lines = ReadLines("News.txt")
-        Dim Shift = (DateTime.Today - Lines.Max(Function(l) CDate(l.Split("|"c)(4)).Date)).Days
+        Dim Shift = (EasternNow().Date - Lines.Max(Function(l) CDate(l.Split("|"c)(4)).Date)).Days
         Dim All = Lines.Where(Function(l) l.Split("|"c)(2) = Exch).ToList
         Dim k = All.FindIndex(Function(l) l.Split("|"c)(0) = LastId)
         Return All.Skip(k + 1).Select(Function(l)
@@ -260,7 +267,7 @@ Module DataServer
     ' P,SYM,last,size,tradeTime,vol,chg,bid,bidSz,ask,askSz,open,high,low,prevClose,tick,info,52wH,52wL,closeCurDay,chgExt,chgPctExt,updTime
     Function L1Line(q As Quote) As String
         Dim f = FD(q.Symbol)
-        Dim Now_ = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss")
+        Dim Now_ = EasternNow().ToString("yyyy-MM-dd HH:mm:ss")
         Return String.Join(",", {"P", q.Symbol, q.Last.ToString("0.###"), "100", Now_, q.Volume.ToString, (q.Last - q.PreClose).ToString("0.###"),
             (q.Last - 0.01).ToString("0.###"), "500", (q.Last + 0.01).ToString("0.###"), "500", q.Open.ToString("0.###"), q.High.ToString("0.###"),
             q.Low.ToString("0.###"), q.PreClose.ToString("0.###"), "0", "", f(81), f(82), "0", "0", "0", Now_})
@@ -269,7 +276,7 @@ Module DataServer
     ' The book by price around the quote: P,SYM,exch,time,levels,start,then five bid and five ask
     ' levels as price,shares,orders; the best bid and ask are the L1 line's.
     Function L2Line(q As Quote) As String
-        Dim f As New List(Of String) From {"P", q.Symbol, q.Symbol.Substring(0, 2), DateTime.Now.ToString("HH:mm:ss"), "5", "0"}
+        Dim f As New List(Of String) From {"P", q.Symbol, q.Symbol.Substring(0, 2), EasternNow().ToString("HH:mm:ss"), "5", "0"}
         For Side = -1 To 1 Step 2
             For k = 1 To 5
                 f.AddRange({Math.Max(0.001F, q.Last + Side * 0.01F * k).ToString("0.###"), (If(k = 1, 500, Rnd.Next(1, 100) * 100)).ToString, Rnd.Next(1, 10).ToString})
@@ -304,7 +311,7 @@ Module DataServer
                 o.Send("TL", "TL," & Sym & Quotes(Sym).Trades.Last.Substring(1) & ",,,")
             Next
             If Ticks Mod 5 = 0 Then
-                o.Send("SC", DateTime.Now.ToString("HH:mm:ss"))
+                o.Send("SC", EasternNow().ToString("HH:mm:ss"))
                 If o.DPScan Then SendTopLists(o) : SendPreMarket(o)
             End If
         Next
@@ -326,7 +333,7 @@ Module DataServer
                 End If
                 Dim Rows = Sorted.Take(20).Select(Function(q, i) String.Join(",", {(i + 1).ToString, q.Symbol, "", "", (q.Last - 0.01).ToString("0.###"), (q.Last + 0.01).ToString("0.###"), "500", "500",
                     q.Last.ToString("0.###"), (q.Last - q.PreClose).ToString("0.###"), q.Volume.ToString, (q.Trades.Count).ToString, CLng(q.Volume * q.Last).ToString,
-                    q.High.ToString("0.###"), q.Low.ToString("0.###"), "", DateTime.Now.ToString("HH:mm:ss"), q.Open.ToString("0.###"), FD(q.Symbol)(81), FD(q.Symbol)(82)}))
+                    q.High.ToString("0.###"), q.Low.ToString("0.###"), "", EasternNow().ToString("HH:mm:ss"), q.Open.ToString("0.###"), FD(q.Symbol)(81), FD(q.Symbol)(82)}))
                 c.Send("ScanTopList", Exch & "|" & Scan & "|" & String.Join("##", Rows))
             Next
         Next

@@ -290,6 +290,26 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
+    ' J21 from stubs/DataServer: in 1-minute bars, the quotes the data server streams make the
+    ' live bar, which starts at the program's clock (Eastern time).
+    <Fact>
+    Public Sub LiveMinuteBarFromTheDataServerCarriesTheProgramsClock()
+        UI.Run(Sub()
+                   WithHistory(Sub()
+                                   Using Link As New Jobs_Data.DataLink(StandIn.DcPort)
+                                       Dim Before = CandleChartStudy.Symbol
+                                       Dim Chart = StudyChart("US.PNY")
+                                       Chart.Menu_1mins.PerformClick()
+                                       HistoryIn(Chart)
+                                       Dim Clock = TimeZoneInfo.ConvertTimeFromUtc(Date.UtcNow, TimeZoneInfo.FindSystemTimeZoneById("America/New_York"))
+                                       IBJobTests.WaitFor(Function() CStr(Chart.HST.Bars.Last().StartTime) > Clock.AddDays(-1).ToString("yyyyMMdd 23:59"), "the live bar")
+                                       Assert.Contains(CStr(Chart.HST.Bars.Last().StartTime), {Clock.ToString("yyyyMMdd HH:mm"), Clock.AddMinutes(1).ToString("yyyyMMdd HH:mm")})
+                                       If Before <> "" Then StudyChart(Before)
+                                   End Using
+                               End Sub)
+               End Sub)
+    End Sub
+
     ' J22: the main window's "Indexs" link shows the index charts; a bar size picked there reloads
     ' every index chart in it; the layout button puts them in two columns and back in one.
     <Fact>

@@ -347,7 +347,7 @@ Public Class Jobs_Data
     Public Sub TradesButtonFillsTheGridFromTheDataServerAndItGrows()
         UI.Run(Sub()
                    Using Link As New DataLink(StandIn.DcPort)
-                       Dim Detail = CtrlDetailWindow(1)
+                       Dim Detail = CtrlDetailWindow(1), Before = Detail.MySymbol
                        Detail.Cmb_Symbol.Text = "US.PNY"
                        Type(Detail.Cmb_Symbol, ControlChars.Cr)
                        Link.WaitFor(1, "u1||ReqL2|US.PNY")
@@ -366,6 +366,9 @@ Public Class Jobs_Data
                        End With
                        Dim Clock = TimeZoneInfo.ConvertTimeFromUtc(Date.UtcNow, TimeZoneInfo.FindSystemTimeZoneById("America/New_York"))
                        Assert.Contains(CStr(Trades.Grid_Exc.Item(3, 0).Value), {Clock.ToString("HH:mm"), Clock.AddMinutes(-1).ToString("HH:mm")})
+                       ' The window shows its symbol again (the stand-in's symbol leaves its level 1).
+                       Detail.Cmb_Symbol.Text = Before
+                       If Before <> "" Then Type(Detail.Cmb_Symbol, ControlChars.Cr)
                    End Using
                End Sub)
     End Sub
