@@ -46,9 +46,7 @@ Module SectorAndWatchList
         MyTreeView.Nodes.Clear()
         Dim oParent As Object
         If Not File.Exists(CurrentSectorFile) Then Exit Sub
-        Dim B1 As String = File.ReadAllText(CurrentSectorFile)
-        ' Lines are split on CR+LF only.
-        SectorFileStr = Split(B1, ControlChars.CrLf)
+        SectorFileStr = File.ReadAllLines(CurrentSectorFile)
         oParent = MyTreeView
         Dim oNode As Object
         For i = 0 To SectorFileStr.Length - 1

@@ -200,6 +200,29 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
+    ' J48: the watch lists and user sectors come back whole after switching the list box away and
+    ' back, from files with this machine's line ends (as the program writes them).
+    <Fact>
+    Public Sub WatchListsAndUserSectorsComeBackAfterSwitching()
+        UI.Run(Sub()
+                   Dim WatchFile = WatchList.WatchListFile
+                   Dim Kept = If(File.Exists(WatchFile), File.ReadAllBytes(WatchFile), Nothing)
+                   File.WriteAllLines(WatchFile, {"Day^^^^CA.WLA", "Swing^^^^", "Long^^^^"})
+                   File.WriteAllLines(PublicVar_C.DataDir_C & "\Sector\SectorUser.txt", {"Gold^^^^", "Oil^^^^"})
+                   Try
+                       PickList("SectorUser")
+                       Panel_WatchList.Cmb_WatchListSector.Text = "WatchList"
+                       Panel_WatchList.Cmb_WatchListSector.Text = "SectorUser"
+                       Assert.Equal({"Gold", "Oil"}, Panel_WatchList.TreeView_SectorUser.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text).OrderBy(Function(x) x))
+                       Panel_WatchList.Cmb_WatchListSector.Text = "WatchList"
+                       Assert.Equal({"Day", "Long", "Swing"}, Panel_WatchList.TreeView_SectorUser.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text).OrderBy(Function(x) x))
+                   Finally
+                       PutListBack()
+                       If Kept Is Nothing Then File.Delete(WatchFile) Else File.WriteAllBytes(WatchFile, Kept)
+                   End Try
+               End Sub)
+    End Sub
+
     ' J49: the server's sector names make the tree of ServerSector_CA; a click lists the securities
     ' of that sector; deleting a symbol from a server sector is refused.
     <Fact>
