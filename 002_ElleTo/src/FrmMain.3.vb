@@ -20,9 +20,9 @@ Partial Public Class FrmMain
                             ' This InStr uses binary comparison, so only an exact-case "Local\"
                             ' prefix is mapped to the data folder.
                             If InStr(str, "Local\") > 0 Then
-                                ' Replace swaps every occurrence: "Local\Tech\map.png" becomes
-                                ' DataDir_C & "\PropertyMap\Tech\map.png".
-                                str = str.Replace("Local\", DataDir_C & "\PropertyMap\")
+                                ' The file of the leaf, in its folder under DataDir_C & "\PropertyMap"
+                                ' (the tree was read from those folders).
+                                str = IO.Path.Combine(DataDir_C & "\PropertyMap", mouseNode.Parent.Text, mouseNode.Text)
                             Else
                                 ' Other leaves navigate to the node text alone, so that text has
                                 ' to be a complete URI that WebView2 accepts; anything else throws

@@ -19,6 +19,9 @@ Namespace Microsoft.Web.WebView2.Core
         End Sub
 
         Public Sub Navigate(uri As String)
+            ' A local file is read by its name: Mono's Uri takes the backslashes in this machine's
+            ' file names for separators, which names another file.
+            If IO.File.Exists(uri) Then Navigation += 1 : Show(uri, IO.File.ReadAllText(uri), True) : Return
             Fetch(New Uri(uri))
         End Sub
 

@@ -232,13 +232,14 @@ Public Class Jobs_Workspace
     End Sub
 
     ' J72: the local property maps of at least 1 KB make the Local branch of the Maps tree; a click
-    ' on one opens it in the news window.
+    ' on one shows it in the news window. (Run without .ci/test's MONO_IOMAP, the data folder keeps
+    ' the backslashes in its names, as the run folder does.)
     <Fact>
     Public Sub LocalPropertyMapsMakeTheTreeAndAClickOpensOne()
         UI.Run(Sub()
                    Dim Dir = Path.Combine(PublicVar_C.DataDir_C & "\PropertyMap", "Yukon")
                    Directory.CreateDirectory(Dir)
-                   File.WriteAllText(Path.Combine(Dir, "Claims.html"), "<html><body>" & New String("x"c, 1500) & "</body></html>")
+                   File.WriteAllText(Path.Combine(Dir, "Claims.html"), "<html><body>Yukon claims" & New String(" "c, 1500) & "</body></html>")
                    File.WriteAllBytes(Path.Combine(Dir, "Tiny.png"), New Byte(99) {})
                    Try
                        With MainForm_ATM
@@ -251,7 +252,7 @@ Public Class Jobs_Workspace
                                Invoke(.TreeViewSectorMap, {New TreeNodeMouseClickEventArgs(Leaf, MouseButtons.Left, 1, Leaf.Bounds.X + 3, Leaf.Bounds.Y + 3)})
                        End With
                        Dim News = ElleTo.My.MyProject.Forms.Frm_NewsContent
-                       IBJobTests.WaitFor(Function() News.WebView2_NewsContent.Source IsNot Nothing AndAlso News.WebView2_NewsContent.Source.ToString.EndsWith("Claims.html"), "the map")
+                       IBJobTests.WaitFor(Function() News.WebView2_NewsContent.Controls(0).Text.Contains("Yukon claims"), "the map's page")
                        News.TopMost = False
                        News.Close()
                    Finally
