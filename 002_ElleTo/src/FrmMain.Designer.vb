@@ -699,7 +699,7 @@ Partial Class FrmMain
         Me.Dgv_L1Test.Location = New System.Drawing.Point(6, 28)
         Me.Dgv_L1Test.Name = "Dgv_L1Test"
         Me.Dgv_L1Test.RowHeadersWidth = 62
-        Me.Dgv_L1Test.Size = New System.Drawing.Size(45760, 22223)
+        Me.Dgv_L1Test.Size = New System.Drawing.Size(998, 388)
         Me.Dgv_L1Test.TabIndex = 246
         Me.Dgv_L1Test.Tag = "Dgv_L1Test"
         '

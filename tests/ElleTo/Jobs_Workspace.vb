@@ -322,4 +322,27 @@ Public Class Jobs_Workspace
                    End With
                End Sub)
     End Sub
+
+    ' J75: the Advanced page's Test tab opens with its grid inside the tab, and its
+    ' GetCurrentDayClose button takes each US security's last price as the day's close.
+    <Fact>
+    Public Sub AdvancedTestTabOpensAndItsButtonTakesTheDayClose()
+        UI.Run(Sub()
+                   Dim Sec = GetSecurityFromSymbol("US.DCLS", True)
+                   Sec.LastPrice = 12.5
+                   With MainForm_ATM
+                       Press(.Btn_Advanced)
+                       .TabControl_Advanced.SelectedTab = .TabPage_Test
+                       Try
+                           Assert.True(.TabPage_Test.ClientRectangle.Contains(.Dgv_L1Test.Bounds), .Dgv_L1Test.Bounds.ToString)
+                           Press(.Btn_GetCurrentDayClose)
+                           Assert.Equal(12.5F, Sec.Close_CurrentDay)
+                           Assert.Matches("^UseTime:.+ms$", .Lbl_CurrentDayCloseUseTime.Text)
+                       Finally
+                           .TabControl_Advanced.SelectedIndex = 0
+                           .Panel_Advanced.Visible = False
+                       End Try
+                   End With
+               End Sub)
+    End Sub
 End Class
