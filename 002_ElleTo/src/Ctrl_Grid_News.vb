@@ -109,6 +109,8 @@ Public Class Ctrl_Grid_News
                 ' designer's column order. Moving that column changes which value goes out with
                 ' the event.
                 For row = .SelectedRows.Count - 1 To 0 Step -1
+                    ' Rows made from the RowTemplate share its style under Mono: the row gets its own copy.
+                    .SelectedRows(row).DefaultCellStyle = .SelectedRows(row).DefaultCellStyle.Clone()
                     .SelectedRows(row).DefaultCellStyle.BackColor = Color.Yellow
                     CurrNewsId = .SelectedRows(row).Cells(0).Value.ToString
                     If CurrNewsId IsNot Nothing Then
@@ -195,6 +197,7 @@ Public Class Ctrl_Grid_News
                     Exit For 'Found, update, then exit For
                 End If
             Next
+            DgvNews.SelectedRows.Item(0).DefaultCellStyle = DgvNews.SelectedRows.Item(0).DefaultCellStyle.Clone()
             DgvNews.SelectedRows.Item(0).DefaultCellStyle.Font = New Font(DgvNews.Font, FontStyle.Regular)
             DgvNews.SelectedRows.Item(0).Visible = False
             NewsProcess.SaveNews(NewsType)

@@ -310,6 +310,8 @@ NextN:
                     Grid.Rows(0).Cells(TitleCellNum).ToolTipText = News.NewsTitle
                 End If
                 If .Important Then
+                    ' Rows made from the RowTemplate share its style under Mono: the row gets its own copy.
+                    Grid.Rows(0).DefaultCellStyle = Grid.Rows(0).DefaultCellStyle.Clone()
                     Grid.Rows(0).DefaultCellStyle.BackColor = Color.Yellow
                     Grid.Rows(0).DefaultCellStyle.ForeColor = Color.Black
                 End If

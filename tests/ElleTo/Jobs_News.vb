@@ -216,6 +216,31 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
+    ' J30: hiding a symbol leaves the other rows' font; marking one row important paints that row
+    ' alone, and a cancel from the Important grid paints back that row alone.
+    <Fact>
+    Public Sub HiddenAndImportantNewsChangeTheirOwnRowOnly()
+        UI.Run(Sub()
+                   FromServer("Alert_News", String.Join("^^^", {"HYA", "HYB", "HYC"}.Select(Function(S, i) News("SW_US:9310" & i, S, "1.00", S & " Corp Update"))))
+                   With Panel_News.PanelNewsUS
+                       Dim Plain = .DgvNews.Rows(0).InheritedStyle.BackColor
+                       Dim RowFont = .DgvNews.Rows(1).InheritedStyle.Font
+                       Dim Backs = Function() .DgvNews.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.InheritedStyle.BackColor).ToArray()
+                       SelectRow(Panel_News.PanelNewsUS, 0)
+                       .ToolStripMenuItemNewsFiltSymbol.PerformClick()
+                       Assert.Equal(RowFont, .DgvNews.Rows(1).InheritedStyle.Font)
+                       SelectRow(Panel_News.PanelNewsUS, 1)
+                       .ToolStripMenuItemNewsImportant.PerformClick()
+                       Assert.Equal({Plain, Drawing.Color.Yellow, Plain}, Backs())
+                       SelectRow(Panel_News.PanelNewsUS, 2)
+                       .ToolStripMenuItemNewsImportant.PerformClick()
+                       SelectRow(Panel_News.PanelNewsImportant, Symbols(Panel_News.PanelNewsImportant.DgvNews).ToList.IndexOf("US.HYB"))
+                       Panel_News.PanelNewsImportant.ToolStripMenuItemCancelImportant.PerformClick()
+                       Assert.Equal({Plain, Plain, Drawing.Color.Yellow}, Backs())
+                   End With
+               End Sub)
+    End Sub
+
     ' J30: "processed" on a row goes to the data server, whose notice ticks the row for every user.
     <Fact>
     Public Sub ProcessedNewsGoesToTheServerAndItsNoticeTicksTheRow()
