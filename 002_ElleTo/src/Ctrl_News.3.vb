@@ -75,7 +75,7 @@ Partial Public Class Ctrl_News
                 Else
                     strSymbol = strFormer
                 End If
-                .WebSWSymbol.Navigate("http://www.stockwatch.com/Quote/Detail.aspx?symbol=" & strSymbol & "&region=C&SubmitSource=TextSymbol")
+                .WebSWSymbol.Navigate(My.Settings.NewsSite_SW & "/Quote/Detail.aspx?symbol=" & strSymbol & "&region=C&SubmitSource=TextSymbol")
                 .txtSymbolChged.Text = strFormer
                 .txtSymbolChged.Focus()
 
@@ -360,7 +360,7 @@ Partial Public Class Ctrl_News
             strSortby = "date"
         End If
 
-        Dim strURL As String = "http://www.stockwatch.com/newsit/newsit_resul4.aspx?" & "searchexp=" & strKeyWords & "&startdate=" & strFrom & "&enddate=" & strTo & "&indexes=swbull" & "&sortby=" & strSortby & "&stemming=Y&stype=boolean&fuzzy=0&phonic=N&result=1000"
+        Dim strURL As String = My.Settings.NewsSite_SW & "/newsit/newsit_resul4.aspx?" & "searchexp=" & strKeyWords & "&startdate=" & strFrom & "&enddate=" & strTo & "&indexes=swbull" & "&sortby=" & strSortby & "&stemming=Y&stype=boolean&fuzzy=0&phonic=N&result=1000"
 
         Frm_NewsContent.WebView2_NewsContent.CoreWebView2.Navigate(strURL)
 
@@ -437,7 +437,7 @@ Partial Public Class Ctrl_News
                             NewsLink = Get_Value2(NewsLink, "href=\""", "\", 0)
                             ' Turns "&amp;" into "&" so the query string of the link works.
                             NewsLink = Replace(NewsLink, "amp;", "")
-                            NewsLink = "https://www.stockwatch.com" & NewsLink
+                            NewsLink = My.Settings.NewsSite_SW & NewsLink
                             .NewsLink = NewsLink
 
                             Pos = InStr(arr1(4), "href=")
@@ -499,7 +499,7 @@ Partial Public Class Ctrl_News
     ''' </summary>
     Public Sub NewsSearch()
         Dim frm As Frm_NewsContent = Frm_NewsContent
-        frm.WebView2_NewsContent.Source = New Uri("https://www.stockwatch.com/News/Search.aspx")
+        frm.WebView2_NewsContent.Source = New Uri(My.Settings.NewsSite_SW & "/News/Search.aspx")
         frm.Text = "NewsSearch"
 
         If frm.Visible = False Then

@@ -376,7 +376,7 @@ Module GeneralFunctions
         Dim ss As String, RtStr As String = ""
         Dim k As Integer, k1 As Integer, k2 As Integer, SearchUrl As String
         Dim ExChange As String
-        SearchUrl = "https://www.stockwatch.com/utilit/utilit_snapsh_result.aspx?action=go&symbol=" &
+        SearchUrl = My.Settings.NewsSite_SW & "/utilit/utilit_snapsh_result.aspx?action=go&symbol=" &
                 SearchSymbol & "&region=C&lookup=symbol&snapshot=default"
         ss = GetWebSourceSW(SearchUrl, mSWCookieContainer, True, "", "", "UTF-8", "")
         ' Scrapes the public result page. The symbol sits between the first ">" and "</A>" in a

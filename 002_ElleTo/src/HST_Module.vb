@@ -484,7 +484,7 @@ Module HST_Module
                     .TimePublished = ss4(1)
                     .NewsType = ss4(2)
                     .NewsTitle = ss4(3)
-                    .NewsLink = "http://www.stockwatch.com/News/Item/" + ss4(5)
+                    .NewsLink = My.Settings.NewsSite_SW & "/News/Item/" + ss4(5)
                   End With
                   News_List.Add(NN)
                 End If

@@ -1,7 +1,7 @@
-' My.Settings: the program's own settings. The broker web sites' and the update site's addresses
-' (scheme and host, no trailing slash) default to the real sites; a run on this machine sets them to the
-' stand-ins (stubs/BrokerSites, stubs/DataServer) in ElleTo.exe.config's applicationSettings section
-' (start.sh does) or through My.Settings.
+' My.Settings: the program's own settings. The broker web sites', the news site's and the update site's
+' addresses (scheme and host, no trailing slash) default to the real sites; a run on this machine sets them
+' to the stand-ins (stubs/BrokerSites, stubs/DataServer) in ElleTo.exe.config's applicationSettings
+' section (start.sh does) or through My.Settings.
 Namespace My
 
     Partial Friend NotInheritable Class MySettings
@@ -102,6 +102,16 @@ Namespace My
             End Get
             Set
                 Me("BrokerSite_CI") = Value
+            End Set
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("https://www.stockwatch.com")>
+        Public Property NewsSite_SW() As String
+            Get
+                Return CType(Me("NewsSite_SW"), String)
+            End Get
+            Set
+                Me("NewsSite_SW") = Value
             End Set
         End Property
 

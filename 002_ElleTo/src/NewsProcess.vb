@@ -503,7 +503,7 @@ NextN:
         If Source.ToUpper = "SEDAR" Then
             WebView.Source = New System.Uri("http://" & ServerIP_ASM & ":188" & NewsBody)
         Else
-            LocalNewsSource = Replace(NewsBody, "src=""/News", "src=""https://www.stockwatch.com/News")
+            LocalNewsSource = Replace(NewsBody, "src=""/News", "src=""" & My.Settings.NewsSite_SW & "/News")
             KeyWordFound = False
 
 

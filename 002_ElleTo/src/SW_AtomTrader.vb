@@ -2,7 +2,7 @@ Imports System.Net
 
 Module SW_AtomTrader
     Sub GetSec1YearNews(ByRef mSecurity As SecurityClass, myStockRegion As String)
-        Dim myurl As String = "https://www.stockwatch.com/News/Search.aspx?wire=0&symbolchanges=Y&symbol=" & mSecurity.TickerShort & "&region=" & myStockRegion
+        Dim myurl As String = My.Settings.NewsSite_SW & "/News/Search.aspx?wire=0&symbolchanges=Y&symbol=" & mSecurity.TickerShort & "&region=" & myStockRegion
         Dim url As String = myurl
         Dim str As String = GetWebSourceSW(url, Nothing, True, "", "", "UTF-8", "")
 
@@ -37,7 +37,7 @@ Module SW_AtomTrader
                     ' If the price cell text is not numeric, CSng throws and this Sub exits with
                     ' the list only partly rebuilt.
                     .NewsTimePrice = CSng(Get_Value2(NewsSplit(i), "xright"">", "</td>", 1))
-                    .NewsLink = "https://www.stockwatch.com" & Get_Value2(NewsSplit(i), "href='", "'", 0)
+                    .NewsLink = My.Settings.NewsSite_SW & Get_Value2(NewsSplit(i), "href='", "'", 0)
                     .NewsTitle = Get_Value2(NewsSplit(i), ">", "<", 0)
                     .NewsTitle = .NewsTitle.Replace(" ¢ € œ", Chr(34))
                     .NewsTitle = .NewsTitle.Replace(" ¢ €", Chr(34))
