@@ -16,8 +16,8 @@ cd "$(dirname "$0")"
 Root=$PWD
 Run=${ELLETO_RUN:-$Root/run}
 dotnet build 002_ElleTo/src/ElleTo.vbproj -nologo -v q
-# My.Settings' sites point at the stand-ins: stubs/BrokerSites on 8400 (each site under its real host's
-# name) and the update site on the account server's file share.
+# My.Settings' sites point at the stand-ins: stubs/BrokerSites on 8400 (the broker and news sites, each
+# under its real host's name) and the update site on the account server's file share.
 python3 - 002_ElleTo/src/MySettings.vb 002_ElleTo/src/bin/Debug/net48/ElleTo.exe.config <<'PY'
 import re, sys
 Src, Config = sys.argv[1:]

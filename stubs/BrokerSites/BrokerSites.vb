@@ -1,8 +1,9 @@
 ' BrokerSites: a stand-in for the brokers' web sites (NB, QT, DJ, TDUS, TDCA, CI) on 127.0.0.1.
 ' Each site lives under a path named by its real host, e.g. http://127.0.0.1:8400/client.bnc.ca,
 ' so ElleTo's My.Settings.BrokerSite_* point at it. Users, accounts, positions and orders come from
-' BrokerSites.json beside the program; orders placed, modified or cancelled change that state.
-' Usage: BrokerSites [port]   (default 8400)
+' BrokerSites.json beside the program; orders placed, modified or cancelled change that state. The news
+' site (NewsSite.vb) is served the same way.
+' Usage: BrokerSites [port] [news file]   (default 8400, NewsSite.txt)
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.IO
@@ -30,6 +31,7 @@ Partial Module BrokerSites
 
     Sub Main(args As String())
         If args.Length > 0 Then Port = CInt(args(0))
+        If args.Length > 1 Then NewsFile = args(1)
         Data = JObject.Parse(File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "BrokerSites.json")))
         Dim Listener As New TcpListener(IPAddress.Loopback, Port)
         Listener.Start()
@@ -85,6 +87,7 @@ Partial Module BrokerSites
         Dim Query = Web.HttpUtility.ParseQueryString(Uri.Query)
         Dim Parts As String() = Uri.AbsolutePath.TrimStart("/"c).Split({"/"c}, 2)
         Dim Host As String = Parts(0), Rest As String = If(Parts.Length > 1, Parts(1), "")
+        If Host = "www.stockwatch.com" Then Return NewsSite(Rest, Query, Status, ContentType)
         If Not Hosts.ContainsKey(Host) Then Status = "404 Not Found" : Return "{""message"":""No such site""}"
         Dim BK As String = Hosts(Host)
         Dim Site As JObject = Data(BK)

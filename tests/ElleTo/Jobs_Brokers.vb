@@ -17,10 +17,10 @@ Public Class BrokerSitesStandIn
     ReadOnly DataDir As String = PublicVar_C.DataDir_C, Zone As TimeZoneInfo = PublicVar_C.EasternZone
     ReadOnly ConfirmLMT As Boolean = AtomSettings.OrderSettings.OrderLMTNeedConfirmation, ConfirmCancel As Boolean = AtomSettings.OrderSettings.OrderCancelNeedConfirmation
 
-    Public Sub New()
-        Dim Port = IBJobTests.FreePort()
+    ' stubs/BrokerSites on the port, with the news items of the file given (or its own), once it answers.
+    Public Shared Function Run(Port As Integer, Optional NewsFile As String = "") As Process
         Dim Exe = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/BrokerSites/bin/Debug/net48/BrokerSites.exe"))
-        Proc = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Port) With {.UseShellExecute = False})
+        Run = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & Port & If(NewsFile = "", "", " """ & NewsFile & """")) With {.UseShellExecute = False})
         IBJobTests.WaitFor(Function()
                                Try
                                    Using Client As New Sockets.TcpClient("127.0.0.1", Port)
@@ -30,6 +30,11 @@ Public Class BrokerSitesStandIn
                                    Return False
                                End Try
                            End Function, "the broker sites")
+    End Function
+
+    Public Sub New()
+        Dim Port = IBJobTests.FreePort()
+        Proc = Run(Port)
         Dim Site = "http://127.0.0.1:" & Port & "/"
         With Global.ElleTo.My.MySettings.Default
             .BrokerSite_NB = Site & "client.bnc.ca" : .BrokerSite_NB_Api = Site & "iiroc.investments.apis.bnc.ca"

@@ -32,7 +32,7 @@ Public Class Jobs_Charts
         Application.DoEvents()
     End Sub
 
-    Private Shared Sub TypeEnter(Box As Object, Text As String)
+    Friend Shared Sub TypeEnter(Box As Object, Text As String)
         Box.Text = Text
         Raise(Box, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub

@@ -27,13 +27,13 @@ Public Class Jobs_Lists
 
     ' The watch-list panel on screen with the list the user picks (the pick loads it once the
     ' start is over); then the watch list again, without the test's user sectors.
-    Private Shared Sub PickList(Name As String)
+    Friend Shared Sub PickList(Name As String)
         PublicVar_C.InitializeFinished = True
         Press(MainForm_ATM.Btn_WatchList)
         Panel_WatchList.Cmb_WatchListSector.Text = Name
     End Sub
 
-    Private Shared Sub PutListBack()
+    Friend Shared Sub PutListBack()
         Panel_WatchList.Cmb_WatchListSector.Text = "WatchList"
         PublicVar_C.InitializeFinished = False
         File.Delete(PublicVar_C.DataDir_C & "\Sector\SectorUser.txt")

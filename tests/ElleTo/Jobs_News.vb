@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.IO
 Imports System.Reflection
 Imports System.Text.RegularExpressions
@@ -6,19 +7,21 @@ Imports ElleTo
 Imports Xunit
 
 ' Jobs of section D (news) through the program's own code, in the shared main window. News comes
-' from the data server live (Alert_News, after the start-up's AllNews_US). The stockwatch pages
-' (J32's search, J33's quote page, J34's 1-year list) are at fixed outside addresses: no test
-' goes there.
+' from the data server live (Alert_News, after the start-up's AllNews_US). The news site's pages
+' (J32's search, J34's 1-year list) come from stubs/BrokerSites, with the news items of the class's
+' fixture, where My.Settings.NewsSite_SW points while a test runs.
 <Collection("Main window")>
 Public Class Jobs_News
     Implements IDisposable, IClassFixture(Of Jobs_News.Server)
     Private ReadOnly UI As MainWindow
     Private ReadOnly Fixture As Server
+    Private ReadOnly Site As String = ElleTo.My.MySettings.Default.NewsSite_SW
 
     Public Sub New(UI As MainWindow, Fixture As Server)
         Me.UI = UI
         Me.Fixture = Fixture
         ProgramWindow.Ready(UI)
+        ElleTo.My.MySettings.Default.NewsSite_SW = Fixture.Site
         ' Live news is taken once the start-up has had the whole US list.
         PublicVar_C.User.GotAllNews_US = True
     End Sub
@@ -39,6 +42,7 @@ Public Class Jobs_News
                    NewsProcess.UnReadNewsNum_CA = 0 : NewsProcess.UnReadNewsNum_US = 0
                    NewsProcess.UnReadSedarNum_CA = 0 : NewsProcess.UnReadSedarNum_US = 0
                    ElleTo.My.MyProject.Forms.Frm_NewsContent.Visible = False
+                   ElleTo.My.MySettings.Default.NewsSite_SW = Site
                End Sub)
     End Sub
 
@@ -302,32 +306,41 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J32: the symbols of a stockwatch key-word search, read from the page the browser holds, fill
-    ' the search grid (the search itself goes to stockwatch's fixed address; here the page is given
-    ' to the browser as it comes).
+    ' J32: the news search opens the news site's search page, which lists the latest items; "Get
+    ' Result List" takes their symbols to the search grid, one row a symbol, "SendToWatchList" writes
+    ' them to the sector chosen in the watch-list panel, and the list is cleared.
     <Fact>
-    Public Sub SymbolsHarvestedFromTheSearchPageFillTheSearchGrid()
+    Public Sub NewsSearchListsTheSitesItemsWhoseSymbolsGoToTheChosenWatchList()
         UI.Run(Sub()
                    Dim Frm = NewsBrowser()
-                   GetSecurityFromSymbol("CA.HVA", True)
-                   GetSecurityFromSymbol("US.HVB", True)
-                   Dim Row = vbLf & vbTab & vbTab & vbTab & vbTab & "<td>{0}</td><td><a href=""/Quote/Detail?{1}"">{2}</a></td><td>x</td><td>y</td><td><a href=""/News/Item/{3}?a=1&amp;b=2"">{4}</a></td></tr>"
-                   Frm.WebView2_NewsContent.CoreWebView2.NavigateToString("<html><body><h1>Keyword Search Results</h1><table><tr><th>Date</th><th>Synopsis</th></tr><tr>" &
-                       String.Format(Row, "2024-01-02", "C:HVA", "HVA", "Z-C!1", "Hva Finds Lithium") & "<tr>" &
-                       String.Format(Row, "2024-01-03", "U:HVB", "HVB", "Z-U!2", "Hvb Lithium Deal") & "</table></body></html>")
-                   With Panel_News
-                       Press(.BtnGetSecList)
-                       Assert.Equal({"CA.HVA", "US.HVB"}, Symbols(.PanelNewsSearch.DgvNews))
-                       Assert.Equal("Hva Finds Lithium", Cell(.PanelNewsSearch, 0, "Title"))
-                       Assert.Equal("https://www.stockwatch.com/News/Item/Z-C!1?a=1&b=2", Cell(.PanelNewsSearch, 0, "Link"))
-                       Press(.BtnClearSymbolList)
-                       Assert.Empty(Symbols(.PanelNewsSearch.DgvNews))
-                   End With
+                   GetSecurityFromSymbol("CA.NSA", True)
+                   GetSecurityFromSymbol("US.NSB", True)
+                   Dim SectorFile = PublicVar_C.DataDir_C & "\Sector\SectorUser.txt"
+                   File.WriteAllText(SectorFile, "Picks^^^^CA.ADA" & vbCrLf)
+                   Try
+                       With Panel_News
+                           Press(.Btn_NewsSearch)
+                           IBJobTests.WaitFor(Function() Frm.WebView2_NewsContent.Controls(0).Text.Contains("Nsb Inc Signs Deal"), "the search page")
+                           Press(.BtnGetSecList)
+                           Assert.Equal({"CA.NSA", "US.NSB"}, Symbols(.PanelNewsSearch.DgvNews))
+                           Assert.Equal("Nsa Mining Drills 20 m", Cell(.PanelNewsSearch, 0, "Title"))
+                           Assert.Equal(Fixture.Site & "/News/Item/Z-C!501", Cell(.PanelNewsSearch, 0, "Link"))
+                           Jobs_Lists.PickList("SectorUser")
+                           Panel_WatchList.TreeView_SectorUser.SelectedNode = Panel_WatchList.TreeView_SectorUser.Nodes(0)
+                           Press(.BtnSendSymbolToWatchList)
+                           Assert.Equal({"CA.NSA", "US.NSB"}, Symbols(Panel_WatchList.Dgv_Sector))
+                           Assert.Equal("Picks^^^^CA.ADA|CA.NSA|US.NSB", File.ReadAllLines(SectorFile)(0))
+                           Press(.BtnClearSymbolList)
+                           Assert.Empty(Symbols(.PanelNewsSearch.DgvNews))
+                       End With
+                   Finally
+                       Jobs_Lists.PutListBack()
+                   End Try
                End Sub)
     End Sub
 
     ' J33: a symbol-change notice from the data server is listed for the editors (a paid
-    ' entitlement, set here). Its fix opens stockwatch's quote page at a fixed address: not tested.
+    ' entitlement, set here). Its fix (a dialog on the news site's quote page) is not tested.
     <Fact>
     Public Sub SymbolChangeNoticeIsListed()
         UI.Run(Sub()
@@ -345,27 +358,25 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J34: a row of a detail window's 1-year news list asks the data server for the item's content.
-    ' The list comes from stockwatch's search page at a fixed address: here it is as that fetch
-    ' leaves it.
+    ' J34: a detail window shown on a symbol lists the symbol's items of the past year from the news
+    ' site, another symbol its own; a row asks the data server for the item's content.
     <Fact>
-    Public Sub OneYearNewsRowAsksTheServerForItsContent()
+    Public Sub DetailWindowListsTheSymbolsNewsOfThePastYearAndARowAsksForItsContent()
         UI.Run(Sub()
                    Call Link()
-                   Dim Sec = GetSecurityFromSymbol("CA.YRA", True)
-                   Sec.RecentNewsList.Add(New NewsClass With {.TimePublished = "2024-01-02 09:30", .NewsTimePrice = 1.25F, .NewsTitle = "Yra Annual Results", .NewsLink = "https://www.stockwatch.com/News/Item/Z-C!98001/C/YRA"})
+                   GetSecurityFromSymbol("CA.NSA", True)
+                   GetSecurityFromSymbol("US.NSB", True)
                    Dim Detail = CtrlDetailWindow(0)
-                   Dim Was = Detail.MySymbol
-                   Detail.MySymbol = Sec.Symbol
-                   Detail.MySecurity = Sec
+                   Dim Titles = Function() Detail.DgvRecentNewsList.Rows.Cast(Of DataGridViewRow).Select(Function(R) R.Cells(2).Value).ToArray()
                    Try
-                       PutSec1YearNewsInGrid(Sec)
-                       Assert.Equal("01-02 09:30", Detail.DgvRecentNewsList(0, 0).Value)
+                       Jobs_Charts.TypeEnter(Detail.Cmb_Symbol, "US.NSB")
+                       Assert.Equal({"Nsb Inc Signs Deal"}, Titles())
+                       Jobs_Charts.TypeEnter(Detail.Cmb_Symbol, "CA.NSA")
+                       Assert.Equal({"Nsa Mining Drills 20 m", "Nsa Mining Raises Funds"}, Titles())
                        ClickCell(Detail.DgvRecentNewsList, 0, 2)
-                       Link().WaitFor(1, "u1||ReqNewsContent|CA^^^SW_CA^^^Z-C!98001^^^" & Detail.Name & "^^^News^^^https://www.stockwatch.com/News/Item/Z-C!98001/C/YRA")
+                       Link().WaitFor(1, "u1||ReqNewsContent|CA^^^SW_CA^^^Z-C!501^^^" & Detail.Name & "^^^News^^^" & Fixture.Site & "/News/Item/Z-C!501")
                    Finally
                        Detail.DgvRecentNewsList.Rows.Clear()
-                       Detail.MySymbol = Was
                    End Try
                End Sub)
     End Sub
@@ -373,12 +384,28 @@ Public Class Jobs_News
     ' One data link for the tests of the class, made by the first that needs it (on the window's
     ' thread) and closed after the last: a link closed and made again raises the old link's error
     ' on the new one.
+    ' The news site of stubs/BrokerSites for the class too, with news items of its own: CA.NSA has two
+    ' within the past year and one before it, US.NSB one.
     Public Class Server
         Implements IDisposable
         Friend Link As Jobs_Data.DataLink
+        Friend ReadOnly Site As String
+        ReadOnly Items As String, Proc As Process
+
+        Public Sub New()
+            Dim Port = IBJobTests.FreePort()
+            Dim Item = Function(Symbol As String, Days As Integer, Title As String, Id As String) String.Join("|", {Symbol, Now.AddDays(Days).ToString("yyyy-MM-dd HH:mm"), "1.25", Title, Id})
+            Items = Path.Combine(Path.GetTempPath(), "ElleTo-News-" & Port & ".txt")
+            File.WriteAllLines(Items, {Item("CA.NSA", -2, "Nsa Mining Drills 20 m", "Z-C!501"), Item("US.NSB", -5, "Nsb Inc Signs Deal", "Z-U!502"),
+                                       Item("CA.NSA", -30, "Nsa Mining Raises Funds", "Z-C!503"), Item("CA.NSA", -400, "Nsa Mining Annual Meeting", "Z-C!504")})
+            Proc = BrokerSitesStandIn.Run(Port, Items)
+            Site = "http://127.0.0.1:" & Port & "/www.stockwatch.com"
+        End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
             If Link IsNot Nothing Then Link.Dispose()
+            Proc.Kill()
+            File.Delete(Items)
         End Sub
     End Class
 
