@@ -234,9 +234,9 @@ Partial Public Class Ctrl_DetailWindow
             .SubExChange = MySecurity.SubExChange
 
 
-            ' The cancel type goes out as the order action. Only SubExChange is copied from the
-            ' security.
-            .OrderAction = CancelType
+            ' The cancel type is the order type CancelOrdersL2 selects on. Only SubExChange is
+            ' copied from the security.
+            .OrderType = CancelType
             .OrderStatus = ""
         End With
 

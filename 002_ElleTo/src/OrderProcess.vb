@@ -179,9 +179,10 @@ Module OrderProcess
         Dim AccountName As String = NeedCancelOrder.AccountName
         If Not AccountList_ATM.Contains(AccountName) Then Exit Sub
         With CType(AccountList_ATM(AccountName), Class_Account)
+            ' Each case walks a copy of the list: the broker's answers change it during the pauses.
             Select Case NeedCancelOrder.OrderType.ToUpper
                 Case "CANCELBID"
-                    For Each TmpOrder As Class_Order In .AccountOrderList
+                    For Each TmpOrder As Class_Order In .AccountOrderList.ToList
                         If TmpOrder.Symbol = NeedCancelOrder.Symbol And TmpOrder.OrderAction.ToUpper = "BUY" Then
                             ' Buys at or above the current bid are cancelled. With bid 10.00, buys
                             ' at 10.00 and 10.02 go, and 9.99 stays. TmpSecurity must exist for
@@ -196,7 +197,7 @@ Module OrderProcess
                         End If
                     Next
                 Case "CANCELASK"
-                    For Each TmpOrder As Class_Order In .AccountOrderList
+                    For Each TmpOrder As Class_Order In .AccountOrderList.ToList
                         If TmpOrder.Symbol = NeedCancelOrder.Symbol And TmpOrder.OrderAction.ToUpper = "SELL" Then
                             ' Sells at or below the current ask are cancelled. With ask 10.05,
                             ' sells at 10.05 and 10.03 go, and 10.06 stays.
@@ -207,14 +208,14 @@ Module OrderProcess
                         End If
                     Next
                 Case "CANCELALLBUY"
-                    For Each TmpOrder As Class_Order In .AccountOrderList
+                    For Each TmpOrder As Class_Order In .AccountOrderList.ToList
                         If TmpOrder.Symbol = NeedCancelOrder.Symbol And TmpOrder.OrderAction.ToUpper = "BUY" Then
                             PlaceOrder(TmpOrder, "Cancel")
                             SharedFuncitons.Delay(200)
                         End If
                     Next
                 Case "CANCELALLSELL"
-                    For Each TmpOrder As Class_Order In .AccountOrderList
+                    For Each TmpOrder As Class_Order In .AccountOrderList.ToList
                         If TmpOrder.Symbol = NeedCancelOrder.Symbol And TmpOrder.OrderAction.ToUpper = "SELL" Then
                             PlaceOrder(TmpOrder, "Cancel")
                             SharedFuncitons.Delay(200)

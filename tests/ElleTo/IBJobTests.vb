@@ -97,6 +97,15 @@ Public Class IBJobTests
         WaitFor(Function() C_IB.AllAccountOrderList_BK.Count = 1, "the open orders")
     End Sub
 
+    ''' <summary>The first detail window with a limit order of Qty shares of US.MSFT for the IB account, sent without a prompt.</summary>
+    Private Shared Function DetailWindowOrder(Qty As String) As Ctrl_DetailWindow
+        AtomSettings.OrderSettings.OrderLMTNeedConfirmation = False
+        DetailWindowOrder = CtrlDetailWindow(0)
+        With DetailWindowOrder
+            .Cmb_Account.Text = "IB_DU1000001" : .Cmb_Symbol.Text = "US.MSFT" : .Cmb_OrderType.Text = "LMT" : .Txt_OrderQty.Text = Qty
+        End With
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         ' The next test's connection logs in again only once this one is logged out.
         UI.Run(Sub()
@@ -140,13 +149,8 @@ Public Class IBJobTests
 
             ' A buy below the last price from a detail window goes by the main window's order path to the
             ' IB tab and on to TWS; it stays open and its status comes back into both order grids.
-            AtomSettings.OrderSettings.OrderLMTNeedConfirmation = False
-            Dim Detail = CtrlDetailWindow(0)
-            Detail.Cmb_Account.Text = "IB_DU1000001"
-            Detail.Cmb_Symbol.Text = "US.MSFT"
-            Detail.Cmb_OrderType.Text = "LMT"
+            Dim Detail = DetailWindowOrder("5")
             Detail.Txt_OrderPrice.Text = "390"
-            Detail.Txt_OrderQty.Text = "5"
             Click(Detail.Btn_Buy)
             Dim Placed As Class_Order = Nothing
             WaitFor(Function()
@@ -162,6 +166,41 @@ Public Class IBJobTests
             Click(C_IB.Btn_DisconnectTWS)
             WaitFor(Function() Not User.IBLoggedIn, "the disconnect")
             Assert.False(API.IsConnected)
+        End Sub)
+    End Sub
+
+    ' A detail window's CB cancels the account's open buys of the symbol at TWS (the stand-in's order
+    ' 11 and one from the window) and CA its open sell, each after the prompt the cancel confirmation
+    ' setting asks for.
+    <Fact>
+    Public Sub CancelAllBuysAndAllSellsOfADetailWindowCancelThemAtTWS()
+        ProgramWindow.Ready(UI)
+        UI.Run(Sub()
+            Dim Port = FreePort()
+            StartTws(Port)
+            OpenIBTab(Port)
+            ConnectIB()
+            Dim Detail = DetailWindowOrder("7")
+            For Each Price In {"381", "460"}
+                Detail.Txt_OrderPrice.Text = Price
+                Click(If(Price = "460", Detail.Btn_Sell, Detail.Btn_Buy))
+                WaitFor(Function() Account_ATM_Order(C_IB.AllAccountOrderList_BK.FirstOrDefault(Function(O) O.OrderPrice = Price AndAlso O.QtyOrder = "7")?.OrderIdBroker)?.OrderStatus = "Submitted", "the order at " & Price)
+            Next
+            Dim Mine = C_IB.AllAccountOrderList_BK.Where(Function(O) O.Symbol = "US.MSFT").ToList()
+            Assert.Equal({"BUY", "BUY", "SELL"}, Mine.Select(Function(O) O.OrderAction).OrderBy(Function(A) A))
+            Dim Confirm = AtomSettings.OrderSettings.OrderCancelNeedConfirmation
+            AtomSettings.OrderSettings.OrderCancelNeedConfirmation = True
+            ProgramWindow.Boxes.Clear()
+            Try
+                Click(Detail.Btn_CancelAllBuy)
+                WaitFor(Function() Mine.Where(Function(O) O.OrderAction = "BUY").All(Function(O) O.OrderStatus = "Cancelled"), "the buys cancelled")
+                Assert.Equal({"Are you sure to cancel this order?", "Are you sure to cancel this order?"}, ProgramWindow.Boxes)
+                Assert.Equal("Submitted", Mine.Single(Function(O) O.OrderAction = "SELL").OrderStatus)
+                Click(Detail.BtnCancelAllSell)
+                WaitFor(Function() Mine.All(Function(O) O.OrderStatus = "Cancelled"), "the sell cancelled")
+            Finally
+                AtomSettings.OrderSettings.OrderCancelNeedConfirmation = Confirm
+            End Try
         End Sub)
     End Sub
 
