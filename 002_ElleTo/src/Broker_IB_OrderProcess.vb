@@ -34,7 +34,10 @@ Module Broker_IB_OrderProcess
             If .Account Is Nothing Then .Account = ""
             .Action = NewOrder.OrderAction
             .LmtPrice = NewOrder.OrderPrice
+            ' TWS takes "LMT"/"MKT"; the IB tab's order panel gives "Limit"/"Market".
             .OrderType = NewOrder.OrderType
+            If .OrderType.ToUpper = "LIMIT" Then .OrderType = "LMT"
+            If .OrderType.ToUpper = "MARKET" Then .OrderType = "MKT"
             .TotalQuantity = NewOrder.QtyOrder
             ' With GTC the order stays active across days, and OutsideRth lets it fill outside
             ' regular hours.

@@ -163,6 +163,12 @@ Public Class IBJobTests
             PlaceCancelOrder_IB(Placed.OrderIdBroker)
             WaitFor(Function() Placed.OrderStatus = "Cancelled", "the cancel")
 
+            ' The tab's own order panel sends one too; its order type reads "Limit".
+            C_IB.Cmb_Account_NewOrder.Text = "DU1000001" : C_IB.Txt_Symbol_NewOrder.Text = "US.MSFT" : C_IB.Cmb_ExChange_NewOrder.Text = "US"
+            C_IB.Txt_Qty_NewOrder.Text = "6" : C_IB.Txt_OrderPrice_NewOrder.Text = "389" : C_IB.Cmb_Action_NewOrder.Text = "Buy" : C_IB.Cmb_OrderType_NewOrder.Text = "Limit"
+            Click(C_IB.Btn_SendOrder_NewOrder)
+            WaitFor(Function() C_IB.AllAccountOrderList_BK.Any(Function(O) O.QtyOrder = "6" AndAlso O.OrderStatus = "Submitted"), "the order from the tab's panel")
+
             Click(C_IB.Btn_DisconnectTWS)
             WaitFor(Function() Not User.IBLoggedIn, "the disconnect")
             Assert.False(API.IsConnected)
