@@ -22,16 +22,17 @@ python3 - 002_ElleTo/src/MySettings.vb 002_ElleTo/src/bin/Debug/net48/ElleTo.exe
 import re, sys
 Src, Config = sys.argv[1:]
 Sites = re.findall(r'DefaultSettingValueAttribute\("https://([^"]+)"\)>\s*Public Property (\w+)', open(Src).read())
+Text = open(Config).read()
+# A config written by an earlier start gets the sites added since.
 Rows = "".join(f'<setting name="{Name}" serializeAs="String"><value>'
                + ("http://127.0.0.1:188/ShareFiles" if Name == "UpdateSite" else f"http://127.0.0.1:8400/{Host}")
-               + '</value></setting>' for Host, Name in Sites)
-Text = open(Config).read()
+               + '</value></setting>' for Host, Name in Sites if f'"{Name}"' not in Text)
 if "<applicationSettings>" not in Text:
     Group = ('<configSections><sectionGroup name="applicationSettings" type="System.Configuration.ApplicationSettingsGroup, System">'
              '<section name="ElleTo.My.MySettings" type="System.Configuration.ClientSettingsSection, System" /></sectionGroup></configSections>')
-    Text = Text.replace("<configuration>", "<configuration>" + Group + "<applicationSettings><ElleTo.My.MySettings>" + Rows
+    Text = Text.replace("<configuration>", "<configuration>" + Group + "<applicationSettings><ElleTo.My.MySettings>"
                         + "</ElleTo.My.MySettings></applicationSettings>", 1)
-    open(Config, "w").write(Text)
+open(Config, "w").write(Text.replace("<ElleTo.My.MySettings>", "<ElleTo.My.MySettings>" + Rows, 1))
 PY
 Key="$Run/registry/LocalMachine/software/classes/msscriptcontrol.scriptcontrol"
 mkdir -p "$Run/zoneinfo" "$Key" "$Run/bin" "$HOME/.mono/registry/CurrentUser/control panel/desktop/windowmetrics"
