@@ -317,16 +317,17 @@ Module DataServer
         Next
     End Sub
 
-    ' ScanTopList|exch|scan|row##row; exch 0 CA, 1 US; scan 0 gainers, 1 active, 2 losers.
+    ' ScanTopList|exch|scan|row##row; exch 0 CA, 1 US; scan 0 gainers, 1 active, 2 losers, and for
+    ' US 3-5 the same after hours (the quotes here have one session: ranked as 0-2).
     ' Row: x,SYM,x,x,bid,ask,bidSz,askSz,last,chg,vol,trades,$vol,high,low,x,time,open,52wH,52wL
     Sub SendTopLists(c As Client)
         For Exch = 0 To 1
             Dim Qs = Quotes.Values.Where(Function(q) q.Symbol.StartsWith(If(Exch = 0, "CA.", "US."))).ToList
-            For Scan = 0 To 2
+            For Scan = 0 To If(Exch = 1, 5, 2)
                 Dim Sorted As IEnumerable(Of Quote)
-                If Scan = 0 Then
+                If Scan Mod 3 = 0 Then
                     Sorted = Qs.OrderByDescending(Function(q) q.Last / q.PreClose)
-                ElseIf Scan = 1 Then
+                ElseIf Scan Mod 3 = 1 Then
                     Sorted = Qs.OrderByDescending(Function(q) q.Volume)
                 Else
                     Sorted = Qs.OrderBy(Function(q) q.Last / q.PreClose)

@@ -8,12 +8,14 @@ Imports Xunit
 ' own code, in the shared main window.
 <Collection("Main window")>
 Public Class Jobs_Lists
-    Implements IDisposable
+    Implements IDisposable, IClassFixture(Of ASMStandIn)
     Private ReadOnly UI As MainWindow
+    Private ReadOnly StandIn As ASMStandIn
     Private ReadOnly Flags As Drawing.Image() = {PublicVar_C.Flag_CA, PublicVar_C.Flag_US}
 
-    Public Sub New(UI As MainWindow)
+    Public Sub New(UI As MainWindow, StandIn As ASMStandIn)
         Me.UI = UI
+        Me.StandIn = StandIn
         ProgramWindow.Ready(UI)
         ' The flags the login loads from the data archive (the sector grids tell rows apart by them).
         PublicVar_C.Flag_CA = New Drawing.Bitmap(1, 1)
@@ -105,6 +107,26 @@ Public Class Jobs_Lists
                            .Txt_TopGainMinPrice_CA.Text = MinPrice
                            Press(.BtnTopScanSettingApply_CA)
                        End Try
+                   End With
+               End Sub)
+    End Sub
+
+    ' J43 from stubs/DataServer: the top lists the data server sends once the login asks for them
+    ' fill the grids of the after-hours tab too.
+    <Fact>
+    Public Sub AfterHoursTopListsFromTheDataServerFillTheirGrids()
+        UI.Run(Sub()
+                   ' The scanners as the start-up makes them (an applied setting of empty boxes filters all out).
+                   InitializeSWScannerObjects_User()
+                   Press(MainForm_ATM.Btn_TopList)
+                   With Panel_TopList
+                       Dim Tab = .TabControl_TopList.SelectedTab
+                       .TabControl_TopList.SelectedTab = .TabPage_TopListAH
+                       Using Link As New Jobs_Data.DataLink(StandIn.DcPort)
+                           MsgSendToServer_DC.SendTopListsReqToServer_DC()
+                           IBJobTests.WaitFor(Function() {.Ctrl_USGainerAH, .Ctrl_USActiveAH, .Ctrl_USLooserAH}.All(Function(G) Symbols(G.MyDgv).Any(Function(S) S.StartsWith("US."))), "the after-hours lists")
+                       End Using
+                       .TabControl_TopList.SelectedTab = Tab
                    End With
                End Sub)
     End Sub
