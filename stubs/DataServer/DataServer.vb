@@ -150,7 +150,10 @@ Module DataServer
                 Next
                 c.Send("FD", String.Join("^^^^^", Recs))
             Case "ReqNewsContent"
+                ' exch^^^source^^^id^^^ctrName^^^type^^^link; the id is the grid's (SW_CA:1001) or
+                ' the one of the link (/News/Item/1001), of the source's news.
                 Dim f = Split(Args, "^^^")
+                If Not f(2).Contains(":") Then f(2) = f(1) & ":" & f(2)
                 Dim FileName = Path.Combine(DataDir, "NewsContent", f(2).Replace(":", "_") & ".html")
                 Dim Content = If(File.Exists(FileName), File.ReadAllText(FileName), "<html><body>No content for " & f(2) & "</body></html>")
                 c.Send("NewsContent", f(3) & "^^^" & f(1) & "^^^" & Content)

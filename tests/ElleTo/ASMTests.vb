@@ -8,10 +8,13 @@ Public Class ASMStandIn
     Implements IDisposable
     Public ReadOnly Proc As Process
     Public ReadOnly DcPort, HsPort, AsmPort As Integer
+    ' The data files it answers from.
+    Public ReadOnly DataDir As String
 
     Public Sub New()
         DcPort = FreePort() : HsPort = FreePort() : AsmPort = FreePort()
         Dim Exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/DataServer/bin/Debug/net48/DataServer.exe"))
+        DataDir = IO.Path.Combine(IO.Path.GetDirectoryName(Exe), "Data")
         Proc = Process.Start(New ProcessStartInfo("mono", """" & Exe & """ " & DcPort & " " & HsPort & " " & AsmPort) With {.UseShellExecute = False})
         For i = 1 To 100
             Try

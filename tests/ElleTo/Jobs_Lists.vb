@@ -131,6 +131,36 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
+    ' J43 with J29 from stubs/DataServer: a click on the news cell of a top-list row shows the text
+    ' the data server has for the symbol's latest news (asked for with the id of its link).
+    <Fact>
+    Public Sub NewsCellOfATopListRowShowsTheNewsText()
+        UI.Run(Sub()
+                   ' The scanners as the start-up makes them (an applied setting of empty boxes filters all out).
+                   InitializeSWScannerObjects_User()
+                   Dim Frm = Jobs_News.NewsBrowser()
+                   GetSecurityFromSymbol("US.PNY", True)
+                   Press(MainForm_ATM.Btn_TopList)
+                   ' The start-up loads the key words.
+                   Dim Keys = NewsProcess.NewsKeyWords
+                   NewsProcess.NewsKeyWords = {}
+                   Using Link As New Jobs_Data.DataLink(StandIn.DcPort)
+                       Try
+                           User.GotAllNews_US = True
+                           FromServer("Alert_News", File.ReadLines(Path.Combine(StandIn.DataDir, "News.txt")).First(Function(L) L.StartsWith("SW_US:1026|")))
+                           MsgSendToServer_DC.SendTopListsReqToServer_DC()
+                           Dim Grid = Panel_TopList.Ctrl_USGainer.MyDgv
+                           IBJobTests.WaitFor(Function() Symbols(Grid).Contains("US.PNY"), "the gainers")
+                           Jobs_News.ClickCell(Grid, Array.IndexOf(Symbols(Grid), "US.PNY"), SharedFuncitons.Get_ColumnNum("News", Grid))
+                           IBJobTests.WaitFor(Function() Frm.WebView2_NewsContent.CoreWebView2.ExecuteScriptAsync("document.body.innerText").Result.Contains("signed a distribution agreement"), "the news text")
+                       Finally
+                           Jobs_News.NoNews()
+                           NewsProcess.NewsKeyWords = Keys
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
     ' J44: the pre-market gainers fill their grid, biggest change first; the most active list is
     ' shown only with the paid CanPreMktVol.
     <Fact>

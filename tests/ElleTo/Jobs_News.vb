@@ -26,24 +26,28 @@ Public Class Jobs_News
         PublicVar_C.User.GotAllNews_US = True
     End Sub
 
-    ' The program's news as the test found it: none.
     Public Sub Dispose() Implements IDisposable.Dispose
         UI.Run(Sub()
-                   PublicVar_C.User.GotAllNews_US = False
-                   For Each L In {AllNewsList_CA, AllNewsList_US, AllNewsList_Important, AllSedarList_CA, AllSedarList_US, NewsSearchList}
-                       L.Clear()
-                   Next
-                   With Panel_News
-                       For Each P In {.PanelNewsCA, .PanelNewsUS, .PanelNewsImportant, .PanelNewsSedarCA, .PanelNewsSedarUS, .PanelNewsSearch}
-                           P.DgvNews.Rows.Clear()
-                       Next
-                       .GridNewsSymbolChg.Rows.Clear()
-                   End With
-                   NewsProcess.UnReadNewsNum_CA = 0 : NewsProcess.UnReadNewsNum_US = 0
-                   NewsProcess.UnReadSedarNum_CA = 0 : NewsProcess.UnReadSedarNum_US = 0
-                   ElleTo.My.MyProject.Forms.Frm_NewsContent.Visible = False
+                   NoNews()
                    ElleTo.My.MySettings.Default.NewsSite_SW = Site
                End Sub)
+    End Sub
+
+    ' The program's news as the test found it: none.
+    Friend Shared Sub NoNews()
+        PublicVar_C.User.GotAllNews_US = False
+        For Each L In {AllNewsList_CA, AllNewsList_US, AllNewsList_Important, AllSedarList_CA, AllSedarList_US, NewsSearchList}
+            L.Clear()
+        Next
+        With Panel_News
+            For Each P In {.PanelNewsCA, .PanelNewsUS, .PanelNewsImportant, .PanelNewsSedarCA, .PanelNewsSedarUS, .PanelNewsSearch}
+                P.DgvNews.Rows.Clear()
+            Next
+            .GridNewsSymbolChg.Rows.Clear()
+        End With
+        NewsProcess.UnReadNewsNum_CA = 0 : NewsProcess.UnReadNewsNum_US = 0
+        NewsProcess.UnReadSedarNum_CA = 0 : NewsProcess.UnReadSedarNum_US = 0
+        ElleTo.My.MyProject.Forms.Frm_NewsContent.Visible = False
     End Sub
 
     ' A news record as the data server sends it: NewsID|Symbol|ExChange|Price|Published|Received|Title|Link|Processed.
@@ -64,7 +68,7 @@ Public Class Jobs_News
     ' The news window with its browser opened on an empty page, as the start-up leaves it. The page is
     ' set from a pool thread: the browser starts after an await, whose continuation Mono posts to the
     ' thread that first made a control, not always this one in the test run.
-    Private Shared Function NewsBrowser() As Frm_NewsContent
+    Friend Shared Function NewsBrowser() As Frm_NewsContent
         NewsBrowser = ElleTo.My.MyProject.Forms.Frm_NewsContent
         Dim View = NewsBrowser.WebView2_NewsContent
         If View.CoreWebView2 IsNot Nothing Then Return NewsBrowser
@@ -73,7 +77,7 @@ Public Class Jobs_News
     End Function
 
     ' A mouse click on a grid cell, as the user gives it.
-    Private Shared Sub ClickCell(Dgv As DataGridView, Row As Integer, Col As Integer)
+    Friend Shared Sub ClickCell(Dgv As DataGridView, Row As Integer, Col As Integer)
         GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).
             Invoke(Dgv, {New DataGridViewCellMouseEventArgs(Col, Row, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))})
         Application.DoEvents()
