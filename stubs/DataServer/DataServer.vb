@@ -60,6 +60,7 @@ Module DataServer
         Hs.Start()
         Dim Asm As New Threading.Thread(Sub() ServeASM(AsmPort, DcPort, HsPort)) With {.IsBackground = True}
         Asm.Start()
+        PushNewLines()
         Dim Tick As New Threading.Timer(AddressOf OnTimer, Nothing, 3000, 3000)
         Dim Listener As New TcpListener(IPAddress.Loopback, DcPort)
         Listener.Start()
@@ -158,6 +159,18 @@ Module DataServer
                 Dim Content = If(File.Exists(FileName), File.ReadAllText(FileName), "<html><body>No content for " & f(2) & "</body></html>")
                 c.Send("NewsContent", f(3) & "^^^" & f(1) & "^^^" & Content)
             Case "NewsProcessed" : Broadcast("NewsProcessed_S", Args)
+            Case "NewsSymbolChg"
+                ' An editor's fix "former,new": the former symbol's news take the new one, and its
+                ' notices go.
+                Dim f = Args.Split(","c)
+                SyncLock Lock
+                    File.WriteAllLines(Path.Combine(DataDir, "News.txt"), ReadLines("News.txt").Select(Function(l)
+                                                                                                          Dim n = l.Split("|"c)
+                                                                                                          If n(1) = f(0) Then n(1) = f(1)
+                                                                                                          Return String.Join("|", n)
+                                                                                                      End Function))
+                    File.WriteAllLines(Path.Combine(DataDir, "NewsSymbolChg.txt"), ReadLines("NewsSymbolChg.txt").Where(Function(l) l.Split("|"c)(0) <> f(0)))
+                End SyncLock
             Case "ReqAlertTrendHST_Sym", "ReqAlertTrendHST_Date"
                 Dim Col = If(Cmd.EndsWith("Sym"), 1, 0)
                 c.Send("AlertTrendHST", String.Join("^^", ReadLines("AlertTrendHST.txt").Where(Function(l) l.Split(","c)(Col) = Args)))
@@ -231,6 +244,22 @@ Module DataServer
         Return File.ReadAllLines(FileName).Where(Function(l) l.Trim.Length > 0).ToArray
     End Function
 
+    ' The files read again when they change, and the message under which the lines added to each
+    ' go out to every logged-in client, as the real server pushes what arrives.
+    Dim Pushed As New Dictionary(Of String, String) From {{"News.txt", "Alert_News"}, {"VolAlerts.txt", "Alert_Volume"}, {"NewsSymbolChg.txt", "Alert_NewsSymbolChg"}}
+    Dim PushedTime As New Dictionary(Of String, Date), PushedLines As New Dictionary(Of String, Integer)
+    Sub PushNewLines()
+        For Each kv In Pushed
+            Dim Time = File.GetLastWriteTimeUtc(Path.Combine(DataDir, kv.Key))
+            If PushedTime.ContainsKey(kv.Key) AndAlso PushedTime(kv.Key) = Time Then Continue For
+            Dim Lines = ReadLines(kv.Key)
+            If PushedTime.ContainsKey(kv.Key) Then
+                For Each LineStr In Lines.Skip(PushedLines(kv.Key)) : Broadcast(kv.Value, LineStr) : Next
+            End If
+            PushedTime(kv.Key) = Time : PushedLines(kv.Key) = Lines.Length
+        Next
+    End Sub
+
     Function ReadText(Name As String) As String
         Return String.Join("", ReadLines(Name))
     End Function
@@ -295,6 +324,7 @@ Module DataServer
     Dim Ticks As Integer
     Sub OnTimer(state As Object)
         Ticks += 1
+        PushNewLines()
         Dim Clist = LoggedInClients()
         SyncLock Lock
             For Each q In Quotes.Values

@@ -70,10 +70,13 @@ End Module
 
 <Collection("Main window")>
 Public Class Jobs_Alerts
+    Implements IClassFixture(Of ASMStandIn)
     Private ReadOnly UI As MainWindow
+    Private ReadOnly StandIn As ASMStandIn
 
-    Public Sub New(UI As MainWindow)
+    Public Sub New(UI As MainWindow, StandIn As ASMStandIn)
         Me.UI = UI
+        Me.StandIn = StandIn
         ProgramWindow.Ready(UI)
         With AtomSettings.ALertSettings
             .Alert_Vol_CA = True : .Alert_Vol_US = True : .MixAlert_CA_Vol = True : .MixAlert_US_Vol = True
@@ -116,6 +119,25 @@ Public Class Jobs_Alerts
             Finally
                 Free()
             End Try
+           End Sub)
+    End Sub
+
+    ' J35 from stubs/DataServer: a volume alert added to the data server's file comes live to the
+    ' running program and lands in the Vol grid (a paid alert: its flag set here).
+    <Fact>
+    Public Sub VolumeAlertAddedToTheDataServersFileFillsTheVolGrid()
+        UI.Run(Sub()
+            PublicVar_C.User.CanVolAlert = "T"
+            Dim AlertFile = Path.Combine(StandIn.DataDir, "VolAlerts.txt"), Kept = File.ReadAllText(AlertFile)
+            Using Link As New Jobs_Data.DataLink(StandIn.DcPort)
+                Try
+                    File.AppendAllText(AlertFile, "CA.ABX,24.50,300000,70000,5min 4.3x" & vbLf)
+                    IBJobTests.WaitFor(Function() Symbols(Panel_Alert.Dgv_Alert_Vol).Contains("CA.ABX"), "the volume alert")
+                Finally
+                    File.WriteAllText(AlertFile, Kept)
+                    Free()
+                End Try
+            End Using
            End Sub)
     End Sub
 

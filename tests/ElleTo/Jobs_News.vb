@@ -12,14 +12,16 @@ Imports Xunit
 ' fixture, where My.Settings.NewsSite_SW points while a test runs.
 <Collection("Main window")>
 Public Class Jobs_News
-    Implements IDisposable, IClassFixture(Of Jobs_News.Server)
+    Implements IDisposable, IClassFixture(Of Jobs_News.Server), IClassFixture(Of ASMStandIn)
     Private ReadOnly UI As MainWindow
     Private ReadOnly Fixture As Server
     Private ReadOnly Site As String = ElleTo.My.MySettings.Default.NewsSite_SW
+    Private ReadOnly StandIn As ASMStandIn
 
-    Public Sub New(UI As MainWindow, Fixture As Server)
+    Public Sub New(UI As MainWindow, Fixture As Server, StandIn As ASMStandIn)
         Me.UI = UI
         Me.Fixture = Fixture
+        Me.StandIn = StandIn
         ProgramWindow.Ready(UI)
         ElleTo.My.MySettings.Default.NewsSite_SW = Fixture.Site
         ' Live news is taken once the start-up has had the whole US list.
@@ -132,6 +134,27 @@ Public Class Jobs_News
                        Panel_News.ListBoxKeyWords.Items.Clear()
                        Panel_News.ListBoxKeyWords.Items.AddRange(Keys.Item3)
                    End Try
+               End Sub)
+    End Sub
+
+    ' J28 from stubs/DataServer: a news line added to the data server's news file comes live to the
+    ' running program and shows in the CA news grid.
+    <Fact>
+    Public Sub NewsAddedToTheDataServersFileShowsInTheNewsGrid()
+        UI.Run(Sub()
+                   ' The class's link gives way to one to the stand-in (the next test makes its own).
+                   If Fixture.Link IsNot Nothing Then Fixture.Link.Dispose() : Fixture.Link = Nothing
+                   Dim NewsFile = Path.Combine(StandIn.DataDir, "News.txt"), Kept = File.ReadAllText(NewsFile)
+                   Using Link As New Jobs_Data.DataLink(StandIn.DcPort)
+                       Try
+                           File.AppendAllText(NewsFile, News("SW_CA:93001", "CA.TD", "82.60", "Toronto-Dominion Bank opens a branch") & vbLf)
+                           With Panel_News.PanelNewsCA
+                               IBJobTests.WaitFor(Function() .DgvNews.Rows.Count > 0 AndAlso CStr(Cell(Panel_News.PanelNewsCA, 0, "Title")) = "Toronto-Dominion Bank opens a branch", "the news in the grid")
+                           End With
+                       Finally
+                           File.WriteAllText(NewsFile, Kept)
+                       End Try
+                   End Using
                End Sub)
     End Sub
 
