@@ -156,6 +156,20 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
+    ' J36 from stubs/DataServer: the pattern alerts the data server sends when the login asks for
+    ' them show with their prices.
+    <Fact>
+    Public Sub PatternAlertsFromTheDataServerShowTheirPrices()
+        UI.Run(Sub()
+            Using Link As New Jobs_Data.DataLink(StandIn.DcPort)
+                MsgSendToServer_DC.SendPatternAlertsListReqToServer_DC()
+                Dim Grid = Panel_Alert.Dgv_Alert_Pattern
+                IBJobTests.WaitFor(Function() Symbols(Grid).Contains("CA.TD"), "the pattern alerts")
+                Assert.Equal("59.55", CStr(Grid("Col_AlertPrice", Array.IndexOf(Symbols(Grid), "CA.TD")).Value))
+            End Using
+           End Sub)
+    End Sub
+
     ' J37 and J38: a user alert added on the MyAlert tab fires on the next quote: its row, the
     ' mixed alert row and the pop-up.
     <Fact>
