@@ -56,6 +56,25 @@ Public Class Jobs_StartUp
            End Sub)
     End Sub
 
+    ' J01: the data archive the first start takes from the file share (DnLoadAtomDataFiles) holds
+    ' the sound of each alarm: news of either market, the fear-greed index, the market clock's
+    ' three, pre-market and short-term volume; each plays.
+    <Fact>
+    Public Sub FirstStartsArchiveHoldsTheSoundOfEachAlarm()
+        Dim Dir = Path.Combine(Path.GetTempPath(), "ElleTo-Sounds-" & Process.GetCurrentProcess().Id)
+        Try
+            FileOperation_C.DnloadFileHttpClient(PublicVar_C.Dir_Data_Web & "/AtomTraderData.zip", Dir & ".zip")
+            ExtractZipOverwrite(Dir & ".zip", Dir)
+            For Each Sound In {"NewsCA", "NewsUS", "FGI_Alert", "10MinToMktOpen", "2MinToMktOpen", "10MinToMktClose", "PreMKTVol", "ShortTermVol"}
+                Assert.True(PlaySound(Dir & "\AtomTraderData\Sound\" & Sound & ".wav", 0, 0) = 1, Sound)
+            Next
+        Finally
+            PlaySound(Nothing, 0, 0)
+            File.Delete(Dir & ".zip")
+            If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
+        End Try
+    End Sub
+
     ' J21: each bar size of the chart's menu loads that size's bars and draws them (a chart that
     ' threw while drawing stayed "in updating").
     <Fact>
