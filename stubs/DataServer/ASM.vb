@@ -3,7 +3,7 @@
 ' CommWith_ASM) is answered from the files in Data/: UserLogIn against users.txt, ReqUserInfo at the
 ' lowest tier, ReqUserSettings/UpdateUserSettings (Data/UserSettings/<user>.json), ReqHolidays_CA/US
 ' (Holidays_CA.txt, Holidays_US.txt), ReqAppList (the data and history servers of this process) and
-' ReqNBDB_Json (NBDB.json). A GET of /ShareFiles/<path> sends Data/ShareFiles/<path>; the zips
+' ReqNBDB_Json (NBDB.json). A GET of /ShareFiles/<path> sends Data/ShareFiles/<path> (of a folder/, its index.html); the zips
 ' ElleTo downloads (AtomTraderData.zip, PIC/LOGO.zip, SecList/SecList.zip and SecList_MoreInfo.zip)
 ' are made at start from the files beside them, Data/Logo and FD.txt.
 Imports System.IO
@@ -31,6 +31,7 @@ Module ASM
                     Bytes = Encoding.UTF8.GetBytes(Reply)
                 Else
                     Dim FileName = Path.Combine(DataDir, Uri.UnescapeDataString(Ctx.Request.Url.AbsolutePath).TrimStart("/"c))
+                    If FileName.EndsWith("/") Then FileName &= "index.html"
                     If File.Exists(FileName) Then Bytes = File.ReadAllBytes(FileName)
                     Console.WriteLine("Share: " & Ctx.Request.Url.AbsolutePath & If(Bytes Is Nothing, " not found", ""))
                 End If

@@ -10,10 +10,13 @@ Imports Xunit
 ' main window.
 <Collection("Main window")>
 Public Class Jobs_Workspace
+    Implements IClassFixture(Of ASMStandIn)
     Private ReadOnly UI As MainWindow
+    Private ReadOnly StandIn As ASMStandIn
 
-    Public Sub New(UI As MainWindow)
+    Public Sub New(UI As MainWindow, StandIn As ASMStandIn)
         Me.UI = UI
+        Me.StandIn = StandIn
         ProgramWindow.Ready(UI)
     End Sub
 
@@ -262,7 +265,8 @@ Public Class Jobs_Workspace
     End Sub
 
     ' J74: the help links hand the file share's help addresses to the browser (here a stand-in
-    ' for explorer.exe that notes what it gets); feedback goes to the data server with thanks.
+    ' for explorer.exe that notes what it gets), where each opens a document (from stubs/DataServer's
+    ' share, on the test's port); feedback goes to the data server with thanks.
     <Fact>
     Public Sub HelpLinksHandOnTheHelpAddressesAndFeedbackReachesTheServer()
         UI.Run(Sub()
@@ -282,6 +286,9 @@ Public Class Jobs_Workspace
                        Next
                        IBJobTests.WaitFor(Function() File.Exists(Opened) AndAlso File.ReadAllLines(Opened).Length = 2, "the browser")
                        Assert.Equal({"http://127.0.0.1:188/ShareFiles/Help/ElleToInstallation.pdf", "http://127.0.0.1:188/ShareFiles/Help/Video/"}, File.ReadAllLines(Opened).OrderBy(Function(L) L))
+                       Using Web As New WebClient
+                           Assert.Equal({"%PDF", "<htm"}, File.ReadAllLines(Opened).OrderBy(Function(L) L).Select(Function(L) Text.Encoding.ASCII.GetString(Web.DownloadData(L.Replace(":188/", ":" & StandIn.AsmPort & "/")), 0, 4)))
+                       End Using
                    Finally
                        Environment.SetEnvironmentVariable("PATH", OldPath)
                        PublicVar_C.ServerIP_ASM = OldIP
