@@ -102,7 +102,8 @@ Public Class Class_SocketClient
         Dim SplitByEndOfMsg() As String
         Dim Msg As String
         Dim SocketInt As Integer = 1
-        While IsConnected
+        ' The loop ends too once a reconnect has put another socket in ClientSocket.
+        While IsConnected AndAlso MySocket Is ClientSocket
             ' The upper bound 16382 gives a 16383-byte buffer for each Receive.
             Dim ReceivedBytes(16382) As Byte
             Try
