@@ -3,7 +3,7 @@
 ' users, fundamentals records (FD.txt), bars, news and their contents, alerts, insider filers,
 ' sector and watch lists. Quotes move on a timer from the FD last prices; top lists, trades, the
 ' order book by price (ReqL2) and bars are computed from them and the bar files. Chat is relayed
-' to every connected client.
+' to every other connected client.
 ' The account server and its file share are in ASM.vb.
 ' Start: mono DataServer.exe [dcPort] [hsPort] [asmPort]   (defaults 5120, 5121 and 188)
 Imports System.IO
@@ -201,9 +201,12 @@ Module DataServer
                 Dim Info = ReadLines("SecInsiderInfo.txt").FirstOrDefault(Function(l) l.StartsWith(Host & "," & Args & ","))
                 c.Send("SecInsiderInfo", If(Info, Host & "," & Args & ",No insider info for last 6 months."))
             Case "Chat"
+                ' To the other clients: the sender lists its own line itself (Ctrl_Chat).
                 Dim Text = Args, k = Args.IndexOf("~~^~^~~")
                 If k >= 0 Then Text = Args.Substring(k + 7)
-                Broadcast("Chat", c.User & "~^^~" & Text)
+                For Each o In LoggedInClients().Where(Function(x) x IsNot c)
+                    o.Send("Chat", c.User & "~^^~" & Text)
+                Next
             Case "Exit" : c.LoggedIn = False
         End Select
     End Sub

@@ -53,6 +53,28 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
+    ' J73 with stubs/DataServer: a line the user sends from the chat panel shows there once (the
+    ' panel lists it; the data server passes it on to the other users).
+    <Fact>
+    Public Sub ChatLineTheUserSendsShowsOnce()
+        UI.Run(Sub()
+                   Using Link As New Jobs_Data.DataLink(StandIn.DcPort)
+                       With ChatRoom.Panel_Chat
+                           .Txt_ChatSend.Text = "hello all"
+                           Press(.Btn_ChatSend)
+                           Link.WaitFor(1, "u1||Chat|~~^~^~~hello all")
+                           ' Time for the server's answer to come back.
+                           Dim Watch = Diagnostics.Stopwatch.StartNew()
+                           Do While Watch.ElapsedMilliseconds < 1500
+                               Application.DoEvents()
+                               Threading.Thread.Sleep(20)
+                           Loop
+                           Assert.Equal(1, .ListBoxChat.Items.Cast(Of Object).Count(Function(o) o.ToString.Contains("hello all")))
+                       End With
+                   End Using
+               End Sub)
+    End Sub
+
     ' J65: a strategy made in the editor is listed and saved (encrypted); loaded back it is listed
     ' again, and a click on its row shows it in the editor.
     <Fact>
