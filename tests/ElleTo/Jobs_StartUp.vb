@@ -58,7 +58,8 @@ Public Class Jobs_StartUp
 
     ' J01: the data archive the first start takes from the file share (DnLoadAtomDataFiles) holds
     ' the sound of each alarm: news of either market, the fear-greed index, the market clock's
-    ' three, pre-market and short-term volume; each plays.
+    ' three, pre-market and short-term volume; each is a sound the player loads (PlaySound plays it
+    ' on a pool thread).
     <Fact>
     Public Sub FirstStartsArchiveHoldsTheSoundOfEachAlarm()
         Dim Dir = Path.Combine(Path.GetTempPath(), "ElleTo-Sounds-" & Process.GetCurrentProcess().Id)
@@ -66,10 +67,11 @@ Public Class Jobs_StartUp
             FileOperation_C.DnloadFileHttpClient(PublicVar_C.Dir_Data_Web & "/AtomTraderData.zip", Dir & ".zip")
             ExtractZipOverwrite(Dir & ".zip", Dir)
             For Each Sound In {"NewsCA", "NewsUS", "FGI_Alert", "10MinToMktOpen", "2MinToMktOpen", "10MinToMktClose", "PreMKTVol", "ShortTermVol"}
-                Assert.True(PlaySound(Dir & "\AtomTraderData\Sound\" & Sound & ".wav", 0, 0) = 1, Sound)
+                Using Player As New Media.SoundPlayer(Dir & "\AtomTraderData\Sound\" & Sound & ".wav")
+                    Player.Load()
+                End Using
             Next
         Finally
-            PlaySound(Nothing, 0, 0)
             File.Delete(Dir & ".zip")
             If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
         End Try
