@@ -249,9 +249,16 @@ Partial Public Class Ctrl_DetailWindow
         clearPropertyTxt()
         groupProperty.Visible = False
     End Sub
+    ''' <summary>
+    ''' Writes every property of allPropertyList to the data folder; loadPropertiesFromFile reads
+    ''' it back at the next start.
+    ''' </summary>
     Public Sub SavePropertyList()
-        Dim StreamWriterProperty As System.IO.FileStream
-        Dim allPropertyText As String
+        Dim StreamWriterProperty As System.IO.FileStream = System.IO.File.Create(DataDir_C & "\PropertyMap\PropertyList.json")
+        Dim allPropertyText As String = JsonConvert.SerializeObject(allPropertyList)
+        Dim TextBytes() As Byte = System.Text.Encoding.UTF8.GetBytes(allPropertyText)
+        StreamWriterProperty.Write(TextBytes, 0, TextBytes.Length)
+        StreamWriterProperty.Close()
     End Sub
     Private Sub clearPropertyTxt()
 

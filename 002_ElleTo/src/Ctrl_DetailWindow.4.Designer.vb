@@ -584,6 +584,7 @@ Partial Class Ctrl_DetailWindow
         Me.GridProperties.AllowUserToDeleteRows = False
         Me.GridProperties.AllowUserToResizeRows = False
         Me.GridProperties.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.GridProperties.ContextMenuStrip = Me.CxtMenuProperties
         Me.GridProperties.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column6, Me.Column4, Me.Column7, Me.Column2, Me.Column8, Me.Column9, Me.Column3, Me.Column10, Me.Column11, Me.Column12, Me.Column13})
         Me.GridProperties.Dock = System.Windows.Forms.DockStyle.Fill
         Me.GridProperties.Location = New System.Drawing.Point(3, 19)

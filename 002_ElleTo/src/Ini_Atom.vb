@@ -570,6 +570,7 @@ Module Ini_Atom
         loadSecLocalInfo("CA")
         loadSecLocalInfo("US")
         LoadSectorUserFromFileToSecurity()
+        loadPropertiesFromFile()
     End Sub
     ''' <summary>
     ''' Registers the nine top-list grids in this order: CA gainer, active and loser, then the US
@@ -592,7 +593,18 @@ Module Ini_Atom
         Next
     End Sub
 
+    ''' <summary>
+    ''' Reads back the mining properties SavePropertyList kept, each into allPropertyList and its
+    ''' security's PropertyList; one already in allPropertyList is left as it is.
+    ''' </summary>
     Public Sub loadPropertiesFromFile()
+        Dim FN As String = DataDir_C & "\PropertyMap\PropertyList.json"
+        If Not File.Exists(FN) Then Exit Sub
+        For Each mP As MiningPropertyClass In JsonConvert.DeserializeObject(Of List(Of MiningPropertyClass))(File.ReadAllText(FN))
+            If allPropertyList.Contains(mP.ID) Then Continue For
+            allPropertyList.Add(mP, mP.ID)
+            GetSecurityFromSymbol(mP.Symbol, True).PropertyList.Add(mP)
+        Next
     End Sub
 
     ''' <summary>

@@ -181,8 +181,10 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J19: a click on a mining property lists its area players; Edit loads the record into the boxes
-    ' and its Save replaces it; Delete takes it out of the grid and the security's list.
+    ' J19: the property grid's menu adds a mining property, kept in the data folder and read back
+    ' at the next start (the grid is filled on a symbol with CanShowAccount, set here only); a click
+    ' lists its area players; Edit loads the record into the boxes and its Save replaces it; Delete
+    ' takes it out of the grid, the security's list and the file.
     <Fact>
     Public Sub MiningPropertyShowsItsAreaPlayersIsEditedAndDeleted()
         UI.Run(Sub()
@@ -190,17 +192,24 @@ Public Class Jobs_Charts
                    Listed("CA.MINB", "Minb Metals")
                    Listed("CA.MINC", "Minc Mining")
                    Dim Detail = CtrlDetailWindow(0)
+                   Dim Menu = Function(Text As String) Detail.GridProperties.ContextMenuStrip.Items.Cast(Of ToolStripItem).Single(Function(I) I.Text = Text)
+                   Dim Kept = PublicVar_C.DataDir_C & "\PropertyMap\PropertyList.json"
                    TypeEnter(Detail.Cmb_Symbol, "CA.MINA")
                    Try
-                       Detail.AddNewToolStripMenuItem.PerformClick()
+                       Menu("Add New").PerformClick()
                        Detail.txtPropertyName.Text = "Gold Hill"
                        Detail.txtAreaPlayer.Text = "CA.MINB/North Ridge/10km north"
                        Press(Detail.btnPropertySave)
+                       allPropertyList.Remove("CA.MINA:GOLD HILL")
+                       GetSecurityFromSymbol("CA.MINA", False).PropertyList.Clear()
+                       loadLocalInfo()
+                       User.CanShowAccount = "T"
+                       TypeEnter(Detail.Cmb_Symbol, "CA.MINA")
                        Detail.GridProperties.Rows(0).Selected = True
                        Raise(Detail.GridProperties, "OnCellClick", New DataGridViewCellEventArgs(0, 0))
                        Assert.Equal({"CA.MINB", "NORTH RIDGE"}, {Detail.GridAreaPlay.Rows(0).Cells(0).Value, Detail.GridAreaPlay.Rows(0).Cells(2).Value})
 
-                       Detail.EditToolStripMenuItem.PerformClick()
+                       Menu("Edit").PerformClick()
                        Assert.Equal("CA.MINB/North Ridge/10km north", Detail.txtAreaPlayer.Text)
                        Detail.txtAreaPlayer.Text = "CA.MINC/South Pit/5km south"
                        Press(Detail.btnPropertySave)
@@ -210,12 +219,15 @@ Public Class Jobs_Charts
                        Assert.Equal("CA.MINC", Detail.GridAreaPlay.Rows(0).Cells(0).Value)
 
                        Detail.GridProperties.Rows(0).Selected = True
-                       Detail.DeleteToolStripMenuItem.PerformClick()
+                       Menu("Delete").PerformClick()
                        Assert.Empty(GetSecurityFromSymbol("CA.MINA", False).PropertyList)
                        Assert.False(allPropertyList.Contains("CA.MINA:GOLD HILL"))
                        Assert.Equal(0, Detail.GridProperties.Rows.Cast(Of DataGridViewRow).Count(Function(R) Not R.IsNewRow))
+                       Assert.DoesNotContain("GOLD HILL", File.ReadAllText(Kept))
                    Finally
+                       User.CanShowAccount = "F"
                        If allPropertyList.Contains("CA.MINA:GOLD HILL") Then allPropertyList.Remove("CA.MINA:GOLD HILL")
+                       File.Delete(Kept)
                    End Try
                End Sub)
     End Sub
