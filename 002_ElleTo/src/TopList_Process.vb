@@ -281,6 +281,7 @@ Module TopList_Process
                         ThisSector.InTopListTimes = 1
                         TotalPossibleSector += 1
                         ThisSector.MaxPctChg = ThisChgPct
+                        ThisSector.TotalPctChg = ThisChgPct
                         HotSectorList.Add(ThisSector)
                     End If
                 End If
@@ -323,6 +324,7 @@ Module TopList_Process
         Dim LoopIndex As Integer = 0
         For Each ThisSector In HotSectorList
             With ThisSector
+                .AvgPctChg = .TotalPctChg / .InTopListTimes
                 If LoopIndex = 0 Then
                     HotSectorMsg = .SectorName & "^^" & .InTopListTimes & "^^" & Format(.MaxPctChg, "0.000") & _
                         "^^" & Format(.AvgPctChg, "0.000")

@@ -185,8 +185,9 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J45: the sectors of the top gainers become the hot sector labels, the most frequent first;
-    ' a click on a label lists the sector's securities.
+    ' J45: the sectors of the top gainers become the hot sector labels, the most frequent first,
+    ' and rows of the hot sector grid with the mean change of the sector's gainers; a click on a
+    ' label lists the sector's securities.
     <Fact>
     Public Sub HotSectorsFromTheGainersAndALabelClickListsTheSector()
         UI.Run(Sub()
@@ -199,6 +200,8 @@ Public Class Jobs_Lists
                    FromServer("ScanTopList", "0|0|" & ScanRow("CA.HSA", 2, 0.6) & "##" & ScanRow("CA.HSB", 2, 0.4) & "##" & ScanRow("CA.HSC", 2, 0.3) & "##" & ScanRow("CA.HSE", 2, 0.3))
                    Dim Label = Panel_TopList.Labels_HotCA(0)
                    Assert.Equal("2*HsGold", Label.Text)
+                   Dim Gains = {"CA.HSA", "CA.HSB"}.Select(Function(S) GetSecurityFromSymbol(S, False).ChgPct).ToArray()
+                   Assert.Equal({"HsGold", Format((Gains(0) + Gains(1)) / 2, "0.000")}, {CtrlHotSectorDay_CA.Dgv_HotSector.Rows(0).Cells(0).Value, CtrlHotSectorDay_CA.Dgv_HotSector.Rows(0).Cells("Col_AvgGain").Value})
                    Panel_TopList.Lbl_Hot_Click(Label, EventArgs.Empty)
                    Assert.Equal({"CA.HSA", "CA.HSB", "CA.HSD"}, Symbols(HotSector.GridHotSector.MyDgv).OrderBy(Function(x) x))
                End Sub)
