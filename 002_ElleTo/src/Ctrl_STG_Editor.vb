@@ -22,17 +22,17 @@ Public Class Ctrl_STG_Editor
         Dim STG As Class_Strategy
 
         ' The trimmed name is the dictionary key. Saving under an existing name overwrites that
-        ' strategy. Changing the name adds a new entry and keeps the old one.
+        ' strategy. Changing the name adds a new entry, once CreateSTG has taken it, and keeps the
+        ' old one.
         If ModuleStrategy.StrategyList.ContainsKey(strName) Then
             STG = ModuleStrategy.StrategyList(strName)
         Else
             STG = New Class_Strategy()
-            ModuleStrategy.StrategyList.Add(strName, STG)
         End If
 
-        ' StrategyList now always holds strName. Every history in AllHSTList that carries a
-        ' strategy of this name leaves real-time mode before CreateSTG runs. Only the chart loop
-        ' below switches IsRealTime back on, so a history not reached through a chart stays off.
+        ' Every history in AllHSTList that carries a strategy of this name leaves real-time mode
+        ' before CreateSTG runs. Only the chart loop below switches IsRealTime back on, so a
+        ' history not reached through a chart stays off.
         If ModuleStrategy.StrategyList.ContainsKey(strName) Then
             For Each hst As Class_HST In PublicVar_C.AllHSTList
                 For Each sSTG As Class_Strategy In hst.STG_List
@@ -42,9 +42,10 @@ Public Class Ctrl_STG_Editor
                 Next
             Next
         End If
-        ' STG is the instance stored in StrategyList, so an existing entry is updated in place
-        ' rather than replaced.
+        ' For an existing name STG is the instance stored in StrategyList, so the entry is updated
+        ' in place rather than replaced. A strategy CreateSTG refuses comes back as Nothing.
         ModuleStrategy.CreateSTG(STG)
+        If STG IsNot Nothing AndAlso Not ModuleStrategy.StrategyList.ContainsKey(strName) Then ModuleStrategy.StrategyList.Add(strName, STG)
 
         If ModuleStrategy.StrategyList.ContainsKey(strName) Then
             For Each Chart As CandleChart In PublicVar_C.allChartList

@@ -75,34 +75,63 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
+    ' The strategy editor on screen for the body; then no strategy is listed or kept.
+    Private Shared Sub InTheStrategyEditor(Body As Action)
+        Press(MainForm_ATM.Btn_Strategy)
+        Try
+            Body()
+        Finally
+            StrategyList.Clear()
+            Panel_STG.Dgv_StrategyList.Rows.Clear()
+            File.Delete(PublicVar_C.DataDir_C & "\Strategy\StrategyList.txt")
+            Press(Panel_STG.Btn_CloseStrategy)
+        End Try
+    End Sub
+
+    ' A new strategy typed into the editor and saved.
+    Private Shared Sub SaveStrategy(Name As String, OpenCondition As String)
+        With Panel_STG
+            Press(.Btn_AddNewStrategy)
+            .Txt_STG_Name.Text = Name
+            .Txt_StrategyOpenCondition.Text = OpenCondition
+            Press(.Btn_SaveSTG)
+        End With
+    End Sub
+
     ' J65: a strategy made in the editor is listed and saved (encrypted); loaded back it is listed
     ' again, and a click on its row shows it in the editor.
     <Fact>
     Public Sub StrategySavedInTheEditorLoadsBackAndShowsOnClick()
         UI.Run(Sub()
-                   Dim STGFile = PublicVar_C.DataDir_C & "\Strategy\StrategyList.txt"
-                   Press(MainForm_ATM.Btn_Strategy)
-                   With Panel_STG
-                       Try
-                           Press(.Btn_AddNewStrategy)
-                           .Txt_STG_Name.Text = "UpDayWs"
-                           .Txt_StrategyOpenCondition.Text = "C(n) > O(n)"
-                           Press(.Btn_SaveSTG)
-                           Assert.Equal("UpDayWs", .Dgv_StrategyList.Item(1, 0).Value)
-                           Assert.DoesNotContain("C(n) > O(n)", File.ReadAllText(STGFile))
+                   InTheStrategyEditor(Sub()
+                                           With Panel_STG
+                                               SaveStrategy("UpDayWs", "C(n) > O(n)")
+                                               Assert.Equal("UpDayWs", .Dgv_StrategyList.Item(1, 0).Value)
+                                               Assert.DoesNotContain("C(n) > O(n)", File.ReadAllText(PublicVar_C.DataDir_C & "\Strategy\StrategyList.txt"))
 
-                           Press(.Btn_LoadSTGList)
-                           Assert.Equal("C(n) > O(n)", StrategyList("UpDayWs").OpenConditionStr)
-                           Press(.Btn_AddNewStrategy)
-                           GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(.Dgv_StrategyList, {New DataGridViewCellEventArgs(1, 0)})
-                           Assert.Equal({"UpDayWs", "C(n) > O(n)"}, {.Txt_STG_Name.Text, .Txt_StrategyOpenCondition.Text})
-                       Finally
-                           StrategyList.Clear()
-                           .Dgv_StrategyList.Rows.Clear()
-                           File.Delete(STGFile)
-                           Press(.Btn_CloseStrategy)
-                       End Try
-                   End With
+                                               Press(.Btn_LoadSTGList)
+                                               Assert.Equal("C(n) > O(n)", StrategyList("UpDayWs").OpenConditionStr)
+                                               Press(.Btn_AddNewStrategy)
+                                               GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(.Dgv_StrategyList, {New DataGridViewCellEventArgs(1, 0)})
+                                               Assert.Equal({"UpDayWs", "C(n) > O(n)"}, {.Txt_STG_Name.Text, .Txt_StrategyOpenCondition.Text})
+                                           End With
+                                       End Sub)
+               End Sub)
+    End Sub
+
+    ' J65: a strategy the editor refuses (an "n+" condition looks past the bar) is not listed: the
+    ' next strategy's save and a load of the list leave it out.
+    <Fact>
+    Public Sub StrategyTheEditorRefusesIsNotSavedAndLoaded()
+        UI.Run(Sub()
+                   InTheStrategyEditor(Sub()
+                                           Boxes.Clear()
+                                           SaveStrategy("PeekWs", "C(n+1) > O(n)")
+                                           Assert.Equal({"n+ is not valid!"}, Boxes)
+                                           SaveStrategy("UpWs", "C(n) > O(n)")
+                                           Press(Panel_STG.Btn_LoadSTGList)
+                                           Assert.Equal({"UpWs"}, StrategyList.Keys)
+                                       End Sub)
                End Sub)
     End Sub
 
