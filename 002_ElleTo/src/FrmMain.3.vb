@@ -561,7 +561,7 @@ Partial Public Class FrmMain
         If IsNumeric(Txt_ScrollScreenLabelGap.Text.Trim()) Then ScrollScreenLblGap = CLng(Txt_ScrollScreenLabelGap.Text.Trim())
 
         Call SaveScrollScreenSetting()
-        iniScrollScreenLabels()
+        LoadScrollScreenSymbols()
         Panel_ScrollScreenSetting.Visible = False
     End Sub
     ''' <summary>

@@ -49,8 +49,8 @@ Public Module MsgFromServer_DC
         ' loadLocalInfo is queued, not run here, so it may run after the steps below.
         MainForm_ATM.BeginInvoke(New EventHandler(Sub() loadLocalInfo()))
 
-        ScrollScreen.LoadScrollScreenSymbols()
         ScrollScreen.LoadScrollScreenSetting()
+        ScrollScreen.LoadScrollScreenSymbols()
 
         ' This request continues the startup chain.
         SendVolAlertsListReqToServer_DC()

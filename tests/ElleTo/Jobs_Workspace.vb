@@ -285,6 +285,48 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
+    ' J70: a label width applied in the ticker bar's settings gives one row of labels at that width,
+    ' and the next start (the data server's user info) lays the row out at the width saved.
+    <Fact>
+    Public Sub TickerBarWidthAppliedGivesOneRowAndHoldsAtTheNextStart()
+        UI.Run(Sub()
+                   Dim Width = ScrollScreenLblWidth, Culture = Threading.Thread.CurrentThread.CurrentCulture, Ready = User.FrmsReady
+                   Dim Row = Function() MainForm_ATM.Panel_ScrollScreen.Controls.OfType(Of Label).Where(Function(L) L.Text.StartsWith("TKW")).Select(Function(L) L.Width).ToArray()
+                   GetSecurityFromSymbol("US.TKWA", True)
+                   GetSecurityFromSymbol("US.TKWB", True)
+                   With MainForm_ATM
+                       Try
+                           For Each Symbol In {"TKWA", "TKWB"}
+                               .txt_SymbolScrollScreen.Text = Symbol
+                               Press(.Btn_AddScrollScreenSymbol)
+                           Next
+                           .Txt_ScrollScreenLabelLength.Text = "240"
+                           Press(.Btn_ApplyScrollLabelLength)
+                           Dim Wide = CInt(240 * MySetting.ScreenRatio)
+                           Assert.Equal({Wide, Wide}, Row())
+
+                           ' The next start: the width is the program's first, the windows are made.
+                           ScrollScreenLblWidth = 180
+                           User.FrmsReady = True
+                           Using Link As New Jobs_Data.DataLink
+                               FromServer("UserInfo", "")
+                               Link.WaitFor(1, "u1||ReqVolAlerts")
+                           End Using
+                           Assert.Equal({Wide, Wide}, Row())
+                       Finally
+                           Threading.Thread.CurrentThread.CurrentCulture = Culture
+                           User.FrmsReady = Ready
+                           .Txt_ScrollScreenLabelLength.Text = CStr(Width)
+                           Press(.Btn_ApplyScrollLabelLength)
+                           For Each Symbol In {"US.TKWA", "US.TKWB"}
+                               .ListBox_SymbolScrollScreen.SelectedItem = Symbol
+                               Press(.Btn_RemoveScrollScreenSymbol)
+                           Next
+                       End Try
+                   End With
+               End Sub)
+    End Sub
+
     ' J72: the local property maps of at least 1 KB make the Local branch of the Maps tree; a click
     ' on one shows it in the news window. (Run without .ci/test's MONO_IOMAP, the data folder keeps
     ' the backslashes in its names, as the run folder does.)
