@@ -93,6 +93,7 @@ Partial Public Class Ctrl_News
                 Exit For
             End If
         Next
+        If PublicVar_C.AllNewsList_Important.Contains(NewsId) Then PublicVar_C.AllNewsList_Important.Remove(NewsId)
 
         ColumnId = SharedFuncitons.Get_ColumnNum("ID", PanelNewsImportant.DgvNews)
 

@@ -107,6 +107,9 @@ Public Module MsgFromServer_DC
             User.GotAllNews_CA = True
             SendRTMsgToServer_DC("LastNewsID_US|" & User.LastNewsId_US)
         ElseIf ExChange = "US" Then
+            ' The grids are filled again from the lists, their unread items counted again from 0.
+            UnReadNewsNum_CA = 0
+            UnReadNewsNum_US = 0
             Panel_News.PanelNewsCA.DgvNews.Rows.Clear()
             For Each News As Object In AllNewsList_CA
                 PutNewsInGrid(News, "CA", False)

@@ -78,6 +78,18 @@ Public Class Jobs_News
         IBJobTests.WaitFor(Function() View.CoreWebView2 IsNot Nothing, "the news browser")
     End Function
 
+    ' The key words as the start-up left them, and what puts them back (a start-up's load adds the
+    ' file's key words to the list box again).
+    Private Shared Function KeyWordsAsTheyAre() As Action
+        Dim Keys = (NewsProcess.NewsAlertKeyWords, NewsProcess.NewsKeyWords, Panel_News.ListBoxKeyWords.Items.Cast(Of Object).ToArray())
+        Return Sub()
+                   NewsProcess.NewsAlertKeyWords = Keys.Item1
+                   NewsProcess.NewsKeyWords = Keys.Item2
+                   Panel_News.ListBoxKeyWords.Items.Clear()
+                   Panel_News.ListBoxKeyWords.Items.AddRange(Keys.Item3)
+               End Sub
+    End Function
+
     ' A mouse click on a grid cell, as the user gives it.
     Friend Shared Sub ClickCell(Dgv As DataGridView, Row As Integer, Col As Integer)
         GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).
@@ -110,7 +122,7 @@ Public Class Jobs_News
     <Fact>
     Public Sub StartUpLoadsTheKeptNewsThenAsksTheServerForTheNewsAfterIt()
         UI.Run(Sub()
-                   Dim Keys = (NewsProcess.NewsAlertKeyWords, NewsProcess.NewsKeyWords, Panel_News.ListBoxKeyWords.Items.Cast(Of Object).ToArray())
+                   Dim PutKeyWordsBack = KeyWordsAsTheyAre()
                    Try
                        Call Link()
                        ' The last session's news, kept by the save button.
@@ -129,10 +141,7 @@ Public Class Jobs_News
                    Finally
                        PublicVar_C.User.GotAllNews_CA = False
                        PublicVar_C.User.LastNewsId_CA = "" : PublicVar_C.User.LastNewsId_US = ""
-                       NewsProcess.NewsAlertKeyWords = Keys.Item1
-                       NewsProcess.NewsKeyWords = Keys.Item2
-                       Panel_News.ListBoxKeyWords.Items.Clear()
-                       Panel_News.ListBoxKeyWords.Items.AddRange(Keys.Item3)
+                       PutKeyWordsBack()
                    End Try
                End Sub)
     End Sub
@@ -268,6 +277,45 @@ Public Class Jobs_News
                        SelectRow(Panel_News.PanelNewsImportant, Symbols(Panel_News.PanelNewsImportant.DgvNews).ToList.IndexOf("US.HYB"))
                        Panel_News.PanelNewsImportant.ToolStripMenuItemCancelImportant.PerformClick()
                        Assert.Equal({Plain, Plain, Drawing.Color.Yellow}, Backs())
+                   End With
+               End Sub)
+    End Sub
+
+    ' J30 at the next start: an item set important and cancelled stays out of the Important grid, and
+    ' each unread item, the one kept and the one in the data server's list, counts once.
+    <Fact>
+    Public Sub CancelledImportantStaysCancelledAndEachUnreadCountsOnceAtTheNextStart()
+        UI.Run(Sub()
+                   Call Link()
+                   If ChartIndex_1(0) Is Nothing Then InitializeIndexChartForm()
+                   FromServer("Alert_News", News("SW_US:95001", "IMA", "1.00", "Ima Corp Update"))
+                   With Panel_News
+                       SelectRow(.PanelNewsUS, 0)
+                       .PanelNewsUS.ToolStripMenuItemNewsImportant.PerformClick()
+                       SelectRow(.PanelNewsImportant, 0)
+                       .PanelNewsImportant.ToolStripMenuItemCancelImportant.PerformClick()
+                       ' The next start: the news kept, then the data server's lists.
+                       AllNewsList_US.Clear()
+                       NewsProcess.UnReadNewsNum_US = 0
+                       Dim PutKeyWordsBack = KeyWordsAsTheyAre()
+                       Try
+                           NewsProcess.LoadLocalNewsInfoFromFile(Nothing, EventArgs.Empty)
+                           FromServer("AllNews_CA", "")
+                           FromServer("AllNews_US", News("SW_US:95002", "IMB", "1.00", "Imb Corp Update"))
+                           Assert.Empty(Symbols(.PanelNewsImportant.DgvNews))
+                           Assert.Equal({"US.IMB", "US.IMA"}, Symbols(.PanelNewsUS.DgvNews))
+                           Assert.Equal("UnRead:2", .PanelNewsUS.lbl_UnRead.Text)
+                       Finally
+                           NewsProcess.AllNewsLoaded = False
+                           PublicVar_C.InitializeFinished = False
+                           PublicVar_C.AppIsReady = False
+                           MainForm_ATM.TimerAlarmChk.Enabled = False
+                           MainForm_ATM.Timer_HeartBeat.Enabled = False
+                           DataSocket_RT.IsFirstTimeConnect = True
+                           PublicVar_C.User.GotAllNews_CA = False
+                           PublicVar_C.User.LastNewsId_CA = "" : PublicVar_C.User.LastNewsId_US = ""
+                           PutKeyWordsBack()
+                       End Try
                    End With
                End Sub)
     End Sub
