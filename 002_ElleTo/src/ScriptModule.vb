@@ -23,7 +23,7 @@ Module ScriptModule
                 Bid=.BidPrice
                 BidSZ=.BidSize
                 Ask=.AskPrice
-                AskSZ=.AskPrice            
+                AskSZ=.AskSize
                 Volume=.Volume
                 High=.DayHigh
                 Low=.DayLow

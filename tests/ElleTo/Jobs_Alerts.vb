@@ -170,8 +170,9 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J37 and J38: a user alert added on the MyAlert tab fires on the next quote: its row, the
-    ' mixed alert row and the pop-up.
+    ' J37 and J38: a user alert added on the MyAlert tab fires on the next quote that meets it (the
+    ' script's short names, as AskSZ, read from the quote): its row, the mixed alert row and the
+    ' pop-up.
     <Fact>
     Public Sub MyAlertFiresOnTheQuoteThatMeetsIt()
         UI.Run(Sub()
@@ -181,7 +182,7 @@ Public Class Jobs_Alerts
             Try
                 With Panel_Alert
                     .Txt_Symbol_MyAlert.Text = "US.MYAA"
-                    .RtxtCondition_MyAlert.Text = "S.LastPrice > 5"
+                    .RtxtCondition_MyAlert.Text = "S.LastPrice > 5 And AskSZ = 10"
                     .CmbScriptType_MyAlert.Text = "VBScript"
                     .Chk_AlertUser_PopUp.Checked = True
                     Press(.Btn_MyAlert_AddNew)
