@@ -231,13 +231,13 @@ Public Class Class_SocketClient
         Catch ex As Exception
             CloseSockets()
             ' On the first-time path the user gets an event and then a message box, with no retry.
-            ' Later failures reconnect straight away.
+            ' Later failures reconnect after ReConnectIntevel.
             If IsFirstTimeConnect Then
                 RaiseEvent CannotConnect(ServerName, ServerName & " Cannot Be Connected.")
                 SharedFuncitons.Delay(2000)
                 MessageBox.Show("Cannot connect to " & ServerName & ". Please try later.")
             Else
-                ReConnectToServer()
+                Task.Delay(ReConnectIntevel).ContinueWith(Sub(t) ReConnectToServer())
             End If
 
         End Try

@@ -186,6 +186,44 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
+    ' J03 with the server away: each try of the reconnect waits the link's interval (the program's
+    ' 30 s, 1 s here) before the next; the server back, the next try makes the link.
+    <Fact>
+    Public Sub ReconnectWaitsItsIntervalWhileTheServerIsAway()
+        UI.Run(Sub()
+                   Dim Port = IBJobTests.FreePort()
+                   CommWith_Servers.DC.IP_W = "127.0.0.1"
+                   CommWith_Servers.DC.Port_User_Tcp = Port
+                   InitializeSocket_DC()
+                   DataSocket_RT.DoExit = False
+                   DataSocket_RT.IsFirstTimeConnect = False
+                   DataSocket_RT.ReConnectIntevel = 1000
+                   Dim Tries = DataSocket_RT.ConnectTimes
+                   User.HeartBeatTick -= ReConnection_DC.HeartBeatTimeOut + 1
+                   Dim Listener As New TcpListener(Net.IPAddress.Loopback, Port)
+                   With MainForm_ATM.Timer_HeartBeat
+                       .Interval = 100
+                       .Enabled = True
+                       Try
+                           IBJobTests.WaitFor(Function() DataSocket_RT.ConnectTimes > Tries, "the first try")
+                           Dim Watch = Stopwatch.StartNew()
+                           Do While Watch.ElapsedMilliseconds < 2500
+                               Application.DoEvents()
+                               Thread.Sleep(20)
+                           Loop
+                           Assert.InRange(DataSocket_RT.ConnectTimes - Tries, 2, 4)
+                       Finally
+                           .Enabled = False
+                           .Interval = 30000
+                           Listener.Start()
+                           IBJobTests.WaitFor(Function() Listener.Pending(), "the link")
+                           Jobs_Workspace.CloseDataServerSide(Listener)
+                           DataSocket_RT.InReconnetting = False
+                       End Try
+                   End With
+               End Sub)
+    End Sub
+
     ' J05: the search panel's download button fills the security lists with their more-info columns;
     ' the company logos and the sector dictionary of the login come from the same file share.
     <Fact>
