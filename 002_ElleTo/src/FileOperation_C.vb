@@ -7,13 +7,15 @@ Module FileOperation_C
     Private ReadOnly DnloadClient As New HttpClient
 
     ''' <summary>
-    ''' Downloads Url into FileName; a failed download is written to the log.
+    ''' Downloads Url into FileName; a failed download is written to the log, and passed on to a
+    ''' caller that catches it (PassFailureOn).
     ''' </summary>
-    Public Sub DnloadFileHttpClient(ByVal Url As String, ByVal FileName As String)
+    Public Sub DnloadFileHttpClient(ByVal Url As String, ByVal FileName As String, Optional ByVal PassFailureOn As Boolean = False)
         Try
             IO.File.WriteAllBytes(FileName, DnloadClient.GetByteArrayAsync(Url).Result)
         Catch ex As Exception
             SaveToLog("DnloadFileHttpClient " & Url & ": " & ex.Message)
+            If PassFailureOn Then Throw
         End Try
     End Sub
 

@@ -111,11 +111,11 @@ Module Ini_Atom
     ''' </summary>
     Public Sub DnLoadSecListFile(ByVal DnLoadType As String)
         Try
-            DnloadFileHttpClient(Dir_Data_Web & "/SecList/SecList.zip", DataDir_C & "\SecList.zip")
+            DnloadFileHttpClient(Dir_Data_Web & "/SecList/SecList.zip", DataDir_C & "\SecList.zip", True)
             ExtractZipOverwrite(DataDir_C & "\SecList.zip", DataDir_C & "\SecList")
 
             If DnLoadType = "WithMoreInfo" Then
-                DnloadFileHttpClient(Dir_Data_Web & "/SecList/SecList_MoreInfo.zip", DataDir_C & "\SecList_MoreInfo.zip")
+                DnloadFileHttpClient(Dir_Data_Web & "/SecList/SecList_MoreInfo.zip", DataDir_C & "\SecList_MoreInfo.zip", True)
                 ExtractZipOverwrite(DataDir_C & "\SecList_MoreInfo.zip", DataDir_C & "\SecList_MoreInfo")
             End If
 

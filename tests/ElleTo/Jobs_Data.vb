@@ -224,6 +224,30 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
+    ' J05 with the file share away: the download button shows the program's message and does not
+    ' load the zips an earlier download left on disk as if new.
+    <Fact>
+    Public Sub DownloadButtonWithTheShareAwayShowsTheMessageAndLoadsNoOldList()
+        UI.Run(Sub()
+                   Dim Zips = {DataDir_C & "\SecList.zip", DataDir_C & "\SecList_MoreInfo.zip"}
+                   DnloadFileHttpClient(Dir_Data_Web & "/SecList/SecList.zip", Zips(0))
+                   DnloadFileHttpClient(Dir_Data_Web & "/SecList/SecList_MoreInfo.zip", Zips(1))
+                   Dim Listed As SecurityClass = Nothing, Web = Dir_Data_Web
+                   SecurityList_CA.TryRemove("CA.TD", Listed)
+                   Dir_Data_Web = "http://127.0.0.1:" & IBJobTests.FreePort() & "/ShareFiles/Stock/AtomTraderData"
+                   Boxes.Clear()
+                   Try
+                       Press(MainForm_ATM.Panel_Search.Btn_DBDnLoad)
+                       Assert.Contains("Cannot download SecurityList File. Please Check Internet Connection! or uncheck DnLoadSecList and try again!", Boxes)
+                       Assert.False(SecurityList_CA.ContainsKey("CA.TD"))
+                   Finally
+                       Dir_Data_Web = Web
+                       If Listed IsNot Nothing Then SecurityList_CA("CA.TD") = Listed
+                       Array.ForEach(Zips, AddressOf File.Delete)
+                   End Try
+               End Sub)
+    End Sub
+
     ' J05: the search panel's download button fills the security lists with their more-info columns;
     ' the company logos and the sector dictionary of the login come from the same file share.
     <Fact>
