@@ -19,10 +19,39 @@ Module Broker_NB_OrderProcess
 
         Dim MyRst As String = ""
         MyRst = PlaceModifyOrderNB_Http(ModifyOrder)
+        ShowErrorMsg(MyRst & " In PlaceModifyOrderNB(Modify Order)")
+        Call GetAccountOrderStatus_Http_NB(ModifyOrder.AccountName)
 
     End Sub
+    ''' <summary>
+    ''' Sends the order's new quantity, price and expiry to its address under stock-orders as the
+    ''' stockOrder of a new order (with its ordId, mode UPDATE) and returns what NB answered.
+    ''' </summary>
     Public Function PlaceModifyOrderNB_Http(ByRef ModifyOrder As Class_Order) As String
-        Return ""
+        Dim BK As Class_Broker = C_NB.BK
+        Dim MySymbol As String = ModifyOrder.Symbol
+        Dim IsCA As Boolean = Microsoft.VisualBasic.Left(MySymbol, 3) = "CA."
+        If IsCA Or Microsoft.VisualBasic.Left(MySymbol, 3) = "US." Then MySymbol = Mid(MySymbol, 4)
+        Dim IsMarket As Boolean = ModifyOrder.OrderType.ToUpper = "MKT" Or ModifyOrder.OrderType.ToUpper = "MARKET"
+        ' As for a new order: DAY stays DAY, any other duration is good till BK's expiry date; a
+        ' market order is for the day.
+        Dim Expiry As String = If(IsMarket Or ModifyOrder.Duration.ToUpper = "DAY", "DAY", "DATE")
+        Dim StockOrder As New JObject From {
+            {"ordId", ModifyOrder.OrderIdBroker}, {"acctNo", ModifyOrder.AccountNum}, {"operation", ModifyOrder.OrderAction.ToUpper},
+            {"ordQty", ModifyOrder.QtyOrder}, {"expiry", Expiry}, {"expiryDt", If(Expiry = "DATE", BK.MaxExpireDate_CA.ToString("yyyy-MM-dd"), Nothing)},
+            {"restriction", "NONE"}, {"phone", BK.MyPhoneNum},
+            {"finInstrument", New JObject From {{"marketSymbol", New JObject From {{"symbolCd", MySymbol}, {"symbolCurrCd", If(IsCA, "CAD", "USD")}, {"symbolCntryCd", If(IsCA, "CAN", "USA")}}}, {"finInstrumentTypeCd", "STOCK"}}},
+            {"limitPrice", If(IsMarket, Nothing, New JValue(CDbl(ModifyOrder.OrderPrice)))}, {"priceType", If(IsMarket, "MARKET", "SPECIFIC")}, {"stopLimitPrice", Nothing}}
+        Dim MyUrl As String = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/stock-orders/" & ModifyOrder.OrderIdBroker
+        BK.HttpRspStr_Order = BrokerRequest(BK, MyUrl, "PUT", New JObject From {{"stockOrder", StockOrder}, {"mode", "UPDATE"}}.ToString(Json.Formatting.None))
+        ' {"status":{"statusMsg":"Order modified successfully.","statusCd":"Success"},"mode":"UPDATE","messageList":[...]}
+        If Not BK.HttpRspStr_Order.StartsWith("{") Then Return "OrderId:" & ModifyOrder.OrderIdBroker & " Modify Failed!"
+        Dim ro As JObject = JObject.Parse(BK.HttpRspStr_Order)
+        Dim my_Msg As String = "OrderId:" & ModifyOrder.OrderIdBroker & If(ro.SelectToken("status.statusCd")?.ToString = "Success", " Been Modified!", " Modify Failed!")
+        For Each Msg As JToken In If(ro.Item("messageList"), New JArray)
+            my_Msg = my_Msg & vbCrLf & Msg.Item("message").ToString
+        Next
+        Return my_Msg
     End Function
     ''' <summary>
     ''' Marks the order as cancel-pending and publishes that state before any request is made.

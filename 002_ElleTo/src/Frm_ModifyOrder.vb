@@ -6,7 +6,8 @@ Public Class Frm_ModifyOrder
 
     Private Sub BtnOrderBuy_Click(sender As Object, e As EventArgs) Handles BtnModifySubmit.Click
         ToModifyOrder()
-        Me.Hide()
+        ' Ends the dialog (under Mono a modal dialog ended by Hide left the main window disabled).
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub ToModifyOrder()
         Dim Oneorder As New Class_Order
@@ -35,7 +36,9 @@ Public Class Frm_ModifyOrder
 
     Private Sub FrmOrderModify_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Cancelling the close and hiding keeps this instance and its fields alive for reuse, so
-        ' the close box never disposes the form.
+        ' the close box never disposes the form. A modal dialog (ShowDialog) closes as it is: it
+        ' is not disposed, and under Mono one hidden instead left the main window disabled.
+        If Me.Modal Then Exit Sub
         e.Cancel = True
         Me.Hide()
     End Sub

@@ -231,7 +231,7 @@ Module OrderProcess
         Dim TmpOrder As New Class_Order
         With CurrentMouseRow
             ' Account and order id columns are found by header through Get_ColumnNum; the other
-            ' cells are found by column name. Every cell must hold a value, or ToString throws.
+            ' cells are found by column name.
             TmpOrder.AccountName = .Cells(Get_ColumnNum("AccountName", Dgv_Order)).Value.ToString
             TmpOrder.OrderIdBroker = .Cells(Get_ColumnNum("OrderId", Dgv_Order)).Value.ToString
             TmpOrder.Symbol = .Cells("ColOrderSymbol").Value.ToString.Trim
@@ -247,14 +247,14 @@ Module OrderProcess
             TmpOrder.QtyRemain = TmpOrder.QtyOrder - TmpOrder.QtyFilled
             TmpOrder.OrderSubmitTime = .Cells("ColSubmitTime").Value.ToString
             TmpOrder.OrderStatus = .Cells("ColOrderStatus").Value.ToString
-            TmpOrder.OrderExpireDate = .Cells("ColOrderExpireDate").Value.ToString
+            ' An order without an expiry date (the broker gave none) has an empty cell.
+            TmpOrder.OrderExpireDate = CStr(.Cells("ColOrderExpireDate").Value)
             TmpOrder.Reason = .Cells("ColOrderReason").Value.ToString
         End With
         GetModifyOrderInfo(TmpOrder, ModifyWindowLeft, ModifyWindowTop)
     End Sub
     Public Sub GetModifyOrderInfo(ByRef MdfyOrder As Class_Order, ByVal ModifyWindowLeft As Long, ByVal ModifyWindowTop As Long)
         With Frm_ModifyOrder
-            .ShowDialog()
             .Left = ModifyWindowLeft
             .Top = ModifyWindowTop
         End With
@@ -276,6 +276,8 @@ Module OrderProcess
                 Frm_ModifyOrder.TxtOrderAction.Text = "Sell"
             End If
         End With
+        ' Shown once filled: its Submit sends what it shows.
+        Frm_ModifyOrder.ShowDialog()
 
     End Sub
     Public Sub CancelCurrentRowOrder(ByRef Dgv_Order As DataGridView, ByRef CurrentMouseRow As DataGridViewRow)

@@ -204,11 +204,13 @@ Module SharedFuncitons
 
 #Region "Grids"
     ''' <summary>
-    ''' The index of the first column whose header text is ColName, ignoring case; -1 if none.
+    ''' The index of the first column whose header text is ColName, ignoring case and the spaces
+    ''' around it (the detail window's order grid heads its account column "     AccountName"); -1
+    ''' if none.
     ''' </summary>
     Public Function Get_ColumnNum(ByVal ColName As String, ByVal Dgv As DataGridView) As Integer
         For i As Integer = 0 To Dgv.ColumnCount - 1
-            If Dgv.Columns(i).HeaderText.ToLower = ColName.ToLower Then Return i
+            If Dgv.Columns(i).HeaderText.Trim.ToLower = ColName.ToLower Then Return i
         Next
         Return -1
     End Function

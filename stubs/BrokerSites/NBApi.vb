@@ -1,5 +1,5 @@
-' BrokerSites: the NB (orion-api) account, asset, order and stock-order endpoints, in NB's shapes,
-' over the same accounts as the other sites (BrokerSites.json).
+' BrokerSites: the NB (orion-api) account, asset, order and stock-order endpoints (validation, place,
+' modify, cancel), in NB's shapes, over the same accounts as the other sites (BrokerSites.json).
 Imports Newtonsoft.Json.Linq
 
 Partial Module BrokerSites
@@ -69,11 +69,22 @@ Partial Module BrokerSites
             For Each A As JObject In Site("Accounts")
                 Dim O As JObject = FindOrder(A, Id)
                 If O Is Nothing Then Continue For
+                If Method <> "GET" AndAlso O("Status").ToString <> "OPEN" Then Return "{""messageList"":[{""msgId"":3,""message"":""The order is no longer open.""}]}"
                 If Method = "DELETE" Then
-                    If O("Status").ToString <> "OPEN" Then Return "{""messageList"":[{""msgId"":3,""message"":""The order is no longer open.""}]}"
                     O("Status") = "CANCELLED"
                     O("Updated") = Now.ToString("yyyy-MM-dd HH:mm:ss.fff")
                     Return "{}"
+                End If
+                ' A modify: the stockOrder sent (mode UPDATE) gives the order its new quantity, price and expiry.
+                If Method = "PUT" Then
+                    Dim SO As JObject = JObject.Parse(Body)("stockOrder")
+                    O("Quantity") = CDbl(SO("ordQty"))
+                    O("OrderType") = If(SO("priceType").ToString = "MARKET", "MARKET", "LIMIT")
+                    O("Price") = If(SO("limitPrice").Type = JTokenType.Null, 0, CDbl(SO("limitPrice")))
+                    O("Duration") = SO("expiry")
+                    If SO("expiryDt").Type <> JTokenType.Null Then O("ExpireDate") = SO("expiryDt").ToString
+                    O("Updated") = Now.ToString("yyyy-MM-dd HH:mm:ss.fff")
+                    Return New JObject From {{"status", New JObject From {{"statusMsg", "Order modified successfully."}, {"statusCd", "Success"}}}, {"mode", "UPDATE"}, {"messageList", New JArray}}.ToString
                 End If
                 Return Wrap(New JObject From {{"stockOrder", NBOrder(A, O)}})
             Next

@@ -204,13 +204,49 @@ Public Class Jobs_Brokers
                End Sub)
     End Sub
 
+    ' J57: Modify on the menu of an order's row in the detail window's order grid (its account panel
+    ' is a paid entitlement, CanShowAccount, set in this call) opens the modify dialog filled with
+    ' that order; its Submit changes the order's price and quantity at DJ and at NB.
     <Fact>
-    Public Sub J57_ModifyOnDJReplacesTheOrdersPrice()
+    Public Sub J57_ModifyFromTheDetailWindowOpensFilledAndChangesTheOrderAtDJAndNB()
         UI.Run(Sub()
-            Dim O = Place("DJ_7D1234", "CA.ENB", "41")
-            O.OrderPrice = "42"
-            PlaceOrder(O, "Modify")
-            IBJobTests.WaitFor(Function() S.Tabs("DJ").AllAccountOrderList_BK.Any(Function(X) X.OrderIdBroker = O.OrderIdBroker AndAlso CDbl(X.OrderPrice) = 42), "the modified price")
+            Dim Orders = {Place("DJ_7D1234", "CA.ENB", "36"), Place("NB_12345-A", "CA.ENB", "35")}
+            Dim Detail = CtrlDetailWindow(0), Grid = Detail.DgvOrdersAll, Dialog = ElleTo.My.MyProject.Forms.Frm_ModifyOrder
+            Dim Collapsed = Detail.SplitContainer_Trades_Account.Panel2Collapsed, Tab = Detail.TabNewsAndOthers.SelectedTab, Shown As String() = Nothing
+            Dim Answer As New Windows.Forms.Timer With {.Interval = 100}
+            AddHandler Answer.Tick, Sub()
+                                        If Not Dialog.Visible Then Return
+                                        Shown = {Dialog.TxtOrderID.Text, Dialog.TxtOrderPrice.Text, Dialog.TxtOrderShares.Text}
+                                        Dialog.TxtOrderPrice.Text = "34" : Dialog.TxtOrderShares.Text = "12"
+                                        ProgramWindow.Press(Dialog.BtnModifySubmit)
+                                    End Sub
+            User.CanShowAccount = "T"
+            Try
+                Jobs_Charts.TypeEnter(Detail.Cmb_Symbol, "CA.ENB")
+                If Collapsed Then ProgramWindow.Press(Detail.BtnShowAccount)
+                ' The user has the window in the main window (separate, merge) and opens its main tab.
+                ProgramWindow.Press(Detail.Btn_SeperateMerge) : ProgramWindow.Press(Detail.Btn_SeperateMerge)
+                Detail.TabNewsAndOthers.SelectedTab = Detail.TabPage_SecMainInfo
+                Answer.Start()
+                For Each O In Orders
+                    Dim Was = {O.OrderIdBroker, CDbl(O.OrderPrice).ToString, "10"}
+                    Shown = Nothing
+                    Dim Row = Grid.Rows.Cast(Of DataGridViewRow).First(Function(R) CStr(R.Cells("ColOrderID").Value) = O.OrderIdBroker)
+                    Dim Cell = Grid.GetCellDisplayRectangle(0, Row.Index, False)
+                    GetType(DataGridView).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New MouseEventArgs(MouseButtons.Right, 1, Cell.X + 3, Cell.Y + 3, 0)})
+                    Assert.True(Detail.CxtMenuOrderStatus.Visible)
+                    Detail.ToolStripMenuModify.PerformClick()
+                    Assert.Equal(Was, {Shown(0), CDbl(Shown(1)).ToString, Shown(2)})
+                    Assert.True(MainForm_ATM.Enabled)
+                    Dim BK = S.Tabs(O.AccountName.Split("_"c)(0))
+                    IBJobTests.WaitFor(Function() BK.AllAccountOrderList_BK.Any(Function(X) X.OrderIdBroker = O.OrderIdBroker AndAlso CDbl(X.OrderPrice) = 34 AndAlso CDbl(X.QtyOrder) = 12), "the modified order on " & O.AccountName)
+                Next
+            Finally
+                Answer.Dispose()
+                User.CanShowAccount = "F"
+                If Collapsed Then ProgramWindow.Press(Detail.BtnShowAccount)
+                Detail.TabNewsAndOthers.SelectedTab = Tab
+            End Try
                End Sub)
     End Sub
 
