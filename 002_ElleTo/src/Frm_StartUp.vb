@@ -69,9 +69,26 @@ Public Class Frm_StartUp
         SaveUserInfoToFile()
 
         DnLoadAtomDataFiles()
+        ReadDataArchiveFiles()
         DnLoadWindowsResetFile()
         InitializeIndexChartForm()
         InitializeMultiChart()
         InitializeProgram()
+    End Sub
+
+    ''' <summary>
+    ''' The windows built at Load read files of the data archive, which DnLoadAtomDataFiles brings
+    ''' only at the login of the first start: what they read from it is read again, the broker tabs'
+    ''' order templates and the web links (the list unbound first: Mono's grid throws on a first
+    ''' row added to an empty bound list).
+    ''' </summary>
+    Public Shared Sub ReadDataArchiveFiles()
+        For Each C As Ctrl_Broker In CtrlBrokerList
+            C.BK.Template_NewOrder_Validation = C.GetOrderValidationTempFromFile(C.BK.FileName_Template_Validation)
+            C.BK.Template_NewOrder_SetOrder = C.GetOrderValidationTempFromFile(C.BK.FileName_Template_SetNewOrder)
+        Next
+        MainForm_ATM.Panel_WebLinks.Dgv_WebLink.DataSource = Nothing
+        WebLinkList.Clear()
+        LoadWebLinksFromFile()
     End Sub
 End Class

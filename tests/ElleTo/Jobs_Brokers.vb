@@ -204,6 +204,44 @@ Public Class Jobs_Brokers
                End Sub)
     End Sub
 
+    ' J56 at the first start: the data folder is empty when the main window is built, so the NB tab's
+    ' order template and the Webs page read nothing; the login's download brings the archive of the
+    ' share (its files copied in place) and the start-up reads them again. An NB order from a detail
+    ' window then comes back from NB, and the Webs page lists the share's two links.
+    <Fact>
+    Public Sub J56_AtTheFirstStartAnNBOrderFromADetailWindowComesBackAndTheWebsPageListsTheLinks()
+        UI.Run(Sub()
+            Dim DataDir = PublicVar_C.DataDir_C, NB = S.Tabs("NB"), Known = NB.AllAccountOrderList_BK.Select(Function(O) O.OrderIdBroker).ToList
+            PublicVar_C.DataDir_C = Path.Combine(Path.GetTempPath(), "ElleTo-FirstStart-" & Process.GetCurrentProcess().Id)
+            Try
+                NB.BKName = "NB"
+                MainForm_ATM.Panel_WebLinks.Dgv_WebLink.DataSource = Nothing : WebLinkList.Clear() : LoadWebLinksFromFile()
+                Dim Share = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/DataServer/Data/ShareFiles/Stock/AtomTraderData")
+                For Each F In Directory.GetFiles(Share, "*", SearchOption.AllDirectories)
+                    Dim Target = PublicVar_C.DataDir_C & F.Substring(Share.Length)
+                    Directory.CreateDirectory(Path.GetDirectoryName(Target))
+                    File.Copy(F, Target)
+                Next
+                Frm_StartUp.ReadDataArchiveFiles()
+
+                ProgramWindow.Press(MainForm_ATM.Btn_Webs)
+                Assert.Equal({"ElleTo Help", "Broker Login"}, MainForm_ATM.Panel_WebLinks.Dgv_WebLink.Rows.Cast(Of DataGridViewRow).Where(Function(R) Not R.IsNewRow).Select(Function(R) CStr(R.Cells(0).Value)))
+                AtomSettings.OrderSettings.OrderLMTNeedConfirmation = False
+                Dim Detail = CtrlDetailWindow(0)
+                Jobs_Charts.TypeEnter(Detail.Cmb_Symbol, "CA.ENB")
+                Detail.Cmb_Account.Text = "NB_12345-A" : Detail.Cmb_OrderType.Text = "LMT" : Detail.Txt_OrderPrice.Text = "33" : Detail.Txt_OrderQty.Text = "10"
+                IBJobTests.Click(Detail.Btn_Buy)
+                IBJobTests.WaitFor(Function() NB.AllAccountOrderList_BK.Any(Function(O) Not Known.Contains(O.OrderIdBroker) AndAlso CDbl(O.OrderPrice) = 33), "the NB order")
+            Finally
+                MainForm_ATM.Panel_WebLinks.Visible = False
+                Directory.Delete(PublicVar_C.DataDir_C, True)
+                PublicVar_C.DataDir_C = DataDir
+                NB.BKName = "NB"
+                MainForm_ATM.Panel_WebLinks.Dgv_WebLink.DataSource = Nothing : WebLinkList.Clear() : LoadWebLinksFromFile()
+            End Try
+               End Sub)
+    End Sub
+
     ' J57: Modify on the menu of an order's row in the detail window's order grid (its account panel
     ' is a paid entitlement, CanShowAccount, set in this call) opens the modify dialog filled with
     ' that order; its Submit changes the order's price and quantity at DJ and at NB.
