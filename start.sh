@@ -10,7 +10,8 @@
 # - Setting\ServerIPSettings.txt pointing at the ASM server on 127.0.0.1, unless it is there;
 # - ElleTo.exe.config's applicationSettings pointing My.Settings' sites at the stand-ins;
 # - explorer.exe, which the program starts with a link to open it in the web browser: a script on
-#   PATH that hands the link to the desktop's browser (xdg-open).
+#   PATH that hands the link to the desktop's browser (xdg-open);
+# - the updater's path with "/" (C:/Stock/ATMUpdater/ATMUpdater.exe), by which Mono starts it.
 set -euo pipefail
 cd "$(dirname "$0")"
 Root=$PWD
@@ -42,6 +43,9 @@ printf '<values>\n<value name=""\ntype="string">Tablacus Script Control 64</valu
 IPFile="$Run/C:\\Stock\\AtomTraderData\\Setting\\ServerIPSettings.txt"
 [ -e "$IPFile" ] || printf '\n127.0.0.1\n' > "$IPFile"
 printf '#!/bin/sh\nexec xdg-open "$@"\n' > "$Run/bin/explorer.exe" && chmod +x "$Run/bin/explorer.exe"
+# Mono starts a program only by a path of "/" (it turns each "\" of the name into "/"): the updater that
+# the update unzips as C:\Stock\ATMUpdater\ATMUpdater.exe is linked from C:/Stock/ATMUpdater/.
+mkdir -p "$Run/C:/Stock/ATMUpdater" && ln -sfn '../../../C:\Stock\ATMUpdater\ATMUpdater.exe' "$Run/C:/Stock/ATMUpdater/ATMUpdater.exe"
 cd "$Run"
 export TZDIR=$Run/zoneinfo MONO_REGISTRY_PATH=$Run/registry PATH=$Run/bin:$PATH
 Exe=$Root/002_ElleTo/src/bin/Debug/net48/ElleTo.exe

@@ -65,7 +65,11 @@ Module AppAtmUpdate
 
             WaitForExit("ATMUpdater")
             'wait for Updater exit
-            System.Diagnostics.Process.Start(AppPath & "ATMUpdater\ATMUpdater.exe", AppPath)
+            ' By its full path, without the shell, and the folder quoted with its closing "\" doubled as
+            ' Windows reads a command line (under Mono the shell's start looked for
+            ' /Stock/ATMUpdater/ATMUpdater.exe, a bare name must be executable, which an unzipped file
+            ' is not, and a closing "\" unquoted was an unfinished escape).
+            System.Diagnostics.Process.Start(New ProcessStartInfo(IO.Path.GetFullPath(AppPath & "ATMUpdater\ATMUpdater.exe"), """" & AppPath & "\""") With {.UseShellExecute = False})
             System.Diagnostics.Process.GetCurrentProcess().Kill()   'self-kill
         End If
 

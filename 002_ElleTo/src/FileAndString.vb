@@ -71,8 +71,9 @@ Module FileAndString
     Public Sub ExtractZipOverwrite(ByVal ZipPath As String, ByVal DestDir As String)
         Using Zip As IO.Compression.ZipArchive = IO.Compression.ZipFile.OpenRead(ZipPath)
             For Each Entry As IO.Compression.ZipArchiveEntry In Zip.Entries
-                ' Joined with "\" like every other path of the program.
-                Dim EntryPath As String = DestDir & "\" & Entry.FullName.Replace("/", "\")
+                ' Joined with "\" like every other path of the program; a folder given with its
+                ' closing "\" (AppPath) gets no second one.
+                Dim EntryPath As String = DestDir.TrimEnd("\"c) & "\" & Entry.FullName.Replace("/", "\")
                 IO.Directory.CreateDirectory(EntryPath.Substring(0, EntryPath.LastIndexOf("\")))
                 If Entry.Name <> "" Then IO.Compression.ZipFileExtensions.ExtractToFile(Entry, EntryPath, True)
             Next

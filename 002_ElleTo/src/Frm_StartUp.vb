@@ -12,6 +12,7 @@ Public Class Frm_StartUp
         Ini_IP_C()
         Webfuncitons_C.Ini_HttpHandler()
         Load_Ver_ATM_FromFile()
+        Load_Ver_ATM_Updater_FromFile()
         Load_IP_ASM_FromFile()
         LoadUserInfoFromFile()
         ' With no layout saved yet (the first start), the login loads the share's reset layout.

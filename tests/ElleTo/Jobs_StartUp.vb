@@ -1,4 +1,6 @@
+Imports System.Diagnostics
 Imports System.IO
+Imports System.Net
 Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
@@ -112,5 +114,93 @@ Public Class Jobs_StartUp
                 L2.Dispose()
             End Try
            End Sub)
+    End Sub
+End Class
+
+' The update at the start (Frm_StartUp's Load), with a newer updater and program on the share: the
+' program, started under Mono in an empty run folder prepared as start.sh prepares it (its config
+' pointing the update site at this test's share), downloads both, checks their MD5s, unpacks the
+' updater (stubs/ATMUpdater) and starts it with its folder, and ends; the updater installs ElleTo.zip.
+' A second start downloads neither again and stays at its login.
+Public Class Jobs_Update
+    Private Shared Sub Link(Target As String, Name As String)
+        Process.Start(New ProcessStartInfo("ln", "-sfn """ & Target & """ """ & Name & """") With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
+    <Fact>
+    Public Sub TheStartDownloadsChecksAndStartsANewerUpdaterAndASecondStartDoesNotDownloadIt()
+        Dim Here = AppDomain.CurrentDomain.BaseDirectory, Root = Path.Combine(Path.GetTempPath(), "ElleTo-Update-" & Process.GetCurrentProcess().Id)
+        Dim Run = Path.Combine(Root, "run"), Prog = Path.Combine(Root, "prog"), Port = IBJobTests.FreePort()
+        Dim Got As New Concurrent.ConcurrentQueue(Of String), Share As New Dictionary(Of String, Byte())
+        ' The program with its config pointing the update site at the share (in place of start.sh's).
+        Directory.CreateDirectory(Prog)
+        For Each F In Directory.GetFiles(Here)
+            File.Copy(F, Path.Combine(Prog, Path.GetFileName(F)))
+        Next
+        File.WriteAllText(Path.Combine(Prog, "ElleTo.exe.config"), Text.RegularExpressions.Regex.Replace(File.ReadAllText(Path.Combine(Prog, "ElleTo.exe.config")), "<configSections>.*</applicationSettings>", "", Text.RegularExpressions.RegexOptions.Singleline).Replace("<configuration>", "<configuration><configSections><sectionGroup name=""applicationSettings"" type=""System.Configuration.ApplicationSettingsGroup, System""><section name=""ElleTo.My.MySettings"" type=""System.Configuration.ClientSettingsSection, System"" /></sectionGroup></configSections>" &
+            "<applicationSettings><ElleTo.My.MySettings><setting name=""UpdateSite"" serializeAs=""String""><value>http://127.0.0.1:" & Port & "</value></setting></ElleTo.My.MySettings></applicationSettings>"))
+        ' The run folder as start.sh makes it: the time zone, the registry keys, the updater's "/" path.
+        Directory.CreateDirectory(Path.Combine(Run, "zoneinfo"))
+        Link("/usr/share/zoneinfo/America/New_York", Path.Combine(Run, "zoneinfo", "Eastern Standard Time"))
+        Directory.CreateDirectory(Path.Combine(Run, "registry/LocalMachine/software/classes/msscriptcontrol.scriptcontrol"))
+        File.WriteAllText(Path.Combine(Run, "registry/LocalMachine/software/classes/msscriptcontrol.scriptcontrol/values.xml"), "<values>" & vbLf & "<value name=""""" & vbLf & "type=""string"">Tablacus Script Control 64</value>" & vbLf & "</values>" & vbLf)
+        Directory.CreateDirectory(Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono/registry/CurrentUser/control panel/desktop/windowmetrics"))
+        Directory.CreateDirectory(Path.Combine(Run, "C:/Stock/ATMUpdater"))
+        Link("../../../C:\Stock\ATMUpdater\ATMUpdater.exe", Path.Combine(Run, "C:/Stock/ATMUpdater/ATMUpdater.exe"))
+        ' The share: the updater's zip (under ATMUpdater/, as the program starts it), ElleTo's, and their list.
+        For Each Name In {"ATMUpdater", "ElleTo"}
+            Using Mem As New MemoryStream
+                Using Zip As New Compression.ZipArchive(Mem, Compression.ZipArchiveMode.Create)
+                    Dim Bytes = If(Name = "ElleTo", Text.Encoding.UTF8.GetBytes("ElleTo 1.01"), File.ReadAllBytes(Path.Combine(Here, "../../../../stubs/ATMUpdater/bin/Debug/net48/ATMUpdater.exe")))
+                    Using W = Zip.CreateEntry(If(Name = "ElleTo", "ElleTo.txt", "ATMUpdater/ATMUpdater.exe")).Open()
+                        W.Write(Bytes, 0, Bytes.Length)
+                    End Using
+                End Using
+                Share("/client-download/" & Name & ".zip") = Mem.ToArray()
+            End Using
+        Next
+        Share("/client-download/Version_ElleTo.json") = Text.Encoding.UTF8.GetBytes("{" & String.Join(",", {"ATMUpdater", "ElleTo"}.Select(Function(N) """" & N & """:{""version"":""1.01"",""url"":""http://127.0.0.1:" & Port & "/client-download/" & N & ".zip"",""md5"":""" &
+            BitConverter.ToString(System.Security.Cryptography.MD5.Create().ComputeHash(Share("/client-download/" & N & ".zip"))).Replace("-", "") & """}")) & "}")
+        Dim Start = Function()
+                        Dim Info As New ProcessStartInfo("mono", """" & Path.Combine(Prog, "ElleTo.exe") & """") With {.UseShellExecute = False, .WorkingDirectory = Run}
+                        Info.EnvironmentVariables.Remove("MONO_IOMAP")
+                        Info.EnvironmentVariables("TZDIR") = Path.Combine(Run, "zoneinfo")
+                        Info.EnvironmentVariables("MONO_REGISTRY_PATH") = Path.Combine(Run, "registry")
+                        Return Process.Start(Info)
+                    End Function
+        Using Listener As New HttpListener
+            Listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
+            Listener.Start()
+            Task.Run(Sub()
+                         Try
+                             Do
+                                 Dim Ctx = Listener.GetContext()
+                                 Got.Enqueue(Ctx.Request.Url.AbsolutePath)
+                                 Ctx.Response.OutputStream.Write(Share(Ctx.Request.Url.AbsolutePath), 0, Share(Ctx.Request.Url.AbsolutePath).Length)
+                                 Ctx.Response.Close()
+                             Loop
+                         Catch ex As Exception
+                         End Try
+                     End Sub)
+            Dim First As Process = Start(), Second As Process = Nothing
+            Try
+                Assert.True(First.WaitForExit(60000), "the first start did not end")
+                Assert.Equal({"Version_ElleTo.json", "ATMUpdater.zip", "ElleTo.zip"}, Got.Select(Function(P) P.Substring(17)))
+                ' The updater installs ElleTo.zip (the program's files are the run folder's backslash names).
+                IBJobTests.WaitFor(Function() Not Directory.GetFiles(Run).Any(Function(F) F.EndsWith("C:\Stock\ElleTo.zip")), "the updater's install")
+                Assert.Contains(Directory.GetFiles(Run), Function(F) F.EndsWith("C:\Stock\ElleTo.txt"))
+                Assert.Contains("ATMUpdater ran with: C:\Stock\", File.ReadAllText(Path.Combine(Run, "ATMUpdater.log")))
+                Second = Start()
+                IBJobTests.WaitFor(Function() Got.Count = 4, "the second start's check")
+                Threading.Thread.Sleep(3000)
+                Assert.Equal(4, Got.Count)
+                Assert.False(Second.HasExited)
+            Finally
+                If Second IsNot Nothing AndAlso Not Second.HasExited Then Second.Kill()
+                Listener.Stop()
+                ' (rm: under the test's MONO_IOMAP the run folder's backslash names read as paths.)
+                Process.Start("rm", "-rf """ & Root & """").WaitForExit()
+            End Try
+        End Using
     End Sub
 End Class
