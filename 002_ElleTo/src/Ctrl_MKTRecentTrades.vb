@@ -38,8 +38,9 @@ Public Class Ctrl_MKTRecentTrades
         Dgv.Columns(0).Width = 45 * PublicVar_C.MySetting.ScreenRatio
         Dgv.Columns(1).Width = 45 * PublicVar_C.MySetting.ScreenRatio
         Dgv.Columns(2).Width = 45 * PublicVar_C.MySetting.ScreenRatio
-        ' Ratio 1 gives 15 pixels, ratio 2 gives 25.
-        Dgv.RowTemplate.Height = 15 + 10 * (PublicVar_C.MySetting.ScreenRatio - 1)
+        ' Ratio 1 gives 17 pixels, ratio 2 gives 27 (under Mono a row under 17 draws no text in the
+        ' grid's 7.5 pt font).
+        Dgv.RowTemplate.Height = 17 + 10 * (PublicVar_C.MySetting.ScreenRatio - 1)
     End Sub
 
     Public Property MaxShowLineNum() As Integer
