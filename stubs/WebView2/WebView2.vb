@@ -1,6 +1,7 @@
 ' A plain stand-in for the WebView2 control (Microsoft.Web.WebView2.WinForms), which needs the
-' Windows browser runtime: a WinForms control that shows the text of the page it holds. Setting
-' Source starts its CoreWebView2 (see CoreWebView2.vb), which fetches the page.
+' Windows browser runtime: a WinForms control that shows the text of the page it holds, in the
+' part of it that its parent shows. Setting Source starts its CoreWebView2 (see CoreWebView2.vb),
+' which fetches the page.
 Imports Microsoft.Web.WebView2.Core
 
 Namespace Microsoft.Web.WebView2.WinForms
@@ -25,10 +26,24 @@ Namespace Microsoft.Web.WebView2.WinForms
         Private Initializing As Boolean
         Private ReadOnly History As New List(Of String)
         Private HistoryIndex As Integer = -1
-        Private ReadOnly PageText As New RichTextBox With {.ReadOnly = True, .Dock = DockStyle.Fill}
+        Private ReadOnly PageText As New RichTextBox With {.ReadOnly = True}
 
         Public Sub New()
             Controls.Add(PageText)
+        End Sub
+
+        ' The text keeps to the part of the control that its parent shows: a form that lays the
+        ' control out past its parent's edge (the broker tabs move it left) hides no text.
+        Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            Dim Shown = ClientRectangle
+            If Parent IsNot Nothing Then Shown.Intersect(New Rectangle(-Left, -Top, Parent.ClientSize.Width, Parent.ClientSize.Height))
+            PageText.Bounds = If(Shown.IsEmpty, ClientRectangle, Shown)
+        End Sub
+
+        Protected Overrides Sub OnLocationChanged(e As EventArgs)
+            MyBase.OnLocationChanged(e)
+            PerformLayout()
         End Sub
 
         Public Property Source As Uri

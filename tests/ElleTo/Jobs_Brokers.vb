@@ -152,6 +152,21 @@ Public Class Jobs_Brokers
                End Sub)
     End Sub
 
+    ' J53: each web broker tab shows its page's text whole: the browser's text starts inside the tab.
+    <Fact>
+    Public Sub EachBrokerTabShowsItsPagesTextWhole()
+        UI.Run(Sub()
+            For Each C In S.Tabs.Values
+                MainForm_ATM.TabControl_Brokers.SelectedTab = CType(C.Parent, TabPage)
+                Application.DoEvents()
+                Dim Box = C.WebView2_Broker.Controls(0)
+                Dim Shown = C.TabPage_BrokerWeb.RectangleToClient(Box.RectangleToScreen(Box.ClientRectangle))
+                Assert.True(Shown.Left >= 0, C.BKName & "'s text starts at " & Shown.Left)
+                Assert.Contains("Logout", Box.Text)
+            Next
+               End Sub)
+    End Sub
+
     ' J55: what the tabs read reaches the consolidated accounts, holdings and orders.
     <Fact>
     Public Sub J55_ConsolidatedViewShowsEveryWebBrokersAccounts()
