@@ -5,7 +5,37 @@ Imports System.Threading
 Imports AccountInfoCtrl
 Imports Xunit
 
+' In the main window's collection: the stand-in's fixture sets the program's modules up, which must
+' come after the main window's thread has made its forms (see ASMTests).
+<Collection("Main window")>
 Public Class SocketClientTests
+    Implements IClassFixture(Of ASMStandIn)
+    Private ReadOnly StandIn As ASMStandIn
+
+    Public Sub New(StandIn As ASMStandIn)
+        Me.StandIn = StandIn
+    End Sub
+
+    ' The README's example, against stubs/DataServer's data server: the login, then the record.
+    <Fact>
+    Public Sub ReadmeExampleLogsInAndGetsTheRecordItAsksFor()
+        Dim Client As New SocketClient_Class With {.IpServer = "127.0.0.1", .PortServer = StandIn.DcPort}
+        Dim Got As New Concurrent.BlockingCollection(Of String)
+        AddHandler Client.GotMsg, Sub(Msg) Got.Add(Msg)
+        AddHandler Client.ServerSocketConnected, Sub(Msg)
+                                                     Client.SendMsgToServer("demo||Connect|demo/demo123:127.0.0.1_RT")
+                                                     Client.SendMsgToServer("demo||ReqFD|CA.TD")
+                                                 End Sub
+        Client.ConnectToServer()
+        Dim Answer As String = Nothing
+        Assert.True(Got.TryTake(Answer, 5000))
+        Assert.Equal("0,X|Connected|", Answer)
+        Assert.True(Got.TryTake(Answer, 5000))
+        Assert.StartsWith("0,X|FD|CA.TD,Stock,TD,", Answer)
+        Client.DoExit = True
+        Client.CloseSockets()
+    End Sub
+
     <Fact>
     Public Sub ConnectsSendsAndSplitsWhatArrivesAtTheEndMark()
         Dim Listener As New TcpListener(IPAddress.Loopback, 0)
