@@ -522,7 +522,6 @@ Partial Class Ctrl_DetailWindow
         Btn_AutoTrade.TabIndex = 85
         Btn_AutoTrade.Text = "AT"
         Btn_AutoTrade.UseVisualStyleBackColor = True
-        BtnCancelAllSell.Enabled = False
         BtnCancelAllSell.FlatStyle = FlatStyle.Flat
         BtnCancelAllSell.Font = New Font("Segoe UI", 8.25F)
         BtnCancelAllSell.Location = New Point(162, 5)
@@ -531,7 +530,6 @@ Partial Class Ctrl_DetailWindow
         BtnCancelAllSell.TabIndex = 76
         BtnCancelAllSell.Text = "CA"
         BtnCancelAllSell.UseVisualStyleBackColor = True
-        Btn_CancelAllBuy.Enabled = False
         Btn_CancelAllBuy.FlatStyle = FlatStyle.Flat
         Btn_CancelAllBuy.Font = New Font("Segoe UI", 8.25F)
         Btn_CancelAllBuy.Location = New Point(128, 5)

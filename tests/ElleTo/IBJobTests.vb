@@ -198,6 +198,7 @@ Public Class IBJobTests
             AtomSettings.OrderSettings.OrderCancelNeedConfirmation = True
             ProgramWindow.Boxes.Clear()
             Try
+                Assert.True(Detail.Btn_CancelAllBuy.Enabled And Detail.BtnCancelAllSell.Enabled)
                 Click(Detail.Btn_CancelAllBuy)
                 WaitFor(Function() Mine.Where(Function(O) O.OrderAction = "BUY").All(Function(O) O.OrderStatus = "Cancelled"), "the buys cancelled")
                 Assert.Equal({"Are you sure to cancel this order?", "Are you sure to cancel this order?"}, ProgramWindow.Boxes)
