@@ -729,7 +729,7 @@ Partial Class Ctrl_DetailWindow
         Me.groupProperty.Controls.Add(Me.txtPropertyName)
         Me.groupProperty.Location = New System.Drawing.Point(7, 6)
         Me.groupProperty.Name = "groupProperty"
-        Me.groupProperty.Size = New System.Drawing.Size(689, 253)
+        Me.groupProperty.Size = New System.Drawing.Size(689, 284)
         Me.groupProperty.TabIndex = 49
         Me.groupProperty.TabStop = False
         Me.groupProperty.Text = "Add/Edit Property"
@@ -905,18 +905,18 @@ Partial Class Ctrl_DetailWindow
         '
         'btnPropertyCancel
         '
-        Me.btnPropertyCancel.Location = New System.Drawing.Point(853, 368)
+        Me.btnPropertyCancel.Location = New System.Drawing.Point(100, 256)
         Me.btnPropertyCancel.Name = "btnPropertyCancel"
-        Me.btnPropertyCancel.Size = New System.Drawing.Size(80, 19)
+        Me.btnPropertyCancel.Size = New System.Drawing.Size(80, 23)
         Me.btnPropertyCancel.TabIndex = 24
         Me.btnPropertyCancel.Text = "Cancel"
         Me.btnPropertyCancel.UseVisualStyleBackColor = True
         '
         'btnPropertySave
         '
-        Me.btnPropertySave.Location = New System.Drawing.Point(754, 368)
+        Me.btnPropertySave.Location = New System.Drawing.Point(8, 256)
         Me.btnPropertySave.Name = "btnPropertySave"
-        Me.btnPropertySave.Size = New System.Drawing.Size(80, 19)
+        Me.btnPropertySave.Size = New System.Drawing.Size(80, 23)
         Me.btnPropertySave.TabIndex = 23
         Me.btnPropertySave.Text = "Save"
         Me.btnPropertySave.UseVisualStyleBackColor = True

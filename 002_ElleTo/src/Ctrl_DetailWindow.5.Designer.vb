@@ -98,7 +98,7 @@ Partial Class Ctrl_DetailWindow
         Me.GrpPropertyLocation.Controls.Add(Me.txtLongitude)
         Me.GrpPropertyLocation.Controls.Add(Me.Label34)
         Me.GrpPropertyLocation.Controls.Add(Me.txtLongitude1)
-        Me.GrpPropertyLocation.Location = New System.Drawing.Point(7, 265)
+        Me.GrpPropertyLocation.Location = New System.Drawing.Point(7, 296)
         Me.GrpPropertyLocation.Name = "GrpPropertyLocation"
         Me.GrpPropertyLocation.Size = New System.Drawing.Size(338, 137)
         Me.GrpPropertyLocation.TabIndex = 10

@@ -197,6 +197,10 @@ Public Class Jobs_Charts
                    TypeEnter(Detail.Cmb_Symbol, "CA.MINA")
                    Try
                        Menu("Add New").PerformClick()
+                       ' Its Save button lies where the user sees it, in its group and on the Edit page.
+                       Dim Save = Detail.btnPropertySave, Group = Save.Parent
+                       Assert.True(Group.ClientRectangle.Contains(Save.Bounds))
+                       Assert.True(Group.Parent.ClientRectangle.Contains(New Rectangle(Group.Left + Save.Left, Group.Top + Save.Top, Save.Width, Save.Height)))
                        Detail.txtPropertyName.Text = "Gold Hill"
                        Detail.txtAreaPlayer.Text = "CA.MINB/North Ridge/10km north"
                        Press(Detail.btnPropertySave)
