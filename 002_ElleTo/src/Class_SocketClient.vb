@@ -109,6 +109,11 @@ Public Class Class_SocketClient
             Try
 
                 Dim ByteReceived As Int32 = MySocket.Receive(ReceivedBytes)
+                ' Nothing read: the server has closed the link, and each Receive after returns at once.
+                If ByteReceived = 0 Then
+                    ProcessSocketError("sub ReciveRTMsg|The server closed the link.")
+                    Exit While
+                End If
                 FullMsgStr = FullMsgStr & System.Text.Encoding.UTF8.GetString(ReceivedBytes, 0, ByteReceived)
 
                 ' Text without an end marker stays in FullMsgStr until a later chunk completes it.

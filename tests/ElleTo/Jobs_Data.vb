@@ -186,25 +186,30 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J03 with the server away: each try of the reconnect waits the link's interval (the program's
-    ' 30 s, 1 s here) before the next; the server back, the next try makes the link.
+    ' J03 with the server away: the link's end shows at once (the status turns red; the closed link
+    ' is read no more); each try of the reconnect waits the link's interval (the program's 30 s, 1 s
+    ' here) before the next; the server back, the next try makes the link.
     <Fact>
     Public Sub ReconnectWaitsItsIntervalWhileTheServerIsAway()
         UI.Run(Sub()
-                   Dim Port = IBJobTests.FreePort()
-                   CommWith_Servers.DC.IP_W = "127.0.0.1"
-                   CommWith_Servers.DC.Port_User_Tcp = Port
-                   InitializeSocket_DC()
-                   DataSocket_RT.DoExit = False
+                   Dim Listener = Jobs_Workspace.DataServerSide()
+                   Dim Port = CType(Listener.LocalEndpoint, Net.IPEndPoint).Port
+                   Using Server = Listener.AcceptSocket()
+                       Server.Send(Encoding.UTF8.GetBytes("0,X|Connected|<EOF Msg>"))
+                       IBJobTests.WaitFor(Function() MainForm_ATM.LblRTStatus.ForeColor = Color.Green, "the login")
+                       ' The server ends its side of the link as a server that goes away does.
+                       Server.Shutdown(SocketShutdown.Send)
+                       IBJobTests.WaitFor(Function() MainForm_ATM.LblRTStatus.ForeColor = Color.Red, "the link's end")
+                   End Using
+                   Listener.Stop()
                    DataSocket_RT.IsFirstTimeConnect = False
                    DataSocket_RT.ReConnectIntevel = 1000
-                   Dim Tries = DataSocket_RT.ConnectTimes
-                   User.HeartBeatTick -= ReConnection_DC.HeartBeatTimeOut + 1
-                   Dim Listener As New TcpListener(Net.IPAddress.Loopback, Port)
                    With MainForm_ATM.Timer_HeartBeat
-                       .Interval = 100
-                       .Enabled = True
                        Try
+                           Dim Tries = DataSocket_RT.ConnectTimes
+                           User.HeartBeatTick -= ReConnection_DC.HeartBeatTimeOut + 1
+                           .Interval = 100
+                           .Enabled = True
                            IBJobTests.WaitFor(Function() DataSocket_RT.ConnectTimes > Tries, "the first try")
                            Dim Watch = Stopwatch.StartNew()
                            Do While Watch.ElapsedMilliseconds < 2500
@@ -215,6 +220,7 @@ Public Class Jobs_Data
                        Finally
                            .Enabled = False
                            .Interval = 30000
+                           Listener = New TcpListener(Net.IPAddress.Loopback, Port)
                            Listener.Start()
                            IBJobTests.WaitFor(Function() Listener.Pending(), "the link")
                            Jobs_Workspace.CloseDataServerSide(Listener)
