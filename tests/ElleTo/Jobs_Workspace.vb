@@ -285,8 +285,9 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J70: a label width applied in the ticker bar's settings gives one row of labels at that width,
-    ' and the next start (the data server's user info) lays the row out at the width saved.
+    ' J70: the ticker bar's "+" opens its settings; a label width applied there gives one row of
+    ' labels at that width, and the next start (the data server's user info) lays the row out at the
+    ' width saved.
     <Fact>
     Public Sub TickerBarWidthAppliedGivesOneRowAndHoldsAtTheNextStart()
         UI.Run(Sub()
@@ -296,12 +297,15 @@ Public Class Jobs_Workspace
                    GetSecurityFromSymbol("US.TKWB", True)
                    With MainForm_ATM
                        Try
+                           Press(.Btn_ScrollScreenSetting)
+                           Assert.True(.Panel_ScrollScreenSetting.Visible)
                            For Each Symbol In {"TKWA", "TKWB"}
                                .txt_SymbolScrollScreen.Text = Symbol
                                Press(.Btn_AddScrollScreenSymbol)
                            Next
                            .Txt_ScrollScreenLabelLength.Text = "240"
                            Press(.Btn_ApplyScrollLabelLength)
+                           Assert.False(.Panel_ScrollScreenSetting.Visible)
                            Dim Wide = CInt(240 * MySetting.ScreenRatio)
                            Assert.Equal({Wide, Wide}, Row())
 
