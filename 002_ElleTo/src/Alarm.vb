@@ -326,8 +326,8 @@ Public Module Alarm
             sw = New StreamWriter(FileName, False)
             For Each Alert In MyAlertList
                 With Alert
-                    ' Line breaks become "^^" so each alert stays on one line. The loader splits
-                    ' the file on vbCrLf.
+                    ' Line breaks become "^^" so each alert stays on one line. The loader reads
+                    ' the file line by line.
                     AlertCondiitonStr = Replace(.AlertCondition, vbCrLf, "^^")
                     Astring = .ID & z & .Symbol & z & .ExChange & z & .Triggered.ToString & z & .TriggeredTime & z & .SubmitTime & z & AlertCondiitonStr & z & .Reason & z & .ScriptType & z & .PopUpAlert.ToString & z & .EmailAlert.ToString & z & .SoundAlert.ToString
                 End With
@@ -366,16 +366,14 @@ Public Module Alarm
 
             FileName = DataDir_C & "\Alerts\MyAlert\MyAlerts.txt"
             If File.Exists(FileName) = True Then
-                StrFile = File.ReadAllText(FileName)
-                LineStr = Split(StrFile, vbCrLf)
+                LineStr = File.ReadAllLines(FileName)
 
                 Panel_Alert.Dgv_MyAlert.Rows.Clear()
 
                 For i = 0 To LineStr.Length - 1
                     AlertStr = Split(LineStr(i), z)
-                    ' Lines with fewer than 9 fields, such as the empty line after the final line
-                    ' break, are skipped. Missing fields 10 to 12 leave the popup, email and sound
-                    ' options unset.
+                    ' Lines with fewer than 9 fields are skipped. Missing fields 10 to 12 leave
+                    ' the popup, email and sound options unset.
                     If AlertStr.Length >= 9 Then
                         aMyAlert = New AlertClass
                         With aMyAlert

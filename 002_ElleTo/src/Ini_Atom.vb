@@ -1262,8 +1262,7 @@ Module Ini_Atom
             Dim SS() As String, line() As String, ReadAllText As String
             Dim SectorName As String, SymbolPart() As String, Symbol As String
             Dim bkSecurity As SecurityClass
-            ReadAllText = File.ReadAllText(FN)
-            line = Split(ReadAllText, vbCrLf)
+            line = File.ReadAllLines(FN)
             Frm_StartUp.ProgressBarStart.Minimum = 0
             Frm_StartUp.ProgressBarStart.Maximum = line.Length - 1
             For Each SecList In SecurityList_CA.Values

@@ -980,7 +980,7 @@ Module ModuleStrategy
         Using reader As New System.IO.StreamReader(File, False)
             s = reader.ReadToEnd().Trim
             If s.Length = 0 Then Exit Sub
-            strs = Split(s, vbCrLf)
+            strs = Split(s.Replace(vbCrLf, vbLf), vbLf)
         End Using
 
         Dim i As Integer

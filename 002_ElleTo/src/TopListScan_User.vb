@@ -40,8 +40,7 @@ Module TopListScan_User
     ''' </summary>
     Public Sub RemoveExpiredSecFromRecentToplist(ByVal FileName As String)
         If File.Exists(FileName) = False Then Exit Sub
-        Dim strAll As String = File.ReadAllText(FileName)
-        Dim LineStrs As String() = Split(strAll, vbCrLf)
+        Dim LineStrs As String() = File.ReadAllLines(FileName)
         Dim LineTrim As String
         Dim LineArr() As String
         Dim LineStr As String = ""

@@ -201,6 +201,33 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
+    ' J37: the user's alerts come back whole after a restart, which reads the file the program
+    ' wrote (MyAlert is paid, set in this call only).
+    <Fact>
+    Public Sub MyAlertsComeBackAfterARestart()
+        UI.Run(Sub()
+            PublicVar_C.User.CanMyAlert = "T"
+            Try
+                With Panel_Alert
+                    For Each Sym In {"US.MYRA", "US.MYRB"}
+                        GetSecurityFromSymbol(Sym, True)
+                        .Txt_Symbol_MyAlert.Text = Sym
+                        .RtxtCondition_MyAlert.Text = "S.LastPrice > 5"
+                        .CmbScriptType_MyAlert.Text = "VBScript"
+                        Press(.Btn_MyAlert_AddNew)
+                    Next
+                    Alarm.LoadMyAlertListFromFile_C()
+                    Assert.Equal({"US.MYRA", "US.MYRB"}, Symbols(.Dgv_MyAlert).Where(Function(S) S.StartsWith("US.MYR")))
+                End With
+            Finally
+                Alarm.MyAlertList.RemoveAll(Function(A) A.Symbol.StartsWith("US.MYR"))
+                File.Delete(PublicVar_C.DataDir_C & "\Alerts\MyAlert\MyAlerts.txt")
+                Alarm.SaveMyAlertListToFile_C()
+                Free()
+            End Try
+           End Sub)
+    End Sub
+
     ' J39: an unread sounding alert makes the 8 s alarm check ring; resetting the grid's alarms
     ' marks the symbol's alerts read.
     <Fact>

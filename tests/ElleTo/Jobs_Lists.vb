@@ -255,22 +255,41 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J48: the watch lists and user sectors come back whole after switching the list box away and
-    ' back, from files with this machine's line ends (as the program writes them).
+    ' J48: the watch lists and user sectors the program wrote (with this machine's line ends) come
+    ' back whole after switching the list box away and back, and after a restart, which reads
+    ' them again: the lines after a recent-top line stay, the symbols show their sector (SectorU).
     <Fact>
-    Public Sub WatchListsAndUserSectorsComeBackAfterSwitching()
+    Public Sub WatchListsAndUserSectorsComeBackAfterSwitchingAndARestart()
         UI.Run(Sub()
                    Dim WatchFile = WatchList.WatchListFile
+                   Dim SectorFile = PublicVar_C.DataDir_C & "\Sector\SectorUser.txt"
                    Dim Kept = If(File.Exists(WatchFile), File.ReadAllBytes(WatchFile), Nothing)
-                   File.WriteAllLines(WatchFile, {"Day^^^^CA.WLA", "Swing^^^^", "Long^^^^"})
-                   File.WriteAllLines(PublicVar_C.DataDir_C & "\Sector\SectorUser.txt", {"Gold^^^^", "Oil^^^^"})
+                   File.Delete(WatchFile) : File.Delete(SectorFile)
+                   Dim TreeNames = Function() Panel_WatchList.TreeView_SectorUser.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text).OrderBy(Function(x) x)
                    Try
+                       For Each Sym In {"CA.WLA", "CA.WLB"}
+                           GetSecurityFromSymbol(Sym, True)
+                       Next
+                       AddSymbolToSector("CA.WLA", "WatchList", "RecentTopGain_CA", WatchFile)
+                       AddSymbolToSector("CA.WLB", "WatchList", "Day", WatchFile)
+                       AddSymbolToSector("CA.WLB", "WatchList", "Swing", WatchFile)
+                       AddSymbolToSector("CA.WLA", "SectorUser", "Gold", SectorFile)
+                       AddSymbolToSector("CA.WLB", "SectorUser", "Oil", SectorFile)
                        PickList("SectorUser")
                        Panel_WatchList.Cmb_WatchListSector.Text = "WatchList"
                        Panel_WatchList.Cmb_WatchListSector.Text = "SectorUser"
-                       Assert.Equal({"Gold", "Oil"}, Panel_WatchList.TreeView_SectorUser.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text).OrderBy(Function(x) x))
+                       Assert.Equal({"Gold", "Oil"}, TreeNames())
                        Panel_WatchList.Cmb_WatchListSector.Text = "WatchList"
-                       Assert.Equal({"Day", "Long", "Swing"}, Panel_WatchList.TreeView_SectorUser.Nodes.Cast(Of TreeNode).Select(Function(N) N.Text).OrderBy(Function(x) x))
+                       Assert.Equal({"Day", "RecentTopGain_CA", "Swing"}, TreeNames())
+
+                       TopListScan_User.RemoveExpiredSecFromRecentToplist(WatchFile)
+                       LoadSectorUserFromFileToSecurity()
+                       Assert.Equal({"RecentTopGain_CA", "Day", "Swing"}, File.ReadAllLines(WatchFile).Select(Function(L) L.Split("^"c)(0)))
+                       Panel_WatchList.Cmb_WatchListSector.Text = "SectorUser"
+                       For Each Node As TreeNode In Panel_WatchList.TreeView_SectorUser.Nodes
+                           ClickNode(Node)
+                           Assert.Equal(Node.Text, Panel_WatchList.Dgv_Sector.Rows(0).Cells("Col_SectorUser").Value)
+                       Next
                    Finally
                        PutListBack()
                        If Kept Is Nothing Then File.Delete(WatchFile) Else File.WriteAllBytes(WatchFile, Kept)

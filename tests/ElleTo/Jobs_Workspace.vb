@@ -135,31 +135,39 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J66: a strategy added to a chart from its menu is kept in the chart's strategy file and comes
-    ' back with it; removed, it leaves both.
+    ' J66: a strategy added to two charts from their menus is kept in the charts' strategy file and
+    ' comes back with each; removed, it leaves both.
     <Fact>
     Public Sub StrategyAddedToAChartIsSavedLoadedAndRemoved()
         UI.Run(Sub()
-                   Dim Chart = allChartList.Cast(Of CandleChart).First()
+                   Dim Charts = allChartList.Cast(Of CandleChart).Take(2).ToArray()
                    Dim STGFile = PublicVar_C.DataDir_C & "\Setting\Setting_Chart\ChartStrategy.txt"
                    StrategyList.Add("UpDayCh", New Class_Strategy With {.STGName = "UpDayCh", .OpenConditionStr = "C(n) > O(n)"})
                    Try
-                       Chart.MenuSTG.PerformClick()
-                       Chart.ListBox_STGAvailable.SelectedItem = "UpDayCh"
-                       Press(Chart.Btn_AddSTGtoChart)
-                       Assert.Equal(Chart.Tag.ToString & "|UpDayCh|", File.ReadAllText(STGFile).Substring(0, Chart.Tag.ToString.Length + 9))
-                       Chart.ListBox_STGAdded.Items.Clear()
-                       Chart.STG_List.Clear()
+                       For Each Chart In Charts
+                           Chart.MenuSTG.PerformClick()
+                           Chart.ListBox_STGAvailable.SelectedItem = "UpDayCh"
+                           Press(Chart.Btn_AddSTGtoChart)
+                       Next
+                       Assert.Equal(Charts.Select(Function(C) C.Tag.ToString & "|UpDayCh|"), File.ReadAllLines(STGFile).Select(Function(L) L.Substring(0, L.IndexOf("|UpDayCh|") + 9)))
+                       For Each Chart In Charts
+                           Chart.ListBox_STGAdded.Items.Clear()
+                           Chart.STG_List.Clear()
+                       Next
                        LoadChartsSTG()
-                       Assert.Equal({"UpDayCh"}, Chart.ListBox_STGAdded.Items.Cast(Of String))
-                       Assert.Same(StrategyList("UpDayCh"), Chart.STG_List.Single())
-                       Chart.ListBox_STGAdded.SelectedItem = "UpDayCh"
-                       Press(Chart.Btn_RemoveSTGFromChart)
-                       Assert.Empty(Chart.STG_List)
+                       For Each Chart In Charts
+                           Assert.Equal({"UpDayCh"}, Chart.ListBox_STGAdded.Items.Cast(Of String))
+                           Assert.Same(StrategyList("UpDayCh"), Chart.STG_List.Single())
+                           Chart.ListBox_STGAdded.SelectedItem = "UpDayCh"
+                           Press(Chart.Btn_RemoveSTGFromChart)
+                           Assert.Empty(Chart.STG_List)
+                       Next
                        Assert.DoesNotContain("UpDayCh", File.ReadAllText(STGFile))
                    Finally
                        StrategyList.Remove("UpDayCh")
-                       Press(Chart.Btn_CloseStrategy)
+                       For Each Chart In Charts
+                           Press(Chart.Btn_CloseStrategy)
+                       Next
                    End Try
                End Sub)
     End Sub
