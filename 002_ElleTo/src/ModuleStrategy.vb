@@ -248,9 +248,17 @@ Module ModuleStrategy
                 MyStrategy = Nothing
                 Exit Sub
             Else
+                ' A "(n+" reference points past bar n and is rejected before a stored strategy is
+                ' touched; the warning shows and MyStrategy becomes Nothing.
+                If InStr((.Txt_StrategyOpenCondition.Text & "^^" & .Txt_OpenOtherCondition.Text & "^^" & .Txt_OpenEntry.Text & "^^" & .Txt_StrategyStopCondition.Text & "^^" & .Txt_Strategy_Target1Condition.Text & "^^" & .Txt_StrategyTarget2Condition.Text).Replace(" ", ""), "(n+", vbTextCompare) > 0 Then
+                    MessageBox.Show("n+ is not valid!", "", MessageBoxButtons.OK, MessageBoxIcon.Warning,
+                                    MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification)
+                    MyStrategy = Nothing
+                    Exit Sub
+                End If
                 If StrategyList.ContainsKey(stgName) Then
                     ' An existing name returns the stored object itself. The assignments below
-                    ' change it in place, even when a later check sets MyStrategy to Nothing.
+                    ' change it in place.
                     MyStrategy = StrategyList(stgName)
                 Else
                     MyStrategy = New Class_Strategy()
@@ -384,15 +392,6 @@ Module ModuleStrategy
             If InStr(AllConditionStr, "M50(", vbTextCompare) > 0 Then .HasAvg50 = True
             If InStr(AllConditionStr, "M100(", vbTextCompare) > 0 Then .HasAvg100 = True
             If InStr(AllConditionStr, "M200(", vbTextCompare) > 0 Then .HasAvg200 = True
-
-            ' A "(n+" reference points past bar n and is rejected; the warning shows and
-            ' MyStrategy becomes Nothing.
-            If InStr(AllConditionStr, "(n+", vbTextCompare) > 0 Then
-                MessageBox.Show("n+ is not valid!", "", MessageBoxButtons.OK, MessageBoxIcon.Warning,
-                                MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification)
-                MyStrategy = Nothing
-                Exit Sub
-            End If
 
             ' Finds the deepest look-back k over all "n-k" references. The longest prefix
             ' SharedFuncitons.IsALLNum accepts is taken from each piece. Example: "C(n-3)>C(n-12)"

@@ -120,7 +120,8 @@ Public Class Jobs_Workspace
     End Sub
 
     ' J65: a strategy the editor refuses (an "n+" condition looks past the bar) is not listed: the
-    ' next strategy's save and a load of the list leave it out.
+    ' next strategy's save and a load of the list leave it out; a refused edit of a saved strategy
+    ' leaves it as it was.
     <Fact>
     Public Sub StrategyTheEditorRefusesIsNotSavedAndLoaded()
         UI.Run(Sub()
@@ -129,8 +130,11 @@ Public Class Jobs_Workspace
                                            SaveStrategy("PeekWs", "C(n+1) > O(n)")
                                            Assert.Equal({"n+ is not valid!"}, Boxes)
                                            SaveStrategy("UpWs", "C(n) > O(n)")
+                                           SaveStrategy("UpWs", "C(n+1) > O(n)")
+                                           Assert.Equal("C(n) > O(n)", StrategyList("UpWs").OpenConditionStr)
                                            Press(Panel_STG.Btn_LoadSTGList)
                                            Assert.Equal({"UpWs"}, StrategyList.Keys)
+                                           Assert.Equal("C(n) > O(n)", StrategyList("UpWs").OpenConditionStr)
                                        End Sub)
                End Sub)
     End Sub
