@@ -58,12 +58,11 @@ Public Class Ctrl_Chat
 
         If MsgToUser.Length > 0 Then
 
-            ' With MsgToOp empty, "hi" becomes "~~^~^~~hi"; the list shows this same prefixed
-            ' text.
+            ' The list shows the text as typed; with MsgToOp empty, "hi" goes out as "~~^~^~~hi".
+            ListBoxChat.Items.Add(User.UserName & ": " & MsgToUser)
             MsgToUser = MsgToOp & "~~^~^~~" & MsgToUser
 
             DataCommWithServer_DC.SendRTMsgToServer_DC("Chat|" & MsgToUser)
-            ListBoxChat.Items.Add(User.UserName & ": " & MsgToUser)
 
         End If
 

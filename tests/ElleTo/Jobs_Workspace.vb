@@ -53,8 +53,8 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J73 with stubs/DataServer: a line the user sends from the chat panel shows there once (the
-    ' panel lists it; the data server passes it on to the other users).
+    ' J73 with stubs/DataServer: a line the user sends from the chat panel shows there once, as
+    ' typed (the panel lists it; the data server passes it on to the other users).
     <Fact>
     Public Sub ChatLineTheUserSendsShowsOnce()
         UI.Run(Sub()
@@ -69,7 +69,7 @@ Public Class Jobs_Workspace
                                Application.DoEvents()
                                Threading.Thread.Sleep(20)
                            Loop
-                           Assert.Equal(1, .ListBoxChat.Items.Cast(Of Object).Count(Function(o) o.ToString.Contains("hello all")))
+                           Assert.Equal({PublicVar_C.User.UserName & ": hello all"}, .ListBoxChat.Items.Cast(Of Object).Select(Function(o) o.ToString).Where(Function(o) o.Contains("hello all")))
                        End With
                    End Using
                End Sub)
