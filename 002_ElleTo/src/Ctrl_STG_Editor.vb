@@ -52,11 +52,11 @@ Public Class Ctrl_STG_Editor
                 If Chart.HST IsNot Nothing Then
                     Dim bReq As Boolean = False
                     For i = 0 To Chart.HST.STG_List.Count - 1
-                        If Chart.HST.STG_List(i).STGName = STG.STGName Then
-                            ' The chart's entry is swapped for the dictionary instance. Only the
-                            ' first match in each chart's list is swapped, because of the Exit
-                            ' For.
-                            Chart.HST.STG_List(i) = STG
+                        If Chart.HST.STG_List(i).STGName = strName Then
+                            ' The chart's entry is swapped for the dictionary instance (a refused
+                            ' strategy leaves it). Only the first match in each chart's list is
+                            ' swapped, because of the Exit For.
+                            If STG IsNot Nothing Then Chart.HST.STG_List(i) = STG
 
                             bReq = True
                             Exit For

@@ -120,8 +120,8 @@ Public Class Jobs_Workspace
     End Sub
 
     ' J65: a strategy the editor refuses (an "n+" condition looks past the bar) is not listed: the
-    ' next strategy's save and a load of the list leave it out; a refused edit of a saved strategy
-    ' leaves it as it was.
+    ' next strategy's save and a load of the list leave it out; a refused edit of a saved strategy,
+    ' one a chart's history runs, leaves it as it was.
     <Fact>
     Public Sub StrategyTheEditorRefusesIsNotSavedAndLoaded()
         UI.Run(Sub()
@@ -130,7 +130,16 @@ Public Class Jobs_Workspace
                                            SaveStrategy("PeekWs", "C(n+1) > O(n)")
                                            Assert.Equal({"n+ is not valid!"}, Boxes)
                                            SaveStrategy("UpWs", "C(n) > O(n)")
-                                           SaveStrategy("UpWs", "C(n+1) > O(n)")
+                                           Dim Chart = allChartList.Cast(Of CandleChart).First(), Kept = Chart.HST
+                                           Dim HST As New Class_HST
+                                           HST.STG_List.Add(StrategyList("UpWs"))
+                                           Chart.HST = HST
+                                           Try
+                                               SaveStrategy("UpWs", "C(n+1) > O(n)")
+                                           Finally
+                                               Chart.HST = Kept
+                                           End Try
+                                           Assert.Same(StrategyList("UpWs"), HST.STG_List.Single())
                                            Assert.Equal("C(n) > O(n)", StrategyList("UpWs").OpenConditionStr)
                                            Press(Panel_STG.Btn_LoadSTGList)
                                            Assert.Equal({"UpWs"}, StrategyList.Keys)
