@@ -346,7 +346,6 @@ Public Module Alarm
     ''' </summary>
     Public Sub LoadMyAlertListFromFile_C()
         Dim FileName As String
-        Dim StrFile As String
         Dim LineStr As String()
         Dim AlertStr() As String
         Dim i As Integer

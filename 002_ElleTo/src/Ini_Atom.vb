@@ -1259,7 +1259,7 @@ Module Ini_Atom
         Frm_StartUp.ProgressBarStart.Value = 0
         Dim FN As String = DataDir_C & "\Sector\SectorUser.txt"
         If File.Exists(FN) Then
-            Dim SS() As String, line() As String, ReadAllText As String
+            Dim SS() As String, line() As String
             Dim SectorName As String, SymbolPart() As String, Symbol As String
             Dim bkSecurity As SecurityClass
             line = File.ReadAllLines(FN)

@@ -240,7 +240,15 @@ Module ModuleStrategy
 
 
         Dim stgName As String = Panel_STG.Txt_STG_Name.Text.Trim()
+        Dim AllConditionStr As String = ""
         With Panel_STG
+            ' The conditions as the strategy will hold them (trimmed), read before it is touched.
+            AllConditionStr = .Txt_StrategyOpenCondition.Text.Trim & vbCrLf & .Txt_OpenOtherCondition.Text.Trim & vbCrLf & .Txt_OpenEntry.Text.Trim & vbCrLf & .Txt_StrategyStopCondition.Text.Trim & vbCrLf & .Txt_Strategy_Target1Condition.Text.Trim & vbCrLf & .Txt_StrategyTarget2Condition.Text.Trim
+
+            ' Spaces are removed so that "n - 3" and "M5 (" match the searches below.
+            AllConditionStr = AllConditionStr.Replace(" ", "")
+
+            AllConditionStr = AllConditionStr.Replace(vbCrLf, "^^")
 
             If stgName.Length <= 0 Then
                 MessageBox.Show("StrategyName cannot be empty!", "", MessageBoxButtons.OK, MessageBoxIcon.Warning,
@@ -250,7 +258,7 @@ Module ModuleStrategy
             Else
                 ' A "(n+" reference points past bar n and is rejected before a stored strategy is
                 ' touched; the warning shows and MyStrategy becomes Nothing.
-                If InStr((.Txt_StrategyOpenCondition.Text & "^^" & .Txt_OpenOtherCondition.Text & "^^" & .Txt_OpenEntry.Text & "^^" & .Txt_StrategyStopCondition.Text & "^^" & .Txt_Strategy_Target1Condition.Text & "^^" & .Txt_StrategyTarget2Condition.Text).Replace(" ", ""), "(n+", vbTextCompare) > 0 Then
+                If InStr(AllConditionStr, "(n+", vbTextCompare) > 0 Then
                     MessageBox.Show("n+ is not valid!", "", MessageBoxButtons.OK, MessageBoxIcon.Warning,
                                     MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification)
                     MyStrategy = Nothing
@@ -363,18 +371,6 @@ Module ModuleStrategy
             End If
 
         End With
-
-
-        Dim AllConditionStr As String = ""
-
-        With MyStrategy
-            AllConditionStr = .OpenConditionStr & vbCrLf & .OpenOtherConditionStr & vbCrLf & .EntryStr & vbCrLf & .StopConditionStr & vbCrLf & .Target1ConditionStr & vbCrLf & .Target2ConditionStr
-        End With
-
-        ' Spaces are removed so that "n - 3" and "M5 (" match the searches below.
-        AllConditionStr = AllConditionStr.Replace(" ", "")
-
-        AllConditionStr = AllConditionStr.Replace(vbCrLf, "^^")
 
         With MyStrategy
 
