@@ -35,8 +35,9 @@ Public Class SocketClient_Class
 
     Public ReadOnly Property IsConnected As Boolean
         Get
-            If ClientSocket IsNot Nothing Then
-                Return ClientSocket.Connected
+            Dim sock As System.Net.Sockets.Socket = ClientSocket
+            If sock IsNot Nothing Then
+                Return sock.Connected
             Else
                 Return False
             End If
@@ -52,7 +53,10 @@ Public Class SocketClient_Class
             ' Cleared here so that errors on the next connection are reported again.
             ErrorMsgSent = False
             If ClientSocket IsNot Nothing Then
-                ClientSocket.Shutdown(SocketShutdown.Both)
+                Try
+                    ClientSocket.Shutdown(SocketShutdown.Both)
+                Catch ex As Exception
+                End Try
                 ClientSocket.Close()
                 ClientSocket = Nothing
             End If
@@ -79,14 +83,20 @@ Public Class SocketClient_Class
         Dim DataTotal As String = ""
         Dim Data() As String
         Dim FirstTime As Integer = 1
+        Dim utf8Decoder As System.Text.Decoder = System.Text.Encoding.UTF8.GetDecoder()
 
         ' Socket.Connected reflects the last socket operation, so this loop ends only after a
         ' receive shows the link is gone.
-        Do While IsConnected
+        Do While MySocket.Connected
             Dim buffer(16382) As Byte
             Try
                 Dim receiveLength = MySocket.Receive(buffer)
-                DataTotal &= System.Text.Encoding.UTF8.GetString(buffer, 0, receiveLength)
+                If receiveLength = 0 Then
+                    Exit Do
+                End If
+                Dim chars(System.Text.Encoding.UTF8.GetMaxCharCount(receiveLength) - 1) As Char
+                Dim charCount As Integer = utf8Decoder.GetChars(buffer, 0, receiveLength, chars, 0)
+                DataTotal &= New String(chars, 0, charCount)
                 ' Text keeps building up until at least one end marker has arrived, so a message
                 ' spread over several receives is raised only once it is complete.
                 If InStrRev(DataTotal, EndOfMsg_Rcv) > 0 Then
