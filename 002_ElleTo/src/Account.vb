@@ -206,12 +206,12 @@ Module Account
             End If
         Next
 
-        If Substr.Length <= 3 Then Exit Sub
+        Dim OrderStrArray() As String = New String() {}
 
         ' Each row is a comma list: 0 account, 1 symbol, 2 description, 3 exchange, 4 total
         ' quantity, 5 settled quantity, 6 market price, 8 market value, 9 book value. A row needs
         ' at least ten fields.
-        Dim OrderStrArray() As String = Split(Substr(3), PublicVar_C.xxx)
+        If Substr.Length > 3 Then OrderStrArray = Split(Substr(3), PublicVar_C.xxx)
 
         Dim OrderStr As String
 
@@ -363,7 +363,10 @@ Module Account
 
         For i = AllAccountHoldingList_ATM.Count - 1 To 0 Step -1
             If AllAccountHoldingList_ATM(i).NeedDelete = True Then
+                Dim GoneSecurity As SecurityClass = Nothing
+                If AllAccountHoldingList_ATM(i).Symbol.Length > 0 Then GoneSecurity = PublicVar_C.GetSecurityFromSymbol(AllAccountHoldingList_ATM(i).Symbol, False)
                 AllAccountHoldingList_ATM.RemoveAt(i)
+                If GoneSecurity IsNot Nothing Then RefreshSecurityHolding(GoneSecurity)
             End If
         Next
 
@@ -394,6 +397,20 @@ Module Account
             myAccount.HoldingScanned = True
         End If
 
+    End Sub
+
+    Private Sub RefreshSecurityHolding(aSecurity As SecurityClass)
+        Dim Total As Long = 0
+        aSecurity.HoldingList.Clear()
+        For Each h As Class_Holding In AllAccountHoldingList_ATM
+            If h.Symbol = aSecurity.Symbol And h.NeedDelete = False Then
+                aSecurity.HoldingList.Add(h)
+                Total = Total + h.TotalQty
+            End If
+        Next
+        aSecurity.HoldingShares = Total
+        aSecurity.HasHolding = (Total <> 0)
+        UpdateAllChartsHolding(aSecurity.Symbol, Total)
     End Sub
 
     ''' <summary>
@@ -613,9 +630,9 @@ Module Account
             End If
         Next
 
-        If Substr.Length <= 3 Then Exit Sub
+        Dim OrderStrArray() As String = New String() {}
 
-        Dim OrderStrArray() As String = Split(Substr(3), "###")
+        If Substr.Length > 3 Then OrderStrArray = Split(Substr(3), "###")
 
         Dim OrderStr As String
         Dim aSecurity As SecurityClass
@@ -731,6 +748,11 @@ Module Account
 
         For i = AllAccountOrderList_ATM.Count - 1 To 0 Step -1
             If AllAccountOrderList_ATM(i).NeedDelete = True Then
+                aSecurity = PublicVar_C.GetSecurityFromSymbol(AllAccountOrderList_ATM(i).Symbol, False)
+                If aSecurity IsNot Nothing Then
+                    aSecurity.OrderList.Remove(AllAccountOrderList_ATM(i))
+                    aSecurity.OrderNums = aSecurity.OrderList.Count
+                End If
                 AllAccountOrderList_ATM.RemoveAt(i)
             End If
         Next
@@ -922,7 +944,7 @@ Module Account
                     NewOrderList.Add(MyOrder)
                     AllAccountOrderList_ATM.Add(MyOrder)
 
-                    MyAccount = AccountList_ATM(AccountName)
+                    If AccountList_ATM.Contains(AccountName) Then MyAccount = AccountList_ATM(AccountName) Else MyAccount = Nothing
                     If MyAccount IsNot Nothing Then
 
                         MyAccount.AccountOrderList.Add(MyOrder)
@@ -992,13 +1014,15 @@ Module Account
                         End If
                     Next
 
-                    MyAccount = AccountList_ATM(AccountName)
+                    If AccountList_ATM.Contains(AccountName) Then
+                        MyAccount = AccountList_ATM(AccountName)
 
-                    For i = MyAccount.AccountOrderList.Count - 1 To 0 Step -1
-                        If MyAccount.AccountOrderList(i).NeedDelete = True Then
-                            MyAccount.AccountOrderList.RemoveAt(i)
-                        End If
-                    Next
+                        For i = MyAccount.AccountOrderList.Count - 1 To 0 Step -1
+                            If MyAccount.AccountOrderList(i).NeedDelete = True Then
+                                MyAccount.AccountOrderList.RemoveAt(i)
+                            End If
+                        Next
+                    End If
 
                 End If
 
@@ -1100,6 +1124,7 @@ Module Account
 
         If AddSuccess = False Then
             WebOrder.NeedDelete = False
+            WebOrder.QtyRemain = Val(WebOrder.QtyOrder) - Val(WebOrder.QtyFilled)
             myOrderList.Add(WebOrder)
 
         End If
