@@ -197,17 +197,19 @@ Public Module Alarm
         Dim TempStringArr() As String
 
         TempStringArr = Split(sender.ToString, "|")
+        ' Extra fields come from "|" inside the condition, which sits at index 3.
+        Dim k As Integer = Math.Max(0, TempStringArr.Length - 9)
         Dim aMyAlert = New AlertClass
         With aMyAlert
             .ID = TempStringArr(0)
             .Symbol = TempStringArr(1)
             .Triggered = CBool(TempStringArr(2))
-            .AlertCondition = TempStringArr(3)
-            .TriggeredTime = TempStringArr(4)
-            .SubmitTime = TempStringArr(5)
-            .ScriptType = TempStringArr(6)
-            .Reason = TempStringArr(7)
-            If TempStringArr.Length >= 7 Then .Read = CBool(TempStringArr(8))
+            .AlertCondition = String.Join("|", TempStringArr, 3, k + 1)
+            .TriggeredTime = TempStringArr(4 + k)
+            .SubmitTime = TempStringArr(5 + k)
+            .ScriptType = TempStringArr(6 + k)
+            .Reason = TempStringArr(7 + k)
+            If TempStringArr.Length >= 9 Then .Read = CBool(TempStringArr(8 + k))
 
         End With
         Dim aSecurity As SecurityClass
@@ -383,7 +385,7 @@ Public Module Alarm
 
                             .TriggeredTime = AlertStr(4)
                             .SubmitTime = AlertStr(5)
-                            .AlertCondition = AlertStr(6)
+                            .AlertCondition = Replace(AlertStr(6), "^^", vbCrLf)
                             .Reason = AlertStr(7)
                             .ScriptType = AlertStr(8)
                             If AlertStr.Length >= 10 Then .PopUpAlert = CBool(AlertStr(9))
