@@ -68,7 +68,7 @@ Module AlarmClock
                     If .AlarmType = "Weekly" Then
                         ' Monthly and Yearly alarms leave CheckToday True, so they pass the day
                         ' check.
-                        Dim aWeekday As Integer = Weekday(Now(), FirstDayOfWeek.Monday)
+                        Dim aWeekday As Integer = Weekday(Date.ParseExact(Left(MySetting.EasternTimeClockLongStr, 8), "yyyyMMdd", Nothing), FirstDayOfWeek.Monday)
                         If NameExistInStr(.WeeklyNum, aWeekday.ToString, ",") = True Then
                             CheckToday = True
                         Else

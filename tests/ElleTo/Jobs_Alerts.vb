@@ -305,11 +305,12 @@ Public Class Jobs_Alerts
         UI.Run(Sub()
             AlarmClock.ClockAlarmList.Clear()
             AlarmClock.SetGeneralClockAlarm()
-            Dim Day = Weekday(Now(), FirstDayOfWeek.Monday)
+            ' The day is the program's Eastern clock's (here the machine's tomorrow), not the machine's.
+            Dim Clock = Now.AddDays(1)
             For Each A In AlarmClock.ClockAlarmList
-                A.WeeklyNum = CStr(Day)
+                A.WeeklyNum = CStr(Weekday(Clock, FirstDayOfWeek.Monday))
             Next
-            MySetting.EasternTimeClockLongStr = "20240102092003"
+            MySetting.EasternTimeClockLongStr = Clock.ToString("yyyyMMdd") & "092003"
             AlarmClock.CheckClockAlarm()
             Dim Dlg = ElleTo.My.MyProject.Forms.DlgClockAlarm
             Assert.True(Dlg.Visible)
