@@ -27,9 +27,8 @@ Module Alerts_Trend
                 Else
                     Continue For
                 End If
-                ' An unknown symbol stops the whole message. Rows already inserted stay, and later
-                ' records are dropped.
-                If MySecurity Is Nothing Then Exit Sub
+                ' An unknown symbol skips only that record. The other records are still inserted.
+                If MySecurity Is Nothing Then Continue For
                 Dim FlagImage As Image
                 ' Any symbol without a "CA." prefix gets the US flag.
                 If Symbol_Alert.Substring(0, 3) = "CA." Then
