@@ -15,10 +15,10 @@ Module Broker_IB_OrderProcess
         With cntrct
             ' Strips the three-character prefix, so "US.XYZ" becomes "XYZ".
             .Symbol = NewOrder.Symbol.Substring(3)
-            ' Only ExChange "CAD" selects CAD; every other value sends USD.
+            ' Only ExChange "CA" or "CAD" selects CAD; every other value sends USD.
             If NewOrder.ExChange = "US" Then
                 .Currency = "USD"
-            ElseIf NewOrder.ExChange = "CAD" Then
+            ElseIf NewOrder.ExChange = "CA" OrElse NewOrder.ExChange = "CAD" Then
                 .Currency = "CAD"
 
             Else : .Currency = "USD"
