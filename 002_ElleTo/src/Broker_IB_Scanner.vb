@@ -139,16 +139,22 @@ Module Broker_IB_Scanner
         Select Case reqId
             Case 0
                 ScanList = ScanTopListStr_TopGain_US
+                ScanTopListStr_TopGain_US = ""
             Case 1
                 ScanList = ScanTopListStr_TopActive_US
+                ScanTopListStr_TopActive_US = ""
             Case 2
                 ScanList = ScanTopListStr_TopLose_US
+                ScanTopListStr_TopLose_US = ""
             Case 3
                 ScanList = ScanTopListStr_TopGain_AfterHr_US
+                ScanTopListStr_TopGain_AfterHr_US = ""
             Case 4
                 ScanList = ScanTopListStr_TopActive_AfterHr_US
+                ScanTopListStr_TopActive_AfterHr_US = ""
             Case 5
                 ScanList = ScanTopListStr_TopLose_AfterHr_US
+                ScanTopListStr_TopLose_AfterHr_US = ""
         End Select
 
 
