@@ -150,7 +150,15 @@ Module Broker_NB_Holdings
                             .CashBalance = CType(JTotal("cashAmt"), String)
                             .BuyingPower = CType(JTotal("marginAmt"), String)
                             .NetEquity = CType(JTotal("totalValue"), String)
-                            If CType(.NetEquity, Single) = 0 Then Continue For
+                            If CType(.NetEquity, Single) = 0 Then
+                                For Each C As Class_Holding In C_NB.AllAccountHoldingList_BK
+                                    If C.AccountName = AccountNameBNB Then C.NeedDelete = False
+                                Next
+                                For Each C As Class_Holding In CurrentAccount.AccountHoldingList
+                                    If C.AccountName = AccountNameBNB Then C.NeedDelete = False
+                                Next
+                                Continue For
+                            End If
                             ' Position value and cost are set only when the summary holds them.
                             ' Otherwise the earlier values remain.
                             If JTotal("positionEvalSummary")("marketValueAmt") IsNot Nothing Then .PositonValue = CType(JTotal("positionEvalSummary")("marketValueAmt").ToString, Single)
@@ -219,6 +227,7 @@ Module Broker_NB_Holdings
                                     PutHoldingIntoHoldingList(AccountNameBNB, CurrentAccount.AccountHoldingList, Holding)
                                     PutHoldingIntoHoldingList(AccountNameBNB, C_NB.AllAccountHoldingList_BK, Holding)
                                 Next
+                            End If
                                 ' Removal runs from the end, so RemoveAt does not shift entries
                                 ' that have not been checked yet.
                                 For i = CurrentAccount.AccountHoldingList.Count - 1 To 0 Step -1
@@ -234,7 +243,6 @@ Module Broker_NB_Holdings
                                 If CurrentAccount.HoldingScanned = False Then
                                     CurrentAccount.HoldingScanned = True
                                 End If
-                            End If
                             iiii = 1
                         End With
                     Next
@@ -299,10 +307,14 @@ Module Broker_NB_Holdings
                 .Version = New Version(2, 0)
                 .RequestUri = New Uri(URL)
             End With
-            Dim HttpRsp As HttpResponseMessage = Await Webfuncitons_C.MyHttpClient_C.SendAsync(HttpReqMessage_C)
-            Dim s As String = Await HttpRsp.Content.ReadAsStringAsync()
-            GetCookieFromHeaders(HttpRsp, Broker.CookieCollection, Broker.Domain, Broker.CookieStr)
-            Broker.HttpRspStr_Holdings = s
+            Try
+                Dim HttpRsp As HttpResponseMessage = Await Webfuncitons_C.MyHttpClient_C.SendAsync(HttpReqMessage_C)
+                Dim s As String = Await HttpRsp.Content.ReadAsStringAsync()
+                GetCookieFromHeaders(HttpRsp, Broker.CookieCollection, Broker.Domain, Broker.CookieStr)
+                Broker.HttpRspStr_Holdings = s
+            Catch ex As Exception
+                iiii = 1
+            End Try
             iiii = 1
         End If
     End Sub
