@@ -22,6 +22,7 @@ Module Broker_QT
             Req.Headers.Add("Authorization", "Bearer " & C_QT.BK.Token_Auth)
 
             Dim Rsp = MyHttpClient_C.SendAsync(Req).Result()
+            If Not Rsp.IsSuccessStatusCode Then Return ""
             HttpRspStrx = Rsp.Content.ReadAsStringAsync().Result()
             Return HttpRspStrx
         Catch ex As Exception
