@@ -78,7 +78,7 @@ Module Broker_QT_Holdings
                         .PLPerShare = FormatPrice((CDbl(.MKTPrice) - CDbl(.AvgCost)).ToString)
 
                         ' Book value is quantity times average cost, e.g. 100 x 10.00 = 1000.
-                        .BookValue = FormatPrice((CDbl(.TotalQty) * CSng(.AvgCost)))
+                        .BookValue = FormatPrice((CDbl(.TotalQty) * CDbl(.AvgCost)))
 
                         .MKTValue = AccountHoldingJson("positions")(i)("currentMarketValue").ToString()
                         ' Unrealized profit is the broker's market value minus book value, e.g.
@@ -110,6 +110,7 @@ Module Broker_QT_Holdings
                 C_QT.SendAccountHoldingToTradingPlatForm(MyAccount)
                 .CheckingHolding = False
             Catch ex As Exception
+                .CheckingHolding = False
                 iiii = 1
             End Try
         End With
