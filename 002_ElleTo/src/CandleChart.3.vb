@@ -361,6 +361,10 @@ Partial Public Class CandleChart
 
         ' The price pens are rebuilt because their width follows BarWidth, which may have changed
         ' since the last draw.
+        Pen_PriceUp.Dispose()
+        Pen_PriceDn.Dispose()
+        Pen_PriceEqual.Dispose()
+        Pen_ExtHr.Dispose()
         Pen_PriceUp = New Pen(Me.Color_BarUp, Me.BarWidth)
         Pen_PriceDn = New Pen(Me.Color_BarDn, Me.BarWidth)
         Pen_PriceEqual = New Pen(Me.Color_Equal, Me.BarWidth)
@@ -483,7 +487,7 @@ Partial Public Class CandleChart
                     ' BarDistance 6 and a bar 10 slots after StartBarNum give 2 + 2 + 60 = 64.
                     barCentre = BarGap + BarWidth / 2 + BarDistance * (LastBarNum - StartBarNum)
                     Dim rect As Rectangle
-                    rect = New Rectangle(barCentre - BarWidth / 2, 0, barCentre + BarWidth / 2, PicPrice.Height)
+                    rect = New Rectangle(barCentre - BarWidth / 2, 0, BarWidth, PicPrice.Height)
 
                     PicPrice.Invalidate(rect)
                     ' Update paints the invalidated region at once instead of waiting for the
