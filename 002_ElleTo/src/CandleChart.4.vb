@@ -106,6 +106,8 @@ Partial Public Class CandleChart
                 FormatStr = "0.00"
             ElseIf LenStr = 3 Then
                 FormatStr = "0.0"
+            ElseIf LenStr >= 7 Then
+                FormatStr = "0.00000"
             Else
                 FormatStr = "0"
             End If
@@ -157,16 +159,18 @@ Partial Public Class CandleChart
                     Else
                         ' Scans from the newest bar back for the bar whose date span holds the
                         ' earnings date.
+                        Dim ERFound As Boolean = False
                         For ii As Integer = HST.Bars.Count - 1 To 0 Step -1
                             If ERDate >= CLng(HST.Bars(ii).StartTime) AndAlso ERDate <= CLng(HST.Bars(ii).EndTime) Then
                                 ' Same centre formula as DrawKLine_SingleBar. E.g. BarGap 2,
                                 ' BarWidth 6, BarDistance 8, three bars after StartBarNum: 2 +
                                 ' 3 + 24 = 29.
                                 barCentre = BarGap + BarWidth / 2 + BarDistance * (ii - StartBarNum)
+                                ERFound = True
                                 Exit For
                             End If
                         Next
-                        g.DrawString("ER", ERFont, ERBrush, barCentre, KlineDrawAreaHeight - 13 * PublicVar_C.MySetting.ScreenRatio, ERStringFormat)
+                        If ERFound Then g.DrawString("ER", ERFont, ERBrush, barCentre, KlineDrawAreaHeight - 13 * PublicVar_C.MySetting.ScreenRatio, ERStringFormat)
                     End If
                 Next
 
