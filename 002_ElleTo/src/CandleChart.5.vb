@@ -10,7 +10,7 @@ Partial Public Class CandleChart
         ' drawn before.
         Const MarginX As Long = 2
         Const MarginY As Long = 2
-        Dim LocalFont As New Font("Arial", 9)
+        Using LocalFont As New Font("Arial", 9)
         Dim ShowString As String = ""
         Dim ShowStringLength As Integer = 0
         Dim BarWidth = 15
@@ -53,7 +53,7 @@ Partial Public Class CandleChart
         TextLeft += ShowString.Length * 8 * PublicVar_C.MySetting.ScreenRatio
         ShowString = SharedFuncitons.FormatPrice(BidPrice.ToString) & "/" & SharedFuncitons.FormatPrice(AskPrice.ToString)
         g1.DrawString(ShowString, BarInfoFont, Brush_Price, TextLeft, TextTop)
-        TextLeft = ShowString.Length * 8 * PublicVar_C.MySetting.ScreenRatio
+        TextLeft += ShowString.Length * 8 * PublicVar_C.MySetting.ScreenRatio
         Brush_LastPrice.Dispose()
         ' The quote header is always drawn first. The hovered bar's details follow only when
         ' MouseBarNum points at an existing bar.
@@ -201,6 +201,7 @@ Partial Public Class CandleChart
         End If
 
         TempBar = Nothing
+        End Using
     End Sub
 
     ''' <summary>
@@ -210,7 +211,7 @@ Partial Public Class CandleChart
     Private Sub DrawAvgInfo(ByRef g As Graphics)
         Const MarginX As Long = 2
         Const MarginY As Long = 2
-        Dim LocalFont As New Font("Arial", 9)
+        Using LocalFont As New Font("Arial", 9)
         Dim ShowString As String = ""
         Dim TextLeft As Integer = 0
         If HST Is Nothing Then Exit Sub
@@ -316,6 +317,7 @@ Partial Public Class CandleChart
         End If
 
         TempBar = Nothing
+        End Using
     End Sub
 
     Private Sub PicPrice_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPrice.MouseDown
@@ -335,9 +337,9 @@ Partial Public Class CandleChart
         ' 5, so the bar is 105. Math.Round rounds halves to the even number.
         MouseBarNum = Math.Round(((eX - (BarGap + BarWidth / 2)) / BarDistance) + StartBarNum, 0)
         If HST.Bars.Count > 0 And MouseBarNum >= 0 And MouseBarNum <= HST.Bars.Count - 1 Then
-            ' The top 7 pixels are the news marker row. A click there on a bar with news also
-            ' raises GotNewsLink.
-            If eY < 7 Then '在新聞標記上按下
+            ' The top 7 pixels, scaled by ScreenRatio, are the news marker row. A click there on a
+            ' bar with news also raises GotNewsLink.
+            If eY < 7 * PublicVar_C.MySetting.ScreenRatio Then '在新聞標記上按下
 
                 If HST.Bars.Item(MouseBarNum).HasNews = True Then
                     ShowNewsInfo()
