@@ -485,7 +485,9 @@ Partial Public Class CandleChart
         If OpenFileDialog_Chart.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             Txt_BackGroundImg.Text = OpenFileDialog_Chart.FileName
             ' Image.FromFile keeps the image file open for as long as the image is in use.
+            Dim OldImg As Image = PicPrice.BackgroundImage
             PicPrice.BackgroundImage = Image.FromFile(OpenFileDialog_Chart.FileName)
+            If OldImg IsNot Nothing Then OldImg.Dispose()
             PicPrice.BackgroundImageLayout = ImageLayout.Zoom
         End If
     End Sub
@@ -520,7 +522,9 @@ Partial Public Class CandleChart
     End Sub
 
     Private Sub Btn_RemoveImg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_RemoveImg.Click
+        Dim OldImg As Image = PicPrice.BackgroundImage
         PicPrice.BackgroundImage = Nothing
+        If OldImg IsNot Nothing Then OldImg.Dispose()
     End Sub
 
     Private Sub Lbl_NoteS_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Lbl_NoteS.MouseUp
