@@ -98,13 +98,12 @@ Partial Public Class CandleChart
     ''' </summary>
     Private Declare Function BitBlt Lib "Gdi32.dll" (ByVal hdcDest As IntPtr, ByVal nXDest As Integer, ByVal nYDest As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal hdcSrc As IntPtr, ByVal nXSrc As Integer, ByVal nYSrc As Integer, ByVal dwRop As Integer) As Integer
     ''' <summary>
-    ''' These declarations pass handles as VB Long, which is always 64 bits, unlike the IntPtr
-    ''' parameters used by the declarations above.
+    ''' These declarations pass handles as IntPtr, matching the declarations above.
     ''' </summary>
-    Private Declare Function CreateCompatibleDC Lib "gdi32.dll" (ByVal hdc As Long) As Long
-    Private Declare Function DeleteDC Lib "gdi32.dll" (ByVal hdc As Long) As Long
-    Private Declare Function DeleteObject Lib "gdi32.dll" (ByVal hObject As Long) As Long
-    Private Declare Function GetWindowDC Lib "user32.dll" (ByVal hWnd As Long) As Long
+    Private Declare Function CreateCompatibleDC Lib "gdi32.dll" (ByVal hdc As IntPtr) As IntPtr
+    Private Declare Function DeleteDC Lib "gdi32.dll" (ByVal hdc As IntPtr) As Integer
+    Private Declare Function DeleteObject Lib "gdi32.dll" (ByVal hObject As IntPtr) As Integer
+    Private Declare Function GetWindowDC Lib "user32.dll" (ByVal hWnd As IntPtr) As IntPtr
 
     ' End Kline and Strategy
     Dim barCentre As Single
