@@ -17,6 +17,7 @@ Public Class Class_Email
 
         With E_mail
             .From = New MailAddress(Email_From)
+            .To.Clear()
             .To.Add(Email_To)
             .Subject = Email_Subject
             .IsBodyHtml = IsBodyHtml
