@@ -37,15 +37,20 @@ Public Class Class_TCPServer
         ' Get the listener that handles the client request.
         Dim listener As TcpListener = DirectCast(ar.AsyncState, TcpListener)
         ' End the operation.
-        Dim client As TcpClient = listener.EndAcceptTcpClient(ar)
+        Dim client As TcpClient
+        Try
+            client = listener.EndAcceptTcpClient(ar)
+        Catch ex As ObjectDisposedException
+            Exit Sub
+        End Try
 
         Dim state As New Class_StateObject()
         state.MyTcpClient = client
         state.user_Host = client.Client.RemoteEndPoint.ToString
         stateList.Add(state.user_Host, state)
 
-        LinkedClientNum += 1
-        RaiseEvent ClientConnected(client.Client.RemoteEndPoint.ToString, LinkedClientNum)
+        Dim linkedNum As Integer = Interlocked.Increment(_LinkedClientNum)
+        RaiseEvent ClientConnected(client.Client.RemoteEndPoint.ToString, linkedNum)
         ' Process the connection here. (Add the client to a
         ' server table, read data, etc.)
         Dim thead_hdlMsg As New Thread(Sub() HandleRcvMsg(state))
@@ -58,6 +63,8 @@ Public Class Class_TCPServer
 
         stream = state.MyTcpClient.GetStream()
         Dim buffer As Byte() = New Byte(8191) {}
+        Dim utf8Decoder As Decoder = System.Text.Encoding.UTF8.GetDecoder()
+        Dim chars As Char() = New Char(System.Text.Encoding.UTF8.GetMaxCharCount(buffer.Length)) {}
 
         'Enter the listening loop.
         Try
@@ -65,7 +72,8 @@ Public Class Class_TCPServer
                 Dim i As Integer = stream.Read(buffer, 0, buffer.Length)
 
                 If i > 0 Then
-                    Dim data As String = System.Text.Encoding.UTF8.GetString(buffer, 0, i)
+                    Dim charCount As Integer = utf8Decoder.GetChars(buffer, 0, i, chars, 0)
+                    Dim data As String = New String(chars, 0, charCount)
                     state.sb &= data
 
                     If InStrRev(state.sb, EndOfMsg_Rcv) > 0 Then
@@ -85,8 +93,8 @@ Public Class Class_TCPServer
         Catch ex As Exception
         Finally
             state.MyTcpClient.Close()
-            LinkedClientNum -= 1
-            RaiseEvent ClientDisconnected(state.user_Host, LinkedClientNum)
+            Dim remainingNum As Integer = Interlocked.Decrement(_LinkedClientNum)
+            RaiseEvent ClientDisconnected(state.user_Host, remainingNum)
         End Try
     End Sub
     Public Sub SendMsgToClient(user_host As String, msgSend As String)
@@ -201,6 +209,9 @@ Public Class Class_TCPServer
                 End If
             Next
             stateList.Clear()
+            If TCP_Listener IsNot Nothing Then
+                TCP_Listener.Stop()
+            End If
             TCP_Listener = Nothing
         Catch ex As Exception
 
