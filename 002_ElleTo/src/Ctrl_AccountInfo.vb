@@ -17,6 +17,7 @@ Imports Newtonsoft.Json
 ''' </summary>
 Public Class Ctrl_AccountInfo
     Dim RowClicked As Integer
+    Dim HoldingRowClicked As Integer = -1
     Public _oldSortOrder As SortOrder
     Public _oldSortColumn As DataGridViewColumn = Nothing
     ''' <summary>
@@ -142,24 +143,25 @@ Public Class Ctrl_AccountInfo
     Sub CancelCurrentRowOrder(ByRef CurrentRow As DataGridViewRow)
         Dim ParsedOrderStr As String = ""
         Dim Sp As String = ","
+        If CurrentRow.IsNewRow Then Exit Sub
 
-        ' Every cell read below must hold a value, because ToString is called on it directly.
+        ' An empty cell read below is taken as empty text.
         Dim Neworder As New Class_Order
         With CurrentRow
             Neworder.PlaceType = "Cancel"
-            Neworder.AccountName = .Cells("ColOrderAccountName").Value.ToString
+            Neworder.AccountName = Convert.ToString(.Cells("ColOrderAccountName").Value)
             ' Column lookup by name ignores case, so "ColOrderId" finds the ColOrderID column.
-            Neworder.OrderIdBroker = .Cells("ColOrderId").Value.ToString
+            Neworder.OrderIdBroker = Convert.ToString(.Cells("ColOrderId").Value)
 
-            Neworder.Symbol = .Cells("ColOrderSymbol").Value.ToString.Trim
-            Neworder.OrderAction = .Cells("ColOrderAction").Value.ToString
-            Neworder.OrderType = .Cells("ColOrderType").Value.ToString
-            Neworder.Duration = .Cells("ColOrderDuration").Value.ToString
-            Neworder.OrderPrice = .Cells("ColOrderPrice").Value.ToString
-            Neworder.QtyOrder = .Cells("ColQtyOrder").Value.ToString
-            Neworder.QtyFilled = .Cells("ColQtyFilled").Value.ToString
-            Neworder.OrderStatus = .Cells("ColOrderStatus").Value.ToString
-            Neworder.Reason = .Cells("ColOrderReason").Value.ToString
+            Neworder.Symbol = Convert.ToString(.Cells("ColOrderSymbol").Value).Trim
+            Neworder.OrderAction = Convert.ToString(.Cells("ColOrderAction").Value)
+            Neworder.OrderType = Convert.ToString(.Cells("ColOrderType").Value)
+            Neworder.Duration = Convert.ToString(.Cells("ColOrderDuration").Value)
+            Neworder.OrderPrice = Convert.ToString(.Cells("ColOrderPrice").Value)
+            Neworder.QtyOrder = Convert.ToString(.Cells("ColQtyOrder").Value)
+            Neworder.QtyFilled = Convert.ToString(.Cells("ColQtyFilled").Value)
+            Neworder.OrderStatus = Convert.ToString(.Cells("ColOrderStatus").Value)
+            Neworder.Reason = Convert.ToString(.Cells("ColOrderReason").Value)
 
         End With
         With Neworder
@@ -270,6 +272,7 @@ Public Class Ctrl_AccountInfo
 
     Private Sub DgvOrderStatus_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DgvOrderStatus.CellFormatting
         If e.RowIndex < 0 Then Exit Sub
+        If DgvOrderStatus.Rows(e.RowIndex).Cells("ColOrderNewsAge").Value Is Nothing Then Exit Sub
         Dim IntX As Integer = CInt(CInt(DgvOrderStatus.Rows(e.RowIndex).Cells("ColOrderNewsAge").Value).ToString)
         Dim BColor As Color
         If IntX <= 1 Then
@@ -283,7 +286,7 @@ Public Class Ctrl_AccountInfo
         End If
         DgvOrderStatus.Rows(e.RowIndex).Cells("ColOrderNews").Style.BackColor = BColor
         If IntX <= 10 Then
-            DgvOrderStatus.Rows(e.RowIndex).Cells("ColOrderNews").ToolTipText = DgvOrderStatus.Rows(e.RowIndex).Cells("ColOrderNews").Value.ToString
+            DgvOrderStatus.Rows(e.RowIndex).Cells("ColOrderNews").ToolTipText = Convert.ToString(DgvOrderStatus.Rows(e.RowIndex).Cells("ColOrderNews").Value)
         End If
     End Sub
     Private Sub DgvHolding_CellMouseMove(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DgvHolding.CellMouseMove, DgvOrderStatus.CellMouseMove
@@ -328,6 +331,7 @@ Public Class Ctrl_AccountInfo
     End Sub
 
     Private Sub DgvHolding_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DgvHolding.CellMouseDown, DgvOrderStatus.CellMouseDown
+        If sender Is DgvHolding Then HoldingRowClicked = e.RowIndex
         If e.RowIndex < 0 Then Exit Sub
         If e.Button = MouseButtons.Left Then
             ' Only a left press on a data row starts a drag; CellMouseUp always clears it.
@@ -353,14 +357,14 @@ Public Class Ctrl_AccountInfo
 
     Private Sub BUYToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuyToolStripMenuItem.Click
         Dim dgv As DataGridView = CType(CxtMenuHoldings.SourceControl, DataGridView)
-        If RowClicked >= 0 Then
-            GetNewOrderInfo("Buy", dgv.Rows(RowClicked), Me.Left, Me.Top)
+        If HoldingRowClicked >= 0 Then
+            GetNewOrderInfo("Buy", dgv.Rows(HoldingRowClicked), Me.Left, Me.Top)
         End If
     End Sub
     Private Sub SELLToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SellToolStripMenuItem.Click
         Dim dgv As DataGridView = CType(CxtMenuHoldings.SourceControl, DataGridView)
-        If RowClicked >= 0 Then
-            GetNewOrderInfo("Sell", dgv.Rows(RowClicked), Me.Left, Me.Top)
+        If HoldingRowClicked >= 0 Then
+            GetNewOrderInfo("Sell", dgv.Rows(HoldingRowClicked), Me.Left, Me.Top)
         End If
     End Sub
     '==========================================================================================================================================================================================
@@ -427,10 +431,14 @@ Public Class Ctrl_AccountInfo
     End Sub
     Private Sub ShowInWindow1ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Menu_ShowInWindows_1.Click, Menu_ShowInWindows_2.Click, Menu_ShowInWindows_3.Click, Menu_ShowInWindows_4.Click, Menu_ShowInWindows_5.Click, Menu_ShowInWindows_6.Click, Menu_ShowInWindows_7.Click, Menu_ShowInWindows_8.Click, Menu_ShowInWindows_9.Click, Menu_ShowInWindows_10.Click, Menu_ShowInWindow_1.Click, Menu_ShowInWindow_2.Click, Menu_ShowInWindow_3.Click, Menu_ShowInWindow_4.Click, Menu_ShowInWindow_5.Click, Menu_ShowInWindow_6.Click, Menu_ShowInWindow_7.Click, Menu_ShowInWindow_8.Click, Menu_ShowInWindow_9.Click, Menu_ShowInWindow_10.Click
         ' Items from both context menus come here. The item's Name, not its Text, is passed on,
-        ' together with DgvHolding.
+        ' together with the grid whose context menu holds the item.
         Dim MenuItem As ToolStripMenuItem = CType(sender, ToolStripMenuItem)
         Dim MenuName As String = MenuItem.Name
-        GridOP.ShowMouseRowInDetailForm(MenuName, Me.DgvHolding)
+        If MenuItem.Owner Is CxtMenuOrderStatus Then
+            GridOP.ShowMouseRowInDetailForm(MenuName, Me.DgvOrderStatus)
+        Else
+            GridOP.ShowMouseRowInDetailForm(MenuName, Me.DgvHolding)
+        End If
     End Sub
 
     Private Sub ShowAccountMouseRowInDetailForm(ByRef MenuName As String, ByRef Grid As DataGridView)
@@ -493,12 +501,12 @@ Public Class Ctrl_AccountInfo
         ' Handling DataError stops the grid from showing its own error dialog; the row and column
         ' are reported instead.
         ShowMsgHandler.ShowErrorMsg("The error is from account holding DgvHolding" & vbCrLf _
-                & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+                & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception?.Message)
     End Sub
 
     Private Sub DgvOrderStatus_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvOrderStatus.DataError
         ShowMsgHandler.ShowErrorMsg("The error is from account OrderStatus dgv" & vbCrLf _
-                & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+                & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception?.Message)
     End Sub
 
     Private Sub ShowInWindow1ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles Menu_ShowInWindow_1.Click, Menu_ShowInWindow_2.Click, Menu_ShowInWindow_3.Click, Menu_ShowInWindow_4.Click, Menu_ShowInWindow_5.Click, Menu_ShowInWindow_6.Click, Menu_ShowInWindow_7.Click, Menu_ShowInWindow_8.Click, Menu_ShowInWindow_9.Click, Menu_ShowInWindow_10.Click
