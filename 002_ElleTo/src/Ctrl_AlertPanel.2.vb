@@ -153,6 +153,7 @@ Partial Public Class Ctrl_AlertPanel
             If .Rows.Count <= 0 Then Exit Sub
 
             Dim Idx As Integer
+            If .SelectedRows.Count <= 0 Then Exit Sub
             Idx = .SelectedRows(0).Index
         Start:
             If Idx <= 0 Then
@@ -190,6 +191,7 @@ Partial Public Class Ctrl_AlertPanel
         With PublicVar_C.CurrentDgv_LoopShow
 
             If .Rows.Count <= 0 Then Exit Sub
+            If .SelectedRows.Count <= 0 Then Exit Sub
             Idx = .SelectedRows(0).Index
             If Idx >= .Rows.Count - 1 Then
                 Exit Sub
