@@ -134,7 +134,7 @@ Partial Public Class Ctrl_AlertPanel
     End Sub
 
     Private Sub Dgv_Alert_User_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Dgv_Alert_User.DataError
-        ShowMsgHandler.ShowErrorMsg("The error is from dgv_Alert_User tag=" & Dgv_Alert_User.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowMsgHandler.ShowErrorMsg("The error is from dgv_Alert_User tag=" & Dgv_Alert_User.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.Message)
     End Sub
 
 End Class
