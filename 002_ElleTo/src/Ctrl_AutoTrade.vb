@@ -38,7 +38,6 @@ Public Class Ctrl_AutoTrade
                 .Submitted = False
 
                 Dim CurSec As SecurityClass = GetSecurityFromSymbol(.Symbol, False)
-                CurSec.HasAutoOrder = True
                 Dim OrderConId As String
                 ' The condition is checked before the order enters the list, the grid or the file.
                 ' Any result containing "Invalid", in any case, drops the new order.
@@ -46,6 +45,7 @@ Public Class Ctrl_AutoTrade
                 If InStr(OrderConId, "Invalid", CompareMethod.Text) > 0 Then
                     Exit Sub
                 End If
+                CurSec.HasAutoOrder = True
 
                 ' The order is added to the list first, then shown in the grid, then given market
                 ' data and a condition check, and is saved last.
@@ -125,6 +125,7 @@ Public Class Ctrl_AutoTrade
                             .AccountName = CmbAccount_AutoOrder.Text.Trim
                             .Symbol = Symbol
                             .OrderAction = CmbAction_AutoOrder.Text
+                            .ExChange = CmbExChange_AutoOrder.Text.Trim
                             .QtyOrder = TxtShares_AutoOrder.Text.Trim
                             .QtyRemain = .QtyOrder
                             .OrderType = CmbOrderType_AutoOrder.Text.Trim
@@ -149,6 +150,7 @@ Public Class Ctrl_AutoTrade
                             ' "Exist" marks an edit of a listed order, where the add path passes
                             ' "New".
                             ChkAutoTradeOrderCondition(OrderFromCtrl, CurSec, FilteredCondition, "Exist")
+                            SaveAutoTradeListToFile_C()
                         Else
                             MessageBox.Show("Order was submitted, cannot be modified!", "", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1, MessageBoxOptions.ServiceNotification)
                         End If
