@@ -395,7 +395,8 @@ Partial Public Class Ctrl_Broker
         ' loading.
         BK.NeedGetAccountInfo = True
 
-        WebView2_Broker.Source = New Uri(Txt_Url_Broker.Text.Trim)
+        Dim tmpUri As Uri = Nothing
+        If Uri.TryCreate(Txt_Url_Broker.Text.Trim, UriKind.Absolute, tmpUri) Then WebView2_Broker.Source = tmpUri
 
     End Sub
 
