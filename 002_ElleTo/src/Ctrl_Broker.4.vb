@@ -607,7 +607,7 @@ Partial Public Class Ctrl_Broker
             ' disk after it closes.
             .IsInPrivateModeEnabled = True
         End With
-        Await ini_1_WebView2.env_Webview2.CreateCoreWebView2ControllerAsync(Me.Handle, ControllerOptions)
+        Await WebView2_Broker.EnsureCoreWebView2Async(ini_1_WebView2.env_Webview2, ControllerOptions)
         ' When BK is Nothing no page is loaded, but MainWindowLoaded is still set.
         If BK IsNot Nothing Then
             WebView2_Broker.Source = New Uri(BK.Url_Login)

@@ -140,11 +140,6 @@ Namespace Microsoft.Web.WebView2.Core
         Public Function CreateCoreWebView2ControllerOptions() As CoreWebView2ControllerOptions
             Return New CoreWebView2ControllerOptions
         End Function
-
-        ' A controller is a browser drawn into ParentWindow; the stand-in draws none there.
-        Public Function CreateCoreWebView2ControllerAsync(ParentWindow As IntPtr, options As CoreWebView2ControllerOptions) As Task
-            Return Task.CompletedTask
-        End Function
     End Class
 
     Public Class CoreWebView2ControllerOptions

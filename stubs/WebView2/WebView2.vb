@@ -23,7 +23,7 @@ Namespace Microsoft.Web.WebView2.WinForms
         Public ReadOnly Property CoreWebView2 As CoreWebView2
 
         Private _Source As Uri
-        Private Initializing As Boolean
+        Private Initializing As Task
         Private ReadOnly History As New List(Of String)
         Private HistoryIndex As Integer = -1
         Private ReadOnly PageText As New RichTextBox With {.ReadOnly = True}
@@ -54,20 +54,25 @@ Namespace Microsoft.Web.WebView2.WinForms
                 _Source = value
                 If CoreWebView2 IsNot Nothing Then
                     CoreWebView2.Navigate(value.AbsoluteUri)
-                ElseIf Not Initializing Then
-                    InitializeCoreWebView2()
+                Else
+                    EnsureCoreWebView2Async()
                 End If
             End Set
         End Property
 
+        ' Starts the core once (the environment and options change nothing in the stand-in).
+        Public Function EnsureCoreWebView2Async(Optional environment As CoreWebView2Environment = Nothing, Optional controllerOptions As CoreWebView2ControllerOptions = Nothing) As Task
+            If Initializing Is Nothing Then Initializing = InitializeCoreWebView2()
+            Return Initializing
+        End Function
+
         ' Like the real control, the core is ready only after the caller has returned to the message loop.
-        Private Async Sub InitializeCoreWebView2()
-            Initializing = True
+        Private Async Function InitializeCoreWebView2() As Task
             Await Task.Yield()
             _CoreWebView2 = New CoreWebView2(Me)
             RaiseEvent CoreWebView2InitializationCompleted(Me, New CoreWebView2InitializationCompletedEventArgs)
-            CoreWebView2.Navigate(_Source.AbsoluteUri)
-        End Sub
+            If _Source IsNot Nothing Then CoreWebView2.Navigate(_Source.AbsoluteUri)
+        End Function
 
         ' Called by CoreWebView2 when a page has been fetched (or failed) or given as a string.
         Friend Sub Navigated(Url As String, Text As String, IsSuccess As Boolean)
