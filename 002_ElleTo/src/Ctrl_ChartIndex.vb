@@ -55,8 +55,8 @@ Public Class Ctrl_ChartIndex
         Else
             If ChartIndex_1 IsNot Nothing AndAlso
                    ChartIndex_1(User.ChartIndexNum - 1) IsNot Nothing Then
-                ' Two columns, so rows = count / 2. With 4 charts there are 2 rows.
-                ChartHeight = (ClientSize.Height - 20 * MySetting.ScreenRatio) / CInt(User.ChartIndexNum / 2)
+                ' Two columns, so rows = count / 2, rounded up. With 4 charts there are 2 rows.
+                ChartHeight = (ClientSize.Height - 20 * MySetting.ScreenRatio) / ((User.ChartIndexNum + 1) \ 2)
                 For i = 0 To User.ChartIndexNum - 1
                     With ChartIndex_1(i)
                         .Width = ClientSize.Width / 2
