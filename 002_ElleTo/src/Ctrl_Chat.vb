@@ -24,6 +24,7 @@ Public Class Ctrl_Chat
             Me.Parent = Frm_Chat
             Me.Dock = DockStyle.Fill
             Me.BringToFront()
+            Frm_Chat.Show()
 
 
         Else
@@ -32,6 +33,7 @@ Public Class Ctrl_Chat
             Btn_ChangeParentWindow.Tag = "S"
             Btn_ChangeParentWindow.BackgroundImage = Img_UnPin
 
+            Frm_Chat.Visible = False
             Me.Parent = MainForm_ATM.Panel_Main
             Me.Dock = DockStyle.Fill
             Me.BringToFront()
@@ -110,8 +112,11 @@ Public Class Ctrl_Chat
 
             End If
 
-            e.Graphics.FillRectangle(New SolidBrush(MyBrush), e.Bounds)
-            e.Graphics.DrawString(MsgUser, e.Font, New SolidBrush(e.ForeColor), e.Bounds, MyDrawString)
+            Using BackBrush As New SolidBrush(MyBrush), ForeBrush As New SolidBrush(e.ForeColor)
+                e.Graphics.FillRectangle(BackBrush, e.Bounds)
+                e.Graphics.DrawString(MsgUser, e.Font, ForeBrush, e.Bounds, MyDrawString)
+            End Using
+            MyDrawString.Dispose()
             e.DrawFocusRectangle()
 
         End If
