@@ -57,9 +57,9 @@ Partial Public Class Ctrl_DBSearch
             MessageBox.Show("请输入正确的价格范围。")
             Return
         End If
-        ' The typed text is pasted into the expression as is, so each range relies on the
-        ' IsNumeric check just before it.
-        Dim SQL As String = "LastPrice >= " & Txt_LastPrice_Min.Text & " AND LastPrice <= " & Txt_LastPrice_Max.Text
+        ' The price values are converted and written in invariant form, so each range relies on
+        ' the IsNumeric check just before it.
+        Dim SQL As String = "LastPrice >= " & CDbl(Txt_LastPrice_Min.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND LastPrice <= " & CDbl(Txt_LastPrice_Max.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
         ' Each checked range must have numeric values in both boxes. The first bad pair ends the
         ' click, and Txt_SQL keeps its previous text.
