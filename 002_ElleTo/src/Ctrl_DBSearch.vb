@@ -95,12 +95,16 @@ Partial Public Class Ctrl_DBSearch
     End Sub
 
     Private Sub BtnMoveToShow_DB_Click(sender As Object, e As EventArgs) Handles BtnMoveToShow_DB.Click
+        If lbxColumnNotShow_DB.SelectedItem Is Nothing Then Exit Sub
         lbxColumnShow_DB.Items.Add(lbxColumnNotShow_DB.SelectedItem.ToString)
+        lbxColumnNotShow_DB.Items.Remove(lbxColumnNotShow_DB.SelectedItem)
         lbxColumnNotShow_DB.SelectedItems.Clear()
     End Sub
 
     Private Sub BtnMoveToNotShow_DB_Click(sender As Object, e As EventArgs) Handles BtnMoveToNotShow_DB.Click
+        If lbxColumnShow_DB.SelectedItem Is Nothing Then Exit Sub
         lbxColumnNotShow_DB.Items.Add(lbxColumnShow_DB.SelectedItem.ToString)
+        lbxColumnShow_DB.Items.Remove(lbxColumnShow_DB.SelectedItem)
         lbxColumnShow_DB.SelectedItems.Clear()
     End Sub
 
@@ -260,7 +264,7 @@ Partial Public Class Ctrl_DBSearch
         Dim symbol As String = ""
 
         ' c holds the row index and r the column index, so this branch is a click on the row
-        ' header of a data row. Column header clicks (row -1) go to the else branch.
+        ' header of a data row. Column header clicks (row -1) are not handled here.
         If c >= 0 And r = -1 Then 'Header Row
 
             If r = -1 Then
@@ -270,7 +274,7 @@ Partial Public Class Ctrl_DBSearch
                 Dim sec As SecurityClass = PublicVar_C.GetSecurityFromSymbol(symbol, True)
                 PublicVar_C.CtrlDetailWindow(0).ShowSecurityInfo(sec)
             End If
-        Else
+        ElseIf c >= 0 Then
             'r = ColumnIndex
             Dim i, idxNews As Integer
             Dim NewsLink As String = ""
