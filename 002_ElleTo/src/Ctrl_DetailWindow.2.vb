@@ -86,7 +86,15 @@ Partial Public Class Ctrl_DetailWindow
                 .LinkVisited = False
             End With
         Next
-        If CtrlGrid_Related IsNot Nothing Then CtrlGrid_Related.MyDgv.Rows.Clear()
+        If CtrlGrid_Related IsNot Nothing Then
+            Dim relSymbols As String = ""
+            Dim relColNum As Integer = Get_ColumnNum("Symbol", CtrlGrid_Related.MyDgv)
+            For j = 0 To CtrlGrid_Related.MyDgv.RowCount - 1
+                relSymbols &= "," & GetCellContentInDgvRow(CtrlGrid_Related.MyDgv, j, "Symbol", relColNum)
+            Next
+            TryCancelL1Data(relSymbols, CtrlGrid_Related.MyDgv.Tag.ToString, 2)
+            CtrlGrid_Related.MyDgv.Rows.Clear()
+        End If
         MyOldSymbol = mSecurity.Symbol
         i = CInt(Strings.Right(Name, 1))
         MySecurity = mSecurity
@@ -325,7 +333,7 @@ Partial Public Class Ctrl_DetailWindow
 
             ' Underline marks the name as clickable. The test here matches "unknown" in any case,
             ' while the click handler looks for "Website unknown".
-            If .CompanyWebSite.Length = 0 Or InStr(.CompanyWebSite, "unknown", CompareMethod.Text) > 0 Then
+            If String.IsNullOrEmpty(.CompanyWebSite) OrElse InStr(.CompanyWebSite, "unknown", CompareMethod.Text) > 0 Then
                 Lbl_CompanyName.Font = New Font(Lbl_CompanyName.Font, FontStyle.Regular)
             Else
                 Lbl_CompanyName.Font = New Font(Lbl_CompanyName.Font, FontStyle.Underline)
