@@ -47,7 +47,7 @@ Partial Public Class Ctrl_DetailWindow
                     ' Rows are matched to orders by broker order id.
                     If mRow.Cells("ColOrderId").Value = .OrderIdBroker Then
                         mOrderFound = True
-                        If .OrderStatus.ToUpper <> "CANCELED" Or .OrderStatus.ToUpper <> "CANCELLED" Then
+                        If .OrderStatus.ToUpper <> "CANCELED" And .OrderStatus.ToUpper <> "CANCELLED" Then
                             mRow.Cells("ColOrderNeedDelete").Value = "False"
 
                             mRow.Cells("ColOrderAction").Value = .OrderAction
@@ -294,7 +294,7 @@ Partial Public Class Ctrl_DetailWindow
             ' The first grid column holds the property name, as filled by ShowPropertyInGrid.
             oldPropertyName = GridProperties.SelectedRows(0).Cells(0).Value.ToString.ToUpper
             mSecurityPropertyOld = GetSecurityFromSymbol(MySymbol, True)
-            PropertyIdOld = MySymbol & ":" & oldPropertyName
+            PropertyIdOld = UCase(MySymbol & ":" & oldPropertyName)
 
             ' If the key is missing the mode stays Edit but the boxes are not filled.
             If allPropertyList.Contains(PropertyIdOld) Then
