@@ -67,7 +67,7 @@ Partial Public Class Ctrl_DetailWindow
 
     Private Sub ToolStripMenuBuy_Click(sender As Object, e As EventArgs) Handles ToolStripMenuBuy.Click
 
-        If RowClicked >= 0 Then
+        If RowClicked >= 0 AndAlso RowClicked <= DgvCurrent.Rows.Count - 1 Then
 
             OrderProcess.GetNewOrderInfo("Buy", DgvCurrent.Rows(RowClicked), Me.Left + 200, Me.Top + 200)
 
@@ -186,7 +186,12 @@ Partial Public Class Ctrl_DetailWindow
                     ' In Dollars mode the box holds a cash amount, which is converted to whole
                     ' shares by dividing by the price. For example, $10,000 at 25.00 gives 400
                     ' shares, and at 24.30 gives 411.52, which rounds to 412.
-                    .QtyOrder = CLng(CLng(Txt_OrderQty.Text.Trim.Replace(",", "").Replace("$", "")) / MyPrice)
+                    Try
+                        .QtyOrder = CLng(CLng(Txt_OrderQty.Text.Trim.Replace(",", "").Replace("$", "")) / MyPrice)
+                    Catch MyExp
+                        ShowMsgHandler.ShowErrorMsg("Amount must be a number!")
+                        Exit Sub
+                    End Try
 
                 Else
                     ShowMsgHandler.ShowErrorMsg("Price cannot be zero!")
@@ -435,7 +440,7 @@ Partial Public Class Ctrl_DetailWindow
             CxtMenuHoldings.Show(DgvCurrent, e.Location)
             Exit Sub
 
-        ElseIf e.Button = MouseButtons.Left Then
+        ElseIf e.Button = MouseButtons.Left AndAlso ColClicked >= 0 Then
 
             MyColumn = DgvCurrent.Columns(ColClicked)
 
@@ -600,7 +605,7 @@ Partial Public Class Ctrl_DetailWindow
 
             ' The quantity fill runs before the button check, so a right-click on this column
             ' fills it too.
-            If DgvCurrent.Columns(ColNum).Name = "ColQtyOrder" Then
+            If ColNum >= 0 AndAlso DgvCurrent.Columns(ColNum).Name = "ColQtyOrder" Then
                 Me.Cmb_OrderQtyUnit.Text = "Shares"
                 Me.Txt_OrderQty.Text = Format(CLng(Row_MouseCurrent.Cells("ColQtyOrder").Value.ToString), "##,###")
             End If
@@ -611,7 +616,7 @@ Partial Public Class Ctrl_DetailWindow
 
             CxtMenuOrderStatus.Show(DgvCurrent, e.Location)
 
-        ElseIf e.Button = MouseButtons.Left Then
+        ElseIf e.Button = MouseButtons.Left AndAlso ColNum >= 0 Then
 
             ' Modify and cancel are triggered by a left-click on their own columns.
             If DgvCurrent.Columns(ColNum).Name = "ColModify" Then
