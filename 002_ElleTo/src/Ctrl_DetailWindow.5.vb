@@ -252,7 +252,7 @@ Partial Public Class Ctrl_DetailWindow
     ''' part after the first underscore, so "Lbl_InsiderOwn" gives "InsiderOwn" and "Lbl_ER_Date"
     ''' gives "ER_Date". A name with no underscore is used whole.
     ''' </summary>
-    Private Sub Btn_Buy_MouseEnter(sender As Object, e As EventArgs) Handles Lbl_HoldingsInAccounts.MouseEnter, Lbl_OrdersInAccounts.MouseEnter, Btn_AutoTrade.MouseEnter, Lbl_TotalLiabilities.MouseEnter, Lbl_TotalAsset.MouseEnter, Lbl_CashAsset.MouseEnter, Lbl_Cash.MouseEnter, lbl_SedarDate.MouseEnter, Lbl_AskPrice.MouseEnter, Lbl_AskSize.MouseEnter, Lbl_BidPrice.MouseEnter, Lbl_BidSize.MouseEnter, Chk_BlockCrossTrade.MouseEnter, BtnCancelAllSell.MouseEnter, Btn_RefreshAccount.MouseEnter, Btn_CancelAllBuy.MouseEnter, Chk_OnlyShowSameCurrencyAccount.MouseEnter, Lbl_InsiderOwn.MouseEnter, Lbl_ER_Date.MouseEnter, Lbl_InstituteOwn.MouseEnter
+    Private Sub Btn_Buy_MouseEnter(sender As Object, e As EventArgs) Handles Lbl_HoldingsInAccounts.MouseEnter, Lbl_OrdersInAccounts.MouseEnter, Btn_AutoTrade.MouseEnter, Lbl_TotalLiabilities.MouseEnter, Lbl_TotalAsset.MouseEnter, Lbl_CashAsset.MouseEnter, Lbl_Cash.MouseEnter, lbl_SedarDate.MouseEnter, Lbl_AskPrice.MouseEnter, Lbl_AskSize.MouseEnter, Lbl_BidPrice.MouseEnter, Lbl_BidSize.MouseEnter, Btn_Sell.MouseEnter, Btn_Buy.MouseEnter, Chk_BlockCrossTrade.MouseEnter, BtnCancelAllSell.MouseEnter, Btn_RefreshAccount.MouseEnter, Btn_CancelAllBuy.MouseEnter, Chk_OnlyShowSameCurrencyAccount.MouseEnter, Lbl_InsiderOwn.MouseEnter, Lbl_ER_Date.MouseEnter, Lbl_InstituteOwn.MouseEnter
         Select Case sender.name
             Case "Btn_Buy"
                 ToolTip_Text = "Buy the Security"
@@ -266,7 +266,7 @@ Partial Public Class Ctrl_DetailWindow
                 ToolTip_Text = "Update Account"
             Case "Btn_CancelAllBuy"
                 ToolTip_Text = "Cancel all buy orders"
-            Case "Btn_CancelAllSell"
+            Case "BtnCancelAllSell"
                 ToolTip_Text = "Cancel all sell orders"
             Case "Btn_AutoTrade"
                 ToolTip_Text = "Auto Trade"
@@ -404,56 +404,56 @@ Partial Public Class Ctrl_DetailWindow
         ShowErrorMsg("The error is from FormDetail's DgvHolding tag=" & Me.Tag.ToString & " " & DgvHolding.Tag.ToString & vbNewLine &
                      "Row:" & e.RowIndex & " " &
                      "Col:" & e.ColumnIndex & " " &
-                     e.ToString())
+                     e.Exception.ToString())
     End Sub
 
     Private Sub DgvOrdersAll_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvOrdersAll.DataError
         ShowErrorMsg("The error is from FormDetail's DgvOrdersAll tag=" & Me.Tag.ToString & " " & DgvOrdersAll.Tag.ToString & vbNewLine &
                      "Row:" & e.RowIndex & " " &
                      "Col:" & e.ColumnIndex & " " &
-                     e.ToString())
+                     e.Exception.ToString())
     End Sub
 
     Private Sub DgvOrdersCancelled_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvOrdersCancelled.DataError
         ShowErrorMsg("The error is from FormDetail's DgvOrdersCancelled tag=" & Me.Tag.ToString & " " & DgvOrdersCancelled.Tag.ToString & vbNewLine &
                      "Row:" & e.RowIndex & " " &
                      "Col:" & e.ColumnIndex & " " &
-                     e.ToString())
+                     e.Exception.ToString())
     End Sub
 
     Private Sub DgvOrdersFilled_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvOrdersFilled.DataError
         ShowErrorMsg("The error is from FormDetail's DgvOrdersFilled tag=" & Me.Tag.ToString & " " & DgvOrdersFilled.Tag.ToString & vbNewLine &
                      "Row:" & e.RowIndex & " " &
                      "Col:" & e.ColumnIndex & " " &
-                     e.ToString())
+                     e.Exception.ToString())
     End Sub
 
     Private Sub DgvOrdersOpen_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvOrdersOpen.DataError
         ShowErrorMsg("The error is from FormDetail's DgvOrdersOpen tag=" & Me.Tag.ToString & " " & DgvOrdersOpen.Tag.ToString & vbNewLine &
                      "Row:" & e.RowIndex & " " &
                      "Col:" & e.ColumnIndex & " " &
-                     e.ToString())
+                     e.Exception.ToString())
     End Sub
 
     Private Sub DgvRecentNewsList_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvRecentNewsList.DataError
         ShowErrorMsg("The error is from FormDetail's DgvRecentNewsList tag=" & Me.Tag.ToString & " " & DgvRecentNewsList.Tag.ToString & vbNewLine &
                                      "Row:" & e.RowIndex & " " &
                                      "Col:" & e.ColumnIndex & " " &
-                                     e.ToString())
+                                     e.Exception.ToString())
     End Sub
 
     Private Sub gridAreaPlay_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles GridAreaPlay.DataError
         ShowErrorMsg("The error is from FormDetail's GridAreaPlay tag=" & Me.Tag.ToString & " " & GridAreaPlay.Tag.ToString & vbNewLine &
                                      "Row:" & e.RowIndex & " " &
                                      "Col:" & e.ColumnIndex & " " &
-                                     e.ToString())
+                                     e.Exception.ToString())
     End Sub
 
     Private Sub gridProperties_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles GridProperties.DataError
         ShowErrorMsg("The error is from FormDetail's GridProperties tag=" & Me.Tag.ToString & " " & GridProperties.Tag.ToString & vbNewLine &
                                                              "Row:" & e.RowIndex & " " &
                                                              "Col:" & e.ColumnIndex & " " &
-                                                             e.ToString())
+                                                             e.Exception.ToString())
     End Sub
 
 End Class
