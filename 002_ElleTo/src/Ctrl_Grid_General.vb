@@ -271,6 +271,7 @@ Public Class Ctrl_Grid_General
         Dim MyDgv As DataGridView
         Dim MyListName As String
         MyDgv = CType(Me.ContextMenu_GridGeneral.SourceControl, Windows.Forms.DataGridView)
+        If Panel_WatchList.TreeView_SectorUser.SelectedNode Is Nothing Then Exit Sub
         MyListName = Trim(Replace(Panel_WatchList.TreeView_SectorUser.SelectedNode.FullPath, vbCrLf, ""))
 
         dlgAddSymbolToSector.ShowDialog()
@@ -287,7 +288,7 @@ Public Class Ctrl_Grid_General
                     MessageBox.Show("Symbol is invalid!")
 
                     Exit Sub
-                ElseIf MySymbol.Length <= 3 Then  'Include 3 letter symbol
+                ElseIf MySymbol.Length <= 3 OrElse (MySymbol.Length = 4 AndAlso MySymbol.StartsWith(".")) Then  'Include 3 letter symbol
                     MySymbol = MySymbol.Replace(".", "")
                     MySymbol = "US." & MySymbol
                     ' .XXX => US.XXX
@@ -487,7 +488,9 @@ Public Class Ctrl_Grid_General
                 If ExChangeFlag = "US" AndAlso
                             IO.File.Exists(PublicVar_C.DataDir_C & "\PIC\LOGO\" & .TickerShort & ".png") Then
 
-                    LogoImage = Image.FromFile(PublicVar_C.DataDir_C & "\PIC\LOGO\" & .TickerShort & ".png")
+                    Using LogoFileImage As Image = Image.FromFile(PublicVar_C.DataDir_C & "\PIC\LOGO\" & .TickerShort & ".png")
+                        LogoImage = New Bitmap(LogoFileImage)
+                    End Using
 
 
                 Else
@@ -577,8 +580,8 @@ Public Class Ctrl_Grid_General
                     End If
                 End If
                 If AlertType = "News" Then
-                    .Rows(0).Cells("Col_AlertDetail").Style.Alignment = DataGridViewContentAlignment.MiddleLeft
-                    .Rows(0).Visible = RowVisible
+                    .Rows(RowNum).Cells("Col_AlertDetail").Style.Alignment = DataGridViewContentAlignment.MiddleLeft
+                    .Rows(RowNum).Visible = RowVisible
 
                 End If
             End With
