@@ -13,6 +13,6 @@ Public Class Ctrl_Grid_HotSector
     ''' </summary>
     Private Sub Dgv_HotSector_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Dgv_HotSector.DataError
         ' Tag must be set before any data error, since ToString is called on it.
-        ShowMsgHandler.ShowErrorMsg("The error is from Dgv_HotSector tag=" & Dgv_HotSector.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowMsgHandler.ShowErrorMsg("The error is from Dgv_HotSector tag=" & Dgv_HotSector.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 End Class
