@@ -215,7 +215,7 @@ Partial Public Class Ctrl_Grid_Insider
 
     Private Sub DgvInsider_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvInsider.DataError
         ShowErrorMsg("The error is from DgvInsider tag=" & DgvInsider.Tag.ToString & vbCrLf &
-                     "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+                     "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception?.ToString)
     End Sub
 
 End Class
