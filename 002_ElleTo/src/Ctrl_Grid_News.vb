@@ -176,10 +176,12 @@ Public Class Ctrl_Grid_News
             SelectedSymbol = DgvNews.SelectedRows.Item(0).Cells(1).Value.ToString
             SymbolPos = SelectedSymbol.IndexOf(vbCrLf)
             If SymbolPos > 0 Then SelectedSymbol = SelectedSymbol.Substring(0, SymbolPos)
-            ' The symbol has to resolve to a security, because the result is used without a check.
+            ' When the symbol resolves to no security, no news setting is changed or saved.
             SelSecurity = PublicVar_C.GetSecurityFromSymbol(SelectedSymbol, False)
-            If SelSecurity.NewsEnable = True Then SelSecurity.NewsEnable = False
-            Call MainModule.SaveSecLocalInfo(SelSecurity)
+            If SelSecurity IsNot Nothing Then
+                If SelSecurity.NewsEnable = True Then SelSecurity.NewsEnable = False
+                Call MainModule.SaveSecLocalInfo(SelSecurity)
+            End If
             NewsId = DgvNews.SelectedRows.Item(0).Cells(0).Value.ToString
             For Each CurrNews In NewsList
                 If CurrNews.NewsId = NewsId Then
