@@ -49,6 +49,9 @@ Public Class Ctrl_Grid_PreMkt
         Dim CurrentDgv As DataGridView = Dgv_Alert_PreMKT
 
         With CurrentDgv
+            For LogoRowIdx As Integer = 0 To .RowCount - 1
+                DisposeLogo(.Item(2, LogoRowIdx).Value)
+            Next
             .Rows.Clear()
             Dim Col_Vol As Integer = Get_ColumnNum("PreMKT_Vol", CurrentDgv)
             Dim Col_InsiderVol As Integer = Get_ColumnNum("I", CurrentDgv)
@@ -165,7 +168,9 @@ Public Class Ctrl_Grid_PreMkt
                 ' securities or when the png is missing.
                 If PublicVar_C.User.ShowCompanyLogo Then
                     If thisSec.ExChange = "US" AndAlso IO.File.Exists(DataDir_C & "\PIC\LOGO\" & thisSec.TickerShort & ".png") Then
-                        tempLogoImg = System.Drawing.Image.FromFile(DataDir_C & "\PIC\LOGO\" & thisSec.TickerShort & ".png")
+                        Using LogoFileImg As Drawing.Image = System.Drawing.Image.FromFile(DataDir_C & "\PIC\LOGO\" & thisSec.TickerShort & ".png")
+                            tempLogoImg = New Drawing.Bitmap(LogoFileImg)
+                        End Using
                     Else
                         tempLogoImg = PublicVar_C.Img_Blanc
                     End If
@@ -220,7 +225,9 @@ Public Class Ctrl_Grid_PreMkt
                 ' past the cap. When the new row ranks last, the new row itself is the one
                 ' removed.
                 If .RowCount > MaxRowNum Then
+                    Dim RemovedLogo As Object = .Item(2, MaxRowNum).Value
                     .Rows.RemoveAt(MaxRowNum)
+                    DisposeLogo(RemovedLogo)
                 End If
                 If AddToMixList Then PublicVar_C.Panel_AlertMix.PutPreMktVolAlertInAlertMixGrid(thisSec, tmpSearchPara, OrderStr, TempStr, PreMKTStatus)
             Next
@@ -230,6 +237,11 @@ Public Class Ctrl_Grid_PreMkt
 
     End Sub
 
+
+    Private Sub DisposeLogo(ByVal LogoValue As Object)
+        Dim LogoImg As Drawing.Image = TryCast(LogoValue, Drawing.Image)
+        If LogoImg IsNot Nothing AndAlso LogoImg IsNot PublicVar_C.Img_Blanc Then LogoImg.Dispose()
+    End Sub
 
     Private Sub Dgv_Alert_PreMKTVol_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles Dgv_Alert_PreMKT.CellContentClick
 
