@@ -165,7 +165,7 @@ Public Class Ctrl_MKTRecentTrades
     Private Sub LoadTradeDataToControl(ByRef mSecurity As SecurityClass, ByVal reqSourceID As String)
         Dim mSymbol As String = mSecurity.Symbol
         If PublicVar_C.allTradeList.Contains(reqSourceID) Then
-            Dim tmpTradeTable As Ctrl_MKTRecentTrades = PublicVar_C.allLevel2List(reqSourceID)
+            Dim tmpTradeTable As Ctrl_MKTRecentTrades = PublicVar_C.allTradeList(reqSourceID)
             tmpTradeTable.ClearColum()
             tmpTradeTable.RefreshExcList(mSecurity.ExcOrderList, PublicVar_C.DayLightSavingTime)
         End If
