@@ -349,7 +349,11 @@ Partial Public Class Ctrl_News
 
         ' A "/" becomes "%2f" and spaces become "+", so "gold / silver" is sent as
         ' "gold+%2f+silver".
-        strKeyWords = Replace(txtSearchKeyWords.Text.Trim, "/", "%2f")
+        strKeyWords = Replace(txtSearchKeyWords.Text.Trim, "%", "%25")
+        strKeyWords = Replace(strKeyWords, "/", "%2f")
+        strKeyWords = Replace(strKeyWords, "&", "%26")
+        strKeyWords = Replace(strKeyWords, "+", "%2B")
+        strKeyWords = Replace(strKeyWords, "#", "%23")
         strKeyWords = Replace(strKeyWords, " ", "+")
         strFrom = txtDateFrom.Text.Trim
         strTo = txtDateTo.Text.Trim
@@ -389,6 +393,9 @@ Partial Public Class Ctrl_News
             webString = Mid(webString, Pos)
 
             Pos = InStr(webString, ">Synopsis", CompareMethod.Text)
+            If Pos <= 0 Then
+                Exit Sub
+            End If
 
             webString = Mid(webString, Pos)
 
