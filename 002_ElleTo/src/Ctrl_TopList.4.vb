@@ -57,7 +57,7 @@ Partial Public Class Ctrl_TopList
             .Dock = DockStyle.Fill
             .Tag = "GridHotSector"
             .MyDgv.Tag = "Dgv_HotSector"
-            If PublicVar_C.GridList_UpdateRT.Contains(CStr(.MyDgv.Tag)) = False Then
+            If PublicVar_C.GridList_UpdateRT.Contains(CStr(.Tag)) = False Then
                 PublicVar_C.GridList_UpdateRT.Add(
                     HotSector.GridHotSector.MyDgv,
                     CStr(.Tag),
@@ -290,10 +290,11 @@ Partial Public Class Ctrl_TopList
                 Dim tabBounds As Rectangle = e.Bounds
 
                 ' Draw the text within the tab bounds
-                Dim sf As New StringFormat()
-                sf.Alignment = StringAlignment.Center
-                sf.LineAlignment = StringAlignment.Center
-                e.Graphics.DrawString(selectedTabPage.Text, tabFont, textBrush, tabBounds, sf)
+                Using sf As New StringFormat()
+                    sf.Alignment = StringAlignment.Center
+                    sf.LineAlignment = StringAlignment.Center
+                    e.Graphics.DrawString(selectedTabPage.Text, tabFont, textBrush, tabBounds, sf)
+                End Using
             End Using
         End With
 
