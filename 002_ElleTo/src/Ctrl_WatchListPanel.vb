@@ -317,6 +317,7 @@ Public Class Ctrl_WatchListPanel
             If .SelectedNode Is Nothing Then
                 Me.AddNode = New TreeNode("NewSector")
                 .Nodes.Add(Me.AddNode)
+                .SelectedNode = Me.AddNode
                 AddNode.BeginEdit() 'Must !!! Add Node then Edit Node
                 .LabelEdit = True
             Else
@@ -529,6 +530,7 @@ Public Class Ctrl_WatchListPanel
     Private Sub Btn_AddToWatchList_OK_Click(sender As Object, e As EventArgs) Handles Btn_AddToWatchList_OK.Click
         If Symbol_AddToWatchList IsNot Nothing Then
             If Symbol_AddToWatchList.Length > 0 Then
+                If PublicVar_C.Panel_WatchList.TreeView_SectorUser.SelectedNode Is Nothing Then Exit Sub
                 Dim SelectedSector As String = Trim(Replace(PublicVar_C.Panel_WatchList.TreeView_SectorUser.SelectedNode.FullPath, vbNewLine, ""))
                 AddSymbolToSelectedSector(PublicVar_C.Panel_WatchList.Dgv_Sector, Symbol_AddToWatchList, SelectedSector)
             End If
