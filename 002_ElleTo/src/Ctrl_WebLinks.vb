@@ -49,7 +49,11 @@ Public Class Ctrl_WebLinks
             aStr = Convert.ToString(Dgv_WebLink.Item(1, e.RowIndex).Value)
             If Not aStr Is Nothing Then
                 If aStr.Length > 0 Then
-                    WebView2_WebLinks.Source = New Uri(aStr)
+                    Try
+                        WebView2_WebLinks.Source = New Uri(aStr)
+                    Catch ex As UriFormatException
+
+                    End Try
                 End If
             End If
         End If
@@ -124,8 +128,10 @@ Public Class Ctrl_WebLinks
                 If e.Response.StatusCode = 200 Then ' 200 means the request was successful
                     ' Get the response body as a stream
                     Dim responseStream As Stream = Await e.Response.GetContentAsync()
-                    Dim reader As TextReader = New StreamReader(responseStream)
-                    Dim responseContent As String = reader.ReadToEnd()
+                    Dim responseContent As String
+                    Using reader As TextReader = New StreamReader(responseStream)
+                        responseContent = reader.ReadToEnd()
+                    End Using
                     ' Only responses carrying this heading are processed, and all others are
                     ' ignored.
                     If InStr(responseContent, ">Top 20 TSX Filers Past 7 Days<") > 0 Then
