@@ -667,10 +667,10 @@ Module DataCommWithServer_DC
         Dim s() As String = Split(msg, z)
         If s.Length < 2 Then Exit Sub
         Dim dt As DateTime = GetTimeFromStamp(s(1), DayLightSavingTime)
-        ' The hour is taken from the last eight characters of the formatted time. For example,
+        ' The hour is taken from the time formatted as 24-hour "HH:mm:ss". For example,
         ' "09:30:15" becomes "09", which is 9. Replace removes a colon when the hour has one
         ' digit.
-        Dim sTime As String = Microsoft.VisualBasic.Right(dt, 8)
+        Dim sTime As String = dt.ToString("HH:mm:ss", Globalization.CultureInfo.InvariantCulture)
         sTime = Mid(sTime, 1, 2)
 
         sTime = Replace(sTime, ":", "")
