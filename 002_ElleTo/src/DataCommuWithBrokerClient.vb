@@ -33,7 +33,8 @@ Public Module DataCommuWithBrokerClient
         Dim node As System.Windows.Forms.TreeNode
         Dim nodeText As String
         Try
-            For Each node In MainForm_ATM.TViewCliConnection.Nodes
+            For i As Integer = MainForm_ATM.TViewCliConnection.Nodes.Count - 1 To 0 Step -1
+                node = MainForm_ATM.TViewCliConnection.Nodes(i)
                 If node IsNot Nothing AndAlso node.Text.Trim() <> "Connected Clients" Then
                     nodeText = node.Text.Trim()
                     Dim n As Integer = InStr(nodeText, "|")
