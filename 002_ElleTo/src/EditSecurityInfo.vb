@@ -5,7 +5,9 @@ Module EditSecurityInfo
     Public Sub EditSecInfo(ByRef mSecurity As SecurityClass, ByVal Symbol As String)
         'Called in: Frm_IBCon_Atom.CtrlMenu (CtrlMenu)
         'Called in: Dgv.ShowSecurityMenu (SharedFunctions)
-        If (mSecurity Is Nothing) AndAlso Symbol.Length > 0 Then mSecurity = GetSecurityFromSymbol(Symbol, False) Else Exit Sub
+        If mSecurity Is Nothing Then
+            If Symbol.Length > 0 Then mSecurity = GetSecurityFromSymbol(Symbol, False) Else Exit Sub
+        End If
         If mSecurity IsNot Nothing Then
             With Frm_EditSecInfo
                 .Txt_Symbol.Text = mSecurity.Symbol
