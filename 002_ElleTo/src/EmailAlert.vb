@@ -77,6 +77,7 @@ Public Module EmailAlert
             Dim sEmail() As String = Split(Email_From, "@")
             If sEmail.Length <= 1 Then
                 MsgBox("Invalid email!")
+                EmailSentList.Remove(Email_Subject)
                 Return
             End If
 
@@ -99,6 +100,7 @@ Public Module EmailAlert
                     .Host = "smtp.gmail.com"
                 Else
                     MsgBox("Email not supported! Please use Gmail or Hotmail!")
+                    EmailSentList.Remove(Email_Subject)
                     Return
                 End If
             End With
@@ -106,6 +108,7 @@ Public Module EmailAlert
             SmtpServer.Send(MyEmail)
 
         Catch ex As Exception
+            EmailSentList.Remove(Email_Subject)
             iiii = 1
         End Try
 
