@@ -15,9 +15,8 @@ Module FearGreedIndex_CNN
         If ArrStr.Count <= 1 Then Exit Sub
         FearGreedIndex = ArrStr(1)
         FormatedStr = ArrStr(0).ToUpper
-        If MainForm_ATM IsNot Nothing Then
-            MainForm_ATM.LinkLbl_FearGreedCNN.ForeColor = Color.White
-        End If
+        If MainForm_ATM Is Nothing Then Exit Sub
+        MainForm_ATM.LinkLbl_FearGreedCNN.ForeColor = Color.White
         MainForm_ATM.LinkLbl_FearGreedCNN.Text = FormatedStr & ":" & FearGreedIndex.ToString
 
         ' Colour bands: below 25 red, 25 to 44 orange-red, 45 to 54 light orange, 55 to 74
