@@ -12,8 +12,11 @@ Public Class FrmDetail
   End Sub
 
   Private Sub FrmGroup_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-    ' Every close request is cancelled, and this handler neither hides nor minimizes the form.
-    e.Cancel = True
+    ' A close requested by the user is cancelled and the form is hidden; other close reasons proceed.
+    If e.CloseReason = CloseReason.UserClosing Then
+      e.Cancel = True
+      Me.Hide()
+    End If
   End Sub
 
   Private Sub FrmDetail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
