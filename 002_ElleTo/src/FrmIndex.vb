@@ -4,8 +4,10 @@ Public Class FrmIndex
     End Sub
 
     Private Sub FrmIndex_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Cancels every close request, whatever its reason, so this window stays open.
-        e.Cancel = True
-        Me.WindowState = FormWindowState.Minimized
+        ' Cancels a close request made by the user, so this window stays open.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.WindowState = FormWindowState.Minimized
+        End If
     End Sub
 End Class
