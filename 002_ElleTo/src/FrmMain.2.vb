@@ -359,7 +359,7 @@ Partial Public Class FrmMain
                         iniCtrls.Ctrl_PMktTopGain_CA.Top = .Panel_Lbl_HotCA.Height
                         iniCtrls.Ctrl_PMktTopGain_CA.Left = 0
                         iniCtrls.Ctrl_PMktTopGain_CA.Width = .SplitContainer2.Panel1.Width
-                        iniCtrls.Ctrl_PMktTopGain_CA.Height = .SplitContainer2.Panel1.Height - .Top
+                        iniCtrls.Ctrl_PMktTopGain_CA.Height = .SplitContainer2.Panel1.Height - .Panel_Lbl_HotCA.Height
                         iniCtrls.Ctrl_PMktTopGain_CA.Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
                         iniCtrls.Ctrl_PMktTopGain_CA.BringToFront()
 
