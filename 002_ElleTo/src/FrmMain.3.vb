@@ -319,9 +319,9 @@ Partial Public Class FrmMain
             PublicVar_C.User.AlertSound_Enable = "F"
         End If
 
-        ' The text is seconds and Interval is milliseconds: "5" gives 5000. IsNumeric also passes
-        ' "0", negatives and decimals, and Interval throws for values below 1.
-        If IsNumeric(Txt_AlertSoundInterval.Text.Trim) Then
+        ' The text is seconds and Interval is milliseconds: "5" gives 5000. "0", negatives and
+        ' values under a millisecond, which Interval refuses, leave the setting as it was.
+        If IsNumeric(Txt_AlertSoundInterval.Text.Trim) AndAlso CDbl(Txt_AlertSoundInterval.Text.Trim) * 1000 >= 1 Then
             PublicVar_C.User.AlertSoundInterval = Txt_AlertSoundInterval.Text.Trim
             TimerAlarmChk.Interval = PublicVar_C.User.AlertSoundInterval * 1000
         End If
@@ -451,10 +451,10 @@ Partial Public Class FrmMain
                     If FormDetailGroup(i).Visible = False Then
                         FormDetailGroup(i).Visible = True
                     End If
-                End If
 
-                FormDetailGroup(i).BringToFront()
-                .Parent = FormDetailGroup(i)
+                    FormDetailGroup(i).BringToFront()
+                    .Parent = FormDetailGroup(i)
+                End If
             Else
                 .Parent = MainForm_ATM.Panel_Main
             End If
