@@ -403,7 +403,7 @@ Partial Class FrmMain
         Me.ComboBox1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ComboBox1.FormattingEnabled = True
-        Me.ComboBox1.Items.AddRange(New Object() {"WatchList", "SectorUser", "ServerSector_CA", "ServerSector_US", "FromExtAtomFile", "WatchList", "SectorUser", "ServerSector_CA", "ServerSector_US", "FromExtAtomFile"})
+        Me.ComboBox1.Items.AddRange(New Object() {"WatchList", "SectorUser", "ServerSector_CA", "ServerSector_US", "FromExtAtomFile"})
         Me.ComboBox1.Location = New System.Drawing.Point(0, 0)
         Me.ComboBox1.Name = "ComboBox1"
         Me.ComboBox1.Size = New System.Drawing.Size(158, 23)
