@@ -29,8 +29,10 @@ Public Class FrmTopList
     End Sub
 
     Private Sub FrmTopList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Every close request is cancelled, including Close calls from code.
-        e.Cancel = True
+        ' Close requests are cancelled, including Close calls from code, except on application exit or system shutdown.
+        If e.CloseReason <> CloseReason.ApplicationExitCall AndAlso e.CloseReason <> CloseReason.WindowsShutDown Then
+            e.Cancel = True
+        End If
     End Sub
 
     Private Sub FrmTopList_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
