@@ -18,7 +18,10 @@ Public Class FrmWeb
     End Sub
 
     Private Sub Btn_Go_Click(sender As Object, e As EventArgs) Handles Btn_Go.Click
-        ' Text is trimmed and must form an absolute URI; New Uri throws otherwise.
-        WebView2_Web.Source = New Uri(Txt_Url.Text.Trim)
+        ' Text is trimmed and must form an absolute URI; otherwise nothing is navigated.
+        Dim target As Uri = Nothing
+        If Uri.TryCreate(Txt_Url.Text.Trim, UriKind.Absolute, target) Then
+            WebView2_Web.Source = target
+        End If
     End Sub
 End Class
