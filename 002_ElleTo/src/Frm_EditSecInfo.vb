@@ -10,13 +10,15 @@ Public Class Frm_EditSecInfo
     End Sub
 
     ''' <summary>
-    ''' Closing is cancelled and the form only hidden, so the same instance is reused for the next
-    ''' edit and never disposed by the close box.
+    ''' When the user closes the form, closing is cancelled and the form only hidden, so the same
+    ''' instance is reused for the next edit and never disposed by the close box.
     ''' </summary>
     Private Sub Frm_EditSecInfo_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         InEditing = False
-        e.Cancel = True
-        Me.Visible = False
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Visible = False
+        End If
     End Sub
 
     ''' <summary>
@@ -122,6 +124,8 @@ Public Class Frm_EditSecInfo
         Dim MyNewSymbol As String = ""
         Dim MyOldSymbol As String = ""
 
+        If Not SecInputValid() Then Exit Sub
+
         MyOldSymbol = Txt_Symbol.Text.Trim.ToUpper
         MyNewSymbol = Txt_NewSymbol.Text.Trim.ToUpper
 
@@ -141,11 +145,10 @@ Public Class Frm_EditSecInfo
 
             Dim MyDic As ConcurrentDictionary(Of String, SecurityClass)
 
-            ' Substring(0, 3) needs a new symbol of at least three characters. Any prefix other
-            ' than "US." goes to the CA list.
-            If MyNewSymbol.Substring(0, 3) = "CA." Then
+            ' Any prefix other than "US." goes to the CA list.
+            If MyNewSymbol.StartsWith("CA.") Then
                 MyDic = SecurityList_CA
-            ElseIf MyNewSymbol.Substring(0, 3) = "US." Then
+            ElseIf MyNewSymbol.StartsWith("US.") Then
                 MyDic = SecurityList_US
             Else
                 MyDic = SecurityList_CA
@@ -315,7 +318,7 @@ Public Class Frm_EditSecInfo
 
                 .DDCompleted = chkDDCompleted.Checked
                 If Txt_DDCompletedDate.Text.Trim.Length > 0 Then
-                    ' CLng throws unless the text is numeric after the separators are removed.
+                    ' The save checked first that the text is numeric once the separators are removed.
                     .DDCompletedDate = CLng(Txt_DDCompletedDate.Text.Replace("/", "").Replace("-", ""))
                 Else
                     .DDCompletedDate = 0
@@ -337,6 +340,29 @@ Public Class Frm_EditSecInfo
         End With
 
     End Sub
+
+    Private Function SecInputValid() As Boolean
+        Dim parsed As DateTime
+        Dim planDate As String = Txt_RS_Plan_Date.Text.Trim
+        If planDate.Length > 0 AndAlso Not DateTime.TryParseExact(planDate, {"yyyy-MM-dd", "yyyy/MM/dd", "yyyyMMdd"}, CultureInfo.InvariantCulture, DateTimeStyles.None, parsed) Then
+            MessageBox.Show("RS Plan Date format is invalid. Please use YYYY-MM-DD or YYYY/MM/DD format.")
+            Return False
+        End If
+        Dim ratio As String = Txt_RS_Ratio.Text.Trim.Replace("：", ":")
+        If ratio.Length > 0 Then
+            Dim parts As String() = ratio.Split(":"c)
+            If parts.Length <> 2 OrElse Not IsNumeric(parts(0)) OrElse Not IsNumeric(parts(1)) Then
+                MessageBox.Show("RS Plan Ratio format is invalid. Please use 'X:Y' format where X and Y are numbers.")
+                Return False
+            End If
+        End If
+        Dim ddDate As String = Txt_DDCompletedDate.Text.Trim
+        If User.CanModifySInfo = "T" AndAlso ddDate.Length > 0 AndAlso Not IsNumeric(ddDate.Replace("/", "").Replace("-", "")) Then
+            MessageBox.Show("DD Completed Date format is invalid. Please use YYYYMMDD, YYYY-MM-DD or YYYY/MM/DD format.")
+            Return False
+        End If
+        Return True
+    End Function
 
     Private Sub BtnDeleteSymbol_Click(sender As Object, e As EventArgs) Handles BtnDeleteSymbol.Click
         Dim MyStr As String = Txt_Symbol.Text.Trim
