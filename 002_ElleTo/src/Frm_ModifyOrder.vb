@@ -39,7 +39,9 @@ Public Class Frm_ModifyOrder
         ' the close box never disposes the form. A modal dialog (ShowDialog) closes as it is: it
         ' is not disposed, and under Mono one hidden instead left the main window disabled.
         If Me.Modal Then Exit Sub
-        e.Cancel = True
-        Me.Hide()
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
 End Class
