@@ -44,7 +44,12 @@ Public Class Frm_NewOrder
                 If b > 0 Then
                     ' Dollar amount divided by price gives shares, rounded by CLng. Example:
                     ' 10,000 dollars at price 3 gives 3333.33, sent as 3333 shares.
-                    .QtyOrder = CStr(CLng(CLng(Txt_OrderQty.Text.Trim.Replace(",", "").Replace("$", "")) / b))
+                    Try
+                        .QtyOrder = CStr(CLng(CLng(Txt_OrderQty.Text.Trim.Replace(",", "").Replace("$", "")) / b))
+                    Catch ex As Exception
+                        ShowErrorMsg("Quantity must be a number!")
+                        Exit Sub
+                    End Try
                 Else
                     ShowErrorMsg("Price cannot be zero!")
                     Exit Sub
@@ -132,12 +137,11 @@ Public Class Frm_NewOrder
             .ScriptType = CmbScriptType_NewOrder.Text.Trim
         End With
 
-        ' Set before the script check, so it stays True even when the condition is rejected.
-        s.HasAutoOrder = True
         Dim b1 = ChkScriptAlertCondition(s, o.OrderOpenCondition, o.ScriptType)
         ' An auto order is kept only when the check result has no "Invalid" (any case); otherwise
         ' the form stays open for editing.
         If Not InStr(b1, "Invalid", CompareMethod.Text) > 0 Then
+            s.HasAutoOrder = True
             AutoTradeList.Add(o)
             'request L1 data
             TryReqL1Data(o.Symbol, s, MainForm_ATM.Panel_AutoTrade.Dgv_AutoOrders.Tag.ToString)
