@@ -46,6 +46,8 @@ Public Class Frm_NewsContent
     ''' </summary>
     Private Sub Btn_RefreshUrl_Click(sender As Object, e As EventArgs) Handles Btn_RefreshUrl.Click
         Dim currentUrl As String = WebView2_NewsContent.Source.ToString()
+        ' A page given as text (NavigateToString) has no address to load again; it stays shown.
+        If currentUrl = "about:blank" Then Return
         Dim separator As String = If(currentUrl.Contains("?"), "&", "?")
         currentUrl = $"{currentUrl}{separator}_t={DateTimeOffset.Now.ToUnixTimeMilliseconds().ToString()}" ' 加入時間戳
         WebView2_NewsContent.CoreWebView2.Navigate(currentUrl)
