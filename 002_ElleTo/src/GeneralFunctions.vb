@@ -99,8 +99,8 @@ Module GeneralFunctions
 
     Public Sub EnsureBrowserEmulationEnabled(Optional ByVal exename As String = "AtomTrader.exe", Optional uninstall As Boolean = False)
         Try
-            Using regkey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey(
-                    "SOFTWARE\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION", True)
+            Using regkey As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.CreateSubKey(
+                    "SOFTWARE\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION")
                 ' An existing value is left as it is, so a setting already in the registry wins.
                 If Not uninstall Then
                     Dim e As String = CStr(regkey.GetValue(exename))
@@ -343,8 +343,8 @@ Module GeneralFunctions
             ' strip is called.
             If tt = "System.Windows.Forms.StatusStrip" Then
                 Dim m_StatusStrip As StatusStrip = ctrl
-                For Each x As ToolStripStatusLabel In m_StatusStrip.Items
-                    If x.Name = controlName Then x.Text = msg
+                For Each x As ToolStripItem In m_StatusStrip.Items
+                    If TypeOf x Is ToolStripStatusLabel AndAlso x.Name = controlName Then x.Text = msg
                 Next
             End If
             If ctrl.HasChildren Then
@@ -389,7 +389,11 @@ Module GeneralFunctions
             k1 = InStr(ss, ">", CompareMethod.Text) : k2 = InStr(ss, "</A>", CompareMethod.Text)
             Dim Symbol As String = Mid(ss, k1 + 1, k2 - k1 - 1)
             k1 = InStr(ss, "</NOBR>", CompareMethod.Text)
-            ExChange = Mid(ss, k1 - 1, 1)
+            If k1 > 1 Then
+                ExChange = Mid(ss, k1 - 1, 1)
+            Else
+                ExChange = ""
+            End If
             ' Only T, V and C map to "CA." symbols. Any other letter, or no match, returns "".
             If ExChange = "T" Then
                 RtStr = "CA." & Symbol
@@ -420,6 +424,9 @@ Module GeneralFunctions
         ' This draws straight onto the control, so the next repaint of the tab erases it.
         tabGraphics.DrawString(TabText, userFont, solidBrhs, tabRectangle, sFormat)
         solidBrhs.Dispose()
+        tabGraphics.Dispose()
+        userFont.Dispose()
+        sFormat.Dispose()
     End Sub
 
     Public Function GetAtomSymbol(ByVal ExChange As String, ByVal Symbol As String) As String
@@ -514,7 +521,7 @@ Module GeneralFunctions
                 Gstream.Write(Bytes, 0, Bytes.Length)
                 ' Closing writes the gzip trailer, so this must happen before ms.Length is taken.
                 Gstream.Close()
-                ReDim Bytes(ms.Length)
+                ReDim Bytes(ms.Length - 1)
                 ms.Position = 0
                 ms.Read(Bytes, 0, ms.Length)
                 ms.Close()
