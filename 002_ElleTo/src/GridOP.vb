@@ -24,8 +24,8 @@ Module GridOP
             If .SeparateWindows Then
                 If Not .ParentForm Is Nothing Then
                     If Not .ParentForm.Visible Then .ParentForm.Visible = True
+                    .ParentForm.BringToFront()
                 End If
-                .ParentForm.BringToFront()
             Else
                 .Parent = MainForm_ATM.Panel_Main
                 MainForm_ATM.Panel_Main.BringToFront()
