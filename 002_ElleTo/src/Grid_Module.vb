@@ -332,11 +332,11 @@ Module Grid_Module
         Dim Str As String
         Dim Strs() As String
         Dim RectangleFCords As RectangleF
+        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub
         Dim StringFTitle As New StringFormat
         Dim DFontName As New Font("Segoe UI", 9, FontStyle.Bold)
         Dim Dfont As New Font("Consolas", 8)
         Dim SizeF() As SizeF  'Array Size of objects (String) width and height
-        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub
         If MyDgv.Columns(e.ColumnIndex).HeaderText = "Symbol" Then
             If MyDgv(e.ColumnIndex, e.RowIndex).Value IsNot Nothing Then
                 Str = MyDgv(e.ColumnIndex, e.RowIndex).Value.ToString
@@ -381,6 +381,9 @@ Module Grid_Module
                 e.Handled = True
             End If
         End If
+        StringFTitle.Dispose()
+        DFontName.Dispose()
+        Dfont.Dispose()
     End Sub
 
     ''' <summary>
@@ -392,11 +395,11 @@ Module Grid_Module
         Dim Str As String
         Dim Strs() As String
         Dim RectangleFCords As RectangleF
+        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub
         Dim StringFTitle As New StringFormat
         Dim DFontName As New Font("Segoe UI", 9, FontStyle.Bold)
         Dim Dfont As New Font("Consolas", 8)
         Dim SizeF() As SizeF  'Array Size of objects (String) width and height
-        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub
         If MyDgv.Columns(e.ColumnIndex).HeaderText = "Symbol" Then
             If MyDgv(e.ColumnIndex, e.RowIndex).Value IsNot Nothing Then
                 Str = MyDgv(e.ColumnIndex, e.RowIndex).Value.ToString
@@ -428,6 +431,9 @@ Module Grid_Module
                 e.Handled = True
             End If
         End If
+        StringFTitle.Dispose()
+        DFontName.Dispose()
+        Dfont.Dispose()
     End Sub
 
     ''' <summary>
