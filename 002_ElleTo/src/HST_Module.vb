@@ -78,7 +78,7 @@ Module HST_Module
         LastBar = MyHST.Bars.Item(MyHST.Bars.Count - 1)
       Else
         LastBar = New Class_BarData
-        With NewBar
+        With LastBar
           .StartTime = L1_date
           .EndTime = L1_date
           .Open = mSecurity.OpenPrice
@@ -90,7 +90,7 @@ Module HST_Module
             .Open = LastPrice
           End If
           If .Open > 0 And .Close > 0 And .High > 0 And .Low > 0 Then
-            MyHST.Bars.Add(NewBar)
+            MyHST.Bars.Add(LastBar)
             NewBarIsAdded = True
           Else
             Dim Zhaxie As Integer = 1
@@ -197,7 +197,7 @@ Module HST_Module
             .Close = LastPrice
             If mSecurity.DayHigh > .High Then .High = mSecurity.DayHigh
             If LastPrice > .High Then .High = LastPrice
-            If mSecurity.DayLow < .Low Then .Low = mSecurity.DayLow
+            If mSecurity.DayLow < .Low And mSecurity.DayLow > 0 Then .Low = mSecurity.DayLow
             If LastPrice < .Low And LastPrice > 0 Then .Low = LastPrice
             If MyHST.Volume_Old > 0 Then
               ' Adds only the growth in session volume since the previous quote, which is stored
@@ -377,6 +377,7 @@ Module HST_Module
 
       Next
     Catch ex As Exception
+      MyHST.DataReady = True
     End Try
   End Sub
 
@@ -478,7 +479,7 @@ Module HST_Module
                 ss4 = Split(ss3(I1), ",")
                 ' News fields are 1 publish time, 2 type and 3 title; field 5 is appended to the
                 ' news link.
-                If ss4.Length >= 4 Then
+                If ss4.Length >= 6 Then
                   Dim NN As New NewsClass
                   With NN
                     .TimePublished = ss4(1)
@@ -1050,6 +1051,14 @@ Module HST_Module
       Else
       End If
 
+      If startdayN > Date.DaysInMonth(CInt(StartYr), CInt(StartMoN)) Then
+        startdayN = 1
+        StartMoN += 1
+        If StartMoN > 12 Then
+          StartMoN = 1
+          StartYr += 1
+        End If
+      End If
       Dim StartSecStr As String
       Dim startdayStr As String
       Dim StartHourStr As String
