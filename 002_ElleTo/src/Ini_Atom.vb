@@ -192,11 +192,11 @@ Module Ini_Atom
             If SymbolS.Substring(0, 3) <> exChange & "." Then Continue For
             ' Rows marked NOMKTDATA or DEFUNCT in column 68 are dropped whatever their case. The
             ' same column is stored as L1Info below.
-            If SS(68).Trim.ToUpper = "NOMKTDATA" Or SS(68).Trim.ToUpper = "DEFUNCT" Then Continue For
+            If SS.Length >= 69 AndAlso (SS(68).Trim.ToUpper = "NOMKTDATA" Or SS(68).Trim.ToUpper = "DEFUNCT") Then Continue For
 
             ' Collapses a doubled prefix, so "US.US.XYZ" becomes "US.XYZ".
-            SymbolS = Replace(SymbolS, "US.US.", "US.")
             SymbolS = Replace(SymbolS, "US.US.US.", "US.")
+            SymbolS = Replace(SymbolS, "US.US.", "US.")
 
 
             SecT = New SecurityClass
@@ -288,7 +288,7 @@ Module Ini_Atom
                 .SecurityType = SS(59)
                 .CompanyWebSite = SS(60)
                 ' Full-width commas in the sector text are stored as "^^".
-                .SectorAtom = SS(61).Replace("，", "^^")
+                If SS.Length >= 62 Then .SectorAtom = SS(61).Replace("，", "^^")
 
                 ' Trailing columns are read only when the row is long enough, so shorter rows
                 ' still load, with those fields left at their defaults.
@@ -518,8 +518,8 @@ Module Ini_Atom
             If SymbolS.Length <= 3 Or InStr(SymbolS, " ") > 0 Then Continue For
             If SymbolS.Substring(0, 3) <> exChange & "." Then Continue For
 
-            SymbolS = Replace(SymbolS, "US.US.", "US.")
             SymbolS = Replace(SymbolS, "US.US.US.", "US.")
+            SymbolS = Replace(SymbolS, "US.US.", "US.")
             SecT = GetSecurityFromSymbol(SymbolS, False)
             If SecT IsNot Nothing Then
                 With SecT
@@ -1143,9 +1143,9 @@ Module Ini_Atom
                             .NewsEnable = SS(1)
                             .TopActiveEnable = SS(2)
                             .LastVolAlertEnable = SS(3)
-                            .TrendReversAlert = SS(4)
-                            .UserNotes = SS(5)
-                            If SS.Length > 13 Then
+                            If SS.Length >= 5 Then .TrendReversAlert = SS(4)
+                            If SS.Length >= 6 Then .UserNotes = SS(5)
+                            If SS.Length >= 13 Then
                                 If SS.Length >= 13 Then .OtherSymbol = SS(12)
                                 If SS.Length >= 14 Then .MyRelated = SS(13)
                             End If
@@ -1220,8 +1220,8 @@ Module Ini_Atom
                             .NewsEnable = SS(1)
                             .TopActiveEnable = SS(2)
                             .LastVolAlertEnable = SS(3)
-                            .TrendReversAlert = SS(4)
-                            .UserNotes = SS(5)
+                            If SS.Length >= 5 Then .TrendReversAlert = SS(4)
+                            If SS.Length >= 6 Then .UserNotes = SS(5)
                             If SS.Length > 6 Then
                                 If SS.Length >= 13 Then .OtherSymbol = SS(12)
                                 If SS.Length >= 16 Then
