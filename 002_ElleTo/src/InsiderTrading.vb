@@ -98,6 +98,7 @@ Module InsiderTrading
 
                 sDecentDifferent = 5
                 tempSec = GetSecurityFromSymbol(Symbol, False)
+                If tempSec Is Nothing Then Continue For
 
                 tempSec.InsiderTopFilerVolume = VolRows ' always insert the new stock with the latest insider info
                 tempSec.InsiderTopFilerDate = CurrentDateStr
@@ -158,6 +159,7 @@ Module InsiderTrading
         Catch ex As Exception
             MessageBox.Show("bbb=" & sDecentDifferent.ToString & "  行号=" & ex.StackTrace, "")
             If InitializeFinished = False Then SendNewStockListReqToServer_DC()
+            Exit Sub
         End Try
 
         If InitializeFinished = False Then SendNewStockListReqToServer_DC()
