@@ -416,10 +416,10 @@ Module L1_C
                 If InStr(mSymbol, "DEC") > 0 Then
                     values = 1
                 End If
-                ' Return leaves the whole batch, so the lines after the first unrequested or
-                ' rejected one in Msg are not processed.
-                If PublicVar_C.L1ReqSymbolList.Contains(mSymbol) = False Or Fld(3) = "Not Found" Or mIsNewEvent = False Then
-                    Return
+                ' An unrequested or rejected line is skipped, and the later lines in Msg are
+                ' still processed.
+                If PublicVar_C.L1ReqSymbolList.Contains(mSymbol) = False OrElse Fld(3) = "Not Found" OrElse mIsNewEvent = False Then
+                    Continue For
                 End If
                 If InStr(mSymbol, "TQQQ") > 0 Then
                     iiii = 1
@@ -747,7 +747,7 @@ Module L1_C
                     Else
                         ' Volume is shown in thousands, so 1,234,567 shows as "1,235". A cell is
                         ' rewritten only when its text differs.
-                        If Grid(E_VolumeColumn, ii).Value.ToString <> Format(mSecurity.Volume / 1000, "##,##0") Then
+                        If Grid(E_VolumeColumn, ii).Value Is Nothing OrElse Grid(E_VolumeColumn, ii).Value.ToString <> Format(mSecurity.Volume / 1000, "##,##0") Then
                             Grid(E_VolumeColumn, ii).Value = Format(mSecurity.Volume / 1000, "##,##0")
                         End If
                     End If
