@@ -99,7 +99,9 @@ Module L2_C
         mSecurity.L2_P.MPStr = LineStr
 
         If L2ReqSymbolList.Contains(symbol) Then
-            UpdateSecL2_ByPrice(DataStr2, LineStr, mSecurity, "Client", reqSourceID)
+            SyncLock mSecurity
+                UpdateSecL2_ByPrice(DataStr2, LineStr, mSecurity, "Client", reqSourceID)
+            End SyncLock
 
             ' The book is rebuilt on the calling thread and the controls are updated on the form's
             ' UI thread. The symbol travels as the sender argument, which UI_UpdateCtrlL2ByPrice
@@ -115,8 +117,10 @@ Module L2_C
         For Each l2Control In allLevel2List
             If l2Control.Symbol = mSecurity.Symbol Then
                 l2Control.ShareDiv = mSecurity.ShareDiv
-                l2Control.refreshOrderList_ByPrice("Bid", mSecurity.L2_P.BidList)
-                l2Control.refreshOrderList_ByPrice("Ask", mSecurity.L2_P.AskList)
+                SyncLock mSecurity
+                    l2Control.refreshOrderList_ByPrice("Bid", mSecurity.L2_P.BidList)
+                    l2Control.refreshOrderList_ByPrice("Ask", mSecurity.L2_P.AskList)
+                End SyncLock
             End If
         Next
     End Sub
@@ -150,7 +154,9 @@ Module L2_C
         End If
         mSecurity = GetSecurityFromSymbol(symbol, True)
         If L2ReqSymbolList.Contains(symbol) Then
-            UpdateSecL2_ByOrder(DataStr, LineStr, mSecurity, "Client", reqSourceID)
+            SyncLock mSecurity
+                UpdateSecL2_ByOrder(DataStr, LineStr, mSecurity, "Client", reqSourceID)
+            End SyncLock
 
             Dim i As Integer
             ' reqSourceID comes back through the ByRef OrderSide argument. It stays empty when no
@@ -203,11 +209,15 @@ Module L2_C
                             ' The flag is cleared before the redraw, so a side flagged again
                             ' meanwhile is picked up on the next pass.
                             .BidNeedRefresh = False
-                            l2Control.RefreshOrderList_ByOrder("Bid", mSecurity.L2_O.BidOrderList, DayLightSavingTime)
+                            SyncLock mSecurity
+                                l2Control.RefreshOrderList_ByOrder("Bid", mSecurity.L2_O.BidOrderList, DayLightSavingTime)
+                            End SyncLock
                         End If
                         If .AskNeedRefresh Then
                             .AskNeedRefresh = False
-                            l2Control.RefreshOrderList_ByOrder("Ask", mSecurity.L2_O.AskOrderList, DayLightSavingTime)
+                            SyncLock mSecurity
+                                l2Control.RefreshOrderList_ByOrder("Ask", mSecurity.L2_O.AskOrderList, DayLightSavingTime)
+                            End SyncLock
                         End If
                     End With
                 End If
