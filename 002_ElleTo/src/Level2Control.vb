@@ -349,7 +349,10 @@ Public Class Level2Control
 
     Private Sub txt_Symbol_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txt_Symbol.KeyPress
         If txt_Symbol.Text.Length > 0 Then
+            Dim selStart As Integer = txt_Symbol.SelectionStart
+            Dim selLength As Integer = txt_Symbol.SelectionLength
             txt_Symbol.Text = UCase(txt_Symbol.Text)
+            txt_Symbol.Select(selStart, selLength)
         End If
         ' On Enter, blank or whitespace-only text still overwrites the symbol with "" but raises
         ' no request.
