@@ -131,7 +131,7 @@ Dim Break As String = "^^^^"
     End If
 With Panel_Alert.Dgv_Alert_Pattern
     ' False overwrites any alert file already written for the same day and bar size.
-    Dim HistoryFile As New StreamWriter(FilePath, False)
+    Using HistoryFile As New StreamWriter(FilePath, False)
     Application.DoEvents()
     With Panel_Alert.Dgv_Alert_Pattern
         If .Rows.Count > 0 Then
@@ -146,6 +146,7 @@ With Panel_Alert.Dgv_Alert_Pattern
         End If
         HistoryFile.Close()
     End With
+    End Using
 End With
 End Sub
 
