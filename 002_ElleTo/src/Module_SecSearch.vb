@@ -37,8 +37,8 @@ Public Module SecSearch
     ''' </summary>
     Public Function ListToDataTable(ByRef MySecList As ConcurrentDictionary(Of String, SecurityClass)) As DataTable
         If Not MySecList Is Nothing Then
-            ' ElementAt(1) needs at least two entries in the dictionary, otherwise it throws.
-            Dim T_SecurityClass As Type = MySecList.ElementAt(1).Value.GetType
+            ' The column types are taken from SecurityClass itself, so no entry is needed.
+            Dim T_SecurityClass As Type = GetType(SecurityClass)
 
             'Get all the properties of the SecurityClass class
             Dim entityProperties = T_SecurityClass.GetProperties()
@@ -165,6 +165,7 @@ Public Module SecSearch
         MyDV = dt.DefaultView
 
         Try
+            Dim TypedLength As Integer = Str_SQL.Length
             Str_SQL &= " AND SYSINFO <> 'DEFUNCT' AND SYSINFO <> 'NoMKTData'"
 
             If Not MainForm_ATM.Panel_Search.Chk_IncludeOTC.Checked Then
@@ -177,7 +178,8 @@ Public Module SecSearch
 
             ' A malformed expression throws here. The catch shows a warning, and neither the grid
             ' nor the history is updated.
-            MyDV.RowFilter = Str_SQL
+            ' The typed part is bracketed, so an OR in it does not escape the added conditions.
+            MyDV.RowFilter = "(" & Str_SQL.Insert(TypedLength, ")")
 
             'format the table
             With MainForm_ATM.Panel_Search.DgvSecList_DB
@@ -336,8 +338,8 @@ Public Module SecSearch
                                 MyIndex = CellContentTxt.IndexOf(",")
                                 ' A value containing a comma is wrapped in quotes so it stays a
                                 ' single field.
-                                If MyIndex > 0 Then
-                                    CellContentTxt = """" & CellContentTxt & """"
+                                If MyIndex >= 0 OrElse CellContentTxt.Contains("""") Then
+                                    CellContentTxt = """" & CellContentTxt.Replace("""", """""") & """"
                                 End If
                             Else
                                 CellContentTxt = ""
