@@ -117,7 +117,7 @@ NextN:
                             End If
                         End If
                         News.KeyWord = ""
-                        If NewsKeyWords.Count > 0 Then
+                        If NewsKeyWords IsNot Nothing AndAlso NewsKeyWords.Count > 0 Then
                             For Each sKey As String In NewsKeyWords
                                 sKey = sKey.Trim
                                 Dim str1 As String = (.NewsTitle & " " & NewsBody).ToUpper, m1 As Integer = str1.Length
@@ -507,7 +507,7 @@ NextN:
             KeyWordFound = False
 
 
-            For Each KeyWord In NewsKeyWords
+            For Each KeyWord In If(NewsKeyWords, New String() {})
                 KeyWord = KeyWord.Trim
                 If InStr(LocalNewsSource, " " & KeyWord & " ", vbTextCompare) > 0 _
                     Or InStr(LocalNewsSource, ">" & KeyWord & " ", vbTextCompare) > 0 _
@@ -610,7 +610,8 @@ NextN:
         End If
 
         filePath = DataDir_C & "\News\News_" & exChange & ".txt"
-        Dim lineStream As IO.StreamWriter
+        Dim lineStream As IO.StreamWriter = Nothing
+        Try
         lineStream = New IO.StreamWriter(filePath, False)
         For Each News In NewsList
             If News.Read Then iiii = 1
@@ -621,7 +622,8 @@ NextN:
             End With
         Next
         lineStream.Flush()
-        lineStream.Close()
+        Finally
+        If lineStream IsNot Nothing Then lineStream.Close()
 
         If exChange = "CA" Then
             NewsFileInUse_CA = False
@@ -630,6 +632,7 @@ NextN:
         Else
             NewsFileInUse_Important = False
         End If
+        End Try
     End Sub
     Public Sub LoadNewsFromFile(exChange As String) 'For the first time load up. 
         Dim filePath As String, LineStr As String, NewsArr As String()
