@@ -35,6 +35,9 @@ Friend Class PCompare(Of T)
                         result = Collections.Comparer.Default.Compare(bb, aa)
                     End If
                 End If
+            ElseIf propDes.GetValue(a) IsNot Nothing OrElse propDes.GetValue(b) IsNot Nothing Then
+                result = If(propDes.GetValue(a) Is Nothing, -1, 1)
+                If sortDir = ComponentModel.ListSortDirection.Descending Then result = -result
             End If
         End If
         Return result
