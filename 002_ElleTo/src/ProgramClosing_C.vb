@@ -76,6 +76,7 @@ Module ProgramClosing_C
             tem_Visible = thisForm.Visible.ToString
             tem_SeperateWindow = ""
             tem_SplitDistance = ""
+            tem_ChartNum = ""
             ' Detail form names must contain "_" followed by an index from 0 to 9 into
             ' CtrlDetailWindow. For example, "FormDetailGroup_3" reads CtrlDetailWindow(3).
             If InStr(thisForm.Name, "FormDetailGroup", CompareMethod.Text) > 0 Then
