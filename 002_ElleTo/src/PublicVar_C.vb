@@ -306,16 +306,17 @@ Module PublicVar_C
             SecurityC = New SecurityClass
             SecurityC.Symbol = Symbol
             If AddSymbol Then
-                ' If another thread stored the same key first, TryAdd returns False and this call
-                ' still returns its own object.
-                tempSecurityList.TryAdd(Symbol, SecurityC)
+                ' If another thread stored the same key first, this call returns the stored object.
+                SecurityC = tempSecurityList.GetOrAdd(Symbol, SecurityC)
 
                 If UsCA = "CA" Then
                     ' Maps the short ticker to the full symbol. The first symbol added for a
                     ' ticker is kept.
-                    If CA_TickerList.Contains(SecurityC.TickerShort) = False Then
-                        CA_TickerList.Add(SecurityC.TickerShort, SecurityC.Symbol)
-                    End If
+                    SyncLock CA_TickerList.SyncRoot
+                        If CA_TickerList.Contains(SecurityC.TickerShort) = False Then
+                            CA_TickerList.Add(SecurityC.TickerShort, SecurityC.Symbol)
+                        End If
+                    End SyncLock
                 End If
             End If
 
