@@ -34,9 +34,10 @@ Module SW_AtomTrader
                 Dim myNews As New NewsClass
                 With myNews
                     .TimePublished = Get_Value2(NewsSplit(i), "<td>", "</td>", 0)
-                    ' If the price cell text is not numeric, CSng throws and this Sub exits with
-                    ' the list only partly rebuilt.
-                    .NewsTimePrice = CSng(Get_Value2(NewsSplit(i), "xright"">", "</td>", 1))
+                    ' If the price cell text is not numeric, the price is left unset and the row
+                    ' is still added.
+                    Dim priceText As String = Get_Value2(NewsSplit(i), "xright"">", "</td>", 1)
+                    If IsNumeric(priceText) Then .NewsTimePrice = CSng(priceText)
                     .NewsLink = My.Settings.NewsSite_SW & Get_Value2(NewsSplit(i), "href='", "'", 0)
                     .NewsTitle = Get_Value2(NewsSplit(i), ">", "<", 0)
                     .NewsTitle = .NewsTitle.Replace(" ¢ € œ", Chr(34))
@@ -80,6 +81,7 @@ Module SW_AtomTrader
     ''' </summary>
     Public Function GetWebSourceSW(url As String, ByRef cookies As CookieContainer, hasCookie As Boolean, Header As String, PostMsg As String, Optional ByRef encType As String = "UTF-8", Optional ByRef refer As String = "") As String
         Dim Str As String = ""
+        Dim rr As System.Net.HttpWebResponse = Nothing
         Try
             Dim r As System.Net.HttpWebRequest = System.Net.HttpWebRequest.Create(url)
 
@@ -114,7 +116,7 @@ Module SW_AtomTrader
                 post.Close()
             End If
 
-            Dim rr As System.Net.HttpWebResponse = r.GetResponse
+            rr = r.GetResponse
             Dim datas As System.IO.Stream = rr.GetResponseStream
             If encType = "" Then
                 encType = "UTF-8"
@@ -129,6 +131,9 @@ Module SW_AtomTrader
 
             Return Str
         Catch ex As Exception
+            If rr IsNot Nothing Then rr.Close()
+            Dim wex As WebException = TryCast(ex, WebException)
+            If wex IsNot Nothing AndAlso wex.Response IsNot Nothing Then wex.Response.Close()
             Return ""
         End Try
     End Function
