@@ -87,6 +87,9 @@ Module ScrollScreen
             If Lbls_ScrollScreen.Count > 0 Then
                 For j As Integer = 0 To Lbls_ScrollScreen.Count - 1
                     Lbls_ScrollScreen(j).Parent = Nothing
+                    Dim oldFont As Font = Lbls_ScrollScreen(j).Font
+                    Lbls_ScrollScreen(j).Dispose()
+                    oldFont.Dispose()
                     Lbls_ScrollScreen(j) = Nothing
                 Next
                 Lbls_ScrollScreen.Clear()
@@ -122,6 +125,7 @@ Module ScrollScreen
                 .Height = ScrollScreenLblHeight * MySetting.ScreenRatio
                 .Font = New Font("Segoe UI", 9, FontStyle.Bold)
                 .BackColor = Color.Black
+                .Tag = sc
                 ' A zero change shows in white with a "+" sign. A negative change adds no sign of
                 ' its own, so the minus comes from the formatted value.
                 If s.Change > 0 Then
@@ -184,8 +188,10 @@ Module ScrollScreen
                 color1 = Color.OrangeRed
                 infr = sc1 & ": " & FormatPrice(s.LastPrice.ToString) & "  " & FormatPrice(s.Change.ToString) & "  " & Format(s.ChgPct, "0.0") & "%"
             End If
-            ' Label i is taken as the label of symbol i.
-            With Lbls_ScrollScreen(i)
+            ' The label of a symbol is the one whose Tag holds that symbol.
+            Dim lbl As Label = Lbls_ScrollScreen.Find(Function(x) CStr(x.Tag) = sc)
+            If lbl Is Nothing Then Continue For
+            With lbl
                 If .Text <> infr Then .Text = infr
                 If .ForeColor <> color1 Then .ForeColor = color1
             End With
@@ -216,7 +222,7 @@ Module ScrollScreen
     End Sub
 
     ''' <summary>
-    ''' Each tick moves every label 1 px left. A label with Left + 200 &lt;= 0 is moved to sit right
+    ''' Each tick moves every label 1 px left. A label with Left + Width &lt;= 0 is moved to sit right
     ''' after its predecessor. The first label instead jumps to the panel's right edge, but only
     ''' once the last label's right edge plus the gap fits inside the panel.
     ''' </summary>
@@ -224,7 +230,7 @@ Module ScrollScreen
         Dim i As Integer
         For i = 0 To Lbls_ScrollScreen.Count - 1
             Lbls_ScrollScreen(i).Left -= 1
-            If Lbls_ScrollScreen(i).Left + 200 <= 0 Then
+            If Lbls_ScrollScreen(i).Left + Lbls_ScrollScreen(i).Width <= 0 Then
                 If i = 0 Then
                     If Lbls_ScrollScreen(Lbls_ScrollScreen.Count - 1).Left + ScrollScreenLblWidth * MySetting.ScreenRatio + ScrollScreenLblGap * MySetting.ScreenRatio <= MainForm_ATM.Panel_ScrollScreen.Width Then
                         Lbls_ScrollScreen(0).Left = MainForm_ATM.Panel_ScrollScreen.Width
