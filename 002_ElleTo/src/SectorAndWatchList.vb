@@ -111,10 +111,12 @@ Module SectorAndWatchList
                     End If
                     If mSectorStr(0) = NodeFullPath_Old Or bContainsSecName Then
                         bHasNodeNow = True
+                        Dim mNewPath As String = ""
+                        If NodeFullPath_New.Length > 0 Then mNewPath = NodeFullPath_New + mSectorStr(0).Substring(NodeFullPath_Old.Length)
                         If (NodeFullPath_New.Length = 0) Then
                             AA.RemoveAt(Idx)
                         Else
-                            AA(Idx) = mSectorStr(0).Replace(NodeFullPath_Old, NodeFullPath_New) + PublicVar_C.ssss + mSectorStr(1)
+                            AA(Idx) = mNewPath + PublicVar_C.ssss + mSectorStr(1)
                         End If
                         ' Only SectorUser.txt is mirrored into each security's SectorUser
                         ' property. Other lists live only in their files.
@@ -126,7 +128,7 @@ Module SectorAndWatchList
                                     If mSymbol.Length > 0 Then
                                         Dim mSecurity As SecurityClass = GetSecurityFromSymbol(mSymbol, False)
                                         If mSecurity IsNot Nothing Then
-                                            UpdateSectorUserProperty(mSecurity, NodeFullPath_Old, NodeFullPath_New)
+                                            UpdateSectorUserProperty(mSecurity, mSectorStr(0), mNewPath)
                                         End If
                                     End If
                                 Next
@@ -253,7 +255,7 @@ Module SectorAndWatchList
                         BB(I) = B(0) + PublicVar_C.ssss + B(1)
                         If SectorFile = DataDir_C + "\Sector\SectorUser.txt" Then
                             Dim mSecurity As SecurityClass = GetSecurityFromSymbol(Symbol, False)
-                            UpdateSectorUserProperty(mSecurity, SectorName, "")
+                            UpdateSectorUserProperty(mSecurity, B(0), "")
                         End If
 
                         CC.WriteLine(BB(I))
@@ -320,7 +322,7 @@ Module SectorAndWatchList
             C.Flush()
             C.Close()
             If SectorFile = DataDir_C + "\Sector\SectorUser.txt" Then
-                Dim mSecurity As SecurityClass = GetSecurityFromSymbol(Symbol, False)
+                Dim mSecurity As SecurityClass = GetSecurityFromSymbol(Split(Symbol, "*")(0), False)
                 UpdateSectorUserProperty(mSecurity, "", SectorName)
             End If
             Exit Sub
