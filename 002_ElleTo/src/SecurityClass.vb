@@ -657,6 +657,11 @@ Public Class SecurityClass
         L2_P = New Class_L2_ByPrice()
         BrokerExList = New List(Of BrokerExClass)
         PropertyList = New List(Of MiningPropertyClass)
+        HoldingList = New MySortableBindingList(Of Class_Holding)
+        OrderList = New MySortableBindingList(Of Class_Order)
+        ExcOrderList = New List(Of ExcOrderClass)(100)
+        RecentNewsList = New List(Of NewsClass)
+        AlertViewedList = New List(Of String)
         L2Active_ByOrder = False
         L2Active_ByPrice = False
         MinXVolAlerted = False
