@@ -154,10 +154,12 @@ Module Settings_Alert
 
         End If
 
-        ' Empty text leaves any existing file untouched, so LoadAlertSymbolList still reads the
-        ' last saved list. Whitespace-only text is written.
+        ' Empty text removes any existing file, so LoadAlertSymbolList then reads an empty list.
+        ' Whitespace-only text is written.
         If Str_TxtSymbol.Length > 0 Then
             File.WriteAllText(FileName, Str_TxtSymbol)
+        ElseIf File.Exists(FileName) Then
+            File.Delete(FileName)
         End If
 
     End Sub
