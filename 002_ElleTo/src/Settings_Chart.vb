@@ -114,7 +114,7 @@ Module Settings_Chart
         For Each Ch As CandleChart In allChartList
             With Ch
                 'Backgroud Image 
-                If MainForm_ATM.Txt_ChartBackGroundImg.Text.Trim.Length > 0 Then
+                If MainForm_ATM.Txt_ChartBackGroundImg.Text.Trim.Length > 0 AndAlso IO.File.Exists(MainForm_ATM.Txt_ChartBackGroundImg.Text.Trim) Then
                     .BackImage = System.Drawing.Image.FromFile(MainForm_ATM.Txt_ChartBackGroundImg.Text.Trim)
                 Else
                     .BackImage = Nothing
