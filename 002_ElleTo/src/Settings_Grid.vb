@@ -18,7 +18,8 @@ Module Settings_Grid
         Dim FilePath As String = DataDir_C & "\Setting\Setting_Grid\GridSettings.txt"
         ' False overwrites the file, and the Setting_Grid folder must already exist or
         ' StreamWriter throws.
-        With New System.IO.StreamWriter(FilePath, False)
+        Using Writer As New System.IO.StreamWriter(FilePath, False)
+        With Writer
             ' Font fields go in the order name/size/style/unit, such as "FontSymbol:Segoe
             ' UI/9.75/Bold/Point", because LoadGridSettings reads them by position.
             .WriteLine("FontSymbol" & DelimeterC &
@@ -62,6 +63,7 @@ Module Settings_Grid
             .Close()
             .Dispose()
         End With
+        End Using
     End Sub
     ''' <summary>
     ''' Applies each line in file order, ignores unknown keys, and leaves the current look unchanged
