@@ -25,6 +25,7 @@ Public Class SocketServer_Class
 
     Public Sub StartListen()
         Dim MyLocalEndPt As New IPEndPoint(MyIp, Integer.Parse(MyPort.ToString))
+        ListenSocketIsQuit = False
         SvrListenSocket = New Socket(AddressFamily.InterNetwork, SocketType.Stream, ProtocolType.Tcp)
         SvrListenSocket.Bind(MyLocalEndPt)
 
@@ -40,7 +41,6 @@ Public Class SocketServer_Class
             While (ListenSocketIsQuit = False)
                 Dim ListenSocket As Socket = SvrListenSocket.Accept      '未传递参数时线程return是不能返回值到外围线程的 所以下面需要先生成参数 sr(将worksock存储到参数中) 再从参数中获取socket
                 strUser_Host = ListenSocket.RemoteEndPoint.ToString
-                LinkedClientNum += 1
                 Dim RcvMsgQueue As New BlockingCollection(Of String)      '接收客户端 消息队列
                 Dim SendMsgQueue As New BlockingCollection(Of String)     '向客户端发送 数据queue
                 Dim tRcvThread As New Thread(New ParameterizedThreadStart(AddressOf HandleReceiving))
@@ -49,18 +49,22 @@ Public Class SocketServer_Class
 
                 Dim objData As New SocketData(strUser_Host, ListenSocket, RcvMsgQueue, SendMsgQueue, tRcvThread, tSendThread, tProcessThread)
                 objData.IsConnected = True
-                stateList.Add(strUser_Host, objData)
+                SyncLock stateList.SyncRoot
+                    LinkedClientNum += 1
+                    stateList.Add(strUser_Host, objData)
+                End SyncLock
                 tRcvThread.IsBackground = True
                 tRcvThread.Start(objData)
                 tProcessThread.IsBackground = True
                 tProcessThread.Start(objData)
                 tSendThread.IsBackground = True
                 tSendThread.Start(objData)
+                RaiseEvent ClientConnected(strUser_Host, LinkedClientNum)
             End While
             SvrListenSocket.Shutdown(SocketShutdown.Both)
             SvrListenSocket.Close()
         Catch ex As Exception
-            MessageBox.Show("sub ListenThread:" & vbCrLf & ex.ToString)
+            If Not ListenSocketIsQuit Then MessageBox.Show("sub ListenThread:" & vbCrLf & ex.ToString)
         End Try
     End Sub
 
@@ -70,6 +74,8 @@ Public Class SocketServer_Class
             Dim bytesRead As Integer   'data from socket
             Dim recvBytes(8191) As Byte ' Maximum size is 8Kb this is incase the message is just a series of small messages. 
             Dim msgsRcvd() As String
+            Dim recvChars(MsgEncoding.GetMaxCharCount(recvBytes.Length) - 1) As Char
+            Dim msgDecoder As Decoder = MsgEncoding.GetDecoder()
             '循环接收意味着当客户端发送数据时，线程会一直阻塞在Receive方法上，直到接收到新的数据。这样，Receive方法将一直接收数据，直到连接被关闭。需要确保在接收数据之后正确处理连接的关闭
             While (sData.IsConnected And (ListenSocketIsQuit = False))		'可能会出现错误 当sr.workSockHanle已经关闭
                 Thread.Sleep(1)
@@ -77,7 +83,7 @@ Public Class SocketServer_Class
                 If bytesRead = 0 Then
                     Exit While
                 End If
-                message = MsgEncoding.GetString(recvBytes, 0, bytesRead)		'' This is cool because you can just specify what encoding you want to read the data using. 
+                message = New String(recvChars, 0, msgDecoder.GetChars(recvBytes, 0, bytesRead, recvChars, 0))		'' This is cool because you can just specify what encoding you want to read the data using. 
                 sData.Sb += message    '因为一个消息可能包含了多个消息，所以需要用列表保存所有收到的消息
                 If (InStrRev(sData.Sb, EndOfMsg_Rcv) > 0) Then
                     '  Now we need to split individual messages. +
@@ -111,7 +117,7 @@ Public Class SocketServer_Class
         Dim Msg As String = ""
         Try
             While (sData.IsConnected And (ListenSocketIsQuit = False))		'可能会出现错误 当sr.workSockHanle已经关闭
-                Msg = sData.msgQ_Rcv.Take   '从接收队列取出消息
+                If Not sData.msgQ_Rcv.TryTake(Msg, Timeout.Infinite) Then Exit While   '从接收队列取出消息
                 RaiseEvent GetMessage(sData.user_Host & CommandSeprator & Msg)
             End While
         Catch ex As Exception
@@ -157,18 +163,22 @@ Public Class SocketServer_Class
         End If
         If sData IsNot Nothing Then
             If sData.IsConnected Then
-                sData.msgQ_Send.Add(msgSend & EndOfMsg_Send)
+                SyncLock stateList.SyncRoot
+                    If Not sData.msgQ_Send.IsAddingCompleted Then sData.msgQ_Send.Add(msgSend & EndOfMsg_Send)
+                End SyncLock
             End If
         End If
     End Sub
 
     Public Sub ProcessSocketDisconnect(ByVal user_Host As String)
         Try
-            LinkedClientNum -= 1
-            RaiseEvent ClientDisconnected(user_Host, LinkedClientNum)
             If (stateList.ContainsKey(user_Host) = False) Then
                 Exit Sub
             Else
+                SyncLock stateList.SyncRoot
+                    LinkedClientNum -= 1
+                End SyncLock
+                RaiseEvent ClientDisconnected(user_Host, LinkedClientNum)
                 Dim sData As SocketData = stateList.Item(user_Host)
                 Dim objSck As Socket
                 sData.IsConnected = False
@@ -179,9 +189,12 @@ Public Class SocketServer_Class
                     objSck = sData.workSocket
                     If Not objSck Is Nothing Then
                         If objSck.Connected Then
-                            objSck.Shutdown(SocketShutdown.Both)
-                            objSck.Close()
+                            Try
+                                objSck.Shutdown(SocketShutdown.Both)
+                            Catch shutEx As Exception
+                            End Try
                         End If
+                        objSck.Close()
                         objSck = Nothing
                     End If
                     With sData
@@ -195,12 +208,16 @@ Public Class SocketServer_Class
                             .ProcessThread = Nothing
                         End If
                     End With
-                    sData = Nothing
                     If Not sData Is Nothing Then
                         If Not sData.user_Host Is Nothing Then
-                            stateList.Remove(sData.user_Host)
+                            SyncLock stateList.SyncRoot
+                                stateList.Remove(sData.user_Host)
+                                sData.msgQ_Rcv.CompleteAdding()
+                                sData.msgQ_Send.CompleteAdding()
+                            End SyncLock
                         End If
                     End If
+                    sData = Nothing
                 End If
             End If
         Catch ex As Exception
@@ -213,16 +230,19 @@ Public Class SocketServer_Class
         Dim sData As SocketData
         Try
             Me.SendMsgToAllClient(MyHostName & CommandSeprator & "Exit")
-            For Each key As String In stateList.Keys
-                sData = stateList.Item(key)
-                Me.ProcessSocketDisconnect(sData.user_Host)
-            Next
-            stateList.Clear()
+            SyncLock stateList.SyncRoot
+                For Each key As String In New ArrayList(stateList.Keys)
+                    sData = stateList.Item(key)
+                    Me.ProcessSocketDisconnect(sData.user_Host)
+                Next
+                stateList.Clear()
+            End SyncLock
             If SvrListenSocket IsNot Nothing Then
+                ListenSocketIsQuit = True
                 If SvrListenSocket.Connected Then
                     SvrListenSocket.Shutdown(SocketShutdown.Both)
-                    SvrListenSocket.Close()
                 End If
+                SvrListenSocket.Close()
             End If
             SvrListenThread = Nothing
         Catch ex As Exception
@@ -232,9 +252,11 @@ Public Class SocketServer_Class
 
     Public Sub SendMsgToAllClient(ByVal msgSend As String)
         If stateList.Count <= 0 Then Exit Sub
-        For Each key As Object In stateList.Keys
-            SendMsgToClient(key, msgSend)
-        Next
+        SyncLock stateList.SyncRoot
+            For Each key As Object In stateList.Keys
+                SendMsgToClient(key, msgSend)
+            Next
+        End SyncLock
     End Sub
 
 End Class
