@@ -170,7 +170,7 @@ Module Strategy_Examples
         With S
             Last = .LastPrice : LastSZ = .LastSize
             Bid = .BidPrice : BidSZ = .BidSize
-            Ask = .AskPrice : AskSZ = .AskPrice
+            Ask = .AskPrice : AskSZ = .AskSize
             Volume = .Volume
         End With
     End Sub
