@@ -30,16 +30,11 @@ Module TempFunctions
                 objWriter = New System.IO.StreamWriter(FileName, False)
                 For ii = 0 To strContents.Length - 1
                     If StrLine <> strContents(ii) Then
+                        objWriter.WriteLine(strContents(ii))
                     End If
                 Next
-                objWriter = System.IO.File.CreateText(FileName)
-                objWriter.WriteLine(StrLine)
-            Else
-                objWriter = System.IO.File.AppendText(StrLine)
+                objWriter.Close()
             End If
-
-            objWriter.WriteLine(StrLine)
-            objWriter.Close()
 
         Catch e As System.IO.IOException
             MsgBox("Error writing to file.")
