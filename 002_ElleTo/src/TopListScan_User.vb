@@ -1,5 +1,6 @@
 Option Explicit On
 Imports System.IO
+Imports System.Globalization
 Module TopListScan_User
     ''' <summary>
     ''' The first index is the list kind and the second is the market: 0 is CA and 1 is US. Kinds 0,
@@ -72,7 +73,7 @@ Module TopListScan_User
                             ' and 23 hours old is still kept. CDate parses the date with the
                             ' current culture.
                             If (Date.Now - CDate(SecCellArr(1))).Days <= RecentTopDays Then
-                                If SecIndex = 0 Then
+                                If SecStrCopy.Length = 0 Then
                                     SecStrCopy = SecLineArr(SecIndex)
                                 Else
 
@@ -82,7 +83,7 @@ Module TopListScan_User
                         End If
                     Else
                         ' Entries without "*" carry no date and are kept as they are.
-                        If SecIndex = 0 Then
+                        If SecStrCopy.Length = 0 Then
                             SecStrCopy = SecLineArr(SecIndex)
                         Else
 
@@ -95,7 +96,7 @@ Module TopListScan_User
                 ' after the second are not written back.
                 LineTrim = CellStr + PublicVar_C.ssss + SecStrCopy
             End If
-            If LineIndex = 0 Then
+            If LineStr.Length = 0 Then
                 LineStr = LineTrim
             Else
                 LineStr += vbCrLf + LineTrim
@@ -180,17 +181,17 @@ Module TopListScan_User
             For IB As Integer = 0 To 2
                 line = AllStr(IB + IMKT * 3)
                 ' Each line has ten comma fields in the order SaveTopScanSetting writes them.
-                ' Numbers are parsed with the current culture, matching how CStr wrote them.
+                ' Decimal numbers are parsed with the invariant culture, matching how they are written.
                 LineArr = Split(line, ",")
                 With ScanTopListObject(IB, IMKT)
                     .Exchange = LineArr(0)
                     .ScanOrder = LineArr(1)
                     .MinVolume = CLng(LineArr(2))
-                    .MinDollar = CSng(LineArr(3))
-                    .MinPrice = CSng(LineArr(4))
-                    .MaxPrice = CSng(LineArr(5))
-                    .MinChgPct = CSng(LineArr(6))
-                    .MaxChgPct = CSng(LineArr(7))
+                    .MinDollar = Single.Parse(LineArr(3), CultureInfo.InvariantCulture)
+                    .MinPrice = Single.Parse(LineArr(4), CultureInfo.InvariantCulture)
+                    .MaxPrice = Single.Parse(LineArr(5), CultureInfo.InvariantCulture)
+                    .MinChgPct = Single.Parse(LineArr(6), CultureInfo.InvariantCulture)
+                    .MaxChgPct = Single.Parse(LineArr(7), CultureInfo.InvariantCulture)
                     .MinTradesNum = CLng(LineArr(8))
                     .Number = CInt(LineArr(9))
                 End With
@@ -309,6 +310,10 @@ Module TopListScan_User
             ' These checks run before any value is copied, so a rejected save changes neither the
             ' scanners nor the file. The limits are 20 for CA gain and loss and 30 for CA active.
             ' US counts are not limited here.
+            If .GrpTopScanSettingUser_CA.Controls.OfType(Of TextBox).Concat(.GrpTopScanSettingUser_US.Controls.OfType(Of TextBox)).Any(Function(Box) IsNumeric(Box.Text) = False) Then
+                MsgBox("Every top list scan setting should be a number.")
+                Exit Sub
+            End If
             If CInt(.Txt_TopGainNum_CA.Text) > 20 Or CInt(.Txt_TopLossNum_CA.Text) > 20 Or CInt(.Txt_TopActiveNum_CA.Text) > 30 Then
                 MsgBox("The number of CA top stocks to scan should be less than 20 and top active should be no more than 30.")
                 Exit Sub
@@ -418,7 +423,7 @@ Module TopListScan_User
             For IMKT As Integer = 0 To 1
                 For IB As Integer = 0 To 2
                     With ScanTopListObject(IB, IMKT)
-                        str = .Exchange + "," + .ScanOrder + "," + CStr(.MinVolume) + "," + CStr(.MinDollar) + "," + CStr(.MinPrice) + "," + CStr(.MaxPrice) + "," + CStr(.MinChgPct) + "," + CStr(.MaxChgPct) + "," + CStr(.MinTradesNum) + "," + CStr(.Number)
+                        str = .Exchange + "," + .ScanOrder + "," + CStr(.MinVolume) + "," + .MinDollar.ToString(CultureInfo.InvariantCulture) + "," + .MinPrice.ToString(CultureInfo.InvariantCulture) + "," + .MaxPrice.ToString(CultureInfo.InvariantCulture) + "," + .MinChgPct.ToString(CultureInfo.InvariantCulture) + "," + .MaxChgPct.ToString(CultureInfo.InvariantCulture) + "," + CStr(.MinTradesNum) + "," + CStr(.Number)
                         fout.WriteLine(str)
                     End With
 
