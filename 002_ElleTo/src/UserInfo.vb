@@ -104,6 +104,8 @@ Module UserInfo
             ' CInt and CSng throw on blank or non-numeric text, which stops the load at that
             ' field.
             User.FormDetailNum = CInt(input(8).Trim)
+
+            If input.Length < 14 Then Exit Sub
             NewsCA_PriceMin = CSng(input(9).Trim)
             NewsCA_PriceMax = CSng(input(10).Trim)
             NewsUS_PriceMin = CSng(input(11).Trim)
