@@ -100,8 +100,8 @@ Module WebFunctions
         End Using
     End Function
     Public Function GetHttpResponse(ByRef hRqst As HttpWebRequest, ByRef NotLogInMsg As String, ByVal EnCodingType As System.Text.Encoding) As String
-        Dim hRsp As HttpWebResponse
-        Dim getStream As System.IO.Stream
+        Dim hRsp As HttpWebResponse = Nothing
+        Dim getStream As System.IO.Stream = Nothing
         Dim TxtStr As String = ""
 
         Try
@@ -128,6 +128,8 @@ Module WebFunctions
 
             Return TxtStr
         Catch ex As Exception
+            If getStream IsNot Nothing Then getStream.Close()
+            If hRsp IsNot Nothing Then hRsp.Close()
             MessageBox.Show(ex.Message)
             Return ""
         End Try
