@@ -17,7 +17,7 @@ Public Module WebLinks
         End If
     End Sub
     ''' <summary>
-    ''' Lines without a comma are skipped and only the first two fields are kept. Entries are added
+    ''' Lines without a comma are skipped and everything after the first comma is the address. Entries are added
     ''' to WebLinkList without clearing it.
     ''' </summary>
     Public Sub LoadWebLinksFromFile()
@@ -33,7 +33,7 @@ Public Module WebLinks
             If FromFileString.Length > 0 Then
                 For N As Integer = 0 To FromFileString.Length - 1
                     If InStr(FromFileString(N), ",") > 0 Then
-                        OneLine = Split(FromFileString(N), ",")
+                        OneLine = Split(FromFileString(N), ",", 2)
                         NewMkt = New Class_WebLink
                         NewMkt.WebName = OneLine(0).Trim
                         NewMkt.WebAddress = OneLine(1).Trim
