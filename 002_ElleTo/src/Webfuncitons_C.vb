@@ -42,6 +42,8 @@ Module Webfuncitons_C
             Return MyIp
         Catch ex As Exception
             Return ""
+        Finally
+            pingSender.Dispose()
         End Try
     End Function
     ''' <summary>
@@ -278,6 +280,8 @@ Module Webfuncitons_C
                 End If
                 ResponesStr = "Please Login first."
                 GetHttpResponse_Broker = ResponesStr
+                myStream.Close()
+                hRspns.Close()
                 Exit Function
             End If
             N = hRspns.Headers.Count
@@ -326,6 +330,12 @@ Module Webfuncitons_C
             hRspns.Close()
             GetHttpResponse_Broker = ResponesStr
         Catch ex As Exception
+            If hRspns IsNot Nothing Then
+                hRspns.Close()
+            End If
+            If TypeOf ex Is WebException AndAlso CType(ex, WebException).Response IsNot Nothing Then
+                CType(ex, WebException).Response.Close()
+            End If
             ' Any failure, such as a timeout or an error status, counts as a sign-out, with the
             ' same single message and counter as above.
             If Not BK.Logout_Msg_Sent Then
