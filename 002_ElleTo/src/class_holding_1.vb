@@ -29,7 +29,7 @@ Public Class class_holding_1
     Private mSettledQty As String
     Private mPendingQty As String
     Private mSafekeeping As String
-    Private mMKTValue As Single
+    Private mMKTValue As String
     Private mAvgCost As String
     Private mBookValue As String
     Private mPLUnrealized As String
@@ -149,9 +149,7 @@ Public Class class_holding_1
         End Set
     End Property
     ''' <summary>
-    ''' Backed by a Single. Visual Basic's implicit conversion turns the text into a number on set,
-    ''' and the getter returns the number's text. Where "." is the decimal separator, "12.50" reads
-    ''' back as "12.5". Text that is not a number throws on set.
+    ''' Held as the text given, like the other price fields, so it reads back exactly as set.
     ''' </summary>
     Public Property MKTValue As String
         Get
