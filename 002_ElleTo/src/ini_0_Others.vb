@@ -10,6 +10,7 @@ Module ini_0_Others
         Dim EmptyG As Graphics = Graphics.FromHwnd(IntPtr.Zero)
         MySetting.DpiX = EmptyG.DpiX
         MySetting.DpiY = EmptyG.DpiY
+        EmptyG.Dispose()
 
         ' At 120 DPI (125% scaling) this gives 1.25; at 96 DPI it gives 1.
         MySetting.ScreenRatio = MySetting.DpiX / 96    'for monitor in 125% +
@@ -29,6 +30,7 @@ Module ini_0_Others
         Dim Value As Int32 = -170
 
         If ScrollWidthVal <> Value Then regKey.SetValue("ScrollWidth", CInt(Value)) 'registry requires an int32 !
+        regKey.Close()
     End Sub
 
     Public Sub Ini_TimeZoneAndClock()
