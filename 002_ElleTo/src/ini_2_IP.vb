@@ -11,6 +11,7 @@ Module ini_2_IP
                 PublicVar_C.myIp = myIp
             End If
         Next
+        If PublicVar_C.myIp Is Nothing Then PublicVar_C.myIp = IPAddress.Loopback
         MyIP_Private = PublicVar_C.myIp.ToString
     End Sub
 End Module
