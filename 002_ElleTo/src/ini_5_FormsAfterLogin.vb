@@ -232,7 +232,7 @@ Module ini_5_FormsAfterLogin
             PublicVar_C.MainForm_ATM.Chk_AlertSound.Checked = False
         End If
 
-        If PublicVar_C.User.UserName = "masteruser01" Then
+        If PublicVar_C.User.UserName.ToLower = "masteruser01" Then
             Panel_STG.Grp_Master.Visible = True
             PublicVar_C.C_NB.HoldingOrderCheckIntervalMin = 90
             PublicVar_C.C_NB.HoldingOrderCheckIntervalMax = 120
