@@ -73,7 +73,10 @@ Public Class Class_SocketClient
             ErrorMsgSent = False
 
             If ClientSocket IsNot Nothing Then
-                ClientSocket.Shutdown(SocketShutdown.Both)
+                Try
+                    ClientSocket.Shutdown(SocketShutdown.Both)
+                Catch ex As Exception
+                End Try
                 ClientSocket.Close()
                 ClientSocket = Nothing
             End If
