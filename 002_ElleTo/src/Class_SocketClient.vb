@@ -105,6 +105,7 @@ Public Class Class_SocketClient
         Dim SplitByEndOfMsg() As String
         Dim Msg As String
         Dim SocketInt As Integer = 1
+        Dim Utf8Decoder As System.Text.Decoder = System.Text.Encoding.UTF8.GetDecoder()
         ' The loop ends too once a reconnect has put another socket in ClientSocket.
         While IsConnected AndAlso MySocket Is ClientSocket
             ' The upper bound 16382 gives a 16383-byte buffer for each Receive.
@@ -117,7 +118,8 @@ Public Class Class_SocketClient
                     ProcessSocketError("sub ReciveRTMsg|The server closed the link.")
                     Exit While
                 End If
-                FullMsgStr = FullMsgStr & System.Text.Encoding.UTF8.GetString(ReceivedBytes, 0, ByteReceived)
+                Dim ReceivedChars(System.Text.Encoding.UTF8.GetMaxCharCount(ByteReceived) - 1) As Char
+                FullMsgStr = FullMsgStr & New String(ReceivedChars, 0, Utf8Decoder.GetChars(ReceivedBytes, 0, ByteReceived, ReceivedChars, 0))
 
                 ' Text without an end marker stays in FullMsgStr until a later chunk completes it.
                 If InStrRev(FullMsgStr, EndOfMsg_Rcv) > 0 Then
