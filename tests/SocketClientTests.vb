@@ -56,8 +56,13 @@ Public Class SocketClientTests
             Peer.Send(Encoding.UTF8.GetBytes("L1|ABC|2.5<EOF Msg> <EOF Msg>L1|XYZ<EOF Msg>News|1"))
             Thread.Sleep(200)
             Peer.Send(Encoding.UTF8.GetBytes("23<EOF Msg>"))
+            ' A two-byte character split over two writes.
+            Dim Accented = Encoding.UTF8.GetBytes("News|Café<EOF Msg>")
+            Peer.Send(Accented, 0, 9, SocketFlags.None)
+            Thread.Sleep(200)
+            Peer.Send(Accented, 9, Accented.Length - 9, SocketFlags.None)
             Dim Msg As String = Nothing
-            For Each Want In {"L1|ABC|2.5", "L1|XYZ", "News|123"}
+            For Each Want In {"L1|ABC|2.5", "L1|XYZ", "News|123", "News|Café"}
                 Assert.True(Got.TryTake(Msg, 5000))
                 Assert.Equal(Want, Msg)
             Next
