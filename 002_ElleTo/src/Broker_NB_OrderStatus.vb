@@ -62,10 +62,6 @@ Module Broker_NB_OrderStatus
 
         iiii = 1
 
-        Dim id1 As String
-        ' Both callers return before this when the body contains an empty orderList, so element 0
-        ' exists on their paths.
-        id1 = JResp("data")("orderList")(0)("ordId").ToString
         TotalOrder = JResp("data")("orderList").Count
 
         Dim tmp As Integer = JResp("data")("orderList").Count - 1
@@ -286,9 +282,6 @@ Module Broker_NB_OrderStatus
 
             BK.HttpRspStr_OrderStatus = rspstr
 
-            ' When the broker returns an empty list, processing is skipped entirely, so previously
-            ' stored orders are neither flagged nor removed.
-            If InStr(BK.HttpRspStr_OrderStatus, "orderList"":[]") > 0 Then GoTo Line_Exit
             ProcessNBOrderStatusStr_Http("ALL", BK)
 
             BK.CheckingOrders = False
@@ -364,7 +357,6 @@ Line_Exit:
 
         BK.HttpRspStr_OrderStatus = rspstr
 
-        If InStr(BK.HttpRspStr_OrderStatus, "orderList"":[]") > 0 Then GoTo Line_Exit
         ' Stops here for names not in the account list, because the processing step indexes that
         ' list directly.
         If Not PublicVar_C.C_NB.AccountList_BK.Contains("NB_" & AccNum) Then GoTo Line_Exit
