@@ -45,6 +45,12 @@ Module Broker_QT_Holdings
 
                 Dim MyAccountName As String
                 MyAccountName = "QT" & "_" & AccountNum
+                For Each C As Class_Holding In C_QT.AllAccountHoldingList_BK
+                    If C.AccountName = MyAccountName Then C.NeedDelete = True
+                Next
+                For Each C As Class_Holding In MyAccount.AccountHoldingList
+                    C.NeedDelete = True
+                Next
                 Dim i As Integer
                 ' An empty "positions" array adds nothing, but the NeedDelete pruning below still
                 ' runs.
