@@ -9,10 +9,12 @@ Public Class Frm_NewOrder
         FormsCollection.Forms.Add(Me)
     End Sub
     Private Sub FrmOrderNew_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Closing only hides the form, so the same instance and its field values carry over to the
-        ' next order.
-        e.Cancel = True
-        Me.Hide()
+        ' Closing by the user only hides the form, so the same instance and its field values carry
+        ' over to the next order.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Hide()
+        End If
     End Sub
     Private Sub BtnSendOrder_Click(sender As Object, e As EventArgs) Handles Btn_Sell.Click, Btn_Buy.Click
         Dim o = New Class_Order()
