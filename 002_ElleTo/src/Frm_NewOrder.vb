@@ -116,7 +116,12 @@ Public Class Frm_NewOrder
             .OrderPrice = price
             If Cmb_OrderQtyUnit.Text.ToUpper = "DOLLARS" Then
                 If b > 0 Then
-                    .QtyOrder = CStr(CLng(CLng(Txt_OrderQty.Text.Trim.Replace(",", "").Replace("$", "")) / b))
+                    Try
+                        .QtyOrder = CStr(CLng(CLng(Txt_OrderQty.Text.Trim.Replace(",", "").Replace("$", "")) / b))
+                    Catch ex As Exception
+                        ShowErrorMsg("Quantity must be a number!")
+                        Exit Sub
+                    End Try
                 Else
                     ShowErrorMsg("Price cannot be zero!")
                     Exit Sub
