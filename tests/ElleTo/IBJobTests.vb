@@ -168,6 +168,10 @@ Public Class IBJobTests
             C_IB.Txt_Qty_NewOrder.Text = "6" : C_IB.Txt_OrderPrice_NewOrder.Text = "389" : C_IB.Cmb_Action_NewOrder.Text = "Buy" : C_IB.Cmb_OrderType_NewOrder.Text = "Limit"
             Click(C_IB.Btn_SendOrder_NewOrder)
             WaitFor(Function() C_IB.AllAccountOrderList_BK.Any(Function(O) O.QtyOrder = "6" AndAlso O.OrderStatus = "Submitted"), "the order from the tab's panel")
+            ' A Canadian stock goes to TWS in its currency, CAD.
+            C_IB.Txt_Symbol_NewOrder.Text = "CA.RY" : C_IB.Cmb_ExChange_NewOrder.Text = "CA" : C_IB.Txt_OrderPrice_NewOrder.Text = "120"
+            Click(C_IB.Btn_SendOrder_NewOrder)
+            WaitFor(Function() C_IB.AllAccountOrderList_BK.Any(Function(O) O.Symbol = "CA.RY" AndAlso O.OrderStatus = "Submitted"), "the CAD order from the tab's panel")
 
             Click(C_IB.Btn_DisconnectTWS)
             WaitFor(Function() Not User.IBLoggedIn, "the disconnect")
