@@ -177,6 +177,26 @@ Public Class Jobs_Brokers
             Next
             Assert.Equal("18040", CType(AccountList_ATM("DJ_7D1234"), Class_Account).NetEquity)
             Assert.Contains(AllAccountOrderList_ATM, Function(O) O.AccountName = "NB_12345-A" AndAlso O.OrderIdBroker = "5001")
+
+            ' An account that has sold its last holding and has no order left arrives empty: its
+            ' rows leave the view, and its security no longer shows the holding or the order.
+            Dim QT = S.Tabs("QT"), Account = CType(QT.AccountList_BK("QT_51234567"), Class_Account), RY = GetSecurityFromSymbol("CA.RY", True)
+            Place(Account.AccountName, "CA.RY", "41")
+            QT.SendAccountHoldingToTradingPlatform(Account)
+            IBJobTests.WaitFor(Function() RY.HoldingShares = 40 AndAlso RY.OrderList.Count > 0, "CA.RY held and ordered")
+            Dim Emptied As New Class_Account With {.AccountName = Account.AccountName}
+            Try
+                QT.SendAccountHoldingToTradingPlatform(Emptied)
+                QT.SendAccontOrderStatusMsgToTradingPlatform(Emptied)
+                IBJobTests.WaitFor(Function() Not AllAccountHoldingList_ATM.Any(Function(H) H.AccountName = Emptied.AccountName) AndAlso
+                                       Not AllAccountOrderList_ATM.Any(Function(O) O.AccountName = Emptied.AccountName), "the emptied account")
+                Assert.Equal({"False", "0", RY.OrderList.Count.ToString}, {RY.HasHolding.ToString, RY.HoldingShares.ToString, RY.OrderNums.ToString})
+                Assert.DoesNotContain(RY.OrderList, Function(O) O.AccountName = Emptied.AccountName)
+            Finally
+                QT.SendAccountHoldingToTradingPlatform(Account)
+                QT.SendAccontOrderStatusMsgToTradingPlatform(Account)
+                IBJobTests.WaitFor(Function() AllAccountHoldingList_ATM.Any(Function(H) H.AccountName = Account.AccountName), "QT's account back")
+            End Try
                End Sub)
     End Sub
 
