@@ -149,6 +149,13 @@ Public Class Jobs_Brokers
             Assert.Contains(S.Tabs("DJ").AllAccountHoldingList_BK, Function(H) H.AccountName = "DJ_7D1234" AndAlso H.Symbol = "CA.ENB")
             Assert.Contains(S.Tabs("TDUS").AllAccountHoldingList_BK, Function(H) H.AccountName = "TDUS_866123456" AndAlso H.Symbol = "US.AAPL")
             Assert.Contains(S.Tabs("CI").AllAccountHoldingList_BK, Function(H) H.AccountName = "VB_1000000001" AndAlso H.Symbol = "CA.BCE")
+
+            ' QT's access token that the site refuses is renewed with the refresh token.
+            Dim QT = S.Tabs("QT"), Refresh = QT.Txt_Token.Text
+            QT.BK.Token_Auth = "expired"
+            GetAccountHolding_QT(CType(QT.AccountList_BK("QT_51234567"), Class_Account))
+            Assert.True(QT.BK.IsLoggedIn)
+            Assert.NotEqual(Refresh, QT.Txt_Token.Text)
                End Sub)
     End Sub
 
