@@ -515,7 +515,7 @@ Partial Public Class CandleChart
                         errstep = 0
                         barCentre = BarGap + BarWidth / 2 + BarDistance * (LastBarNum - StartBarNum)
                         errstep = 1
-                        rect = New Rectangle(barCentre - 4, 0, barCentre, VolumeRangeHigh)
+                        rect = New Rectangle(barCentre - BarWidth / 2, 0, BarWidth, VolumeRangeHigh)
                         PicVolume.Invalidate(rect)
                         PicVolume.Update()
                     End If
