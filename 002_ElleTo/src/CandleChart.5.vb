@@ -369,9 +369,9 @@ Partial Public Class CandleChart
                     End If
                 End If
             Else '在下方標記上按下
-                ' The bottom 13 pixels of the K-line area are the RS marker row. Clicks anywhere
-                ' else hide the tooltip and try the bar popup.
-                If eY > KlineDrawAreaHeight - 13 AndAlso eY <= KlineDrawAreaHeight Then
+                ' The bottom 13 pixels of the K-line area, scaled by ScreenRatio, are the RS marker
+                ' row. Clicks anywhere else hide the tooltip and try the bar popup.
+                If eY > KlineDrawAreaHeight - 13 * PublicVar_C.MySetting.ScreenRatio AndAlso eY <= KlineDrawAreaHeight Then
                     If HST.Bars.Item(MouseBarNum).HasRS = True Then
                         ShowRSInfo()
                     Else
