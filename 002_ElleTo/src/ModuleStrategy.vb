@@ -552,7 +552,7 @@ Module ModuleStrategy
                 Bid=.BidPrice
                 BidSZ=.BidSize
                 Ask=.AskPrice
-                AskSZ=.AskPrice            
+                AskSZ=.AskSize            
                 Volume=.Volume
                 High=.DayHigh
                 Low=.DayLow
