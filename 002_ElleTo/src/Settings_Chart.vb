@@ -114,6 +114,7 @@ Module Settings_Chart
         For Each Ch As CandleChart In allChartList
             With Ch
                 'Backgroud Image 
+                Dim OldImg As Image = .PicPrice.BackgroundImage
                 If MainForm_ATM.Txt_ChartBackGroundImg.Text.Trim.Length > 0 AndAlso IO.File.Exists(MainForm_ATM.Txt_ChartBackGroundImg.Text.Trim) Then
                     .BackImage = System.Drawing.Image.FromFile(MainForm_ATM.Txt_ChartBackGroundImg.Text.Trim)
                 Else
@@ -157,6 +158,8 @@ Module Settings_Chart
                 ' Called after every colour is assigned and before the three Refresh calls; keep
                 ' new colour assignments above it.
                 .Ini_ColorPenAndBrush()
+                ' The image shown before is released once the chart shows the new one.
+                If OldImg IsNot Nothing Then OldImg.Dispose()
                 ' Refresh repaints each picture box at once instead of waiting for the next paint
                 ' message.
                 .PicPrice.Refresh()
