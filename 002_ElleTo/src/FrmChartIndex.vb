@@ -4,9 +4,11 @@ Public Class FrmChartIndex
   End Sub
 
   Private Sub FrmChartIndex_1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-    ' The close is cancelled and the window only minimizes, so this instance stays registered.
-    e.Cancel = True
-    Me.WindowState = FormWindowState.Minimized
+    ' A close by the user is cancelled and the window only minimizes, so this instance stays registered.
+    If e.CloseReason = CloseReason.UserClosing Then
+      e.Cancel = True
+      Me.WindowState = FormWindowState.Minimized
+    End If
   End Sub
 
   Private Sub FrmChartIndex_1_Resize(sender As Object, e As EventArgs) Handles Me.Resize
