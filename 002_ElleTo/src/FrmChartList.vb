@@ -4,9 +4,11 @@ Public Class FrmChartList
   End Sub
 
   Private Sub FrmChartList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-    ' The close is cancelled and the window minimizes instead, so this instance survives.
-    e.Cancel = True
-    Me.WindowState = FormWindowState.Minimized
+    ' A close by the user is cancelled and the window minimizes instead, so this instance survives.
+    If e.CloseReason = CloseReason.UserClosing Then
+      e.Cancel = True
+      Me.WindowState = FormWindowState.Minimized
+    End If
   End Sub
 
   Public Sub FrmChartList_Resize(sender As Object, e As EventArgs) Handles Me.Resize
