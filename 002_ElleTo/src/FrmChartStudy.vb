@@ -6,11 +6,13 @@ Public Class FrmChartStudy
     End Sub
 
     ''' <summary>
-    ''' Every close request is cancelled, so this instance only minimizes and stays in the shared
+    ''' A close by the user is cancelled, so this instance only minimizes and stays in the shared
     ''' form list.
     ''' </summary>
     Private Sub FrmChartStudy_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.WindowState = FormWindowState.Minimized
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.WindowState = FormWindowState.Minimized
+        End If
     End Sub
 End Class
