@@ -359,6 +359,17 @@ Public Class Jobs_Charts
                                    Press(Panel_ChartIndex.Btn_LayOut)
                                    Assert.Equal(Layout, User.ChartIndexLayout)
                                    Assert.True(ChartIndex_1(1).Top > ChartIndex_1(0).Top)
+
+                                   ' One index chart in two columns takes the whole height.
+                                   Dim Num = User.ChartIndexNum
+                                   User.ChartIndexNum = 1
+                                   Try
+                                       Press(Panel_ChartIndex.Btn_LayOut)
+                                       Assert.InRange(ChartIndex_1(0).Bottom, Panel_ChartIndex.ClientSize.Height - 1, Panel_ChartIndex.ClientSize.Height)
+                                   Finally
+                                       User.ChartIndexNum = Num
+                                       Press(Panel_ChartIndex.Btn_LayOut)
+                                   End Try
                                End Sub)
                End Sub)
     End Sub
