@@ -302,6 +302,17 @@ Public Class Jobs_Workspace
                        Press(.Btn_RemoveScrollScreenSymbol)
                        Assert.Empty(Lbls_ScrollScreen)
                        Assert.Empty(.Panel_ScrollScreen.Controls.OfType(Of Label).Where(Function(L) L.Text.StartsWith("TKRA")))
+
+                       ' A blank line in the saved list gets no label; the label after it still follows its quote.
+                       File.WriteAllLines(PublicVar_C.DataDir_C & "\Setting\Setting_ScrollScreen\ScrollScreenSymbols.txt", {"", "US.TKRA"})
+                       LoadScrollScreenSymbols()
+                       Sec.LastPrice = 2.5
+                       UpdateScrollScreenLabels()
+                       Assert.StartsWith("TKRA: 2.50", Lbls_ScrollScreen.Single().Text)
+                       For Each Symbol In {"", "US.TKRA"}
+                           .ListBox_SymbolScrollScreen.SelectedItem = Symbol
+                           Press(.Btn_RemoveScrollScreenSymbol)
+                       Next
                    End With
                End Sub)
     End Sub
