@@ -6,12 +6,14 @@ Public Class Frm_NewsContent
         FormsCollection.Forms.Add(Me)
     End Sub
     ''' <summary>
-    ''' Cancelling the close and hiding keeps this instance and its WebView2 alive, so later calls
+    ''' Cancelling the user's close and hiding keeps this instance and its WebView2 alive, so later calls
     ''' reuse the same window instead of a disposed one.
     ''' </summary>
     Private Sub Frm_NewsContent_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Visible = False
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Visible = False
+        End If
     End Sub
 
     Private Sub WebView2_NewsContent_Click(sender As Object, e As EventArgs) Handles WebView2_NewsContent.Click
