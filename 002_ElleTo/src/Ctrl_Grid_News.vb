@@ -634,7 +634,7 @@ Public Class Ctrl_Grid_News
     ''' Handling DataError replaces the grid's default error dialog with this message.
     ''' </summary>
     Private Sub DgvNews_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvNews.DataError
-        ShowMsgHandler.ShowErrorMsg("The error is from DgvNews dgv tag=" & DgvNews.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowMsgHandler.ShowErrorMsg("The error is from DgvNews dgv tag=" & DgvNews.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.Message)
     End Sub
 
     Private Sub DgvNews_CellContextMenuStripNeeded(sender As Object, e As DataGridViewCellContextMenuStripNeededEventArgs) Handles DgvNews.CellContextMenuStripNeeded

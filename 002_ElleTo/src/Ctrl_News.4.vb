@@ -205,7 +205,7 @@ Partial Public Class Ctrl_News
 
         ' Tag must be set on this grid, or the ToString call here throws.
         ShowMsgHandler.ShowErrorMsg("The error is from GridNewsSymbolChg tag=" & GridNewsSymbolChg.Tag.ToString &
-        vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.Message)
     End Sub
 
 
