@@ -328,9 +328,9 @@ Public Module Alarm
             sw = New StreamWriter(FileName, False)
             For Each Alert In MyAlertList
                 With Alert
-                    ' Line breaks become "^^" so each alert stays on one line. The loader reads
-                    ' the file line by line.
-                    AlertCondiitonStr = Replace(.AlertCondition, vbCrLf, "^^")
+                    ' Line breaks (CR LF, or the LF of the rich text box) become "^^" so each alert
+                    ' stays on one line. The loader reads the file line by line.
+                    AlertCondiitonStr = Replace(Replace(.AlertCondition, vbCrLf, "^^"), vbLf, "^^")
                     Astring = .ID & z & .Symbol & z & .ExChange & z & .Triggered.ToString & z & .TriggeredTime & z & .SubmitTime & z & AlertCondiitonStr & z & .Reason & z & .ScriptType & z & .PopUpAlert.ToString & z & .EmailAlert.ToString & z & .SoundAlert.ToString
                 End With
                 sw.WriteLine(Astring)
