@@ -209,15 +209,17 @@ Public Class Jobs_Alerts
             PublicVar_C.User.CanMyAlert = "T"
             Try
                 With Panel_Alert
-                    For Each Sym In {"US.MYRA", "US.MYRB"}
+                    For Each Sym In {"US.MYRA", "US.MYRB", "US.MYRC"}
                         GetSecurityFromSymbol(Sym, True)
                         .Txt_Symbol_MyAlert.Text = Sym
-                        .RtxtCondition_MyAlert.Text = "S.LastPrice > 5"
+                        ' US.MYRC's condition is on two lines, as the box gives them.
+                        .RtxtCondition_MyAlert.Text = If(Sym = "US.MYRC", "S.LastPrice > 5 And _" & vbLf & "S.Volume >= 0", "S.LastPrice > 5")
                         .CmbScriptType_MyAlert.Text = "VBScript"
                         Press(.Btn_MyAlert_AddNew)
                     Next
                     Alarm.LoadMyAlertListFromFile_C()
-                    Assert.Equal({"US.MYRA", "US.MYRB"}, Symbols(.Dgv_MyAlert).Where(Function(S) S.StartsWith("US.MYR")))
+                    Assert.Equal({"US.MYRA", "US.MYRB", "US.MYRC"}, Symbols(.Dgv_MyAlert).Where(Function(S) S.StartsWith("US.MYR")))
+                    Assert.Equal("S.LastPrice > 5 And _" & vbCrLf & "S.Volume >= 0", Alarm.MyAlertList.Last().AlertCondition)
                 End With
             Finally
                 Alarm.MyAlertList.RemoveAll(Function(A) A.Symbol.StartsWith("US.MYR"))
