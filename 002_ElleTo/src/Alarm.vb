@@ -376,6 +376,8 @@ Public Module Alarm
                     ' Lines with fewer than 9 fields are skipped. Missing fields 10 to 12 leave
                     ' the popup, email and sound options unset.
                     If AlertStr.Length >= 9 Then
+                        ' Fields past the 12 that the save writes come from "|" inside the condition.
+                        Dim k As Integer = Math.Max(0, AlertStr.Length - 12)
                         aMyAlert = New AlertClass
                         With aMyAlert
                             .ID = AlertStr(0)
@@ -385,12 +387,12 @@ Public Module Alarm
 
                             .TriggeredTime = AlertStr(4)
                             .SubmitTime = AlertStr(5)
-                            .AlertCondition = Replace(AlertStr(6), "^^", vbCrLf)
-                            .Reason = AlertStr(7)
-                            .ScriptType = AlertStr(8)
-                            If AlertStr.Length >= 10 Then .PopUpAlert = CBool(AlertStr(9))
-                            If AlertStr.Length >= 11 Then .EmailAlert = CBool(AlertStr(10))
-                            If AlertStr.Length >= 12 Then .SoundAlert = CBool(AlertStr(11))
+                            .AlertCondition = Replace(String.Join(z, AlertStr, 6, k + 1), "^^", vbCrLf)
+                            .Reason = AlertStr(7 + k)
+                            .ScriptType = AlertStr(8 + k)
+                            If AlertStr.Length >= 10 Then .PopUpAlert = CBool(AlertStr(9 + k))
+                            If AlertStr.Length >= 11 Then .EmailAlert = CBool(AlertStr(10 + k))
+                            If AlertStr.Length >= 12 Then .SoundAlert = CBool(AlertStr(11 + k))
 
                             aSecurity = GetSecurityFromSymbol(.Symbol, False)
                             aSecurity.HasMyAlert = True
