@@ -195,6 +195,9 @@ Public Class Jobs_News
                                           End Function, "the news content")
                        Assert.True(Frm.Visible)
                        Assert.Contains("background-color: #ffff00;"">gold</span> at depth.", Shown)
+                       ' The content was given as text: a refresh keeps it shown.
+                       Press(Frm.Btn_RefreshUrl)
+                       Assert.Contains("Rda drills", Frm.WebView2_NewsContent.Controls(0).Text)
                    Finally
                        NewsProcess.NewsKeyWords = Keys
                    End Try
