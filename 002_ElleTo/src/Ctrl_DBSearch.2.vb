@@ -49,6 +49,13 @@ Partial Public Class Ctrl_DBSearch
 
     End Sub
 
+    ''' <summary>
+    ''' A number typed in the current culture, written as the filter expression reads it.
+    ''' </summary>
+    Private Shared Function Num(Box As TextBox) As String
+        Return CDbl(Box.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Private Sub Btn_DBSearch_Filter_Click(sender As Object, e As EventArgs) Handles Btn_DBSearch_Filter.Click
         ' The price range is always applied and forms the first clause, which lets every later
         ' clause begin with " AND ". Empty or non-numeric text stops the whole search with a
@@ -59,7 +66,7 @@ Partial Public Class Ctrl_DBSearch
         End If
         ' The price values are converted and written in invariant form, so each range relies on
         ' the IsNumeric check just before it.
-        Dim SQL As String = "LastPrice >= " & CDbl(Txt_LastPrice_Min.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " AND LastPrice <= " & CDbl(Txt_LastPrice_Max.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+        Dim SQL As String = "LastPrice >= " & Num(Txt_LastPrice_Min) & " AND LastPrice <= " & Num(Txt_LastPrice_Max)
 
         ' Each checked range must have numeric values in both boxes. The first bad pair ends the
         ' click, and Txt_SQL keeps its previous text.
@@ -68,14 +75,14 @@ Partial Public Class Ctrl_DBSearch
                 MessageBox.Show("请输入正确的OS范围。")
                 Return
             End If
-            SQL += " AND OS >= " & Txt_OS_Min.Text & " AND OS <= " & Txt_OS_Max.Text
+            SQL += " AND OS >= " & Num(Txt_OS_Min) & " AND OS <= " & Num(Txt_OS_Max)
         End If
         If Chk_FS.Checked Then
             If Not IsNumeric(Txt_FS_Min.Text) Or Not IsNumeric(Txt_FS_Max.Text) Then
                 MessageBox.Show("请输入正确的流通股数FS范围。")
                 Return
             End If
-            SQL += " AND FS >= " & Txt_FS_Min.Text & " AND FS <= " & Txt_FS_Max.Text
+            SQL += " AND FS >= " & Num(Txt_FS_Min) & " AND FS <= " & Num(Txt_FS_Max)
         End If
         If Chk_MKTCap.Checked Then
             If Not IsNumeric(Txt_MKTCap_Min.Text) Or Not IsNumeric(Txt_MKTCap_Max.Text) Then
@@ -84,28 +91,28 @@ Partial Public Class Ctrl_DBSearch
             End If
             ' MKTCap is divided by one million, so the boxes take millions: 50 and 200 keep values
             ' from 50,000,000 to 200,000,000.
-            SQL += " AND MKTCap/1000000 >= " & Txt_MKTCap_Min.Text & " AND MKTCap/1000000 <= " & Txt_MKTCap_Max.Text
+            SQL += " AND MKTCap/1000000 >= " & Num(Txt_MKTCap_Min) & " AND MKTCap/1000000 <= " & Num(Txt_MKTCap_Max)
         End If
         If Chk_PE.Checked Then
             If Not IsNumeric(Txt_PE_Min.Text) Or Not IsNumeric(Txt_PE_Max.Text) Then
                 MessageBox.Show("请输入正确的PE范围。")
                 Return
             End If
-            SQL += " AND PE >= " & Txt_PE_Min.Text & " AND PE <= " & Txt_PE_Max.Text
+            SQL += " AND PE >= " & Num(Txt_PE_Min) & " AND PE <= " & Num(Txt_PE_Max)
         End If
         If Chk_InsiderPct.Checked Then
             If Not IsNumeric(Txt_InsiderPct_Min.Text) Or Not IsNumeric(Txt_InsiderPct_Max.Text) Then
                 MessageBox.Show("请输入正确的内部持股比例范围。")
                 Return
             End If
-            SQL += " AND InsiderHoldPct >= " & Txt_InsiderPct_Min.Text & " AND InsiderHoldPct <= " & Txt_InsiderPct_Max.Text
+            SQL += " AND InsiderHoldPct >= " & Num(Txt_InsiderPct_Min) & " AND InsiderHoldPct <= " & Num(Txt_InsiderPct_Max)
         End If
         If Chk_InstitutePct.Checked Then
             If Not IsNumeric(Txt_InstitutePct_Min.Text) Or Not IsNumeric(Txt_InstitutePct_Max.Text) Then
                 MessageBox.Show("请输入正确的机构持股比例范围。")
                 Return
             End If
-            SQL += " AND InstituteHoldPct >= " & Txt_InstitutePct_Min.Text & " AND InstituteHoldPct <= " & Txt_InstitutePct_Max.Text
+            SQL += " AND InstituteHoldPct >= " & Num(Txt_InstitutePct_Min) & " AND InstituteHoldPct <= " & Num(Txt_InstitutePct_Max)
         End If
         If Chk_SedarDate.Checked Then
             If Not IsDate(Txt_SedarDate_MIn.Text) Or Not IsDate(Txt_SedarDate_Max.Text) Then
@@ -124,14 +131,14 @@ Partial Public Class Ctrl_DBSearch
             End If
             ' Like market cap, the cash boxes are in millions: entering 5 means at least
             ' 5,000,000.
-            SQL += " AND CashAsset/1000000 >= " & Txt_CashAsset_Min.Text & " AND CashAsset/1000000 <= " & Txt_CashAsset_Max.Text
+            SQL += " AND CashAsset/1000000 >= " & Num(Txt_CashAsset_Min) & " AND CashAsset/1000000 <= " & Num(Txt_CashAsset_Max)
         End If
         If Chk_CashAPRatio.Checked Then
             If Not IsNumeric(Txt_CashAssetPriceRatio_Min.Text) Or Not IsNumeric(Txt_CashAssetPriceRatio_Max.Text) Then
                 MessageBox.Show("请输入正确的净现金资产股价比例范围。")
                 Return
             End If
-            SQL += " AND CashAssetValueRatio >= " & Txt_CashAssetPriceRatio_Min.Text & " AND CashAssetValueRatio <= " & Txt_CashAssetPriceRatio_Max.Text
+            SQL += " AND CashAssetValueRatio >= " & Num(Txt_CashAssetPriceRatio_Min) & " AND CashAssetValueRatio <= " & Num(Txt_CashAssetPriceRatio_Max)
         End If
         '空头浮筹比例
         If Chk_ShortFloatPct.Checked Then
@@ -139,7 +146,7 @@ Partial Public Class Ctrl_DBSearch
                 MessageBox.Show("请输入正确的做空浮筹比例范围。")
                 Return
             End If
-            SQL += " AND ShortFloatPct >= " & Txt_ShortFloatPct.Text
+            SQL += " AND ShortFloatPct >= " & Num(Txt_ShortFloatPct)
         End If
         '空头占比
         If Chk_ShortRatio.Checked Then
@@ -147,7 +154,7 @@ Partial Public Class Ctrl_DBSearch
                 MessageBox.Show("请输入正确的做空比例范围。")
                 Return
             End If
-            SQL += " AND ShortRatio >= " & Txt_ShortRatio.Text
+            SQL += " AND ShortRatio >= " & Num(Txt_ShortRatio)
         End If
         '10日平均成交量
         If Chk_D10AvgVol.Checked Then
@@ -157,7 +164,7 @@ Partial Public Class Ctrl_DBSearch
             End If
             ' The 10-day average is divided by 1000, so the box takes thousands: 500 keeps rows
             ' with D10AvgVol of at least 500,000.
-            SQL += " AND D10AvgVol/1000 >= " & Txt_D10AvgVol.Text
+            SQL += " AND D10AvgVol/1000 >= " & Num(Txt_D10AvgVol)
         End If
         '30日平均成交量
         If Chk_D30AvgVol.Checked Then
@@ -166,7 +173,7 @@ Partial Public Class Ctrl_DBSearch
                 Return
             End If
             ' Same scale as the 10-day box: the value is in thousands of shares.
-            SQL += " AND D30AvgVol/1000 >= " & Txt_D30AvgVol.Text
+            SQL += " AND D30AvgVol/1000 >= " & Num(Txt_D30AvgVol)
         End If
         '成交量和30日平均成交量比例
         If Chk_Vol_30DAvgVol.Checked Then
@@ -176,7 +183,7 @@ Partial Public Class Ctrl_DBSearch
             End If
             ' This is a multiple, not a volume: 2 keeps rows whose Volume is at least twice
             ' D30AvgVol.
-            SQL += " AND Volume/D30AvgVol >= " & Txt_Vol_30DAvgVol.Text
+            SQL += " AND Volume/D30AvgVol >= " & Num(Txt_Vol_30DAvgVol)
         End If
 
         If Chk_Perf1W.Checked Then
@@ -184,42 +191,42 @@ Partial Public Class Ctrl_DBSearch
                 MessageBox.Show("请输入正确的一周表现范围。")
                 Return
             End If
-            SQL += " AND Perf1Week >= " & Txt_Perf1W_Min.Text & " AND Perf1Week <= " & Txt_Perf1W_Max.Text
+            SQL += " AND Perf1Week >= " & Num(Txt_Perf1W_Min) & " AND Perf1Week <= " & Num(Txt_Perf1W_Max)
         End If
         If Chk_Perf2W.Checked Then
             If Not IsNumeric(Txt_Perf2W_Min.Text) Or Not IsNumeric(Txt_Perf2W_Max.Text) Then
                 MessageBox.Show("请输入正确的两周表现范围。")
                 Return
             End If
-            SQL += " AND Perf2Week >= " & Txt_Perf2W_Min.Text & " AND Perf2Week <= " & Txt_Perf2W_Max.Text
+            SQL += " AND Perf2Week >= " & Num(Txt_Perf2W_Min) & " AND Perf2Week <= " & Num(Txt_Perf2W_Max)
         End If
         If Chk_Perf1M.Checked Then
             If Not IsNumeric(Txt_Perf1M_Min.Text) Or Not IsNumeric(Txt_Perf1M_Max.Text) Then
                 MessageBox.Show("请输入正确的一个月表现范围。")
                 Return
             End If
-            SQL += " AND Perf1Month >= " & Txt_Perf1M_Min.Text & " AND Perf1Month <= " & Txt_Perf1M_Max.Text
+            SQL += " AND Perf1Month >= " & Num(Txt_Perf1M_Min) & " AND Perf1Month <= " & Num(Txt_Perf1M_Max)
         End If
         If Chk_Perf3M.Checked Then
             If Not IsNumeric(Txt_Perf3M_Min.Text) Or Not IsNumeric(Txt_Perf3M_Max.Text) Then
                 MessageBox.Show("请输入正确的三个月表现范围。")
                 Return
             End If
-            SQL += " AND Perf3Month >= " & Txt_Perf3M_Min.Text & " AND Perf3Month <= " & Txt_Perf3M_Max.Text
+            SQL += " AND Perf3Month >= " & Num(Txt_Perf3M_Min) & " AND Perf3Month <= " & Num(Txt_Perf3M_Max)
         End If
         If Chk_Perf6M.Checked Then
             If Not IsNumeric(Txt_Perf6M_Min.Text) Or Not IsNumeric(Txt_Perf6M_Max.Text) Then
                 MessageBox.Show("请输入正确的六个月表现范围。")
                 Return
             End If
-            SQL += " AND Perf6Month >= " & Txt_Perf6M_Min.Text & " AND Perf6Month <= " & Txt_Perf6M_Max.Text
+            SQL += " AND Perf6Month >= " & Num(Txt_Perf6M_Min) & " AND Perf6Month <= " & Num(Txt_Perf6M_Max)
         End If
         If Chk_Perf1Y.Checked Then
             If Not IsNumeric(Txt_Perf1Y_Min.Text) Or Not IsNumeric(Txt_Perf1Y_Max.Text) Then
                 MessageBox.Show("请输入正确的一年表现范围。")
                 Return
             End If
-            SQL += " AND Perf1Year >= " & Txt_Perf1Y_Min.Text & " AND Perf1Year <= " & Txt_Perf1Y_Max.Text
+            SQL += " AND Perf1Year >= " & Num(Txt_Perf1Y_Min) & " AND Perf1Year <= " & Num(Txt_Perf1Y_Max)
         End If
 
 
@@ -256,7 +263,7 @@ Partial Public Class Ctrl_DBSearch
             End If
             ' This is an upper bound on price over the 52-week low: 1.2 keeps stocks no more than
             ' 20% above that low.
-            SQL += " AND LastPrice/Low52W <= " & Txt_Last_L52W_Ratio.Text
+            SQL += " AND LastPrice/Low52W <= " & Num(Txt_Last_L52W_Ratio)
         End If
         If Chk_Last_VS_H52W.Checked Then
             If Not IsNumeric(Txt_Last_H52W_Ratio.Text) Then
@@ -265,21 +272,21 @@ Partial Public Class Ctrl_DBSearch
             End If
             ' This is an upper bound on price over the 52-week high: 0.5 keeps stocks at or below
             ' half of that high.
-            SQL += " AND LastPrice/High52W <= " & Txt_Last_H52W_Ratio.Text
+            SQL += " AND LastPrice/High52W <= " & Num(Txt_Last_H52W_Ratio)
         End If
         If Chk_DnDaysFilter.Checked Then
             If Not IsNumeric(Txt_DnDays.Text) Then
                 MessageBox.Show("请输入正确的连续下跌天数。")
                 Return
             End If
-            SQL += " AND DnBarNum_D >= " & Txt_DnDays.Text
+            SQL += " AND DnBarNum_D >= " & Num(Txt_DnDays)
         End If
         If Chk_DnWeeksFilter.Checked Then
             If Not IsNumeric(Txt_DnWeeks.Text) Then
                 MessageBox.Show("请输入正确的连续下跌周数。")
                 Return
             End If
-            SQL += " AND DnBarNum_W >= " & Txt_DnWeeks.Text
+            SQL += " AND DnBarNum_W >= " & Num(Txt_DnWeeks)
         End If
         If Chk_InsiderBuyFilter.Checked Then
             If Not IsNumeric(Txt_InsiderBuyQty_Min.Text) Then
@@ -288,14 +295,14 @@ Partial Public Class Ctrl_DBSearch
             End If
             ' The buy quantity is compared without a sign change, so the buy and sell boxes use
             ' opposite sides of zero on the same column.
-            SQL += " AND I >= " & Txt_InsiderBuyQty_Min.Text
+            SQL += " AND I >= " & Num(Txt_InsiderBuyQty_Min)
         End If
         If Chk_InsiderSellFilter.Checked Then
             If Not IsNumeric(Txt_InsiderSellQty_Min.Text) Then
                 MessageBox.Show("请输入正确的内部卖出数量。")
                 Return
             End If
-            SQL += " AND I <= -" & Txt_InsiderSellQty_Min.Text
+            SQL += " AND I <= -" & Num(Txt_InsiderSellQty_Min)
         End If
         If Chk_HoldingFilter.Checked Then
             SQL += " AND H <> 0"
