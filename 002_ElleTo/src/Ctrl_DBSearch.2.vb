@@ -37,7 +37,7 @@ Partial Public Class Ctrl_DBSearch
 
         ' The grid's Tag and the failing cell's row and column go into the message to show which
         ' list and cell raised the error.
-        ShowErrorMsg("The error is from DgvSecList_DB tag=" & DgvSecList_DB.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowErrorMsg("The error is from DgvSecList_DB tag=" & DgvSecList_DB.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
 
     End Sub
 
