@@ -53,7 +53,8 @@ Public Class Jobs_Lists
     Public Sub ScreenerFilterFindsTheFittingSecuritiesAndTheGridSavesToCsv()
         UI.Run(Sub()
                    For Each S As SecurityClass In {New SecurityClass With {.Symbol = "CA.DBA", .CompanyName = "Dbsearch Alpha", .LastPrice = 1.5},
-                                  New SecurityClass With {.Symbol = "CA.DBB", .CompanyName = "Dbsearch Beta", .LastPrice = 20}}
+                                  New SecurityClass With {.Symbol = "CA.DBB", .CompanyName = "Dbsearch Beta", .LastPrice = 20},
+                                  New SecurityClass With {.Symbol = "CA.DBD", .CompanyName = "Dbsearch Delisted", .LastPrice = 1.5, .SysInfo = "DEFUNCT"}}
                        SecurityList_CA(S.Symbol) = S
                    Next
                    With MainForm_ATM.Panel_Search
@@ -65,6 +66,15 @@ Public Class Jobs_Lists
                        Dim Csv = Path.Combine(PublicVar_C.DataDir_C, "SecSearch", "Found.csv")
                        SecSearch.SaveDgvListToCSV(Csv, .DgvSecList_DB, True)
                        Assert.Equal({"Symbol", "CA.DBA"}, File.ReadAllLines(Csv))
+                       ' A delisted security stays out of a filter with OR too.
+                       .Txt_SQL.Text = "Symbol = 'CA.DBD' OR Symbol = 'CA.DBB'"
+                       Press(.Btn_DB_SearchDB)
+                       Assert.Equal({"CA.DBB"}, Symbols(.DgvSecList_DB))
+                       ' The filter form takes a price typed with a thousands separator.
+                       .Chk_SymbolFilter.Checked = True : .Txt_SymbolInclude.Text = "CA.DB" : .Txt_LastPrice_Max.Text = "1,000"
+                       Press(.Btn_DBSearch_Filter)
+                       .Chk_SymbolFilter.Checked = False
+                       Assert.Equal({"CA.DBA", "CA.DBB"}, Symbols(.DgvSecList_DB).OrderBy(Function(X) X))
                    End With
                End Sub)
     End Sub
