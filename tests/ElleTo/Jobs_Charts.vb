@@ -254,6 +254,12 @@ Public Class Jobs_Charts
                            With Forms.Frm_EditSecInfo
                                Assert.True(.Visible)
                                Assert.Equal("CA.EDTA", .Txt_Symbol.Text)
+                               ' A completed date with dots is refused before anything, the rename too, and the form stays.
+                               .Txt_NewSymbol.Text = "CA.EDTB" : .Txt_DDCompletedDate.Text = "2024.01.15"
+                               Press(.Btn_Save)
+                               Assert.True(.Visible)
+                               Assert.Equal("CA.EDTA", Sec.Symbol)
+                               .Txt_NewSymbol.Text = "" : .Txt_DDCompletedDate.Text = ""
                                .TxtUserNotes.Text = "watch, closely"
                                .TxtServerNotes.Text = "drill results"
                                Press(.Btn_Save)
