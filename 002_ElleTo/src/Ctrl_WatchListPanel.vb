@@ -75,11 +75,8 @@ Public Class Ctrl_WatchListPanel
     Private Sub TreeViewSector_CA_AfterLabelEdit(sender As Object, e As NodeLabelEditEventArgs) Handles TreeView_SectorUser.AfterLabelEdit
         Dim thisTreeView As TreeView = CType(sender, TreeView)
         Dim ctrNameList = Split(thisTreeView.Name, "_")   '取treeview.name 中的 服务器区分 CA US
-        Dim Symbol As String
         Dim Pre_SectorFullPath As String
         Dim Curr_SectorFullPath As String
-        Dim NumVal As Integer
-        Dim newRow As DataGridViewRow
 
         Try
             If thisTreeView.SelectedNode Is Nothing Then
@@ -123,20 +120,6 @@ Public Class Ctrl_WatchListPanel
 
                     '----- 02 Update NodeName in File
                     SaveSectorUserNameToFile(Pre_SectorFullPath, Curr_SectorFullPath, CurrentSectorList)  'Save Node Name to file
-
-                    '----- 03 Update Symbol in Sector File 
-                    If CurrentSectorList = "SectorUser" Then
-                        ' Every row in the grid is moved from the old sector path to the new one
-                        ' in the sector file. For a node just created by AddSector or AddSubSector
-                        ' the grid was cleared first, so nothing moves.
-                        NumVal = Get_ColumnNum("Symbol", Dgv_Sector)
-                        For Each newRow In Dgv_Sector.Rows
-                            Symbol = GetCellContentInDgvRow(Dgv_Sector, newRow.Index, "Symbol", NumVal)
-                            DelSymbolFromSector(Symbol, CurrentSectorList, Pre_SectorFullPath, CurrentSectorFile)   'Del Ticker from Pre_SectorFullPath
-                            AddSymbolToSector(Symbol, CurrentSectorList, Curr_SectorFullPath, CurrentSectorFile)  'Add Ticker to next Curr_SectorFullPath
-                        Next
-
-                    End If
 
 
                 End If
