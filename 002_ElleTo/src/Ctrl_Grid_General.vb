@@ -739,7 +739,7 @@ Public Class Ctrl_Grid_General
     ''' </summary>
     Private Sub MyDgv_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles MyDgv.DataError
         ShowErrorMsg("The error is from General dgv tag=" & MyDgv.Tag.ToString & vbCrLf _
-            & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+            & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 
 End Class

@@ -423,6 +423,6 @@ Public Class Ctrl_Grid_PreMkt
     Private Sub Dgv_Alert_PreMKT_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Dgv_Alert_PreMKT.DataError
         ' Handling DataError replaces the grid's default error dialog with this message. The Tag
         ' is "" from the designer, so ToString has a value.
-        ShowErrorMsg("The error is from PreMkt dgv tag=" & Dgv_Alert_PreMKT.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowErrorMsg("The error is from PreMkt dgv tag=" & Dgv_Alert_PreMKT.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 End Class

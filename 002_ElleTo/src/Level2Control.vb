@@ -393,18 +393,18 @@ Public Class Level2Control
     End Sub
 
     Private Sub Grid_Ask_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Grid_Ask.DataError
-        ShowMsgHandler.ShowErrorMsg("The error is from Grid_Ask tag=" & Grid_Ask.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowMsgHandler.ShowErrorMsg("The error is from Grid_Ask tag=" & Grid_Ask.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 
     Private Sub Grid_Bid_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Grid_Bid.DataError
-        ShowMsgHandler.ShowErrorMsg("The error is from Grid_Bid tag=" & Grid_Bid.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowMsgHandler.ShowErrorMsg("The error is from Grid_Bid tag=" & Grid_Bid.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 
     Private Sub Grid_AskByPrice_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Grid_AskByPrice.DataError
-        ShowMsgHandler.ShowErrorMsg("The error is from Grid_AskByPrice tag=" & Grid_AskByPrice.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowMsgHandler.ShowErrorMsg("The error is from Grid_AskByPrice tag=" & Grid_AskByPrice.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 
     Private Sub Grid_BidByPrice_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Grid_BidByPrice.DataError
-        ShowMsgHandler.ShowErrorMsg("The error is from Grid_BidByPrice tag=" & Grid_BidByPrice.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowMsgHandler.ShowErrorMsg("The error is from Grid_BidByPrice tag=" & Grid_BidByPrice.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 End Class
