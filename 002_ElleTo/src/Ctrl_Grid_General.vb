@@ -393,7 +393,7 @@ Public Class Ctrl_Grid_General
 
         If DragSymbol Is Nothing Then Exit Sub
         If DragSymbol.Length > 0 Then
-
+            If Panel_WatchList.TreeView_SectorUser.SelectedNode Is Nothing Then Exit Sub
             MyListName = Trim(Replace(Panel_WatchList.TreeView_SectorUser.SelectedNode.FullPath, vbCrLf, ""))
             SenderDgv = sender
             Call AddSymbolToSelectedSector(MyDgv, DragSymbol, MyListName)
