@@ -758,7 +758,7 @@ Module L1_C
                             Grid(E_Vol_AH_Column, ii).Value = mSecurity.Volume_AH.ToString
                         End If
                     Else
-                        If Grid(E_Vol_AH_Column, ii).Value.ToString <> Format(mSecurity.Volume_AH / 1000, "##,##0") Then
+                        If Grid(E_Vol_AH_Column, ii).Value Is Nothing OrElse Grid(E_Vol_AH_Column, ii).Value.ToString <> Format(mSecurity.Volume_AH / 1000, "##,##0") Then
                             Grid(E_Vol_AH_Column, ii).Value = Format(mSecurity.Volume_AH / 1000, "##,##0")
                         End If
                     End If
