@@ -265,6 +265,32 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
+    ' J48: a user sector renamed in the tree (after a click on it lists its symbols) takes its
+    ' sub-sector along, in the file and in the sub-sector's symbols.
+    <Fact>
+    Public Sub RenamedUserSectorTakesItsSubSectorAlong()
+        UI.Run(Sub()
+                   Dim SectorFile = PublicVar_C.DataDir_C & "\Sector\SectorUser.txt"
+                   File.WriteAllText(SectorFile, "Tech^^^^CA.RNA" & vbCrLf & "Tech\BioTech^^^^CA.RNB" & vbCrLf)
+                   GetSecurityFromSymbol("CA.RNA", True).SectorUser = "Tech"
+                   GetSecurityFromSymbol("CA.RNB", True).SectorUser = "Tech\BioTech"
+                   Try
+                       PickList("SectorUser")
+                       With Panel_WatchList.TreeView_SectorUser
+                           ClickNode(.Nodes(0))
+                           .SelectedNode = .Nodes(0)
+                           .LabelEdit = True
+                           .Nodes(0).BeginEdit()
+                           GetType(TreeView).GetMethod("OnAfterLabelEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Panel_WatchList.TreeView_SectorUser, {New NodeLabelEditEventArgs(.Nodes(0), "Ours")})
+                       End With
+                       Assert.Equal({"Ours^^^^CA.RNA", "Ours\BioTech^^^^CA.RNB"}, File.ReadAllLines(SectorFile))
+                       Assert.Equal("Ours\BioTech", GetSecurityFromSymbol("CA.RNB", False).SectorUser)
+                   Finally
+                       PutListBack()
+                   End Try
+               End Sub)
+    End Sub
+
     ' J48: the watch lists and user sectors the program wrote (with this machine's line ends) come
     ' back whole after switching the list box away and back, and after a restart, which reads
     ' them again: the lines after a recent-top line stay, the symbols show their sector (SectorU).
@@ -292,9 +318,12 @@ Public Class Jobs_Lists
                        Panel_WatchList.Cmb_WatchListSector.Text = "WatchList"
                        Assert.Equal({"Day", "RecentTopGain_CA", "Swing"}, TreeNames())
 
+                       ' An expired entry ahead of the kept one goes without leaving an empty entry.
+                       File.WriteAllText(WatchFile, File.ReadAllText(WatchFile).Replace("^^^^CA.WLA*", "^^^^CA.OLD*2020-01-02|CA.WLA*"))
                        TopListScan_User.RemoveExpiredSecFromRecentToplist(WatchFile)
                        LoadSectorUserFromFileToSecurity()
                        Assert.Equal({"RecentTopGain_CA", "Day", "Swing"}, File.ReadAllLines(WatchFile).Select(Function(L) L.Split("^"c)(0)))
+                       Assert.Equal("RecentTopGain_CA^^^^CA.WLA*" & Now.ToString("yyyy-MM-dd"), File.ReadAllLines(WatchFile)(0))
                        Panel_WatchList.Cmb_WatchListSector.Text = "SectorUser"
                        For Each Node As TreeNode In Panel_WatchList.TreeView_SectorUser.Nodes
                            ClickNode(Node)
