@@ -377,6 +377,9 @@ Public Class Jobs_Data
                        Assert.Equal({"1.25", "500", "2"}, {1, 2, 3}.Select(Function(c) CStr(L2.Grid_BidByPrice.Item(c, 0).Value)))
                        Assert.Equal({"1.26", "400", "3"}, {1, 2, 3}.Select(Function(c) CStr(L2.Grid_AskByPrice.Item(c, 0).Value)))
                        Assert.Equal("1.3", CStr(L2.Grid_AskByPrice.Item(1, 4).Value))
+                       ' A batch of trades whose first is of a symbol not asked for still brings the next.
+                       FromServer("TL", "TL,CA.NOTASKED,2,0,100,1727962262,1,2,TSX,0,,,^^TL,CA.LTWO,1.25,0,700,1727962262,1,2,TSX,0,,,")
+                       Assert.Equal({700L}, GetSecurityFromSymbol("CA.LTWO", False).ExcOrderList.Select(Function(T) T.Shares))
                        ' A click on the best bid puts its price into the window's order box.
                        Dim Cell = L2.Grid_BidByPrice.GetCellDisplayRectangle(1, 0, False)
                        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(L2.Grid_BidByPrice, {New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 2, Cell.Y + 2, 0)})
