@@ -57,9 +57,11 @@ Module FD_C
                 ' Collection.Add throws on a duplicate key, hence the Contains check. The first
                 ' symbol seen for a short ticker keeps the entry.
                 If Sec.ExChange = "CA" Then
-                    If PublicVar_C.CA_TickerList.Contains(Sec.TickerShort) = False Then
-                        PublicVar_C.CA_TickerList.Add(Sec.TickerShort, Symbol)
-                    End If
+                    SyncLock PublicVar_C.CA_TickerList.SyncRoot
+                        If PublicVar_C.CA_TickerList.Contains(Sec.TickerShort) = False Then
+                            PublicVar_C.CA_TickerList.Add(Sec.TickerShort, Symbol)
+                        End If
+                    End SyncLock
                 End If
 
                 .SubExChange = LineArrary(4)
