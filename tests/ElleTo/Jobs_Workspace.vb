@@ -75,6 +75,20 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
+    ' J73: the chat's pin moves the chat into its own window, shown, and back into the main window.
+    <Fact>
+    Public Sub ChatPinSeparatesAndMergesItsWindow()
+        UI.Run(Sub()
+                   Dim Own = ElleTo.My.MyProject.Forms.Frm_Chat
+                   Press(ChatRoom.Panel_Chat.Btn_ChangeParentWindow)
+                   Assert.Same(Own, ChatRoom.Panel_Chat.Parent)
+                   Assert.True(Own.Visible)
+                   Press(ChatRoom.Panel_Chat.Btn_ChangeParentWindow)
+                   Assert.Same(MainForm_ATM.Panel_Main, ChatRoom.Panel_Chat.Parent)
+                   Assert.False(Own.Visible)
+               End Sub)
+    End Sub
+
     ' The strategy editor on screen for the body; then no strategy is listed or kept.
     Private Shared Sub InTheStrategyEditor(Body As Action)
         Press(MainForm_ATM.Btn_Strategy)
