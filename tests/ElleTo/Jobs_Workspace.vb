@@ -268,6 +268,23 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
+    ' J09: an alert sound interval of 0 seconds, which the timer refuses, leaves the interval as it
+    ' was; the other settings are still saved.
+    <Fact>
+    Public Sub AlertSoundIntervalOfZeroIsNotTakenAndTheSettingsAreSaved()
+        UI.Run(Sub()
+                   Dim Saved = PublicVar_C.DataDir_C & "\Setting\AtomUserSettings.txt", Kept = PublicVar_C.User.AlertSoundInterval
+                   File.Delete(Saved)
+                   With MainForm_ATM
+                       ' The sound box as the start sets it from the user's setting (off), so the save keeps that.
+                       .Chk_AlertSound.Checked = False
+                       .Txt_AlertSoundInterval.Text = "0"
+                       Press(.Btn_SaveUserSettings)
+                       Assert.Equal({Kept * 1000, Kept}, {.TimerAlarmChk.Interval, CSng(File.ReadAllLines(Saved)(34))})
+                   End With
+               End Sub)
+    End Sub
+
     ' J69: row height and cell colours applied in the settings reach the grids; saved, reset and
     ' loaded back, the row height returns.
     <Fact>
