@@ -181,7 +181,7 @@ Module GeneralFunctions
             Dim mSecurity As SecurityClass = GetSecurityFromSymbol(sym, False)
             CtrlDetailWindow(DetailFormNum).Cmb_Symbol.Text = sym
             If CtrlDetailWindow(DetailFormNum).SeparateWindows Then
-                CtrlDetailWindow(DetailFormNum).ParentForm.BringToFront()
+                CtrlDetailWindow(DetailFormNum).ParentForm?.BringToFront()
             Else
                 CtrlDetailWindow(DetailFormNum).BringToFront()
             End If
