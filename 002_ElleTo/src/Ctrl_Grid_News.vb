@@ -375,7 +375,7 @@ Public Class Ctrl_Grid_News
                 Dim CurrSecurity As SecurityClass = PublicVar_C.GetSecurityFromSymbol(SelectedSymbol, False)
                 If CurrSecurity IsNot Nothing Then
                     If CtrlDetailNews.SeparateWindows = True Then
-                        CtrlDetailNews.ParentForm.BringToFront()
+                        CtrlDetailNews.ParentForm?.BringToFront()
                     Else
                         CtrlDetailNews.BringToFront()
                     End If
