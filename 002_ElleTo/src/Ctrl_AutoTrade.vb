@@ -222,6 +222,6 @@ Public Class Ctrl_AutoTrade
     Private Sub DgvAutoOrders_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Dgv_AutoOrders.DataError
         ' This replaces the grid's default error dialog with a message naming the row and column.
         ShowErrorMsg("The error is from Dgv_AutoOrders tag=" & Dgv_AutoOrders.Tag.ToString & vbCrLf &
-                    "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+                    "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 End Class

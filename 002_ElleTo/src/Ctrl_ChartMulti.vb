@@ -473,6 +473,6 @@ Public Class Ctrl_ChartMulti
 
 
     Private Sub Dgv_TestTD_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Dgv_TestTD.DataError
-        ShowErrorMsg("The error is from dgv_TestTD tag=" & Dgv_TestTD.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowErrorMsg("The error is from dgv_TestTD tag=" & Dgv_TestTD.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 End Class

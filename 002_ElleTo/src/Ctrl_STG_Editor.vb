@@ -336,6 +336,6 @@ Public Class Ctrl_STG_Editor
 
     Private Sub Dgv_StrategyList_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Dgv_StrategyList.DataError
         ' Grid data errors are routed here, tagged with the grid's Tag plus the row and column.
-        ShowErrorMsg("The error is from dgv tag=" & Dgv_StrategyList.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString)
+        ShowErrorMsg("The error is from dgv tag=" & Dgv_StrategyList.Tag.ToString & vbCrLf & "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString)
     End Sub
 End Class

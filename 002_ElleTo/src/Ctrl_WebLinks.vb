@@ -115,7 +115,7 @@ Public Class Ctrl_WebLinks
     Private Sub Dgv_WebLink_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles Dgv_WebLink.DataError
         Dim AStr As String
         AStr = "The error is from dgv tag=" & Dgv_WebLink.Tag.ToString() & vbCrLf &
-            "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.ToString()
+            "Row:" & e.RowIndex & " Col:" & e.ColumnIndex & " " & e.Exception.ToString()
         ShowMsgHandler.ShowErrorMsg(AStr)
 
     End Sub
