@@ -7,9 +7,11 @@ Public Class Frm_Chat
     End Sub
 
     Private Sub Frm_Chat_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Closing is cancelled and the form hidden, so this instance stays alive and registered.
-        e.Cancel = True
-        Me.Visible = False
+        ' The user's close is cancelled and the form hidden, so this instance stays alive and registered.
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Visible = False
+        End If
 
     End Sub
 End Class

@@ -3,10 +3,12 @@ Public Class Frm_WatchList
         FormsCollection.Forms.Add(Me)
     End Sub
     ''' <summary>
-    ''' Hiding rather than closing keeps this instance reusable after the user closes it.
+    ''' Hiding rather than closing keeps this instance reusable after the user closes it; another close goes ahead.
     ''' </summary>
     Private Sub Frm_WatchList_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        e.Cancel = True
-        Me.Visible = False
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Me.Visible = False
+        End If
     End Sub
 End Class
