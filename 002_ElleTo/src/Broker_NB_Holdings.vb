@@ -228,21 +228,21 @@ Module Broker_NB_Holdings
                                     PutHoldingIntoHoldingList(AccountNameBNB, C_NB.AllAccountHoldingList_BK, Holding)
                                 Next
                             End If
-                                ' Removal runs from the end, so RemoveAt does not shift entries
-                                ' that have not been checked yet.
-                                For i = CurrentAccount.AccountHoldingList.Count - 1 To 0 Step -1
-                                    If CurrentAccount.AccountHoldingList(i).NeedDelete = True Then
-                                        CurrentAccount.AccountHoldingList.RemoveAt(i)
-                                    End If
-                                Next
-                                For i = C_NB.AllAccountHoldingList_BK.Count - 1 To 0 Step -1
-                                    If C_NB.AllAccountHoldingList_BK.Item(i).NeedDelete = True Then
-                                        C_NB.AllAccountHoldingList_BK.RemoveAt(i)
-                                    End If
-                                Next
-                                If CurrentAccount.HoldingScanned = False Then
-                                    CurrentAccount.HoldingScanned = True
+                            ' Removal runs from the end, so RemoveAt does not shift entries
+                            ' that have not been checked yet.
+                            For i = CurrentAccount.AccountHoldingList.Count - 1 To 0 Step -1
+                                If CurrentAccount.AccountHoldingList(i).NeedDelete = True Then
+                                    CurrentAccount.AccountHoldingList.RemoveAt(i)
                                 End If
+                            Next
+                            For i = C_NB.AllAccountHoldingList_BK.Count - 1 To 0 Step -1
+                                If C_NB.AllAccountHoldingList_BK.Item(i).NeedDelete = True Then
+                                    C_NB.AllAccountHoldingList_BK.RemoveAt(i)
+                                End If
+                            Next
+                            If CurrentAccount.HoldingScanned = False Then
+                                CurrentAccount.HoldingScanned = True
+                            End If
                             iiii = 1
                         End With
                     Next

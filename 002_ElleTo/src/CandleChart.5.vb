@@ -10,7 +10,6 @@ Partial Public Class CandleChart
         ' drawn before.
         Const MarginX As Long = 2
         Const MarginY As Long = 2
-        Using LocalFont As New Font("Arial", 9)
         Dim ShowString As String = ""
         Dim ShowStringLength As Integer = 0
         Dim BarWidth = 15
@@ -201,7 +200,6 @@ Partial Public Class CandleChart
         End If
 
         TempBar = Nothing
-        End Using
     End Sub
 
     ''' <summary>
@@ -211,7 +209,6 @@ Partial Public Class CandleChart
     Private Sub DrawAvgInfo(ByRef g As Graphics)
         Const MarginX As Long = 2
         Const MarginY As Long = 2
-        Using LocalFont As New Font("Arial", 9)
         Dim ShowString As String = ""
         Dim TextLeft As Integer = 0
         If HST Is Nothing Then Exit Sub
@@ -317,7 +314,6 @@ Partial Public Class CandleChart
         End If
 
         TempBar = Nothing
-        End Using
     End Sub
 
     Private Sub PicPrice_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PicPrice.MouseDown

@@ -612,26 +612,26 @@ NextN:
         filePath = DataDir_C & "\News\News_" & exChange & ".txt"
         Dim lineStream As IO.StreamWriter = Nothing
         Try
-        lineStream = New IO.StreamWriter(filePath, False)
-        For Each News In NewsList
-            If News.Read Then iiii = 1
-            With News
-                NewsJoinStr = .NewsId & z & .Symbol & z & .ExChange & z & .NewsTimePrice & z & .NewsSource & z &
-                    .TimePublished & z & .TimeGetNews & z & .NewsTitle & z & .NewsLink & z & .Read & z & .Important & z & .Visible & z & .KeyWord & z & .Processed.ToString
-                lineStream.WriteLine(NewsJoinStr)
-            End With
-        Next
-        lineStream.Flush()
+            lineStream = New IO.StreamWriter(filePath, False)
+            For Each News In NewsList
+                If News.Read Then iiii = 1
+                With News
+                    NewsJoinStr = .NewsId & z & .Symbol & z & .ExChange & z & .NewsTimePrice & z & .NewsSource & z &
+                        .TimePublished & z & .TimeGetNews & z & .NewsTitle & z & .NewsLink & z & .Read & z & .Important & z & .Visible & z & .KeyWord & z & .Processed.ToString
+                    lineStream.WriteLine(NewsJoinStr)
+                End With
+            Next
+            lineStream.Flush()
         Finally
-        If lineStream IsNot Nothing Then lineStream.Close()
+            If lineStream IsNot Nothing Then lineStream.Close()
 
-        If exChange = "CA" Then
-            NewsFileInUse_CA = False
-        ElseIf exChange = "US" Then
-            NewsFileInUse_US = False
-        Else
-            NewsFileInUse_Important = False
-        End If
+            If exChange = "CA" Then
+                NewsFileInUse_CA = False
+            ElseIf exChange = "US" Then
+                NewsFileInUse_US = False
+            Else
+                NewsFileInUse_Important = False
+            End If
         End Try
     End Sub
     Public Sub LoadNewsFromFile(exChange As String) 'For the first time load up. 
