@@ -36,7 +36,7 @@ Partial Public Class Ctrl_Broker
     Public Delegate Sub PlaceOrderEventHandler(OrderMsg As String)
 
     Private Sub AccountInfoAll_BK_PlaceOrder(OrderMsg As String) Handles AccountInfoAll_BK.PlaceOrder
-        ' PlaceOrderFromAccount (Ctrl_Broker.3.vb) places this grid's NB, IB and TDUS cancels itself.
+        ' PlaceOrderFromAccount (Ctrl_Broker.LoadLoginAndBrowser.vb) places this grid's NB, IB and TDUS cancels itself.
         If OrderMsg.StartsWith("Cancel,") AndAlso {"NB", "IB", "TDUS"}.Contains(BKName) Then Exit Sub
         RaiseEvent PlaceOrder(OrderMsg)
     End Sub

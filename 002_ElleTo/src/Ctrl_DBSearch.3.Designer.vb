@@ -1,4 +1,0 @@
-Partial Class Ctrl_DBSearch
-    Inherits System.Windows.Forms.UserControl
-
-End Class
