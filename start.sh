@@ -16,10 +16,10 @@ set -euo pipefail
 cd "$(dirname "$0")"
 Root=$PWD
 Run=${ELLETO_RUN:-$Root/run}
-dotnet build 002_ElleTo/src/ElleTo.vbproj -nologo -v q
+dotnet build ElleTo/src/ElleTo.vbproj -nologo -v q
 # My.Settings' sites point at the stand-ins: stubs/BrokerSites on 8400 (the broker and news sites, each
 # under its real host's name) and the update site on the account server's file share.
-python3 - 002_ElleTo/src/MySettings.vb 002_ElleTo/src/bin/Debug/net48/ElleTo.exe.config <<'PY'
+python3 - ElleTo/src/MySettings.vb ElleTo/src/bin/Debug/net48/ElleTo.exe.config <<'PY'
 import re, sys
 Src, Config = sys.argv[1:]
 Sites = re.findall(r'DefaultSettingValueAttribute\("https://([^"]+)"\)>\s*Public Property (\w+)', open(Src).read())
@@ -48,5 +48,5 @@ printf '#!/bin/sh\nexec xdg-open "$@"\n' > "$Run/bin/explorer.exe" && chmod +x "
 mkdir -p "$Run/C:/Stock/ATMUpdater" && ln -sfn '../../../C:\Stock\ATMUpdater\ATMUpdater.exe' "$Run/C:/Stock/ATMUpdater/ATMUpdater.exe"
 cd "$Run"
 export TZDIR=$Run/zoneinfo MONO_REGISTRY_PATH=$Run/registry PATH=$Run/bin:$PATH
-Exe=$Root/002_ElleTo/src/bin/Debug/net48/ElleTo.exe
+Exe=$Root/ElleTo/src/bin/Debug/net48/ElleTo.exe
 if [ -n "${DISPLAY:-}" ]; then exec mono "$Exe" "$@"; else exec xvfb-run -a mono "$Exe" "$@"; fi
