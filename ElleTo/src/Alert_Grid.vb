@@ -12,7 +12,7 @@ Module Alert_Grid
         If AlertType = "News" Then
         Else
             For Each DGV_Row As DataGridViewRow In MyDgv.Rows
-                Symbol_Row = SharedFuncitons.GetSymbolInDgvRow(MyDgv, DGV_Row.Index, SymbolCol)
+                Symbol_Row = SharedFunctions.GetSymbolInDgvRow(MyDgv, DGV_Row.Index, SymbolCol)
                 If Symbol_Row = Symbol_Alert And (DGV_Row.Cells(TypeCol).Value = AlertType) Then
                     DGV_Row.Cells(SymbolCol).Style.BackColor = DGV_Row.DefaultCellStyle.BackColor
                     If AlertType = "Vol" Then Exit For

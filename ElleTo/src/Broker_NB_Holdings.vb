@@ -47,7 +47,7 @@ Module Broker_NB_Holdings
                 URL = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/accounts/assetsDetail?" & AccountNumList & "&realtimePrice=true"
                 ' The headers live on the shared client, so each call clears and rebuilds the full
                 ' set. Every request from this client carries these headers until the next Clear.
-                With Webfuncitons_C.MyHttpClient_C.DefaultRequestHeaders
+                With WebFunctions_C.MyHttpClient_C.DefaultRequestHeaders
                     .Clear()
                     .Add("Accept", "application/json, text/plain, */*")
                     .Add("Accept-Encoding", "gzip, deflate, br")
@@ -79,7 +79,7 @@ Module Broker_NB_Holdings
                     .Version = New Version(2, 0)
                     .RequestUri = New Uri(URL)
                 End With
-                Dim HttpRsp As HttpResponseMessage = Await Webfuncitons_C.MyHttpClient_C.SendAsync(HttpReqMessage_C)
+                Dim HttpRsp As HttpResponseMessage = Await WebFunctions_C.MyHttpClient_C.SendAsync(HttpReqMessage_C)
                 Dim s As String = Await HttpRsp.Content.ReadAsStringAsync()
                 ' Cookies set by the response are merged back into the broker's cookie string, so
                 ' the next request sends the refreshed session.
@@ -277,7 +277,7 @@ Module Broker_NB_Holdings
             Dim URL As String
             ' Unlike the all-accounts request, this URL has no realtimePrice parameter.
             URL = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/accounts/assetsDetail?acctNo=" & ACN
-            With Webfuncitons_C.MyHttpClient_C.DefaultRequestHeaders
+            With WebFunctions_C.MyHttpClient_C.DefaultRequestHeaders
                 .Clear()
                 .Add("Accept", "application/json, text/plain, */*")
                 .Add("Accept-Encoding", "gzip, deflate, br")
@@ -308,7 +308,7 @@ Module Broker_NB_Holdings
                 .RequestUri = New Uri(URL)
             End With
             Try
-                Dim HttpRsp As HttpResponseMessage = Await Webfuncitons_C.MyHttpClient_C.SendAsync(HttpReqMessage_C)
+                Dim HttpRsp As HttpResponseMessage = Await WebFunctions_C.MyHttpClient_C.SendAsync(HttpReqMessage_C)
                 Dim s As String = Await HttpRsp.Content.ReadAsStringAsync()
                 GetCookieFromHeaders(HttpRsp, Broker.CookieCollection, Broker.Domain, Broker.CookieStr)
                 Broker.HttpRspStr_Holdings = s

@@ -308,7 +308,7 @@ Module Broker_NB_OrderProcess
                     headers.Add("UserAgent", cfg.NBDB_User_Agent)
                     ' Each request gets a new x-request-id. The token and the cookie string
                     ' are read from BK at this moment, after any earlier cookie sync.
-                    headers.Add("x-request-id", Sharedfuncitons.GetCorrelationID_Random)
+                    headers.Add("x-request-id", SharedFunctions.GetCorrelationID_Random)
                     headers.Add("authorization", "Bearer " & BK.Token_Auth)
                     headers.Add("Cookie", BK.CookieStr)
 
@@ -337,7 +337,7 @@ Module Broker_NB_OrderProcess
 
                     '------------ To handle the cookie sync
 
-                    Call Webfuncitons_C.GetCookieFromHeaders(MyResponseMessage, BK.CookieCollection, BK.Domain, BK.CookieStr)
+                    Call WebFunctions_C.GetCookieFromHeaders(MyResponseMessage, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
                     BK.HttpRspStr_Order = MyResponseString ' The returned string has constains of quote
 
@@ -495,7 +495,7 @@ Module Broker_NB_OrderProcess
                     headers2.Add("x-client-hash", cfg.NBDB_X_Client_Hash)
                     headers2.Add("x-client-version", cfg.NBDB_X_Client_Version)
                     headers2.Add("UserAgent", cfg.NBDB_User_Agent)
-                    headers2.Add("x-request-id", Sharedfuncitons.GetCorrelationID_Random)
+                    headers2.Add("x-request-id", SharedFunctions.GetCorrelationID_Random)
                     headers2.Add("authorization", "Bearer " & BK.Token_Auth)
                     headers2.Add("Cookie", BK.CookieStr)
 
@@ -518,7 +518,7 @@ Module Broker_NB_OrderProcess
 
                     '------------ To handle the cookie sync
 
-                    Call Webfuncitons_C.GetCookieFromHeaders(MyResponseMessage2, BK.CookieCollection, BK.Domain, BK.CookieStr)
+                    Call WebFunctions_C.GetCookieFromHeaders(MyResponseMessage2, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
                     BK.HttpRspStr_Order = MyResponseString2
                     ' An empty send reply shows a message box and ends the method without the
@@ -769,7 +769,7 @@ Module Broker_NB_OrderProcess
                     headers.Add("x-client-hash", cfg.NBDB_X_Client_Hash)
                     headers.Add("x-client-version", cfg.NBDB_X_Client_Version)
                     headers.Add("UserAgent", cfg.NBDB_User_Agent)
-                    headers.Add("x-request-id", Sharedfuncitons.GetCorrelationID_Random)
+                    headers.Add("x-request-id", SharedFunctions.GetCorrelationID_Random)
                     headers.Add("authorization", "Bearer " & BK.Token_Auth)
                     headers.Add("Cookie", BK.CookieStr)
 
@@ -792,7 +792,7 @@ Module Broker_NB_OrderProcess
 
                     '------------ To handle the cookie sync
 
-                    Call Webfuncitons_C.GetCookieFromHeaders(MyResponseMessage, BK.CookieCollection, BK.Domain, BK.CookieStr)
+                    Call WebFunctions_C.GetCookieFromHeaders(MyResponseMessage, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
                     BK.HttpRspStr_Order = MyResponseString ' The returned string has constains of quote
 
@@ -970,7 +970,7 @@ Module Broker_NB_OrderProcess
                     headers2.Add("x-client-hash", cfg.NBDB_X_Client_Hash)
                     headers2.Add("x-client-version", cfg.NBDB_X_Client_Version)
                     headers2.Add("UserAgent", cfg.NBDB_User_Agent)
-                    headers2.Add("x-request-id", Sharedfuncitons.GetCorrelationID_Random)
+                    headers2.Add("x-request-id", SharedFunctions.GetCorrelationID_Random)
                     headers2.Add("authorization", "Bearer " & BK.Token_Auth)
                     headers2.Add("Cookie", BK.CookieStr)
 
@@ -993,7 +993,7 @@ Module Broker_NB_OrderProcess
 
                     '------------ To handle the cookie sync
 
-                    Call Webfuncitons_C.GetCookieFromHeaders(MyResponseMessage2, BK.CookieCollection, BK.Domain, BK.CookieStr)
+                    Call WebFunctions_C.GetCookieFromHeaders(MyResponseMessage2, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
                     BK.HttpRspStr_Order = MyResponseString2
                     iiii = 1
@@ -1105,7 +1105,7 @@ Module Broker_NB_OrderProcess
         headers.Add("sec-fetch-mode", "cors")
         headers.Add("sec-fetch-site", "same-site")
 
-        headers.Add("x-request-id", Sharedfuncitons.GetCorrelationID_Random)
+        headers.Add("x-request-id", SharedFunctions.GetCorrelationID_Random)
         headers.Add("authorization", "Bearer " & BK.Token_Auth)
         headers.Add("x-client-hash", cfg.NBDB_X_Client_Hash)
         headers.Add("x-client-version", cfg.NBDB_X_Client_Version)
@@ -1131,7 +1131,7 @@ Module Broker_NB_OrderProcess
 
             '------------ To handle the cookie sync
 
-            Call Webfuncitons_C.GetCookieFromHeaders(MyResponseCancel, BK.CookieCollection, BK.Domain, BK.CookieStr)
+            Call WebFunctions_C.GetCookieFromHeaders(MyResponseCancel, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
             BK.HttpRspStr_Other = MyResponseString
             iiii = 1
@@ -1161,7 +1161,7 @@ Module Broker_NB_OrderProcess
             headers.Add("x-client-hash", cfg.NBDB_X_Client_Hash)
             headers.Add("x-client-version", cfg.NBDB_X_Client_Version)
             headers.Add("UserAgent", cfg.NBDB_User_Agent)
-            headers.Add("x-request-id", Sharedfuncitons.GetCorrelationID_Random)
+            headers.Add("x-request-id", SharedFunctions.GetCorrelationID_Random)
             headers.Add("authorization", "Bearer " & BK.Token_Auth)
             headers.Add("Cookie", BK.CookieStr)
 
@@ -1186,7 +1186,7 @@ Module Broker_NB_OrderProcess
 
                 '------------ To handle the cookie sync
 
-                Call Webfuncitons_C.GetCookieFromHeaders(MyResponse_Cancel, BK.CookieCollection, BK.Domain, BK.CookieStr)
+                Call WebFunctions_C.GetCookieFromHeaders(MyResponse_Cancel, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
                 BK.HttpRspStr_Other = MyResponseString2
 

@@ -226,7 +226,7 @@ Module Broker_NB_OrderStatus
 
             ' The client is shared, so its default headers are cleared and rebuilt before each
             ' request with the current cookie and token.
-            With Webfuncitons_C.MyHttpClient_C.DefaultRequestHeaders
+            With WebFunctions_C.MyHttpClient_C.DefaultRequestHeaders
                 .Clear()
                 .Add("Accept", "application/json, text/plain, */*")
                 .Add("Accept-Encoding", "gzip, deflate, br")
@@ -253,13 +253,13 @@ Module Broker_NB_OrderStatus
 
 
             End With
-            Webfuncitons_C.HttpReqMessage_C = New System.Net.Http.HttpRequestMessage
-            With Webfuncitons_C.HttpReqMessage_C
+            WebFunctions_C.HttpReqMessage_C = New System.Net.Http.HttpRequestMessage
+            With WebFunctions_C.HttpReqMessage_C
                 .Method = System.Net.Http.HttpMethod.Get
                 .Version = New System.Version(2, 0)
                 .RequestUri = New Uri(requrl)
             End With
-            Dim httpResponse = Await Webfuncitons_C.MyHttpClient_C.SendAsync(Webfuncitons_C.HttpReqMessage_C)
+            Dim httpResponse = Await WebFunctions_C.MyHttpClient_C.SendAsync(WebFunctions_C.HttpReqMessage_C)
             Dim rspstr As String = Await httpResponse.Content.ReadAsStringAsync
 
             Dim xx = BK.CookieCollection
@@ -304,7 +304,7 @@ Line_Exit:
 
         Dim requrl = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/orders?acctNo=" & AccNum
 
-        With Webfuncitons_C.MyHttpClient_C.DefaultRequestHeaders
+        With WebFunctions_C.MyHttpClient_C.DefaultRequestHeaders
             .Clear()
             .Add("Accept", "application/json, text/plain, */*")
             .Add("Accept-Encoding", "gzip, deflate, br")
@@ -331,13 +331,13 @@ Line_Exit:
 
 
         End With
-        Webfuncitons_C.HttpReqMessage_C = New System.Net.Http.HttpRequestMessage
-        With Webfuncitons_C.HttpReqMessage_C
+        WebFunctions_C.HttpReqMessage_C = New System.Net.Http.HttpRequestMessage
+        With WebFunctions_C.HttpReqMessage_C
             .Method = System.Net.Http.HttpMethod.Get
             .Version = New System.Version(2, 0)
             .RequestUri = New Uri(requrl)
         End With
-        Dim httpResponse = Await Webfuncitons_C.MyHttpClient_C.SendAsync(Webfuncitons_C.HttpReqMessage_C)
+        Dim httpResponse = Await WebFunctions_C.MyHttpClient_C.SendAsync(WebFunctions_C.HttpReqMessage_C)
         Dim rspstr As String = Await httpResponse.Content.ReadAsStringAsync
 
         Dim xx = BK.CookieCollection

@@ -23,7 +23,7 @@ Module CanadianInsider
     ''' </summary>
     Public Sub GetInsiderTopFilers_Http()
         Try
-            Dim PageStr As String = Webfuncitons_C.MyHttpClient_C.GetStringAsync(Url_TopFilers).ConfigureAwait(False).GetAwaiter().GetResult()
+            Dim PageStr As String = WebFunctions_C.MyHttpClient_C.GetStringAsync(Url_TopFilers).ConfigureAwait(False).GetAwaiter().GetResult()
             HttpStr_Insider = GetInsiderTable(PageStr, "<table")
         Catch ex As Exception
             HttpStr_Insider = ""

@@ -44,19 +44,19 @@ Partial Public Class CandleChart
                 Row = Row + WordSpace
 
                 e.Graphics.DrawString("H:", BarInfoFont, Brush_BarInfoText, 0, Row)
-                e.Graphics.DrawString(SharedFuncitons.FormatPrice(.High.ToString), BarInfoFont, Brush_BarInfoText, LeftWordPosition, Row)
+                e.Graphics.DrawString(SharedFunctions.FormatPrice(.High.ToString), BarInfoFont, Brush_BarInfoText, LeftWordPosition, Row)
                 Row = Row + WordSpace
 
                 e.Graphics.DrawString("O:", BarInfoFont, Brush_BarInfoText, 0, Row)
-                e.Graphics.DrawString(SharedFuncitons.FormatPrice(.Open.ToString), BarInfoFont, Brush_BarInfoText, LeftWordPosition, Row)
+                e.Graphics.DrawString(SharedFunctions.FormatPrice(.Open.ToString), BarInfoFont, Brush_BarInfoText, LeftWordPosition, Row)
                 Row = Row + WordSpace
 
                 e.Graphics.DrawString("C:", BarInfoFont, Brush_BarInfoText, 0, Row)
-                e.Graphics.DrawString(SharedFuncitons.FormatPrice(.Close.ToString), BarInfoFont, Brush_BarInfoText, LeftWordPosition, Row)
+                e.Graphics.DrawString(SharedFunctions.FormatPrice(.Close.ToString), BarInfoFont, Brush_BarInfoText, LeftWordPosition, Row)
                 Row = Row + WordSpace
 
                 e.Graphics.DrawString("L:", BarInfoFont, Brush_BarInfoText, 0, Row)
-                e.Graphics.DrawString(SharedFuncitons.FormatPrice(.Low.ToString), BarInfoFont, Brush_BarInfoText, LeftWordPosition, Row)
+                e.Graphics.DrawString(SharedFunctions.FormatPrice(.Low.ToString), BarInfoFont, Brush_BarInfoText, LeftWordPosition, Row)
                 ' The average column restarts at the volume row. Each enabled average moves down
                 ' one row before drawing, so the first one shown lines up with "H:".
                 Row = NumberRow
@@ -64,31 +64,31 @@ Partial Public Class CandleChart
                 If HST.Avg1Enabled Then
                     Row = Row + WordSpace
                     e.Graphics.DrawString("M" & CStr(HST.Avg1Ts) & ":", BarInfoFont, Brush_Avg1Str, LeftWordPositionAvg, Row)
-                    e.Graphics.DrawString(SharedFuncitons.FormatPrice(.Avg1.ToString), BarInfoFont, Brush_Avg1Str, LeftNumberPositionAvg, Row)
+                    e.Graphics.DrawString(SharedFunctions.FormatPrice(.Avg1.ToString), BarInfoFont, Brush_Avg1Str, LeftNumberPositionAvg, Row)
                 End If
 
                 If HST.Avg2Enabled Then
                     Row = Row + WordSpace
                     e.Graphics.DrawString("M" & CStr(HST.Avg2Ts) & ":", BarInfoFont, Brush_Avg2Str, LeftWordPositionAvg, Row)
-                    e.Graphics.DrawString(SharedFuncitons.FormatPrice(.Avg2.ToString), BarInfoFont, Brush_Avg2Str, LeftNumberPositionAvg, Row)
+                    e.Graphics.DrawString(SharedFunctions.FormatPrice(.Avg2.ToString), BarInfoFont, Brush_Avg2Str, LeftNumberPositionAvg, Row)
                 End If
 
                 If HST.Avg3Enabled Then
                     Row = Row + WordSpace
                     e.Graphics.DrawString("M" & CStr(HST.Avg3Ts) & ":", BarInfoFont, Brush_Avg3Str, LeftWordPositionAvg, Row)
-                    e.Graphics.DrawString(SharedFuncitons.FormatPrice(.Avg3.ToString), BarInfoFont, Brush_Avg3Str, LeftNumberPositionAvg, Row)
+                    e.Graphics.DrawString(SharedFunctions.FormatPrice(.Avg3.ToString), BarInfoFont, Brush_Avg3Str, LeftNumberPositionAvg, Row)
                 End If
 
                 If HST.Avg4Enabled Then
                     Row = Row + WordSpace
                     e.Graphics.DrawString("M" & CStr(HST.Avg4Ts) & ":", BarInfoFont, Brush_Avg4Str, LeftWordPositionAvg, Row)
-                    e.Graphics.DrawString(SharedFuncitons.FormatPrice(.Avg4.ToString), BarInfoFont, Brush_Avg4Str, LeftNumberPositionAvg, Row)
+                    e.Graphics.DrawString(SharedFunctions.FormatPrice(.Avg4.ToString), BarInfoFont, Brush_Avg4Str, LeftNumberPositionAvg, Row)
                 End If
 
                 If HST.Avg5Enabled Then
                     Row = Row + WordSpace
                     e.Graphics.DrawString("M" & CStr(HST.Avg5Ts) & ":", BarInfoFont, Brush_Avg5Str, LeftWordPositionAvg, Row)
-                    e.Graphics.DrawString(SharedFuncitons.FormatPrice(.Avg5.ToString), BarInfoFont, Brush_Avg5Str, LeftNumberPositionAvg, Row)
+                    e.Graphics.DrawString(SharedFunctions.FormatPrice(.Avg5.ToString), BarInfoFont, Brush_Avg5Str, LeftNumberPositionAvg, Row)
                 End If
 
 

@@ -374,9 +374,9 @@ Partial Public Class CandleChart
                 NewsBrush = BrushYellow
             End If
 
-            ' A diamond when SharedFuncitons.IsSedar accepts the news type, else a dot, both
+            ' A diamond when SharedFunctions.IsSedar accepts the news type, else a dot, both
             ' at the top edge.
-            If SharedFuncitons.IsSedar(tmpBar.NewsType) Then
+            If SharedFunctions.IsSedar(tmpBar.NewsType) Then
                 g.DrawString("♦", NewsFont, NewsBrush, barCentre, -5, NewsStringFormat)
             Else
                 g.DrawString("●", NewsFont, NewsBrush, barCentre, -5, NewsStringFormat)

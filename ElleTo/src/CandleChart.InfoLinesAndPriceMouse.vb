@@ -38,19 +38,19 @@ Partial Public Class CandleChart
         ' path.
         Brush_LastPrice = New SolidBrush(Color_LastPrice)
         TextLeft = 29 * PublicVar_C.MySetting.ScreenRatio
-        ShowString = "$" & SharedFuncitons.FormatPrice(LastPrice.ToString)
+        ShowString = "$" & SharedFunctions.FormatPrice(LastPrice.ToString)
         g1.DrawString(ShowString, BarInfoFont, Brush_LastPrice, TextLeft, TextTop)
         ' The text width is estimated as 8 pixels per character, scaled by ScreenRatio. For
         ' example, "$12.34" takes 6 × 8 = 48 pixels at ratio 1.
         TextLeft += ShowString.Length * 8 * PublicVar_C.MySetting.ScreenRatio
         If Change > 0 Then
-            ShowString = "+" & SharedFuncitons.FormatPrice(Change.ToString)
+            ShowString = "+" & SharedFunctions.FormatPrice(Change.ToString)
         Else
-            ShowString = SharedFuncitons.FormatPrice(Change.ToString)
+            ShowString = SharedFunctions.FormatPrice(Change.ToString)
         End If
         g1.DrawString(ShowString, BarInfoFont, Brush_LastPrice, TextLeft, TextTop)
         TextLeft += ShowString.Length * 8 * PublicVar_C.MySetting.ScreenRatio
-        ShowString = SharedFuncitons.FormatPrice(BidPrice.ToString) & "/" & SharedFuncitons.FormatPrice(AskPrice.ToString)
+        ShowString = SharedFunctions.FormatPrice(BidPrice.ToString) & "/" & SharedFunctions.FormatPrice(AskPrice.ToString)
         g1.DrawString(ShowString, BarInfoFont, Brush_Price, TextLeft, TextTop)
         TextLeft += ShowString.Length * 8 * PublicVar_C.MySetting.ScreenRatio
         Brush_LastPrice.Dispose()
@@ -78,14 +78,14 @@ Partial Public Class CandleChart
         '畫Volume
         g1.DrawString("V:", BarInfoFont, Brush_Price, TextLeft, TextTop)
         TextLeft += 12 * PublicVar_C.MySetting.ScreenRatio
-        g1.DrawString(SharedFuncitons.FormatSize(TempBar.Volume, "").Replace(" ", ""), BarInfoFont, Brush_Price, TextLeft, TextTop)
+        g1.DrawString(SharedFunctions.FormatSize(TempBar.Volume, "").Replace(" ", ""), BarInfoFont, Brush_Price, TextLeft, TextTop)
 
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         '畫Open price
         TextLeft += 50 * PublicVar_C.MySetting.ScreenRatio
         g1.DrawString("O:", BarInfoFont, Brush_Price, TextLeft, TextTop)
         TextLeft += 12 * PublicVar_C.MySetting.ScreenRatio
-        g1.DrawString(SharedFuncitons.FormatPrice(TempBar.Open.ToString), BarInfoFont, Brush_Price, TextLeft, TextTop)
+        g1.DrawString(SharedFunctions.FormatPrice(TempBar.Open.ToString), BarInfoFont, Brush_Price, TextLeft, TextTop)
 
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -93,19 +93,19 @@ Partial Public Class CandleChart
         TextLeft += 47 * PublicVar_C.MySetting.ScreenRatio
         g1.DrawString("H:", BarInfoFont, Brush_Price, TextLeft, TextTop)
         TextLeft += 12 * PublicVar_C.MySetting.ScreenRatio
-        g1.DrawString(SharedFuncitons.FormatPrice(TempBar.High.ToString), BarInfoFont, Brush_Price, TextLeft, TextTop)
+        g1.DrawString(SharedFunctions.FormatPrice(TempBar.High.ToString), BarInfoFont, Brush_Price, TextLeft, TextTop)
         '''''''''''''''''''''''''''''''''''''''''''''''''''
         '畫Low
         TextLeft += 47 * PublicVar_C.MySetting.ScreenRatio
         g1.DrawString("L:", BarInfoFont, Brush_Price, TextLeft, TextTop)
         TextLeft += 12 * PublicVar_C.MySetting.ScreenRatio
-        g1.DrawString(SharedFuncitons.FormatPrice(TempBar.Low.ToString), BarInfoFont, Brush_Price, TextLeft, TextTop)
+        g1.DrawString(SharedFunctions.FormatPrice(TempBar.Low.ToString), BarInfoFont, Brush_Price, TextLeft, TextTop)
         '''''''''''''''''''''''''''''''''''''''''''''''''''
         '畫Close
         TextLeft += 47 * PublicVar_C.MySetting.ScreenRatio
         g1.DrawString("C:", BarInfoFont, Brush_Price, TextLeft, TextTop)
         TextLeft += 12 * PublicVar_C.MySetting.ScreenRatio
-        g1.DrawString(SharedFuncitons.FormatPrice(TempBar.Close.ToString), BarInfoFont, Brush_Price, TextLeft, TextTop)
+        g1.DrawString(SharedFunctions.FormatPrice(TempBar.Close.ToString), BarInfoFont, Brush_Price, TextLeft, TextTop)
         '''''''''''''''''''''''''''''''''''''''''''''''''''
         '畫Average1
         If HST.Avg1Enabled Then
@@ -124,7 +124,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g1.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg1.ToString), BarInfoFont, Brush_Avg1Str, TextLeft, TextTop)
+            g1.DrawString(SharedFunctions.FormatPrice(TempBar.Avg1.ToString), BarInfoFont, Brush_Avg1Str, TextLeft, TextTop)
         End If
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -142,7 +142,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g1.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg2.ToString), BarInfoFont, Brush_Avg2Str, TextLeft, TextTop)
+            g1.DrawString(SharedFunctions.FormatPrice(TempBar.Avg2.ToString), BarInfoFont, Brush_Avg2Str, TextLeft, TextTop)
         End If
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -160,7 +160,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g1.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg3.ToString), BarInfoFont, Brush_Avg3Str, TextLeft, TextTop)
+            g1.DrawString(SharedFunctions.FormatPrice(TempBar.Avg3.ToString), BarInfoFont, Brush_Avg3Str, TextLeft, TextTop)
         End If
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -178,7 +178,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g1.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg4.ToString), BarInfoFont, Brush_Avg4Str, TextLeft, TextTop)
+            g1.DrawString(SharedFunctions.FormatPrice(TempBar.Avg4.ToString), BarInfoFont, Brush_Avg4Str, TextLeft, TextTop)
         End If
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -196,7 +196,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g1.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg5.ToString), BarInfoFont, Brush_Avg5Str, TextLeft, TextTop)
+            g1.DrawString(SharedFunctions.FormatPrice(TempBar.Avg5.ToString), BarInfoFont, Brush_Avg5Str, TextLeft, TextTop)
         End If
 
         TempBar = Nothing
@@ -238,7 +238,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg1.ToString), BarInfoFont, Brush_Avg1Str, TextLeft, LineHeight)
+            g.DrawString(SharedFunctions.FormatPrice(TempBar.Avg1.ToString), BarInfoFont, Brush_Avg1Str, TextLeft, LineHeight)
         End If
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -256,7 +256,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg2.ToString), BarInfoFont, Brush_Avg2Str, TextLeft, LineHeight)
+            g.DrawString(SharedFunctions.FormatPrice(TempBar.Avg2.ToString), BarInfoFont, Brush_Avg2Str, TextLeft, LineHeight)
         End If
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -274,7 +274,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg3.ToString), BarInfoFont, Brush_Avg3Str, TextLeft, LineHeight)
+            g.DrawString(SharedFunctions.FormatPrice(TempBar.Avg3.ToString), BarInfoFont, Brush_Avg3Str, TextLeft, LineHeight)
         End If
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -292,7 +292,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg4.ToString), BarInfoFont, Brush_Avg4Str, TextLeft, LineHeight)
+            g.DrawString(SharedFunctions.FormatPrice(TempBar.Avg4.ToString), BarInfoFont, Brush_Avg4Str, TextLeft, LineHeight)
         End If
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -310,7 +310,7 @@ Partial Public Class CandleChart
                 End If
             End If
             TextLeft += avgNumLength
-            g.DrawString(SharedFuncitons.FormatPrice(TempBar.Avg5.ToString), BarInfoFont, Brush_Avg5Str, TextLeft, LineHeight)
+            g.DrawString(SharedFunctions.FormatPrice(TempBar.Avg5.ToString), BarInfoFont, Brush_Avg5Str, TextLeft, LineHeight)
         End If
 
         TempBar = Nothing
@@ -444,7 +444,7 @@ Partial Public Class CandleChart
             ' The price is read from Y as the top of the price range minus pixels divided by
             ' pixels per price. For example, PriceRangeHigh 120, PixlsPerPrice 4 and y 80 give
             ' 100. The > 0 test keeps the division from running on an unset scale.
-            If PixlsPerPrice > 0 Then lblPriceTag.Text = (SharedFuncitons.FormatPrice((PriceRangeHigh - (e.Y / PixlsPerPrice)).ToString))
+            If PixlsPerPrice > 0 Then lblPriceTag.Text = (SharedFunctions.FormatPrice((PriceRangeHigh - (e.Y / PixlsPerPrice)).ToString))
             lblPriceTag.BringToFront()
             If MouseBarNum >= 0 AndAlso MouseBarNum <= HST.Bars.Count - 1 Then
 

@@ -244,7 +244,7 @@ Public Class Class_SocketClient
             ' Later failures reconnect after ReConnectIntevel.
             If IsFirstTimeConnect Then
                 RaiseEvent CannotConnect(ServerName, ServerName & " Cannot Be Connected.")
-                SharedFuncitons.Delay(2000)
+                SharedFunctions.Delay(2000)
                 MessageBox.Show("Cannot connect to " & ServerName & ". Please try later.")
             Else
                 Task.Delay(ReConnectIntevel).ContinueWith(Sub(t) ReConnectToServer())

@@ -17,7 +17,7 @@ Module CommWith_ASM
         ' the client IP as two more "||"-separated fields.
         Dim SendStr_UserLogIn As String = PublicVar_C.User.UserName & "||UserLogIn||" &
                 PublicVar_C.User.PassWord & "||" & PublicVar_C.myIp.ToString()
-        Dim res_LogIn As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_UserLogIn, Webfuncitons_C.MyHttpClient_C)
+        Dim res_LogIn As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_UserLogIn, WebFunctions_C.MyHttpClient_C)
         Return res_LogIn
 
     End Function
@@ -119,7 +119,7 @@ Module CommWith_ASM
 
     Public Sub ReqUserInfo()
         Dim SendStr_ReqUserInfo As String = PublicVar_C.User.UserName & "||ReqUserInfo"
-        Dim res_ReqUserInfo As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_ReqUserInfo, Webfuncitons_C.MyHttpClient_C)
+        Dim res_ReqUserInfo As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_ReqUserInfo, WebFunctions_C.MyHttpClient_C)
 
         Dim parts As String() = res_ReqUserInfo.Split("|")
         If parts.Length >= 2 AndAlso parts(0) = "UserInfo" Then
@@ -131,7 +131,7 @@ Module CommWith_ASM
 
     Public Sub ReqNBDB_Json()
         Dim SendStr_Req As String = PublicVar_C.User.UserName & "||ReqNBDB_Json"
-        Dim res_Req As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_Req, Webfuncitons_C.MyHttpClient_C)
+        Dim res_Req As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_Req, WebFunctions_C.MyHttpClient_C)
 
         ' Only the text between the first and second "|" is used.
         Dim parts As String() = res_Req.Split("|")
@@ -190,7 +190,7 @@ Module CommWith_ASM
 
     Public Sub ReqUserSettings()
         Dim SendStr_ReqUserSettings As String = PublicVar_C.User.UserName & "||ReqUserSettings"
-        Dim res_ReqUserInfo As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_ReqUserSettings, Webfuncitons_C.MyHttpClient_C)
+        Dim res_ReqUserInfo As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_ReqUserSettings, WebFunctions_C.MyHttpClient_C)
 
         Dim parts As String() = res_ReqUserInfo.Split("|")
         If parts.Length >= 2 AndAlso parts(0) = "UserSettings" Then
@@ -201,14 +201,14 @@ Module CommWith_ASM
     Public Sub UpdateUserSettingsToServer(SendStr_UserSettings As String)
         ' The settings text is appended unchanged after "||UpdateUserSettings||".
         Dim SendStr_UpdateUserSettings As String = PublicVar_C.User.UserName & "||UpdateUserSettings||" & SendStr_UserSettings
-        Dim res_UserLogIn As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_UpdateUserSettings, Webfuncitons_C.MyHttpClient_C)
+        Dim res_UserLogIn As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_UpdateUserSettings, WebFunctions_C.MyHttpClient_C)
         PublicVar_C.iiii = 1
     End Sub
 
     Public Sub ReqHolidays_CA()
 
         Dim SendStr_ReqHolidays_CA As String = PublicVar_C.User.UserName & "||ReqHolidays_CA"
-        Dim resp As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_ReqHolidays_CA, Webfuncitons_C.MyHttpClient_C)
+        Dim resp As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_ReqHolidays_CA, WebFunctions_C.MyHttpClient_C)
         Dim parts As String() = resp.Split("|")
 
         If parts.Length >= 2 AndAlso parts(0) = "Holidays_CA" Then
@@ -220,7 +220,7 @@ Module CommWith_ASM
     Public Sub ReqHolidays_US()
 
         Dim SendStr_ReqHolidays_US As String = PublicVar_C.User.UserName & "||ReqHolidays_US"
-        Dim resp As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_ReqHolidays_US, Webfuncitons_C.MyHttpClient_C)
+        Dim resp As String = WebFunctions.GetMyHttpRsp(Url_ASM, SendStr_ReqHolidays_US, WebFunctions_C.MyHttpClient_C)
         Dim parts As String() = resp.Split("|")
 
         If parts.Length >= 2 AndAlso parts(0) = "Holidays_US" Then

@@ -293,7 +293,7 @@ Public Class Ctrl_AccountInfo
         ' While the left button is held after a CellMouseDown on a row, moves go to drag handling
         ' instead of the hover chart.
         If PublicVar_C.DragDropMouseDn Then
-            SharedFuncitons.DgvDrgDropGetSymbol(sender, e, PublicVar_C.DragDropMouseDn)
+            SharedFunctions.DgvDrgDropGetSymbol(sender, e, PublicVar_C.DragDropMouseDn)
         Else
             If PublicVar_C.MouseEnterCell = False Then
                 ' The flag is set before the header check, so a header cell also counts as
@@ -303,9 +303,9 @@ Public Class Ctrl_AccountInfo
                 Dim DGV As DataGridView = CType(sender, DataGridView)
                 ' Moves over headers or the row-header area give a negative index and stop here.
                 If e.ColumnIndex < 0 Or e.RowIndex < 0 Then Exit Sub
-                Dim ColInd As Integer = SharedFuncitons.Get_ColumnNum("Symbol", DGV)
+                Dim ColInd As Integer = SharedFunctions.Get_ColumnNum("Symbol", DGV)
                 If DGV(ColInd, e.RowIndex).Value IsNot Nothing Then
-                    PublicVar_C.ChartAbrSymbol = SharedFuncitons.GetCellContentInDgvRow(DGV, e.RowIndex, "Symbol", ColInd)
+                    PublicVar_C.ChartAbrSymbol = SharedFunctions.GetCellContentInDgvRow(DGV, e.RowIndex, "Symbol", ColInd)
                 End If
                 ' The hovered row and the Symbol column index are kept in shared state for the
                 ' chart display.

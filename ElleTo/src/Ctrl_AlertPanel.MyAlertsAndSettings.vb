@@ -295,7 +295,7 @@ Partial Public Class Ctrl_AlertPanel
                 Else
                     PublicVar_C.LoopShow_RowIndex = 0
                 End If
-                Dim SymName As String = SharedFuncitons.GetCellContentInDgvRow(PublicVar_C.CurrentDgv_LoopShow, PublicVar_C.LoopShow_RowIndex, "Symbol", PublicVar_C.LoopShowListSymbolCol)
+                Dim SymName As String = SharedFunctions.GetCellContentInDgvRow(PublicVar_C.CurrentDgv_LoopShow, PublicVar_C.LoopShow_RowIndex, "Symbol", PublicVar_C.LoopShowListSymbolCol)
                 Dim sec As SecurityClass = PublicVar_C.GetSecurityFromSymbol(SymName, False)
                 ' Moves forward past rows that are hidden or whose security has LoopDetailShow
                 ' off. It stops at the last row without wrapping, so the row it lands on may still
@@ -306,7 +306,7 @@ Partial Public Class Ctrl_AlertPanel
                     Else
                         Exit Do
                     End If
-                    Dim Symbol As String = SharedFuncitons.GetCellContentInDgvRow(PublicVar_C.CurrentDgv_LoopShow, PublicVar_C.LoopShow_RowIndex, "Symbol", PublicVar_C.LoopShowListSymbolCol)
+                    Dim Symbol As String = SharedFunctions.GetCellContentInDgvRow(PublicVar_C.CurrentDgv_LoopShow, PublicVar_C.LoopShow_RowIndex, "Symbol", PublicVar_C.LoopShowListSymbolCol)
                     sec = PublicVar_C.GetSecurityFromSymbol(Symbol, False)
                 Loop
                 ' Next is enabled only before the last row, and Previous only after the first.

@@ -21,9 +21,9 @@ Partial Public Class Ctrl_AlertPanel
         ' An empty grid returns before any column lookups.
         If Dgv.Rows.Count <= 0 Then Exit Sub
 
-        Dim ColIndex_AlertPrice As Integer = SharedFuncitons.Get_ColumnNum("AlertPrice", Dgv)
-        Dim ColIndex_Symbol As Integer = SharedFuncitons.Get_ColumnNum("Symbol", Dgv)
-        Dim ColIndex_Type As Integer = SharedFuncitons.Get_ColumnNum("Type", Dgv)
+        Dim ColIndex_AlertPrice As Integer = SharedFunctions.Get_ColumnNum("AlertPrice", Dgv)
+        Dim ColIndex_Symbol As Integer = SharedFunctions.Get_ColumnNum("Symbol", Dgv)
+        Dim ColIndex_Type As Integer = SharedFunctions.Get_ColumnNum("Type", Dgv)
 
         For rowIndex = 0 To Dgv.Rows.Count - 1
             alertType = Dgv.Rows(rowIndex).Cells(ColIndex_Type).Value.ToString()
@@ -38,7 +38,7 @@ Partial Public Class Ctrl_AlertPanel
             ' "Pattern" grids filter every row; "Mix" grids filter only P_ rows and leave the
             ' other rows' visibility untouched.
             If DgvType = "Pattern" Or (isPatternAlertType AndAlso DgvType = "Mix") Then
-                thisSymbol = SharedFuncitons.GetCellContentInDgvRow(Dgv, rowIndex, "Symbol", ColIndex_Symbol)
+                thisSymbol = SharedFunctions.GetCellContentInDgvRow(Dgv, rowIndex, "Symbol", ColIndex_Symbol)
 
                 ' The "$" is stripped so "$12.5" converts to 12.5; an empty or non-numeric cell
                 ' makes CSng throw.
@@ -71,9 +71,9 @@ Partial Public Class Ctrl_AlertPanel
         If Dgv.Rows.Count <= 0 Then Exit Sub
 
         Dim rowIndex As Integer
-        Dim ColIndex_AlertPrice As Integer = SharedFuncitons.Get_ColumnNum("AlertPrice", Dgv)
-        Dim ColIndex_Symbol As Integer = SharedFuncitons.Get_ColumnNum("Symbol", Dgv)
-        Dim ColIndex_Type As Integer = SharedFuncitons.Get_ColumnNum("Type", Dgv)
+        Dim ColIndex_AlertPrice As Integer = SharedFunctions.Get_ColumnNum("AlertPrice", Dgv)
+        Dim ColIndex_Symbol As Integer = SharedFunctions.Get_ColumnNum("Symbol", Dgv)
+        Dim ColIndex_Type As Integer = SharedFunctions.Get_ColumnNum("Type", Dgv)
 
         For rowIndex = 0 To Dgv.Rows.Count - 1
             alertType = Dgv.Rows(rowIndex).Cells(ColIndex_Type).Value.ToString()
@@ -81,7 +81,7 @@ Partial Public Class Ctrl_AlertPanel
             ' In "Mix" grids only a type of exactly "Vol" is filtered; "Vol" grids filter every
             ' row.
             If DgvType = "Vol" Or (alertType = "Vol" AndAlso DgvType = "Mix") Then
-                thisSymbol = SharedFuncitons.GetCellContentInDgvRow(Dgv, rowIndex, "Symbol", ColIndex_Symbol)
+                thisSymbol = SharedFunctions.GetCellContentInDgvRow(Dgv, rowIndex, "Symbol", ColIndex_Symbol)
 
                 thisPrice = CSng(Dgv.Rows(rowIndex).Cells(ColIndex_AlertPrice).Value.ToString().Replace("$", ""))
 

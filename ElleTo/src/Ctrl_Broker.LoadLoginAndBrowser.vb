@@ -249,8 +249,8 @@ Partial Public Class Ctrl_Broker
                 .UserName = tmpStrI(0)
                 .Password = tmpStrI(1)
                 .MyPhoneNum = tmpStrI(2)
-                If SharedFuncitons.IsALLNum(tmpStrI(3)) Then .MaxExpireDays_CA = CInt(tmpStrI(3)) Else .MaxExpireDays_CA = 60
-                If SharedFuncitons.IsALLNum(tmpStrI(4)) Then .MaxExpireDays_US = CInt(tmpStrI(4)) Else .MaxExpireDays_US = 60
+                If SharedFunctions.IsALLNum(tmpStrI(3)) Then .MaxExpireDays_CA = CInt(tmpStrI(3)) Else .MaxExpireDays_CA = 60
+                If SharedFunctions.IsALLNum(tmpStrI(4)) Then .MaxExpireDays_US = CInt(tmpStrI(4)) Else .MaxExpireDays_US = 60
                 If tmpStrI.Length > 5 Then
                     .Token_Refresh = tmpStrI(5)
                     Txt_Token.Text = .Token_Refresh
@@ -387,7 +387,7 @@ Partial Public Class Ctrl_Broker
 
             WebView2_Broker.Source = New Uri("https://www.google.com/")
 
-            SharedFuncitons.Delay(1000)
+            SharedFunctions.Delay(1000)
 
         End If
 

@@ -345,7 +345,7 @@ Partial Public Class Ctrl_Broker
 
         Dim url1 As String
 
-        SharedFuncitons.Sleep(500)
+        SharedFunctions.Sleep(500)
 
         url1 = WebView2_Broker.CoreWebView2.Source
 

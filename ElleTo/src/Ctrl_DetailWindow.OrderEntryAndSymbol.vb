@@ -600,7 +600,7 @@ Partial Public Class Ctrl_DetailWindow
 
             Row_MouseCurrent = DgvCurrent.Rows(RowClicked)
             ' The account column is looked up by name so one handler serves both order grids.
-            MyAccount = Row_MouseCurrent.Cells(SharedFuncitons.Get_ColumnNum("AccountName", DgvCurrent)).Value.ToString
+            MyAccount = Row_MouseCurrent.Cells(SharedFunctions.Get_ColumnNum("AccountName", DgvCurrent)).Value.ToString
             Me.Cmb_Account.Text = MyAccount
 
             ' The quantity fill runs before the button check, so a right-click on this column

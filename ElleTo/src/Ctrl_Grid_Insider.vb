@@ -38,15 +38,15 @@ Partial Public Class Ctrl_Grid_Insider
             Case Else
                 PublicVar_C.CurrentDgv_LoopShow = Dgv
                 CurrentDgv = PublicVar_C.CurrentDgv_LoopShow.Name
-                PublicVar_C.LoopShowListSymbolCol = SharedFuncitons.Get_ColumnNum("Symbol", PublicVar_C.CurrentDgv_LoopShow)
+                PublicVar_C.LoopShowListSymbolCol = SharedFunctions.Get_ColumnNum("Symbol", PublicVar_C.CurrentDgv_LoopShow)
                 PublicVar_C.LoopShow_RowIndex = RowIndex
                 PublicVar_C.CurrentDgv_LoopShow.Rows(e.RowIndex).Selected = True
 
-                Dim Symbol As String = SharedFuncitons.GetCellContentInDgvRow(Dgv, RowIndex, "Symbol", -1)
+                Dim Symbol As String = SharedFunctions.GetCellContentInDgvRow(Dgv, RowIndex, "Symbol", -1)
 
-                colIndexNews = SharedFuncitons.Get_ColumnNum("News", Dgv)
+                colIndexNews = SharedFunctions.Get_ColumnNum("News", Dgv)
                 If e.ColumnIndex = colIndexNews Then
-                    colIndexNewsLink = SharedFuncitons.Get_ColumnNum("NewsLink", Dgv)
+                    colIndexNewsLink = SharedFunctions.Get_ColumnNum("NewsLink", Dgv)
                     If colIndexNewsLink > 0 Then
                         If Dgv.Item(colIndexNewsLink, RowIndex).Value IsNot Nothing Then
                             ZZLink = Dgv.Item(colIndexNewsLink, RowIndex).Value.ToString
@@ -96,7 +96,7 @@ Partial Public Class Ctrl_Grid_Insider
         ' While a drag is in progress, moves feed the drag and skip all hover work; CellMouseUp
         ' clears the flag.
         If PublicVar_C.DragDropMouseDn Then
-            SharedFuncitons.DgvDrgDropGetSymbol(sender, e, PublicVar_C.DragDropMouseDn)
+            SharedFunctions.DgvDrgDropGetSymbol(sender, e, PublicVar_C.DragDropMouseDn)
             Exit Sub
         End If
         ' Only the first move after the pointer enters a cell does the hover work; later moves in
@@ -111,9 +111,9 @@ Partial Public Class Ctrl_Grid_Insider
         ' until the pointer leaves the cell and comes back.
         If PublicVar_C.User.FrmsReady = False Then Exit Sub
         If e.ColumnIndex < 0 Or e.RowIndex < 0 Then Exit Sub
-        Dim ColIndexSym As Integer = SharedFuncitons.Get_ColumnNum("Symbol", Dgv)
+        Dim ColIndexSym As Integer = SharedFunctions.Get_ColumnNum("Symbol", Dgv)
         ' Store current Symbol & its position for show ChartAbr in mouse move
-        Dim Symbol As String = SharedFuncitons.GetCellContentInDgvRow(DgvInsider, e.RowIndex, "Symbol", ColIndexSym)
+        Dim Symbol As String = SharedFunctions.GetCellContentInDgvRow(DgvInsider, e.RowIndex, "Symbol", ColIndexSym)
         PublicVar_C.ChartAbrSymbol = Symbol
         PublicVar_C.ChartAbrRowIndex = e.RowIndex
         PublicVar_C.ChartAbrColSymbol = ColIndexSym
@@ -142,7 +142,7 @@ Partial Public Class Ctrl_Grid_Insider
     End Sub
 
     Private Sub DgvInsider_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DgvInsider.CellFormatting
-        SharedFuncitons.GridCellFormatting(e)
+        SharedFunctions.GridCellFormatting(e)
     End Sub
 
     Private Sub DgvInsider_CellMouseEnter(sender As Object, e As DataGridViewCellEventArgs) Handles DgvInsider.CellMouseEnter
@@ -171,7 +171,7 @@ Partial Public Class Ctrl_Grid_Insider
     End Sub
 
     Private Sub Menu_EditSecInfo_Click(sender As Object, e As EventArgs) Handles Menu_EditSecInfo.Click
-        Dim ColIndex = SharedFuncitons.Get_ColumnNum("Symbol", DgvInsider)
+        Dim ColIndex = SharedFunctions.Get_ColumnNum("Symbol", DgvInsider)
         Dim Symbol As String = DgvInsider.SelectedRows(0).Cells(ColIndex).Value.ToString
         Dim PosNow As Integer = Symbol.IndexOf(vbCrLf)
         ' The Symbol cell may hold more text after a line break; only the first line is kept. A

@@ -65,8 +65,8 @@ Public Class Ctrl_Grid_News
                 Exit Sub
             End If
 
-            Dim ColNum_NewsId As Integer = SharedFuncitons.Get_ColumnNum("ID", DgvNews)
-            Dim ColNum_NewsTitle As Integer = SharedFuncitons.Get_ColumnNum("Title", DgvNews)
+            Dim ColNum_NewsId As Integer = SharedFunctions.Get_ColumnNum("ID", DgvNews)
+            Dim ColNum_NewsTitle As Integer = SharedFunctions.Get_ColumnNum("Title", DgvNews)
             ' A row must be selected and its ID cell must hold a value; Item(0) or ToString throws
             ' otherwise.
             NewsId = DgvNews.SelectedRows.Item(0).Cells(ColNum_NewsId).Value.ToString
@@ -236,7 +236,7 @@ Public Class Ctrl_Grid_News
             Exit Sub
         End If
 
-        Dim ColNum_NewsTitle As Integer = SharedFuncitons.Get_ColumnNum("Title", DgvNews)
+        Dim ColNum_NewsTitle As Integer = SharedFunctions.Get_ColumnNum("Title", DgvNews)
 
         'Set All news loaded in Grid as Read
         For Each TempRow As DataGridViewRow In DgvNews.Rows
@@ -286,7 +286,7 @@ Public Class Ctrl_Grid_News
         ' display.
         Call NewsGridClick(DgvNews, DgvNews.SelectedRows(0).Index)
 
-        ColNum_Symbol = SharedFuncitons.Get_ColumnNum("Symbol", DgvNews)
+        ColNum_Symbol = SharedFunctions.Get_ColumnNum("Symbol", DgvNews)
         SelNewsSymbol = DgvNews.SelectedRows(0).Cells(ColNum_Symbol).Value.ToString
         SymbolPos = SelNewsSymbol.IndexOf(vbCrLf)
         If SymbolPos > 0 Then
@@ -301,7 +301,7 @@ Public Class Ctrl_Grid_News
     ''' </summary>
     Private Sub DgvNews_CellMouseMove(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DgvNews.CellMouseMove
         If DragDropMouseDn = True Then
-            Call SharedFuncitons.DgvDrgDropGetSymbol(sender, e, DragDropMouseDn)
+            Call SharedFunctions.DgvDrgDropGetSymbol(sender, e, DragDropMouseDn)
         Else
             If MouseEnterCell = False Then
                 ' The flag is set before the readiness and bounds checks, so an early exit still
@@ -311,12 +311,12 @@ Public Class Ctrl_Grid_News
                 If User.FrmsReady = False Then Exit Sub
                 Dim ColIndex As Integer
                 If e.ColumnIndex < 0 Or e.RowIndex < 0 Then Exit Sub
-                ColIndex = SharedFuncitons.Get_ColumnNum("Symbol", Grid)
+                ColIndex = SharedFunctions.Get_ColumnNum("Symbol", Grid)
                 ' These record the hovered row, not the selected row. The watch list and sector
                 ' menu items use ChartAbrSymbol.
                 ChartAbrRowIndex = e.RowIndex
                 ChartAbrColSymbol = ColIndex
-                ChartAbrSymbol = SharedFuncitons.GetCellContentInDgvRow(Grid, e.RowIndex, "Symbol", ColIndex)
+                ChartAbrSymbol = SharedFunctions.GetCellContentInDgvRow(Grid, e.RowIndex, "Symbol", ColIndex)
                 If e.ColumnIndex = ColIndex Then
                     Call Grid_Module.MoveMouseToShowChartAbr(Grid, e.RowIndex, e.ColumnIndex, ColIndex)
                     If CtrlDetailWindow(0).Chk_MouseInToShowDetail.Checked = True And DragDropMouseDn = False Then
@@ -364,8 +364,8 @@ Public Class Ctrl_Grid_News
         Dim SelectedSymbol As String = ""
         Dim ColSymbol As Integer = 0
 
-        ColSymbol = SharedFuncitons.Get_ColumnNum("Symbol", Grid)
-        SelectedSymbol = SharedFuncitons.GetCellContentInDgvRow(Grid, RowIndex, "Symbol", ColSymbol)
+        ColSymbol = SharedFunctions.Get_ColumnNum("Symbol", Grid)
+        SelectedSymbol = SharedFunctions.GetCellContentInDgvRow(Grid, RowIndex, "Symbol", ColSymbol)
 
         Call ShowNews(Grid, RowIndex, SelectedSymbol, MouseClickType)
 
@@ -397,10 +397,10 @@ Public Class Ctrl_Grid_News
         Dim ColNum_Title As Integer
         Dim ColNum_Source As Integer
 
-        ColNum_NewsId = SharedFuncitons.Get_ColumnNum("ID", Grid)
-        ColNum_Link = SharedFuncitons.Get_ColumnNum("Link", Grid)
-        ColNum_Title = SharedFuncitons.Get_ColumnNum("Title", Grid)
-        ColNum_Source = SharedFuncitons.Get_ColumnNum("Source", Grid)
+        ColNum_NewsId = SharedFunctions.Get_ColumnNum("ID", Grid)
+        ColNum_Link = SharedFunctions.Get_ColumnNum("Link", Grid)
+        ColNum_Title = SharedFunctions.Get_ColumnNum("Title", Grid)
+        ColNum_Source = SharedFunctions.Get_ColumnNum("Source", Grid)
 
         ' All four cells must hold values, or ToString throws.
         NewsId = Grid.Item(ColNum_NewsId, RowIndex).Value.ToString.Trim
@@ -433,10 +433,10 @@ Public Class Ctrl_Grid_News
         Dim ColNum_Title As Integer
         Dim ColNum_Source As Integer
 
-        ColNum_NewsId = SharedFuncitons.Get_ColumnNum("ID", Grid)
-        ColNum_Link = SharedFuncitons.Get_ColumnNum("Link", Grid)
-        ColNum_Title = SharedFuncitons.Get_ColumnNum("Title", Grid)
-        ColNum_Source = SharedFuncitons.Get_ColumnNum("Source", Grid)
+        ColNum_NewsId = SharedFunctions.Get_ColumnNum("ID", Grid)
+        ColNum_Link = SharedFunctions.Get_ColumnNum("Link", Grid)
+        ColNum_Title = SharedFunctions.Get_ColumnNum("Title", Grid)
+        ColNum_Source = SharedFunctions.Get_ColumnNum("Source", Grid)
 
         Grid.Rows(RowIndex).Cells(ColNum_Title).Style.ForeColor = Color.FromArgb(128, 0, 128) 'Purple
         NewsId = Grid.Item(ColNum_NewsId, RowIndex).Value.ToString.Trim
@@ -495,7 +495,7 @@ Public Class Ctrl_Grid_News
                 Next
                 NewsProcess.NewsWebState = "Web"
                 Dim PanelName As String
-                If SharedFuncitons.IsSedar(NewsTitle) = True Then
+                If SharedFunctions.IsSedar(NewsTitle) = True Then
                     PanelName = "Sedar"
                 Else
                     PanelName = "News"

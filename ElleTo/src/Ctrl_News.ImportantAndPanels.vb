@@ -34,7 +34,7 @@ Partial Public Class Ctrl_News
     Private Sub SetNewsImportant(NewsId As String, ByRef AllNewsList As Collection, ExChange As String)
         Dim TimeGetNews As String
         Dim ColumnNum As Integer
-        ColumnNum = SharedFuncitons.Get_ColumnNum("Title", PanelNewsImportant.DgvNews)
+        ColumnNum = SharedFunctions.Get_ColumnNum("Title", PanelNewsImportant.DgvNews)
 
         For Each News As NewsClass In AllNewsList
             If News.NewsId = NewsId Then
@@ -54,7 +54,7 @@ Partial Public Class Ctrl_News
                         TimeGetNews = Microsoft.VisualBasic.Right(.TimeGetNews, 5)
                         ' Values must follow the Important grid's column order; the three empty
                         ' strings fill its unused columns.
-                        PanelNewsImportant.DgvNews.Rows.Insert(0, .NewsId, .Symbol, "", "", "", SharedFuncitons.FormatPrice(.NewsTimePrice.ToString), .TimePublished, TimeGetNews, .NewsSource, .Processed, .KeyWord + .NewsTitle, .NewsLink)
+                        PanelNewsImportant.DgvNews.Rows.Insert(0, .NewsId, .Symbol, "", "", "", SharedFunctions.FormatPrice(.NewsTimePrice.ToString), .TimePublished, TimeGetNews, .NewsSource, .Processed, .KeyWord + .NewsTitle, .NewsLink)
                         PanelNewsImportant.DgvNews.Rows(0).DefaultCellStyle.BackColor = Color.Yellow
                         If .Read = False Then
                             ' The title colour shows the read state: blue when unread, purple when
@@ -95,7 +95,7 @@ Partial Public Class Ctrl_News
         Next
         If PublicVar_C.AllNewsList_Important.Contains(NewsId) Then PublicVar_C.AllNewsList_Important.Remove(NewsId)
 
-        ColumnId = SharedFuncitons.Get_ColumnNum("ID", PanelNewsImportant.DgvNews)
+        ColumnId = SharedFunctions.Get_ColumnNum("ID", PanelNewsImportant.DgvNews)
 
         ' Walks from the bottom up so that RemoveAt does not shift rows not yet checked, and every
         ' matching row is removed.

@@ -149,7 +149,7 @@ Public Class Ctrl_WebLinks
         Dim HtmlStr As String
         Dim HtmlObj As Object
         Dim HtmlObjA As Object
-        SharedFuncitons.Sleep(300)
+        SharedFunctions.Sleep(300)
         HtmlStr = WebView2_WebLinks.Source.ToString()
         ' This is an exact comparison, so a trailing slash or query string will not match.
         If HtmlStr = "https://www.canadianinsider.com/top-filers" Then

@@ -15,7 +15,7 @@ Module DataCommWithServer_HS_Http
         Dim ReqStr As String = User.UserName & zz & "ReqHST" & zz & Symbol & yy & BarSize & yy & StartDate & yy & EndDate & yy & TotalDays & yy & TotalReqBarNum & yy & ExtHrs.ToString
         Threading.Tasks.Task.Run(
             Sub()
-                Dim RspStr As String = WebFunctions.GetMyHttpRsp(Url, ReqStr, Webfuncitons_C.MyHttpClient_C)
+                Dim RspStr As String = WebFunctions.GetMyHttpRsp(Url, ReqStr, WebFunctions_C.MyHttpClient_C)
                 If InStr(RspStr, "!ENDHSTMSG!") > 0 Then
                     MainForm_ATM.BeginInvoke(New EventHandler(AddressOf HST_Module.ProcessHSTMsg), RspStr)
                 End If

@@ -10,7 +10,7 @@ Public Class Frm_StartUp
         Ini_TimeZoneAndClock()
         Ini_Dir_C()
         Ini_IP_C()
-        Webfuncitons_C.Ini_HttpHandler()
+        WebFunctions_C.Ini_HttpHandler()
         Load_Ver_ATM_FromFile()
         Load_Ver_ATM_Updater_FromFile()
         Load_IP_ASM_FromFile()

@@ -45,7 +45,7 @@ Module InsiderTrading
 
             sDecentDifferent = 3
             'Also find out the relative Vol column
-            nCheckColumn = SharedFuncitons.Get_ColumnNum("FileVolume", Ctrl_InsiderBuy_CA.DgvInsider)
+            nCheckColumn = SharedFunctions.Get_ColumnNum("FileVolume", Ctrl_InsiderBuy_CA.DgvInsider)
 
             For ii As Integer = 0 To Strs.Length - 1
                 Strs_1 = Split(Strs(ii), "^^")
@@ -117,7 +117,7 @@ Module InsiderTrading
                         End If
                     Next
                 End If
-                Dim sSectorU As String = SharedFuncitons.GetSectorS(tempSec)
+                Dim sSectorU As String = SharedFunctions.GetSectorS(tempSec)
 
                 If Not tempSec.CompanyName Is Nothing Then
                     sNotes = tempSec.CompanyName.Replace("^^", ",").Replace("^", ",")
@@ -129,10 +129,10 @@ Module InsiderTrading
                 With tempSec
                     If bInsertedYet = False Then
                         iInsertedRowIndex = DgvInsider.Rows.Add(
-                            Symbol & vbCrLf & sNotes, "", "", "", Format(VolRows, "###,##0"), SharedFuncitons.FormatPrice(.LastPrice.ToString), sSector_Format, sSectorU, Format(.CashValueRatio, "0.0"), .ServerNotes)
+                            Symbol & vbCrLf & sNotes, "", "", "", Format(VolRows, "###,##0"), SharedFunctions.FormatPrice(.LastPrice.ToString), sSector_Format, sSectorU, Format(.CashValueRatio, "0.0"), .ServerNotes)
                     Else
                         DgvInsider.Rows.Insert(iInsertedRowIndex,
-                            Symbol & vbCrLf & sNotes, "", "", "", Format(VolRows, "###,##0"), SharedFuncitons.FormatPrice(.LastPrice.ToString), sSector_Format, sSectorU, Format(.CashValueRatio, "0.0"), .ServerNotes)
+                            Symbol & vbCrLf & sNotes, "", "", "", Format(VolRows, "###,##0"), SharedFunctions.FormatPrice(.LastPrice.ToString), sSector_Format, sSectorU, Format(.CashValueRatio, "0.0"), .ServerNotes)
                     End If
                 End With
 

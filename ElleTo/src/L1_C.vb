@@ -48,7 +48,7 @@ Module L1_C
                     Continue For
                 End If
                 With mSecurity
-                    .ReqUsers_L1 = SharedFuncitons.AddNameToString(.ReqUsers_L1, Str_user, ",")
+                    .ReqUsers_L1 = SharedFunctions.AddNameToString(.ReqUsers_L1, Str_user, ",")
                     Dim mSStr = mSecurity.DP_L1
                     ' L1ReqSymbolList is keyed by symbol, so a symbol is added once however many
                     ' users request it.
@@ -78,7 +78,7 @@ Module L1_C
             End If
         Else                    '是玩家的新要求,控制項要求立即顯示 mSecurity
             With mSecurity
-                .ReqUsers_L1 = SharedFuncitons.AddNameToString(.ReqUsers_L1, Str_user, ",")
+                .ReqUsers_L1 = SharedFunctions.AddNameToString(.ReqUsers_L1, Str_user, ",")
                 Dim mSStr = mSecurity.DP_L1
                 If PublicVar_C.L1ReqSymbolList.Contains(mSecurity.Symbol) = False Then
                     PublicVar_C.L1ReqSymbolList.Add(mSecurity, mSecurity.Symbol)
@@ -130,7 +130,7 @@ Module L1_C
                 ' users.
                 If .L1IsActive Then
                     Dim mStr As String = .ReqUsers_L1
-                    .ReqUsers_L1 = SharedFuncitons.RemoveNameFromString(.ReqUsers_L1, user, ",")
+                    .ReqUsers_L1 = SharedFunctions.RemoveNameFromString(.ReqUsers_L1, user, ",")
                     mStr = .ReqUsers_L1
                     ' With no users left, every request flag is cleared, so a later TryReqL1Data
                     ' sends a fresh ReqL1.
@@ -307,10 +307,10 @@ Module L1_C
                         .Volume_Old = .Volume
                         .Volume = CLng(Fld(6))
 
-                        If SharedFuncitons.IsALLNum(Fld(7)) Then
+                        If SharedFunctions.IsALLNum(Fld(7)) Then
                             ' An all-digit time is taken as a timestamp and formatted as "yyyyMMdd
                             ' HH:mm:ss". Any other text is stored as it came.
-                            .LastTradeTimeStr = SharedFuncitons.GetTimeFromStamp_SW(CLng(Fld(7)), DayLightSavingTime).ToString("yyyyMMdd HH:mm:ss")
+                            .LastTradeTimeStr = SharedFunctions.GetTimeFromStamp_SW(CLng(Fld(7)), DayLightSavingTime).ToString("yyyyMMdd HH:mm:ss")
                         Else
                             .LastTradeTimeStr = Fld(7)
                         End If
@@ -590,7 +590,7 @@ Module L1_C
                 esym = Grid(E_SymbolColumn, ii).Value.ToString.Trim
                 If esym = SecurityL1.Symbol Then
                     If E_LastPriceColumn < 100 Then
-                        Grid(E_LastPriceColumn, ii).Value = SharedFuncitons.FormatPrice(SecurityL1.LastPrice.ToString)
+                        Grid(E_LastPriceColumn, ii).Value = SharedFunctions.FormatPrice(SecurityL1.LastPrice.ToString)
                     End If
                     Dim mChange As Single = SecurityL1.Change
                     Dim mColor As Color
@@ -603,7 +603,7 @@ Module L1_C
                     End If
                     If E_ChgColumn < 100 Then
                         Grid(E_ChgColumn, ii).Style.ForeColor = mColor
-                        Grid(E_ChgColumn, ii).Value = SharedFuncitons.FormatPrice(SecurityL1.Change.ToString)
+                        Grid(E_ChgColumn, ii).Value = SharedFunctions.FormatPrice(SecurityL1.Change.ToString)
                     End If
                     If E_ChgPctColumn < 100 Then
                         Grid(E_ChgPctColumn, ii).Style.ForeColor = mColor
@@ -673,7 +673,7 @@ Module L1_C
                 ' the pass.
                 If ii >= Grid.RowCount Then Exit For
                 If Grid(E_SymbolColumn, ii).Value Is Nothing Then Continue For
-                esym = SharedFuncitons.GetCellContentInDgvRow(Grid, ii, "Symbol", E_SymbolColumn)
+                esym = SharedFunctions.GetCellContentInDgvRow(Grid, ii, "Symbol", E_SymbolColumn)
                 mSecurity = PublicVar_C.GetSecurityFromSymbol(esym, False)
                 If mSecurity Is Nothing Then Continue For
                 ' Rows off screen are skipped unless the security is on the US exchange.
@@ -710,11 +710,11 @@ Module L1_C
                 End If
                 If E_LastPriceColumn >= 0 Then
                     Grid(E_LastPriceColumn, ii).Style.ForeColor = mColor
-                    Grid(E_LastPriceColumn, ii).Value = SharedFuncitons.FormatPrice(mSecurity.LastPrice.ToString)
+                    Grid(E_LastPriceColumn, ii).Value = SharedFunctions.FormatPrice(mSecurity.LastPrice.ToString)
                 End If
                 If E_ChgColumn >= 0 Then
                     Grid(E_ChgColumn, ii).Style.ForeColor = mColor
-                    Grid(E_ChgColumn, ii).Value = SharedFuncitons.FormatPrice(mSecurity.Change.ToString)
+                    Grid(E_ChgColumn, ii).Value = SharedFunctions.FormatPrice(mSecurity.Change.ToString)
                 End If
                 If E_ChgPctColumn >= 0 Then
                     Grid(E_ChgPctColumn, ii).Style.ForeColor = mColor
@@ -727,7 +727,7 @@ Module L1_C
 
                 If E_Chg_AH_Column >= 0 Then
                     Grid(E_Chg_AH_Column, ii).Style.ForeColor = mColor
-                    Grid(E_Chg_AH_Column, ii).Value = SharedFuncitons.FormatPrice(mSecurity.Change_Ext.ToString)
+                    Grid(E_Chg_AH_Column, ii).Value = SharedFunctions.FormatPrice(mSecurity.Change_Ext.ToString)
                 End If
 
                 If E_ChgPct_AH_Column >= 0 Then

@@ -242,7 +242,7 @@ Public Class Level2Control
 
             With OrderList.Item(i)
                 ActiveL2Grid(0, i).Value = .BrokerCode
-                ActiveL2Grid(1, i).Value = SharedFuncitons.FormatPrice(.Price.ToString)
+                ActiveL2Grid(1, i).Value = SharedFunctions.FormatPrice(.Price.ToString)
                 If ShareDiv < 1 Then ShareDiv = 1
                 ' Below one unit shows "<1", e.g. 40 shares with ShareDiv 100. CLng rounds, so
                 ' 2560 / 100 shows 26.
@@ -254,7 +254,7 @@ Public Class Level2Control
                     End If
                 End If
 
-                ActiveL2Grid(3, i).Value = SharedFuncitons.GetTimeFromStamp_SW(.OrderTimeStamp, DayLightSavingTime).ToString("HH:mm")
+                ActiveL2Grid(3, i).Value = SharedFunctions.GetTimeFromStamp_SW(.OrderTimeStamp, DayLightSavingTime).ToString("HH:mm")
                 ActiveL2Grid(4, i).Value = .OrderID
 
                 ' The colour advances each time the price changes and wraps from 4 back to 0.
@@ -279,7 +279,7 @@ Public Class Level2Control
     End Sub
 
     Private Sub Grid_Bid_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles Grid_Bid.CellFormatting
-        SharedFuncitons.GridCellFormatting(e)
+        SharedFunctions.GridCellFormatting(e)
     End Sub
 
     ''' <summary>
@@ -323,7 +323,7 @@ Public Class Level2Control
     End Sub
 
     Private Sub Grid_Ask_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) Handles Grid_Ask.CellFormatting
-        SharedFuncitons.GridCellFormatting(e)
+        SharedFunctions.GridCellFormatting(e)
     End Sub
 
     Private Sub txt_Symbol_DragDrop(ByVal sender As Object, ByVal e As DragEventArgs) Handles txt_Symbol.DragDrop

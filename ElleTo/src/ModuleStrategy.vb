@@ -390,7 +390,7 @@ Module ModuleStrategy
             If InStr(AllConditionStr, "M200(", vbTextCompare) > 0 Then .HasAvg200 = True
 
             ' Finds the deepest look-back k over all "n-k" references. The longest prefix
-            ' SharedFuncitons.IsALLNum accepts is taken from each piece. Example: "C(n-3)>C(n-12)"
+            ' SharedFunctions.IsALLNum accepts is taken from each piece. Example: "C(n-3)>C(n-12)"
             ' splits into "C(", "3)>C(", "12)", giving 3 and 12, so the maximum is 12. Piece 0
             ' comes before the first "n-" and is skipped. A piece with no accepted prefix counts
             ' as 0.
@@ -405,7 +405,7 @@ Module ModuleStrategy
                 For i = 1 To strs.Length - 1
                     s = "0"
                     For k = 1 To strs(i).Length
-                        If SharedFuncitons.IsALLNum(strs(i).Substring(0, k)) Then
+                        If SharedFunctions.IsALLNum(strs(i).Substring(0, k)) Then
                             s = strs(i).Substring(0, k)
                         Else
                             Exit For
@@ -476,11 +476,11 @@ Module ModuleStrategy
             ' These fill the bar fields that GetStrFromList reads, so they must run before it. AL5
             ' to AL20 are skipped when HST already has them, while AL30 and AV20 are recomputed on
             ' every call.
-            If .HasAL5 And HST.GotAL5 = False Then SharedFuncitons.GetAvgBarLength(Bars, 5)
-            If .HasAL10 And HST.GotAL10 = False Then SharedFuncitons.GetAvgBarLength(Bars, 10)
-            If .HasAL20 And HST.GotAL20 = False Then SharedFuncitons.GetAvgBarLength(Bars, 20)
-            If .HasAL30 Then SharedFuncitons.GetAvgBarLength(Bars, 30)
-            If .HasAV20 Then SharedFuncitons.GetAvgVol(Bars, 20)
+            If .HasAL5 And HST.GotAL5 = False Then SharedFunctions.GetAvgBarLength(Bars, 5)
+            If .HasAL10 And HST.GotAL10 = False Then SharedFunctions.GetAvgBarLength(Bars, 10)
+            If .HasAL20 And HST.GotAL20 = False Then SharedFunctions.GetAvgBarLength(Bars, 20)
+            If .HasAL30 Then SharedFunctions.GetAvgBarLength(Bars, 30)
+            If .HasAV20 Then SharedFunctions.GetAvgVol(Bars, 20)
         End With
 
         GetStrFromList(Bars, f1, MySTG)

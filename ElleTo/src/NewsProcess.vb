@@ -143,7 +143,7 @@ NextN:
                 End If
 
                 NewsKeyValue = .Symbol & z & .NewsId
-                Dim IsSedar As Boolean = SharedFuncitons.IsSedar(.NewsTitle)
+                Dim IsSedar As Boolean = SharedFunctions.IsSedar(.NewsTitle)
                 If Not nList.Contains(NewsKeyValue) Then
                     nList.Add(News, NewsKeyValue)
 
@@ -441,16 +441,16 @@ NextN:
     Public Sub ReqNewsContent(ReqSource As String, NewsTitle As String, NewsLink As String, ExChange As String)
         If ReqSource.Length <= 0 Or NewsTitle.Length <= 0 Or NewsLink.Length <= 0 Or ExChange.Length <= 0 Then Exit Sub
         Dim ReqMsg As String, NewsSource As String, NewsType As String, NewsID As String
-        If SharedFuncitons.IsSedar(NewsTitle) Then
+        If SharedFunctions.IsSedar(NewsTitle) Then
             NewsType = "Sedar"
         Else
             NewsType = "News"
         End If
         NewsSource = "SW_" & ExChange
         If ExChange = "CA" Then
-            NewsID = SharedFuncitons.GetNewsID_SW_CA(NewsLink)
+            NewsID = SharedFunctions.GetNewsID_SW_CA(NewsLink)
         Else
-            NewsID = SharedFuncitons.GetNewsID_SW_US(NewsLink)
+            NewsID = SharedFunctions.GetNewsID_SW_US(NewsLink)
         End If
         ReqMsg = ExChange & "^^^" & NewsSource & "^^^" & NewsID & "^^^" & ReqSource & "^^^" & NewsType & "^^^" & NewsLink
         MsgSendToServer_DC.SendNewsContentReqToServer_DC(ReqMsg)
@@ -562,7 +562,7 @@ NextN:
                     End If
                 Next
 
-                If SharedFuncitons.IsSedar(mNews.NewsTitle) Then
+                If SharedFunctions.IsSedar(mNews.NewsTitle) Then
                     NewsProcessedCellNum = Get_ColumnNum("P", mGridSedar)
                     NewsIdCellNum = Get_ColumnNum("ID", mGridSedar)
                     For n = 0 To mGridSedar.Rows.Count - 1

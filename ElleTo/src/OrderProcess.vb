@@ -191,7 +191,7 @@ Module OrderProcess
                                 PlaceOrder(TmpOrder, "Cancel")
                                 ' Each cancel is followed by a 200 ms pause, and each may show its
                                 ' own confirmation prompt.
-                                SharedFuncitons.Delay(200)
+                                SharedFunctions.Delay(200)
                             End If
 
                         End If
@@ -203,7 +203,7 @@ Module OrderProcess
                             ' sells at 10.05 and 10.03 go, and 10.06 stays.
                             If TmpOrder.OrderPrice <= TmpSecurity.AskPrice Or TmpOrder.OrderType.ToUpper = "MARKET" Then
                                 PlaceOrder(TmpOrder, "Cancel")
-                                SharedFuncitons.Delay(200)
+                                SharedFunctions.Delay(200)
                             End If
                         End If
                     Next
@@ -211,14 +211,14 @@ Module OrderProcess
                     For Each TmpOrder As Class_Order In .AccountOrderList.ToList
                         If TmpOrder.Symbol = NeedCancelOrder.Symbol And TmpOrder.OrderAction.ToUpper = "BUY" Then
                             PlaceOrder(TmpOrder, "Cancel")
-                            SharedFuncitons.Delay(200)
+                            SharedFunctions.Delay(200)
                         End If
                     Next
                 Case "CANCELALLSELL"
                     For Each TmpOrder As Class_Order In .AccountOrderList.ToList
                         If TmpOrder.Symbol = NeedCancelOrder.Symbol And TmpOrder.OrderAction.ToUpper = "SELL" Then
                             PlaceOrder(TmpOrder, "Cancel")
-                            SharedFuncitons.Delay(200)
+                            SharedFunctions.Delay(200)
                         End If
                     Next
             End Select

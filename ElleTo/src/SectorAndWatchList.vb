@@ -4,7 +4,7 @@ Imports System.IO
 Imports System.Threading.Thread
 Imports System.Xml
 Imports System.Security.Cryptography
-Imports ElleTo.SharedFuncitons
+Imports ElleTo.SharedFunctions
 Imports System.Xml.Linq
 Imports Newtonsoft.Json
 

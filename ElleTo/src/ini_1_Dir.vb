@@ -99,7 +99,7 @@ Module ini_1_Dir
             FileName = DataDir_C & "\WebLinks\WebLinks.txt"
             ' Nothing is passed as the progress target for these downloads.
             ProgressBar = Nothing
-            SharedFuncitons.DownLoadFile(Url, FileName, ProgressBar)
+            SharedFunctions.DownLoadFile(Url, FileName, ProgressBar)
         End If
 
         'sound news
@@ -107,7 +107,7 @@ Module ini_1_Dir
             Url = serverFolder & "/Sound/NewsCA.wav"
             FileName = DataDir_C & "\Sound\NewsCA.wav"
             ProgressBar = Nothing
-            SharedFuncitons.DownLoadFile(Url, FileName, ProgressBar)
+            SharedFunctions.DownLoadFile(Url, FileName, ProgressBar)
         End If
 
         ' The images use the HttpClient helper, while the text and sound files above use

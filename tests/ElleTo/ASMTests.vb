@@ -25,7 +25,7 @@ Public Class ASMStandIn
                 Threading.Thread.Sleep(100)
             End Try
         Next
-        Webfuncitons_C.Ini_HttpHandler()
+        WebFunctions_C.Ini_HttpHandler()
         CommWith_ASM.Url_ASM = "http://127.0.0.1:" & AsmPort & "/"
         PublicVar_C.Dir_Data_Web = "http://127.0.0.1:" & AsmPort & "/ShareFiles/Stock/AtomTraderData"
         PublicVar_C.myIp = IPAddress.Loopback
@@ -66,7 +66,7 @@ Public Class ASMTests
     <Fact>
     Public Sub AppListPointsTheDataAndHistoryServersAtTheStandIn()
         PublicVar_C.User.UserName = "demo"
-        CommWith_ASM.ReqAppList(Webfuncitons_C.MyHttpClient_C)
+        CommWith_ASM.ReqAppList(WebFunctions_C.MyHttpClient_C)
         Assert.Equal("127.0.0.1", CommWith_Servers.DC.IP_W)
         Assert.Equal(StandIn.DcPort, CommWith_Servers.DC.Port_User_Tcp)
         Assert.Equal(StandIn.HsPort, CommWith_Servers.HS_US.Port_Http)

@@ -48,7 +48,7 @@ Public Module ProgramWindow
 
     Public Function Symbols(Dgv As DataGridView) As String()
         Return Enumerable.Range(0, Dgv.Rows.Count).Where(Function(i) Not Dgv.Rows(i).IsNewRow).
-            Select(Function(i) SharedFuncitons.GetCellContentInDgvRow(Dgv, i, "Symbol")).ToArray()
+            Select(Function(i) SharedFunctions.GetCellContentInDgvRow(Dgv, i, "Symbol")).ToArray()
     End Function
 
     ' The pop-up alert list (Dlg_AlertMsg), newest first.

@@ -101,7 +101,7 @@ Public Class Jobs_Brokers
     ' when the user first opens it.
     Private Sub OpenTabs()
         PublicVar_C.EasternZone = TimeZoneInfo.FindSystemTimeZoneById("America/New_York")
-        Webfuncitons_C.Ini_HttpHandler()
+        WebFunctions_C.Ini_HttpHandler()
         ini_1_WebView2.InitializeWebView2()
         S.Tabs("NB") = C_NB : S.Tabs("DJ") = C_DJ : S.Tabs("QT") = C_QT : S.Tabs("CI") = C_CI : S.Tabs("TDUS") = C_TDUS : S.Tabs("TDCA") = C_TDCA
         For Each C In S.Tabs.Values
@@ -396,7 +396,7 @@ Public Class Jobs_BrokerSettings
                 Listener.Start()
                 Try
                     CommWith_ASM.Url_ASM = "http://127.0.0.1:" & Port & "/"
-                    Webfuncitons_C.Ini_HttpHandler()
+                    WebFunctions_C.Ini_HttpHandler()
                     User.UserName = "u1"
                     Dim Got = Task.Run(Function()
                                            Dim Ctx = Listener.GetContext()

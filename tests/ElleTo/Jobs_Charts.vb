@@ -46,7 +46,7 @@ Public Class Jobs_Charts
         Dim Old = {HS_US.IP_W, HS_CA.IP_W}, OldPorts = {HS_US.Port_Http, HS_CA.Port_Http}
         HS_US.IP_W = "127.0.0.1" : HS_CA.IP_W = "127.0.0.1"
         HS_US.Port_Http = StandIn.HsPort : HS_CA.Port_Http = StandIn.HsPort
-        Webfuncitons_C.Ini_HttpHandler()
+        WebFunctions_C.Ini_HttpHandler()
         Try
             Body()
         Finally

@@ -161,7 +161,7 @@ Public Class Jobs_Lists
                            MsgSendToServer_DC.SendTopListsReqToServer_DC()
                            Dim Grid = Panel_TopList.Ctrl_USGainer.MyDgv
                            IBJobTests.WaitFor(Function() Symbols(Grid).Contains("US.PNY"), "the gainers")
-                           Jobs_News.ClickCell(Grid, Array.IndexOf(Symbols(Grid), "US.PNY"), SharedFuncitons.Get_ColumnNum("News", Grid))
+                           Jobs_News.ClickCell(Grid, Array.IndexOf(Symbols(Grid), "US.PNY"), SharedFunctions.Get_ColumnNum("News", Grid))
                            IBJobTests.WaitFor(Function() Frm.WebView2_NewsContent.CoreWebView2.ExecuteScriptAsync("document.body.innerText").Result.Contains("signed a distribution agreement"), "the news text")
                        Finally
                            Jobs_News.NoNews()

@@ -59,7 +59,7 @@ Public Class Jobs_News
     End Function
 
     Private Shared Function Cell(P As Ctrl_Grid_News, Row As Integer, Col As String) As Object
-        Return P.DgvNews(SharedFuncitons.Get_ColumnNum(Col, P.DgvNews), Row).Value
+        Return P.DgvNews(SharedFunctions.Get_ColumnNum(Col, P.DgvNews), Row).Value
     End Function
 
     Private Shared Sub SelectRow(P As Ctrl_Grid_News, Row As Integer)
@@ -180,7 +180,7 @@ Public Class Jobs_News
                        Call Link()
                        FromServer("Alert_News", News("SW_CA:92001", "RDA", "1.00", "Rda Finds Gold"))
                        With Panel_News.PanelNewsCA
-                           Dim Title = SharedFuncitons.Get_ColumnNum("Title", .DgvNews)
+                           Dim Title = SharedFunctions.Get_ColumnNum("Title", .DgvNews)
                            Assert.Equal("UnRead:1", .lbl_UnRead.Text)
                            ClickCell(.DgvNews, 0, Title)
                            Assert.Equal("UnRead:0", .lbl_UnRead.Text)
@@ -216,7 +216,7 @@ Public Class Jobs_News
                    FromServer("Alert_News", News("SW_CA:99001", "AMA", "1.00", "Ama Corp Drills"))
                    AtomSettings.ALertSettings.MixAlert_CA_News = Was
                    Dim Row = Array.IndexOf(Symbols(Dgv_AlertMix), "CA.AMA")
-                   ClickCell(Dgv_AlertMix, Row, SharedFuncitons.Get_ColumnNum("News", Dgv_AlertMix))
+                   ClickCell(Dgv_AlertMix, Row, SharedFunctions.Get_ColumnNum("News", Dgv_AlertMix))
                    Link().WaitFor(1, "u1||ReqNewsContent|CA^^^SW_CA^^^Z-C!99001^^^Dgv_Alert_Mix^^^News^^^https://www.stockwatch.com/News/Item/Z-C!99001")
                End Sub)
     End Sub

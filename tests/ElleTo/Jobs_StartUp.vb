@@ -35,7 +35,7 @@ Public Class Jobs_StartUp
         UI.Run(Sub()
             User.UserName = "demo" : User.PassWord = "demo123"
             Assert.Equal("UserLogIn|demo", CommWith_ASM.AuthUser())
-            CommWith_ASM.ReqAppList(Webfuncitons_C.MyHttpClient_C)
+            CommWith_ASM.ReqAppList(WebFunctions_C.MyHttpClient_C)
             Dim Reset = PublicVar_C.DataDir_C & "\Setting\WindowSettings_Reset.txt"
             File.Delete(Reset)
             DnLoadWindowsResetFile()
@@ -85,7 +85,7 @@ Public Class Jobs_StartUp
     Public Sub EachBarSizeOfTheChartMenuLoadsItsBars()
         UI.Run(Sub()
             User.UserName = "demo"
-            CommWith_ASM.ReqAppList(Webfuncitons_C.MyHttpClient_C)
+            CommWith_ASM.ReqAppList(WebFunctions_C.MyHttpClient_C)
             IndexCharts()
             Dim Chart = ChartIndex_1(0)
             Chart.Symbol = "US.MSFT"

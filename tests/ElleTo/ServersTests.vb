@@ -26,7 +26,7 @@ Public Class ServersTests
         Using Listener As New HttpListener
             Listener.Prefixes.Add("http://127.0.0.1:" & Port & "/")
             Listener.Start()
-            Webfuncitons_C.Ini_HttpHandler()
+            WebFunctions_C.Ini_HttpHandler()
             PublicVar_C.User.UserName = "u1"
             DataCommWithServer_HS_Http.ReqHSTDataFromServer_Http("http://127.0.0.1:" & Port & "/", "CA.ABC", "m5", 20240102, 0, 300, 0, True)
             Dim Ctx = Listener.GetContext()

@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Net.Http
 Imports System.Net.NetworkInformation
 
-Module Webfuncitons_C
+Module WebFunctions_C
 
     ''' <summary>
     ''' Stays Nothing until Ini_HttpHandler runs, so every use of the shared client depends on that

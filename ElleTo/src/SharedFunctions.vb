@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Helpers shared by the grids, charts, news and broker code. Its members are called both as
-''' SharedFuncitons.X and unqualified.
+''' SharedFunctions.X and unqualified.
 ''' </summary>
-Module SharedFuncitons
+Module SharedFunctions
 
 #Region "Waiting"
     ''' <summary>
