@@ -274,7 +274,7 @@ Partial Public Class CandleChart
 
     End Sub
 
-    Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MenuChart.Opening
+    Private Sub MenuChart_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MenuChart.Opening
 
     End Sub
 

@@ -129,14 +129,14 @@ Partial Public Class Ctrl_AlertPanel
 
     End Sub
 
-    Private Sub FrmAlertVolume_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub Ctrl_AlertPanel_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
     End Sub
     Dim MouseRow_Old As Integer = -1
     Dim MouseCol_Old As Integer = -1
     ''' <summary>
     ''' Mirrors the checkbox into the shared flag that turns the volume alarm on and off.
     ''' </summary>
-    Private Sub chk3minAlarm_CheckedChanged(sender As Object, e As EventArgs) Handles chkVolumeAlarm.CheckedChanged
+    Private Sub chkVolumeAlarm_CheckedChanged(sender As Object, e As EventArgs) Handles chkVolumeAlarm.CheckedChanged
         If chkVolumeAlarm.Checked Then
             PublicVar_C.Alarm3minVolEnable = True
         Else

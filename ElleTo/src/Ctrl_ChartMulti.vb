@@ -9,7 +9,7 @@ Public Class Ctrl_ChartMulti
 
     Public Property SeparateWindows As Boolean
 
-    Private Sub Ctrl_ChartList_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
+    Private Sub Ctrl_ChartMulti_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' Mouse capture is released first so the system move loop can take over the mouse.
             Call ReleaseCapture()

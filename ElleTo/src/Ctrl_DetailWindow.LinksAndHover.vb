@@ -196,11 +196,11 @@ Partial Public Class Ctrl_DetailWindow
         End If
     End Sub
 
-    Private Sub Label9_Click(sender As Object, e As EventArgs) Handles Lbl_ERDate.Click
+    Private Sub Lbl_ERDate_Click(sender As Object, e As EventArgs) Handles Lbl_ERDate.Click
 
     End Sub
 
-    Private Sub Lbl_Tel_Click(sender As Object, e As EventArgs) Handles Lbl_PhoneNumber.Click
+    Private Sub Lbl_PhoneNumber_Click(sender As Object, e As EventArgs) Handles Lbl_PhoneNumber.Click
 
     End Sub
 

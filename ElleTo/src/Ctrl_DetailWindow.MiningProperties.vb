@@ -483,7 +483,7 @@ Partial Public Class Ctrl_DetailWindow
 
     End Sub
 
-    Private Sub FrmDetail_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub Ctrl_DetailWindow_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' Centres the description horizontally. The division gives a Double, which is rounded on
         ' assignment: (800 - 301) / 2 = 249.5 becomes 250.
         RtxDescription.Left = (Me.Width - RtxDescription.Width) / 2

@@ -68,10 +68,10 @@ Partial Public Class Ctrl_DetailWindow
         SplitContainer_ChartAndNews.SplitterDistance = CInt(SplitContainer_ChartAndNews.Height * 4 / 3)
     End Sub
 
-    Private Sub TabControl1_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs) Handles TabNewsAndOthers.DrawItem
+    Private Sub TabNewsAndOthers_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs) Handles TabNewsAndOthers.DrawItem
     End Sub
 
-    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabNewsAndOthers.SelectedIndexChanged
+    Private Sub TabNewsAndOthers_SelectedIndexChanged(sender As Object, e As EventArgs) Handles TabNewsAndOthers.SelectedIndexChanged
         Exit Sub
     End Sub
 

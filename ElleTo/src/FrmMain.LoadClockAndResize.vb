@@ -278,24 +278,24 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub TimerClock_Tick(sender As Object, e As EventArgs) Handles TimerClock.Tick
-        ' The last two characters of "HH:mm:ss" are the seconds. PreMin stops the heartbeat from
+        ' The last two characters of "HH:mm:ss" are the seconds. PreSec stops the heartbeat from
         ' being sent more than once in the same matching second. Its start value "01" lets the
         ' first match send.
-        Static PreMin As String = "01"
+        Static PreSec As String = "01"
         Dim CurrentTimeShort As String
-        Dim CurrentMin As String
+        Dim CurrentSec As String
         MySetting.EasternTime = TimeZoneInfo.ConvertTimeFromUtc(Date.UtcNow, MySetting.EasternZone)
         CurrentTimeShort = MySetting.EasternTime.ToString("HH:mm:ss")
         TSSL_LocalClock.Text = CurrentTimeShort
         MainForm_ATM.Text = "ElleTo - V" & Version_Atom & "    " & MySetting.EasternTime.ToString("yyyy-MM-dd HH:mm:ss")
         '==========================================================
-        CurrentMin = Strings.Right(CurrentTimeShort, 2)
+        CurrentSec = Strings.Right(CurrentTimeShort, 2)
         ' Matches seconds 00, 15, 30 and 45, so a connected socket gets a heartbeat about every 15
         ' seconds.
-        If CurrentMin = "00" Or CurrentMin = "15" Or CurrentMin = "30" Or CurrentMin = "45" Then
-            If CurrentMin <> PreMin Then
-                PreMin = CurrentMin
-                If DataSocket_RT.IsConnected Then Call SendRTMsgToServer_DC("HeartBeat" & z & CurrentMin) ' Send RT request
+        If CurrentSec = "00" Or CurrentSec = "15" Or CurrentSec = "30" Or CurrentSec = "45" Then
+            If CurrentSec <> PreSec Then
+                PreSec = CurrentSec
+                If DataSocket_RT.IsConnected Then Call SendRTMsgToServer_DC("HeartBeat" & z & CurrentSec) ' Send RT request
             End If
         End If
         '==========================================================

@@ -110,7 +110,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub Btn_MainTab_Click(sender As Object, e As EventArgs) Handles Btn_Advanced.Click
+    Private Sub Btn_Advanced_Click(sender As Object, e As EventArgs) Handles Btn_Advanced.Click
 
         With Panel_Advanced
             .Parent = Panel_Main
@@ -277,11 +277,11 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Btn_ClosePanelSetttings.Click
+    Private Sub Btn_ClosePanelSetttings_Click(sender As Object, e As EventArgs) Handles Btn_ClosePanelSetttings.Click
         Panel_Settings.Visible = False
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Btn_ClosePropertyMap.Click
+    Private Sub Btn_ClosePropertyMap_Click(sender As Object, e As EventArgs) Handles Btn_ClosePropertyMap.Click
         Panel_PropertyMap.Visible = False
     End Sub
 
@@ -552,7 +552,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If Chk_AlertSound.Checked = True Then
             User.AlertSound_Enable = "T"
         Else
