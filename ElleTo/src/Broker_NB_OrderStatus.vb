@@ -262,16 +262,9 @@ Module Broker_NB_OrderStatus
             Dim httpResponse = Await WebFunctions_C.MyHttpClient_C.SendAsync(WebFunctions_C.HttpReqMessage_C)
             Dim rspstr As String = Await httpResponse.Content.ReadAsStringAsync
 
-            Dim xx = BK.CookieCollection
-            Dim xd2 = BK.Domain
-            Dim xd10 = BK.CookieStr
             ' Cookies from the response are merged into the session so the next request sends
             ' them.
-            GetCookieFromHeaders(httpResponse, xx, xd2, xd10)
-
-            BK.CookieStr = xd10
-            BK.Domain = xd2
-            BK.CookieCollection = xx
+            GetCookieFromHeaders(httpResponse, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
             ' An empty body or the text "Unauthorized" is handed to the error handler, and no
             ' orders are touched.
@@ -340,14 +333,7 @@ Line_Exit:
         Dim httpResponse = Await WebFunctions_C.MyHttpClient_C.SendAsync(WebFunctions_C.HttpReqMessage_C)
         Dim rspstr As String = Await httpResponse.Content.ReadAsStringAsync
 
-        Dim xx = BK.CookieCollection
-        Dim xd2 = BK.Domain
-        Dim xd10 = BK.CookieStr
-        GetCookieFromHeaders(httpResponse, xx, xd2, xd10)
-
-        BK.CookieStr = xd10
-        BK.Domain = xd2
-        BK.CookieCollection = xx
+        GetCookieFromHeaders(httpResponse, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
         If rspstr.Length <= 0 Or InStr(rspstr, "Unauthorized") > 0 Then
             Broker_NB_Error.ProcessError_NBDB()

@@ -40,13 +40,8 @@ Public Class Ctrl_AccountInfo
         ' 此调用是设计器所必需的。
         InitializeComponent()
 
-        Dim x As DataGridView = Me.DgvHolding
-        DBufferDataGridView(x, True)
-        Me.DgvHolding = x
-
-        Dim y As DataGridView = Me.DgvOrderStatus
-        DBufferDataGridView(y, True)
-        Me.DgvOrderStatus = y
+        DBufferDataGridView(Me.DgvHolding, True)
+        DBufferDataGridView(Me.DgvOrderStatus, True)
 
         With Me.DgvHolding
             ' With AutoGenerateColumns off, binding fills only the designer columns. The names set

@@ -16,7 +16,7 @@ Public Class Ctrl_ChartMulti
             ' WM_SYSCOMMAND with SC_MOVE|HTCAPTION starts the system drag of the parent window, so
             ' pressing the left button anywhere on the panel moves the host. Me.Parent must not be
             ' Nothing.
-            Call SendMessage(Me.Parent.Handle, &H112, &HF012, 0)
+            Call SendMessage(Me.Parent.Handle, WM_SYSCOMMAND, SC_MOVE Or HTCAPTION, 0)
         End If
     End Sub
 

@@ -16,10 +16,9 @@ Partial Public Class Ctrl_TopList
     Private Sub Ctrl_TopList_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Call ReleaseCapture()
-            ' Capture is released first so the system move loop gets the mouse. &H112 is
-            ' WM_SYSCOMMAND and &HF012 is SC_MOVE combined with the caption hit-test, so the
-            ' parent moves as if dragged by its title bar.
-            Call SendMessage(Me.Parent.Handle, &H112&, &HF012&, 0)
+            ' Capture is released first so the system move loop gets the mouse; the parent then moves
+            ' as if dragged by its title bar.
+            Call SendMessage(Me.Parent.Handle, WM_SYSCOMMAND, SC_MOVE Or HTCAPTION, 0)
         End If
     End Sub
 

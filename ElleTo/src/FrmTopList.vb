@@ -24,7 +24,7 @@ Public Class FrmTopList
             ReleaseCapture()
             ' Release capture first so the system move started by this message can take over the
             ' drag.
-            Call SendMessage(Me.Handle, &H112&, &HF012&, 0)
+            Call SendMessage(Me.Handle, WM_SYSCOMMAND, SC_MOVE Or HTCAPTION, 0)
         End If
     End Sub
 
