@@ -2,7 +2,6 @@ Imports System.Net
 Imports ElleTo
 Imports Xunit
 
-' Needs ElleTo compiled: kept out of the test build (tests/*.vb only) until then.
 ' The account server and its file share of stubs/DataServer, started on free ports for these tests.
 Public Class ASMStandIn
     Implements IDisposable

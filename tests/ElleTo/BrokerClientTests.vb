@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' Job J61: the broker-client TCP server the program offers (Class_TCPServer, DataCommuWithBrokerClient),
+' The broker-client TCP server the program offers (Class_TCPServer, DataCommuWithBrokerClient),
 ' with this test as the broker client.
 <Collection("Main window")>
 Public Class BrokerClientTests

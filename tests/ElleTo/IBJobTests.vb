@@ -10,8 +10,8 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' Jobs J59 (Interactive Brokers TWS link), J60 (IB data shared with the data server) and J64 (auto-trade
-' orders) through the program's own IB code, against stubs/TwsStandIn.
+' The Interactive Brokers TWS link, IB data shared with the data server and auto-trade orders
+' through the program's own IB code, against stubs/TwsStandIn.
 ' Tests.vbproj references stubs/TwsStandIn, so TwsStandIn.exe and TwsData.txt land beside Tests.dll.
 ' The program keeps its state in modules (the user, the main window, the server links), so no two
 ' tests run at once; the tests that use the main window share it through one collection.

@@ -17,7 +17,7 @@ Public Module ProgramWindow
     Public Sub Ready(UI As MainWindow)
         UI.Run(Sub()
                    DataCommWithServer_DC.DataSocket_RT.CommandSeprator = PublicVar_C.z
-                   PublicVar_C.AppPath = Path.Combine(Path.GetTempPath(), "ElleTo-JobsB-" & Process.GetCurrentProcess().Id) & "/"
+                   PublicVar_C.AppPath = Path.Combine(Path.GetTempPath(), "ElleTo-Alerts-" & Process.GetCurrentProcess().Id) & "/"
                    PublicVar_C.DataDir_C = PublicVar_C.AppPath & "AtomTraderData"
                    If Closer IsNot Nothing Then Return
                    Ini_Others_C()
@@ -105,7 +105,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J35: a volume alert from the server lands in the Vol grid and the mixed alert grid.
+    ' A volume alert from the server lands in the Vol grid and the mixed alert grid.
     <Fact>
     Public Sub VolumeAlertFromTheServerFillsTheVolGrid()
         UI.Run(Sub()
@@ -122,7 +122,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J35 from stubs/DataServer: a volume alert added to the data server's file comes live to the
+    ' From stubs/DataServer: a volume alert added to the data server's file comes live to the
     ' running program and lands in the Vol grid (a paid alert: its flag set here).
     <Fact>
     Public Sub VolumeAlertAddedToTheDataServersFileFillsTheVolGrid()
@@ -141,7 +141,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J36: the full pattern list, then a live pattern alert, then the history of one symbol.
+    ' The full pattern list, then a live pattern alert, then the history of one symbol.
     <Fact>
     Public Sub PatternAlertsAndTheirHistoryFillThePatternGrids()
         UI.Run(Sub()
@@ -156,7 +156,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J36 from stubs/DataServer: the pattern alerts the data server sends when the login asks for
+    ' From stubs/DataServer: the pattern alerts the data server sends when the login asks for
     ' them show with their prices.
     <Fact>
     Public Sub PatternAlertsFromTheDataServerShowTheirPrices()
@@ -170,7 +170,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J37 and J38: a user alert added on the MyAlert tab fires on the next quote that meets it (the
+    ' A user alert added on the MyAlert tab fires on the next quote that meets it (the
     ' script's short names, as AskSZ, read from the quote): its row, the mixed alert row and the
     ' pop-up.
     <Fact>
@@ -201,7 +201,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J37: the user's alerts come back whole after a restart, which reads the file the program
+    ' The user's alerts come back whole after a restart, which reads the file the program
     ' wrote (MyAlert is paid, set in this call only).
     <Fact>
     Public Sub MyAlertsComeBackAfterARestart()
@@ -230,7 +230,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J39: an unread sounding alert makes the 8 s alarm check ring; resetting the grid's alarms
+    ' An unread sounding alert makes the 8 s alarm check ring; resetting the grid's alarms
     ' marks the symbol's alerts read.
     <Fact>
     Public Sub UnreadSoundAlertRingsAndResetMarksAlertsRead()
@@ -257,7 +257,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J40: the e-mail settings are saved (encrypted) and read back; a triggered alert with e-mail
+    ' The e-mail settings are saved (encrypted) and read back; a triggered alert with e-mail
     ' on is mailed once. The mail goes to a pickup folder of the test, never to a mail host.
     <Fact>
     Public Sub EmailSettingsSaveAndATriggeredAlertIsMailedOnce()
@@ -286,7 +286,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J41: the index from the server colours the label and a low reading pops up an alert.
+    ' The index from the server colours the label and a low reading pops up an alert.
     <Fact>
     Public Sub FearGreedIndexShowsAndAlertsWhenLow()
         UI.Run(Sub()
@@ -301,7 +301,7 @@ Public Class Jobs_Alerts
            End Sub)
     End Sub
 
-    ' J42: the market-open alarm opens its dialog in its minute; OK dismisses it.
+    ' The market-open alarm opens its dialog in its minute; OK dismisses it.
     <Fact>
     Public Sub ClockAlarmOpensItsDialogAndOkDismissesIt()
         UI.Run(Sub()

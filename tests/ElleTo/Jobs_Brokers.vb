@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' Jobs J53-J58, J62 and J63 (jobs.md section H) through the web broker tabs' own code, against
+' The web broker tabs' jobs through their own code, against
 ' stubs/BrokerSites on a free port (its users are "<bk>user"/"<bk>pass", BrokerSites.json).
 Public Class BrokerSitesStandIn
     Implements IDisposable
@@ -112,7 +112,7 @@ Public Class Jobs_Brokers
         Next
     End Sub
 
-    ' J53: on every web broker tab a wrong password stays on the login page, logged out; the right
+    ' On every web broker tab a wrong password stays on the login page, logged out; the right
     ' one reaches the page the tab takes as logged in, and the tab reads its accounts.
     Private Sub LogInAll()
         If LoggedIn Then Return
@@ -139,7 +139,7 @@ Public Class Jobs_Brokers
     End Sub
 
     <Fact>
-    Public Sub J53_J54_LogInFillsAccountsHoldingsAndOrders()
+    Public Sub LogInFillsAccountsHoldingsAndOrders()
         UI.Run(Sub()
             Dim NB = S.Tabs("NB")
             Assert.True(NB.AccountList_BK.Contains("NB_12345-A"))
@@ -159,7 +159,7 @@ Public Class Jobs_Brokers
                End Sub)
     End Sub
 
-    ' J53: each web broker tab shows its page's text whole: the browser's text starts inside the tab.
+    ' Each web broker tab shows its page's text whole: the browser's text starts inside the tab.
     <Fact>
     Public Sub EachBrokerTabShowsItsPagesTextWhole()
         UI.Run(Sub()
@@ -174,9 +174,9 @@ Public Class Jobs_Brokers
                End Sub)
     End Sub
 
-    ' J55: what the tabs read reaches the consolidated accounts, holdings and orders.
+    ' What the tabs read reaches the consolidated accounts, holdings and orders.
     <Fact>
-    Public Sub J55_ConsolidatedViewShowsEveryWebBrokersAccounts()
+    Public Sub ConsolidatedViewShowsEveryWebBrokersAccounts()
         UI.Run(Sub()
             For Each Name In {"NB_12345-A", "QT_51234567", "DJ_7D1234", "TDUS_866123456", "VB_1000000001"}
                 IBJobTests.WaitFor(Function() AccountList_ATM.Contains(Name) AndAlso AllAccountHoldingList_ATM.Any(Function(H) H.AccountName = Name), Name & " in the consolidated view")
@@ -225,7 +225,7 @@ Public Class Jobs_Brokers
     End Function
 
     <Fact>
-    Public Sub J56_AnOrderPlacedOnAWebBrokerComesBackInTheOrderGrids()
+    Public Sub AnOrderPlacedOnAWebBrokerComesBackInTheOrderGrids()
         UI.Run(Sub()
             For Each A In {"NB_12345-A", "QT_51234567", "DJ_7D1234", "TDUS_866123456"}
                 Dim O = Place(A, If(A.StartsWith("TDUS"), "US.AAPL", "CA.ENB"), "40")
@@ -246,12 +246,12 @@ Public Class Jobs_Brokers
                End Sub)
     End Sub
 
-    ' J56 at the first start: the data folder is empty when the main window is built, so the NB tab's
+    ' At the first start: the data folder is empty when the main window is built, so the NB tab's
     ' order template and the Webs page read nothing; the login's download brings the archive of the
     ' share (its files copied in place) and the start-up reads them again. An NB order from a detail
     ' window then comes back from NB, and the Webs page lists the share's two links.
     <Fact>
-    Public Sub J56_AtTheFirstStartAnNBOrderFromADetailWindowComesBackAndTheWebsPageListsTheLinks()
+    Public Sub AtTheFirstStartAnNBOrderFromADetailWindowComesBackAndTheWebsPageListsTheLinks()
         UI.Run(Sub()
             Dim DataDir = PublicVar_C.DataDir_C, NB = S.Tabs("NB"), Known = NB.AllAccountOrderList_BK.Select(Function(O) O.OrderIdBroker).ToList
             PublicVar_C.DataDir_C = Path.Combine(Path.GetTempPath(), "ElleTo-FirstStart-" & Process.GetCurrentProcess().Id)
@@ -284,11 +284,11 @@ Public Class Jobs_Brokers
                End Sub)
     End Sub
 
-    ' J57: Modify on the menu of an order's row in the detail window's order grid (its account panel
+    ' Modify on the menu of an order's row in the detail window's order grid (its account panel
     ' is a paid entitlement, CanShowAccount, set in this call) opens the modify dialog filled with
     ' that order; its Submit changes the order's price and quantity at DJ and at NB.
     <Fact>
-    Public Sub J57_ModifyFromTheDetailWindowOpensFilledAndChangesTheOrderAtDJAndNB()
+    Public Sub ModifyFromTheDetailWindowOpensFilledAndChangesTheOrderAtDJAndNB()
         UI.Run(Sub()
             Dim Orders = {Place("DJ_7D1234", "CA.ENB", "36"), Place("NB_12345-A", "CA.ENB", "35")}
             Dim Detail = CtrlDetailWindow(0), Grid = Detail.DgvOrdersAll, Dialog = ElleTo.My.MyProject.Forms.Frm_ModifyOrder
@@ -331,7 +331,7 @@ Public Class Jobs_Brokers
     End Sub
 
     <Fact>
-    Public Sub J58_CancelOnNBDJAndTDUSComesBackCancelled()
+    Public Sub CancelOnNBDJAndTDUSComesBackCancelled()
         UI.Run(Sub()
             AtomSettings.OrderSettings.OrderCancelNeedConfirmation = False
             ' NB's open order from the site, and an order placed on DJ and on TDUS.
@@ -343,7 +343,7 @@ Public Class Jobs_Brokers
     End Sub
 End Class
 
-' J62 (broker credentials kept in the tab's folder) and J63 (order confirmation settings) through
+' Broker credentials kept in the tab's folder and order confirmation settings through
 ' the main window's own code; no broker site is needed.
 <Collection("Main window")>
 Public Class Jobs_BrokerSettings
@@ -353,15 +353,15 @@ Public Class Jobs_BrokerSettings
         Me.UI = UI
     End Sub
 
-    ' J62: what the user typed on the CI tab is saved encrypted in the tab's folder and read back
+    ' What the user typed on the CI tab is saved encrypted in the tab's folder and read back
     ' into the tab's broker when the tab is set up again (as at the next start).
     <Fact>
-    Public Sub J62_BrokerInfoIsSavedEncryptedAndReadBackIntoTheTab()
+    Public Sub BrokerInfoIsSavedEncryptedAndReadBackIntoTheTab()
         UI.Run(Sub()
             Dim C = C_CI, Found = C.BK, DataDir = PublicVar_C.DataDir_C
             Dim Boxes = {C.Txt_BrokerUserName, C.Txt_BrokerPassword, C.Txt_PhoneNum_NewOrder, C.Txt_MaxExpireDays_CA, C.Txt_MaxExpireDays_US, C.Txt_Token}
             Dim Typed = Boxes.Select(Function(B) B.Text).ToArray()
-            PublicVar_C.DataDir_C = Path.Combine(Path.GetTempPath(), "ElleTo-J62-" & Process.GetCurrentProcess().Id)
+            PublicVar_C.DataDir_C = Path.Combine(Path.GetTempPath(), "ElleTo-BrokerInfo-" & Process.GetCurrentProcess().Id)
             Directory.CreateDirectory(Path.Combine(PublicVar_C.DataDir_C, "Broker", "CI"))
             Try
                 C.BK = New Class_Broker
@@ -383,10 +383,10 @@ Public Class Jobs_BrokerSettings
            End Sub)
     End Sub
 
-    ' J63: Settings ▸ Order's confirm button sets the four confirmation flags from their boxes and
+    ' Settings ▸ Order's confirm button sets the four confirmation flags from their boxes and
     ' sends all settings to the account server (here a listener on a free port).
     <Fact>
-    Public Sub J63_ConfirmOrdersSetsTheFlagsAndSendsThemToTheAccountServer()
+    Public Sub ConfirmOrdersSetsTheFlagsAndSendsThemToTheAccountServer()
         UI.Run(Sub()
             Dim Port = IBJobTests.FreePort(), Url = CommWith_ASM.Url_ASM, UserName = User.UserName
             Dim S = AtomSettings.OrderSettings

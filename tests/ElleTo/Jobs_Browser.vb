@@ -7,7 +7,7 @@ Imports ElleTo
 Imports Microsoft.Web.WebView2.WinForms
 Imports Xunit
 
-' Jobs that show web pages in the program's browser (stubs/WebView2 here): the web links (J71) and
+' Jobs that show web pages in the program's browser (stubs/WebView2 here): the web links and
 ' the windows and panels that hold a browser, through the program's own code. The pages come from a
 ' small web server of the test on a free port.
 <Collection("Main window")>
@@ -59,7 +59,7 @@ Public Class Jobs_Browser
         Application.DoEvents()
     End Sub
 
-    ' J71: a click on a link in the list shows the linked page's text.
+    ' A click on a link in the list shows the linked page's text.
     <Fact>
     Public Sub AWebLinkClickShowsThePagesText()
         Using Web As New Site("<html><body><h1>Market links</h1><p>Quotes &amp; news</p></body></html>")
@@ -86,8 +86,8 @@ Public Class Jobs_Browser
     End Sub
 
     ' Each window and panel of the program that holds a browser opens and shows its page without an
-    ' error: the news content window with a news item (J29), a company's site from a detail window
-    ' (J16), a local property map (J72) and the web links (J71). (The web broker tabs open in the
+    ' error: the news content window with a news item, a company's site from a detail window,
+    ' a local property map and the web links. (The web broker tabs open in the
     ' broker tests, against stubs/BrokerSites.)
     <Fact>
     Public Sub EachBrowserWindowOpensWithoutAnError()

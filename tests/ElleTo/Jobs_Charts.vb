@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' Jobs of the detail window (J16-J20) and the charts (J21-J27) through the program's own code, in
+' Jobs of the detail window and the charts through the program's own code, in
 ' the shared main window. History comes from stubs/DataServer's history server (ASMStandIn, on free
 ' ports); what goes to the data server is read by Jobs_Data's DataLink.
 <Collection("Main window")>
@@ -83,7 +83,7 @@ Public Class Jobs_Charts
 
     ' ===== Detail window =====
 
-    ' J16: a left click on the company name hands the website to the desktop's browser opener
+    ' A left click on the company name hands the website to the desktop's browser opener
     ' (xdg-open, here a script of the test that writes down what it got); the management link shows
     ' the company's team in the news content window.
     <Fact>
@@ -118,7 +118,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J17: a row picked in a list, then the alert panel's loop button: each tick of the 10 s timer
+    ' A row picked in a list, then the alert panel's loop button: each tick of the 10 s timer
     ' shows the next row in detail window 1, passing over a symbol whose loop box is off, and wraps
     ' at the end; the button stops it.
     <Fact>
@@ -150,7 +150,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J18: the detail window goes into its own window and back into the main window, switches
+    ' The detail window goes into its own window and back into the main window, switches
     ' layout B (news tabs beside the chart) and back to A, and hides and shows its account panel.
     <Fact>
     Public Sub DetailWindowSeparatesMergesSwitchesLayoutAndHidesTheAccountPanel()
@@ -181,7 +181,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J19: the property grid's menu adds a mining property, kept in the data folder and read back
+    ' The property grid's menu adds a mining property, kept in the data folder and read back
     ' at the next start (the grid is filled on a symbol with CanShowAccount, set here only); a click
     ' lists its area players; Edit loads the record into the boxes and its Save replaces it; Delete
     ' takes it out of the grid, the security's list and the file.
@@ -236,7 +236,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J20: the detail window's Edit opens the security's record; Save keeps the user's notes in
+    ' The detail window's Edit opens the security's record; Save keeps the user's notes in
     ' the local file and sends the record to the data server; the system admin's Delete removes the
     ' symbol there and from the list. Modifying is an entitlement (CanModifySInfo), set here only.
     <Fact>
@@ -285,7 +285,7 @@ Public Class Jobs_Charts
 
     ' ===== Charts =====
 
-    ' J21: a symbol typed into a chart and Enter brings its daily bars from the history server; the
+    ' A symbol typed into a chart and Enter brings its daily bars from the history server; the
     ' 5-minute menu brings minute bars; a live trade on the next day adds a bar at its price.
     <Fact>
     Public Sub ChartLoadsHistoryForATypedSymbolAndALiveTradeAddsABar()
@@ -312,7 +312,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J21 from stubs/DataServer: in 1-minute bars, the quotes the data server streams make the
+    ' From stubs/DataServer: in 1-minute bars, the quotes the data server streams make the
     ' live bar, which starts at the program's clock (Eastern time).
     <Fact>
     Public Sub LiveMinuteBarFromTheDataServerCarriesTheProgramsClock()
@@ -332,7 +332,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J22: the main window's "Indexs" link shows the index charts; a bar size picked there reloads
+    ' The main window's "Indexs" link shows the index charts; a bar size picked there reloads
     ' every index chart in it; the layout button puts them in two columns and back in one.
     <Fact>
     Public Sub IndexChartsShowReloadInABarSizeAndChangeLayout()
@@ -380,7 +380,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J23: "Show in ChartMulti" of a list shows its symbols in the multi-chart grid, each with its
+    ' "Show in ChartMulti" of a list shows its symbols in the multi-chart grid, each with its
     ' history; the next page button is off while the list fits one page; a one-symbol list too.
     <Fact>
     Public Sub ListShownInChartMultiChartsItsSymbols()
@@ -412,7 +412,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J24: the "Big" study chart: its link stays hidden for a plain user (it is shown only for the
+    ' The "Big" study chart: its link stays hidden for a plain user (it is shown only for the
     ' master user); the chart goes into its own window, the link brings that window forward, and
     ' it docks back into the main window.
     <Fact>
@@ -431,7 +431,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J25: the mouse resting on a symbol cell of a list opens the thumbnail chart of that symbol
+    ' The mouse resting on a symbol cell of a list opens the thumbnail chart of that symbol
     ' with its daily bars.
     <Fact>
     Public Sub HoverOnASymbolCellShowsItsThumbnailChart()
@@ -459,7 +459,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J26: from a chart: the trade button opens the new-order window on its symbol, a click on the
+    ' From a chart: the trade button opens the new-order window on its symbol, a click on the
     ' price pane puts that price in the order, "Add to WatchList" offers the symbol to the watch
     ' list panel, and a click on a news mark asks for the news.
     <Fact>
@@ -504,7 +504,7 @@ Public Class Jobs_Charts
                End Sub)
     End Sub
 
-    ' J27: a chart colour picked in Settings > Chart goes onto the charts with Apply, into
+    ' A chart colour picked in Settings > Chart goes onto the charts with Apply, into
     ' ChartSettings.txt with Save, and comes back from it at the next start.
     <Fact>
     Public Sub ChartColourAppliesSavesAndLoadsBack()

@@ -10,8 +10,8 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' Jobs of sections A and B (the data-server link, reference data, the detail window, level 2 and
-' trades) through the program's own code, in the shared main window. The data server's end of the
+' Jobs of the data-server link, reference data, the detail window, level 2 and trades
+' through the program's own code, in the shared main window. The data server's end of the
 ' link is played by the test on a free port (DataLink); its answers go through the program's own
 ' dispatch (ProgramWindow.FromServer). The file share is stubs/DataServer's (ASMStandIn).
 <Collection("Main window")>
@@ -133,7 +133,7 @@ Public Class Jobs_Data
         Application.DoEvents()
     End Sub
 
-    ' J02: the server ends the session: the status turns red and the connect button comes back; the
+    ' The server ends the session: the status turns red and the connect button comes back; the
     ' button makes the link again and the server's Connected turns the status green.
     <Fact>
     Public Sub ConnectButtonMakesTheLinkAgainAfterTheServerEndedIt()
@@ -156,7 +156,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J03: the server's clock gets a heartbeat back; when the clock stays away past the time-out,
+    ' The server's clock gets a heartbeat back; when the clock stays away past the time-out,
     ' the heartbeat timer's next tick makes the link again.
     <Fact>
     Public Sub ServerClockGetsAHeartBeatAndASilentServerIsConnectedAgain()
@@ -186,7 +186,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J03 with the server away: the link's end shows at once (the status turns red; the closed link
+    ' With the server away: the link's end shows at once (the status turns red; the closed link
     ' is read no more); each try of the reconnect waits the link's interval (the program's 30 s, 1 s
     ' here) before the next; the server back, the next try makes the link.
     <Fact>
@@ -230,7 +230,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J05 with the file share away: the download button shows the program's message and does not
+    ' With the file share away: the download button shows the program's message and does not
     ' load the zips an earlier download left on disk as if new.
     <Fact>
     Public Sub DownloadButtonWithTheShareAwayShowsTheMessageAndLoadsNoOldList()
@@ -254,7 +254,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J05: the search panel's download button fills the security lists with their more-info columns;
+    ' The search panel's download button fills the security lists with their more-info columns;
     ' the company logos and the sector dictionary of the login come from the same file share.
     <Fact>
     Public Sub DownloadButtonFillsTheListsWithMoreInfoAndLogosAndDictionaryArrive()
@@ -275,7 +275,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J06: the search panel's renew button asks the data server for both lists; their records build
+    ' The search panel's renew button asks the data server for both lists; their records build
     ' the lists, and the end shows the time it took.
     <Fact>
     Public Sub RenewButtonRebuildsTheListsFromTheDataServer()
@@ -306,7 +306,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J10: the screen update timer's tick blinks the socket indicator while messages arrive and
+    ' The screen update timer's tick blinks the socket indicator while messages arrive and
     ' shows the message counters; the clock timer's tick shows the Eastern time.
     <Fact>
     Public Sub UpdateTimersBlinkTheSocketIndicatorCountMessagesAndShowTheClock()
@@ -340,7 +340,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J11: a symbol typed into a detail window's symbol box with Enter: the window shows it and asks
+    ' A symbol typed into a detail window's symbol box with Enter: the window shows it and asks
     ' the data server for its quote, fundamentals and level 2.
     <Fact>
     Public Sub SymbolTypedWithEnterShowsInTheDetailWindowAndIsAskedFor()
@@ -360,7 +360,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J13: a symbol entered in a detail window's level-2 box asks the server for its book; the
+    ' A symbol entered in a detail window's level-2 box asks the server for its book; the
     ' by-price book the server sends shows in the bid and ask grids.
     <Fact>
     Public Sub Level2SymbolIsAskedForAndItsBookShows()
@@ -388,7 +388,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J14: the trades button of a detail window asks the server for the symbol's recent trades; the
+    ' The trades button of a detail window asks the server for the symbol's recent trades; the
     ' trades the server sends show, newest first, at the next screen update.
     <Fact>
     Public Sub TradesButtonAsksForTheTradesAndTheyShowNewestFirst()
@@ -412,7 +412,7 @@ Public Class Jobs_Data
                End Sub)
     End Sub
 
-    ' J14 from stubs/DataServer: the trades button of a detail window showing a symbol fills the
+    ' From stubs/DataServer: the trades button of a detail window showing a symbol fills the
     ' grid with the server's trades at the program's clock, and the trades it streams add rows.
     <Fact>
     Public Sub TradesButtonFillsTheGridFromTheDataServerAndItGrows()

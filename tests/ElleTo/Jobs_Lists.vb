@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' Jobs of sections F and G (top lists, sectors, watch lists, search, export) through the program's
+' Jobs of the top lists, sectors, watch lists, search and export through the program's
 ' own code, in the shared main window.
 <Collection("Main window")>
 Public Class Jobs_Lists
@@ -47,7 +47,7 @@ Public Class Jobs_Lists
             Invoke(Tree, {New TreeNodeMouseClickEventArgs(Node, MouseButtons.Left, 1, Node.Bounds.X + 2, Node.Bounds.Y + 2)})
     End Sub
 
-    ' J51 and J52: a filter typed in the screener finds the listed securities it fits, keeps it in
+    ' A filter typed in the screener finds the listed securities it fits, keeps it in
     ' the history, and the result grid saves to CSV.
     <Fact>
     Public Sub ScreenerFilterFindsTheFittingSecuritiesAndTheGridSavesToCsv()
@@ -78,7 +78,7 @@ Public Class Jobs_Lists
                    End With
                End Sub)
     End Sub
-    ' J46: the top insider filers from the data server fill the buy and sell grids, the biggest
+    ' The top insider filers from the data server fill the buy and sell grids, the biggest
     ' volume first.
     <Fact>
     Public Sub TopInsiderFilersFillTheBuyAndSellGridsBiggestFirst()
@@ -96,7 +96,7 @@ Public Class Jobs_Lists
         Return String.Join(",", {1, Symbol, "", "", Last - 0.01, Last + 0.01, 500, 500, Last, Chg, 500000, 40, 500000 * Last, Last, Last - Chg, "", "09:45:00", Last - Chg, 0, 0})
     End Function
 
-    ' J43: a minimum price applied in the scan settings is saved, read back, and keeps a cheaper
+    ' A minimum price applied in the scan settings is saved, read back, and keeps a cheaper
     ' gainer of the data server's list out of the CA gainers grid.
     <Fact>
     Public Sub TopGainersHonourTheAppliedScanSettings()
@@ -121,7 +121,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J43 from stubs/DataServer: the top lists the data server sends once the login asks for them
+    ' From stubs/DataServer: the top lists the data server sends once the login asks for them
     ' fill the grids of the after-hours tab too.
     <Fact>
     Public Sub AfterHoursTopListsFromTheDataServerFillTheirGrids()
@@ -141,7 +141,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J43 with J29 from stubs/DataServer: a click on the news cell of a top-list row shows the text
+    ' From stubs/DataServer: a click on the news cell of a top-list row shows the text
     ' the data server has for the symbol's latest news (asked for with the id of its link).
     <Fact>
     Public Sub NewsCellOfATopListRowShowsTheNewsText()
@@ -171,7 +171,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J44: the pre-market gainers fill their grid, biggest change first; the most active list is
+    ' The pre-market gainers fill their grid, biggest change first; the most active list is
     ' shown only with the paid CanPreMktVol.
     <Fact>
     Public Sub PreMarketListsFillTheirGridsAndActiveNeedsItsEntitlement()
@@ -195,7 +195,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J45: the sectors of the top gainers become the hot sector labels, the most frequent first,
+    ' The sectors of the top gainers become the hot sector labels, the most frequent first,
     ' and rows of the hot sector grid with the mean change of the sector's gainers; a click on a
     ' label lists the sector's securities.
     <Fact>
@@ -217,7 +217,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J47: a symbol's insider trades from the data server show in the news window; asked again,
+    ' A symbol's insider trades from the data server show in the news window; asked again,
     ' they show from what the security keeps.
     <Fact>
     Public Sub InsiderTradesOfASymbolShowInTheNewsWindow()
@@ -235,7 +235,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J48: the user sectors of SectorUser.txt make the tree; a click on a sector lists its symbols
+    ' The user sectors of SectorUser.txt make the tree; a click on a sector lists its symbols
     ' and its sub-sector's; a symbol deleted from the grid leaves the file.
     <Fact>
     Public Sub UserSectorListsItsSymbolsAndADeletedOneLeavesTheFile()
@@ -265,7 +265,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J48: a user sector renamed in the tree (after a click on it lists its symbols) takes its
+    ' A user sector renamed in the tree (after a click on it lists its symbols) takes its
     ' sub-sector along, in the file and in the sub-sector's symbols.
     <Fact>
     Public Sub RenamedUserSectorTakesItsSubSectorAlong()
@@ -291,7 +291,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J48: the watch lists and user sectors the program wrote (with this machine's line ends) come
+    ' The watch lists and user sectors the program wrote (with this machine's line ends) come
     ' back whole after switching the list box away and back, and after a restart, which reads
     ' them again: the lines after a recent-top line stay, the symbols show their sector (SectorU).
     <Fact>
@@ -336,7 +336,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J49: the server's sector names make the tree of ServerSector_CA; a click lists the securities
+    ' The server's sector names make the tree of ServerSector_CA; a click lists the securities
     ' of that sector; deleting a symbol from a server sector is refused.
     <Fact>
     Public Sub ServerSectorListsItsSecuritiesAndRefusesADelete()
@@ -365,7 +365,7 @@ Public Class Jobs_Lists
                End Sub)
     End Sub
 
-    ' J50: "Add to MySector" on a list row shows the watch-list panel on the user sectors; OK adds
+    ' "Add to MySector" on a list row shows the watch-list panel on the user sectors; OK adds
     ' the symbol to the chosen sector's grid and file.
     <Fact>
     Public Sub AddToMySectorFromAListPutsTheSymbolInTheChosenSector()

@@ -6,9 +6,9 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' Jobs of section D (news) through the program's own code, in the shared main window. News comes
+' News jobs through the program's own code, in the shared main window. News comes
 ' from the data server live (Alert_News, after the start-up's AllNews_US). The news site's pages
-' (J32's search, J34's 1-year list) come from stubs/BrokerSites, with the news items of the class's
+' (the search page, a symbol's 1-year list) come from stubs/BrokerSites, with the news items of the class's
 ' fixture, where My.Settings.NewsSite_SW points while a test runs.
 <Collection("Main window")>
 Public Class Jobs_News
@@ -97,7 +97,7 @@ Public Class Jobs_News
         Application.DoEvents()
     End Sub
 
-    ' J28: live news from the data server goes to the CA, US and SEDAR grids, unread counted.
+    ' Live news from the data server goes to the CA, US and SEDAR grids, unread counted.
     <Fact>
     Public Sub LiveNewsFillsTheCaUsAndSedarGrids()
         UI.Run(Sub()
@@ -116,7 +116,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J28 at start-up: the news kept from the last session is loaded, the data server is asked for
+    ' At start-up: the news kept from the last session is loaded, the data server is asked for
     ' the CA news after the last CA id kept, and its CA list brings the ask for the US news after the
     ' last US id.
     <Fact>
@@ -146,7 +146,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J28 from stubs/DataServer: a news line added to the data server's news file comes live to the
+    ' From stubs/DataServer: a news line added to the data server's news file comes live to the
     ' running program and shows in the CA news grid.
     <Fact>
     Public Sub NewsAddedToTheDataServersFileShowsInTheNewsGrid()
@@ -167,7 +167,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J29: a left click on a news row marks it read and asks the data server for its content, which
+    ' A left click on a news row marks it read and asks the data server for its content, which
     ' the news window shows with the user's key words marked.
     <Fact>
     Public Sub ClickOnANewsRowMarksItReadAndShowsTheContentTheServerSends()
@@ -204,7 +204,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J29: a left click on the news of a row in the mixed alert grid asks the data server for that
+    ' A left click on the news of a row in the mixed alert grid asks the data server for that
     ' news item's content. The symbol is not in the security list: its news made a security that
     ' had no symbol, and no row.
     <Fact>
@@ -221,7 +221,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J30: the grid's menu marks a row read, sets and cancels it important, hides its symbol's news
+    ' The grid's menu marks a row read, sets and cancels it important, hides its symbol's news
     ' and marks all read.
     <Fact>
     Public Sub NewsMenuMarksReadSetsImportantHidesSymbolAndMarksAllRead()
@@ -259,7 +259,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J30: hiding a symbol leaves the other rows' font; marking one row important paints that row
+    ' Hiding a symbol leaves the other rows' font; marking one row important paints that row
     ' alone, and a cancel from the Important grid paints back that row alone.
     <Fact>
     Public Sub HiddenAndImportantNewsChangeTheirOwnRowOnly()
@@ -284,7 +284,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J30 at the next start: an item set important and cancelled stays out of the Important grid, and
+    ' At the next start: an item set important and cancelled stays out of the Important grid, and
     ' each unread item, the one kept and the one in the data server's list, counts once.
     <Fact>
     Public Sub CancelledImportantStaysCancelledAndEachUnreadCountsOnceAtTheNextStart()
@@ -323,7 +323,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J30: "processed" on a row goes to the data server, whose notice ticks the row for every user.
+    ' "processed" on a row goes to the data server, whose notice ticks the row for every user.
     <Fact>
     Public Sub ProcessedNewsGoesToTheServerAndItsNoticeTicksTheRow()
         UI.Run(Sub()
@@ -340,7 +340,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J31: a key word added is saved and marks the live news whose title has it (a paid entitlement,
+    ' A key word added is saved and marks the live news whose title has it (a paid entitlement,
     ' set here); the settings' price range and key-word-only switch hide the news outside them and
     ' are saved; the key word removed is gone from the file.
     <Fact>
@@ -384,7 +384,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J32: the news search opens the news site's search page, which lists the latest items; "Get
+    ' The news search opens the news site's search page, which lists the latest items; "Get
     ' Result List" takes their symbols to the search grid, one row a symbol, "SendToWatchList" writes
     ' them to the sector chosen in the watch-list panel, and the list is cleared.
     <Fact>
@@ -417,7 +417,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J33: a symbol-change notice from the data server is listed for the editors (a paid
+    ' A symbol-change notice from the data server is listed for the editors (a paid
     ' entitlement, set here). Its fix (a dialog on the news site's quote page) is not tested.
     <Fact>
     Public Sub SymbolChangeNoticeIsListed()
@@ -436,7 +436,7 @@ Public Class Jobs_News
                End Sub)
     End Sub
 
-    ' J34: a detail window shown on a symbol lists the symbol's items of the past year from the news
+    ' A detail window shown on a symbol lists the symbol's items of the past year from the news
     ' site, another symbol its own; a row asks the data server for the item's content.
     <Fact>
     Public Sub DetailWindowListsTheSymbolsNewsOfThePastYearAndARowAsksForItsContent()

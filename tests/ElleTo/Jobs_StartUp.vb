@@ -5,8 +5,8 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' J01 (log in and bring the terminal up), J21/J22 (charts and index charts from the history server)
-' and J13 (the order book) through the program's own code, against stubs/DataServer started on
+' Logging in and bringing the terminal up, charts and index charts from the history server and
+' the order book through the program's own code, against stubs/DataServer started on
 ' free ports (ASMStandIn). The whole login runs the start-up form's chain, which makes a second
 ' main window and the detail windows anew; the part the shared main window allows runs here: the
 ' account server's login and server list, the layout of the file share, and the index charts it
@@ -58,7 +58,7 @@ Public Class Jobs_StartUp
            End Sub)
     End Sub
 
-    ' J01: the data archive the first start takes from the file share (DnLoadAtomDataFiles) holds
+    ' The data archive the first start takes from the file share (DnLoadAtomDataFiles) holds
     ' the sound of each alarm: news of either market, the fear-greed index, the market clock's
     ' three, pre-market and short-term volume; each is a sound the player loads (PlaySound plays it
     ' on a pool thread).
@@ -79,7 +79,7 @@ Public Class Jobs_StartUp
         End Try
     End Sub
 
-    ' J21: each bar size of the chart's menu loads that size's bars and draws them (a chart that
+    ' Each bar size of the chart's menu loads that size's bars and draws them (a chart that
     ' threw while drawing stayed "in updating").
     <Fact>
     Public Sub EachBarSizeOfTheChartMenuLoadsItsBars()
@@ -96,7 +96,7 @@ Public Class Jobs_StartUp
            End Sub)
     End Sub
 
-    ' J13: the data server's answer to ReqL2, the book by price (five bid and five ask levels of
+    ' The data server's answer to ReqL2, the book by price (five bid and five ask levels of
     ' price, shares, orders after symbol, exchange, time, levels and start), fills the Level-2
     ' control that asked for it.
     <Fact>

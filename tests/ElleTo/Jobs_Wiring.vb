@@ -15,7 +15,7 @@ Public Class Jobs_Wiring
         ProgramWindow.Ready(UI)
     End Sub
 
-    ' J19: a property added from the detail window's property menu is saved into its grid and the
+    ' A property added from the detail window's property menu is saved into its grid and the
     ' security's list; Cancel empties the boxes.
     <Fact>
     Public Sub MiningPropertyAddedInTheDetailWindowIsSavedAndCancelEmptiesTheBoxes()
@@ -43,7 +43,7 @@ Public Class Jobs_Wiring
                End Sub)
     End Sub
 
-    ' J75: testuser01's test feed in a detail window showing CA.TD runs: each tick sends a made-up
+    ' The test feed of testuser01 in a detail window showing CA.TD runs: each tick sends a made-up
     ' trade and draws the next delay (20 to 90 ms).
     <Fact>
     Public Sub TestFeedOfTestUserTicks()
@@ -70,7 +70,7 @@ Public Class Jobs_Wiring
                End Sub)
     End Sub
 
-    ' J36: the pattern alert settings keep each market's own switch: CA on and US off shows a CA
+    ' The pattern alert settings keep each market's own switch: CA on and US off shows a CA
     ' pattern alert.
     <Fact>
     Public Sub PatternAlertSettingsKeepTheCanadianSwitch()
@@ -95,7 +95,7 @@ Public Class Jobs_Wiring
                End Sub)
     End Sub
 
-    ' J17: the first detail window's loop button starts the loop over the chosen list at the first
+    ' The first detail window's loop button starts the loop over the chosen list at the first
     ' click and stops it at the second.
     <Fact>
     Public Sub DetailWindowLoopButtonStartsAndStopsTheLoop()
@@ -116,7 +116,7 @@ Public Class Jobs_Wiring
                End Sub)
     End Sub
 
-    ' J51: a condition built in the screener's form with the list's "like" operator finds the
+    ' A condition built in the screener's form with the list's "like" operator finds the
     ' securities whose name holds the word.
     <Fact>
     Public Sub ScreenerLikeConditionFromTheFormFindsTheName()

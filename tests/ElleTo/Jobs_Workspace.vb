@@ -6,7 +6,7 @@ Imports System.Windows.Forms
 Imports ElleTo
 Imports Xunit
 
-' Jobs of section J (workspace, settings, utilities) through the program's own code, in the shared
+' Jobs of the workspace, settings and utilities through the program's own code, in the shared
 ' main window.
 <Collection("Main window")>
 Public Class Jobs_Workspace
@@ -41,7 +41,7 @@ Public Class Jobs_Workspace
         Listener.Stop()
     End Sub
 
-    ' J73: a chat line from the data server shows the account and the whole text (also "~").
+    ' A chat line from the data server shows the account and the whole text (also "~").
     ' It runs on the window's thread, where the program makes its panels (made on the runner's
     ' thread, the chat panel kept a later test's socket connect from completing).
     <Fact>
@@ -53,7 +53,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J73 with stubs/DataServer: a line the user sends from the chat panel shows there once, as
+    ' With stubs/DataServer: a line the user sends from the chat panel shows there once, as
     ' typed (the panel lists it; the data server passes it on to the other users).
     <Fact>
     Public Sub ChatLineTheUserSendsShowsOnce()
@@ -75,7 +75,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J73: the chat's pin moves the chat into its own window, shown, and back into the main window.
+    ' The chat's pin moves the chat into its own window, shown, and back into the main window.
     <Fact>
     Public Sub ChatPinSeparatesAndMergesItsWindow()
         UI.Run(Sub()
@@ -112,7 +112,7 @@ Public Class Jobs_Workspace
         End With
     End Sub
 
-    ' J65: a strategy made in the editor is listed and saved (encrypted); loaded back it is listed
+    ' A strategy made in the editor is listed and saved (encrypted); loaded back it is listed
     ' again, and a click on its row shows it in the editor.
     <Fact>
     Public Sub StrategySavedInTheEditorLoadsBackAndShowsOnClick()
@@ -133,7 +133,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J65: a strategy the editor refuses (an "n+" condition looks past the bar) is not listed: the
+    ' A strategy the editor refuses (an "n+" condition looks past the bar) is not listed: the
     ' next strategy's save and a load of the list leave it out; a refused edit of a saved strategy,
     ' one a chart's history runs, leaves it as it was.
     <Fact>
@@ -162,7 +162,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J66: a strategy added to two charts from their menus is kept in the charts' strategy file and
+    ' A strategy added to two charts from their menus is kept in the charts' strategy file and
     ' comes back with each; removed, it leaves both.
     <Fact>
     Public Sub StrategyAddedToAChartIsSavedLoadedAndRemoved()
@@ -199,7 +199,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J66: a strategy that opens on today's last bar of a chart's history pops up its alert for the
+    ' A strategy that opens on today's last bar of a chart's history pops up its alert for the
     ' chart that runs it (strategies run with the paid CanSTG_Chart, set in this call only).
     <Fact>
     Public Sub StrategyOpeningOnTodaysBarPopsUpForItsChart()
@@ -230,7 +230,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J67: the default layout keeps where the main window was; Restore puts it back there, and
+    ' The default layout keeps where the main window was; Restore puts it back there, and
     ' Reset All Windows moves every window to 100,100.
     <Fact>
     Public Sub DefaultLayoutRestoresTheMainWindowAndResetMovesWindows()
@@ -253,7 +253,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J68: the pin of the top list moves it into its own window and back into the main window.
+    ' The pin of the top list moves it into its own window and back into the main window.
     <Fact>
     Public Sub TopListPinSeparatesAndMergesItsWindow()
         UI.Run(Sub()
@@ -268,7 +268,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J09: an alert sound interval of 0 seconds, which the timer refuses, leaves the interval as it
+    ' An alert sound interval of 0 seconds, which the timer refuses, leaves the interval as it
     ' was; the other settings are still saved.
     <Fact>
     Public Sub AlertSoundIntervalOfZeroIsNotTakenAndTheSettingsAreSaved()
@@ -285,7 +285,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J69: row height and cell colours applied in the settings reach the grids; saved, reset and
+    ' Row height and cell colours applied in the settings reach the grids; saved, reset and
     ' loaded back, the row height returns.
     <Fact>
     Public Sub GridRowHeightAndColoursApplySaveAndLoadBack()
@@ -316,7 +316,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J70: a symbol added to the ticker bar gets its label with price and change and is saved;
+    ' A symbol added to the ticker bar gets its label with price and change and is saved;
     ' removed, its label goes.
     <Fact>
     Public Sub TickerBarShowsAnAddedSymbolAndDropsARemovedOne()
@@ -348,7 +348,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J70: the ticker bar's "+" opens its settings; a label width applied there gives one row of
+    ' The ticker bar's "+" opens its settings; a label width applied there gives one row of
     ' labels at that width, and the next start (the data server's user info) lays the row out at the
     ' width saved.
     <Fact>
@@ -394,7 +394,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J72: the local property maps of at least 1 KB make the Local branch of the Maps tree; a click
+    ' The local property maps of at least 1 KB make the Local branch of the Maps tree; a click
     ' on one shows it in the news window. (Run without .ci/test's MONO_IOMAP, the data folder keeps
     ' the backslashes in its names, as the run folder does.)
     <Fact>
@@ -424,7 +424,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J74: the help links hand the file share's help addresses to the browser (here a stand-in
+    ' The help links hand the file share's help addresses to the browser (here a stand-in
     ' for explorer.exe that notes what it gets), where each opens a document (from stubs/DataServer's
     ' share, on the test's port); feedback goes to the data server with thanks.
     <Fact>
@@ -467,7 +467,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J75: on the Advanced tab (its button is for every user; the start shows more to masteruser01)
+    ' On the Advanced tab (its button is for every user; the start shows more to masteruser01)
     ' the server messages are logged while the box is checked, and Clear empties the log.
     <Fact>
     Public Sub AdvancedTabLogsServerMessagesAndClears()
@@ -490,7 +490,7 @@ Public Class Jobs_Workspace
                End Sub)
     End Sub
 
-    ' J75: the Advanced page's Test tab opens with its grid inside the tab, and its
+    ' The Advanced page's Test tab opens with its grid inside the tab, and its
     ' GetCurrentDayClose button takes each US security's last price as the day's close.
     <Fact>
     Public Sub AdvancedTestTabOpensAndItsButtonTakesTheDayClose()

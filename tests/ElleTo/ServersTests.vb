@@ -2,7 +2,6 @@ Imports System.Net
 Imports ElleTo
 Imports Xunit
 
-' Needs ElleTo compiled: kept out of the test build (tests/*.vb only) until then.
 <Collection("Main window")>
 Public Class ServersTests
     <Fact>

@@ -1,8 +1,7 @@
 Imports ElleTo
 Imports Xunit
 
-' Needs ElleTo compiled: kept out of the test build (tests/*.vb only) until then. SharedFunctions
-' is a Friend module, so ElleTo must let the tests see it (InternalsVisibleTo("Tests")).
+' SharedFunctions is a Friend module, so ElleTo must let the tests see it (InternalsVisibleTo("Tests")).
 
 <Collection("Main window")>
 Public Class SharedFunctionsTests
