@@ -23,7 +23,7 @@ Module Account
 
         If BrokerID.Length > 0 Then
 
-            Dim RequestStr = "RefreshAccount" & PublicVar_C.yy & AccountName
+            Dim RequestStr = "RefreshAccount" & PublicVar_C.SepComma & AccountName
             DataCommuWithBrokerClient.SendMsgToBrokerClient(BrokerID, RequestStr)
 
         Else
@@ -92,7 +92,7 @@ Module Account
         Dim Str As String = sender.ToString.Trim
         ' Field 0 is the sending host and field 2 the comma list. Fewer than three fields, or
         ' fewer than seven comma values, throws IndexOutOfRangeException.
-        Dim Substr() As String = Split(Str, PublicVar_C.z)
+        Dim Substr() As String = Split(Str, PublicVar_C.SepPipe)
         Dim FromWho As String = Substr(0)
 
         Str = Substr(2)
@@ -181,7 +181,7 @@ Module Account
         '0,CA.ACB,CANOPY GROWTH CORP,NSD,80000,0.0,0.95,0.0,0.0,76000.0,Ticker Not Supported,,,
 
         Dim Str As String = sender.ToString.Trim
-        Dim Substr() As String = Split(Str, PublicVar_C.z)
+        Dim Substr() As String = Split(Str, PublicVar_C.SepPipe)
         Dim AccountName As String = Substr(2)
 
         Dim myAccount As Class_Account = GetAccountFromName(AccountName)
@@ -211,7 +211,7 @@ Module Account
         ' Each row is a comma list: 0 account, 1 symbol, 2 description, 3 exchange, 4 total
         ' quantity, 5 settled quantity, 6 market price, 8 market value, 9 book value. A row needs
         ' at least ten fields.
-        If Substr.Length > 3 Then OrderStrArray = Split(Substr(3), PublicVar_C.xxx)
+        If Substr.Length > 3 Then OrderStrArray = Split(Substr(3), PublicVar_C.SepHash3)
 
         Dim OrderStr As String
 
@@ -602,7 +602,7 @@ Module Account
         '就是所有linkedOrderlist，其他的client就不管了。
 
         Dim Str As String = sender.ToString.Trim
-        Dim Substr() As String = Split(Str, PublicVar_C.z)
+        Dim Substr() As String = Split(Str, PublicVar_C.SepPipe)
         Dim AccountName As String = Substr(2)
 
         Dim myAccount As Class_Account = GetAccountFromName(AccountName)
@@ -799,7 +799,7 @@ Module Account
         'Rsp_FrmAccount_OrderStatusChangeInfo
 
         Dim Str As String = sender.ToString.Trim
-        Dim Substr() As String = Split(Str, PublicVar_C.z)
+        Dim Substr() As String = Split(Str, PublicVar_C.SepPipe)
 
         If Substr.Length >= 3 Then
 

@@ -331,7 +331,7 @@ Public Module Alarm
                     ' Line breaks (CR LF, or the LF of the rich text box) become "^^" so each alert
                     ' stays on one line. The loader reads the file line by line.
                     AlertCondiitonStr = Replace(Replace(.AlertCondition, vbCrLf, "^^"), vbLf, "^^")
-                    Astring = .ID & z & .Symbol & z & .ExChange & z & .Triggered.ToString & z & .TriggeredTime & z & .SubmitTime & z & AlertCondiitonStr & z & .Reason & z & .ScriptType & z & .PopUpAlert.ToString & z & .EmailAlert.ToString & z & .SoundAlert.ToString
+                    Astring = .ID & SepPipe & .Symbol & SepPipe & .ExChange & SepPipe & .Triggered.ToString & SepPipe & .TriggeredTime & SepPipe & .SubmitTime & SepPipe & AlertCondiitonStr & SepPipe & .Reason & SepPipe & .ScriptType & SepPipe & .PopUpAlert.ToString & SepPipe & .EmailAlert.ToString & SepPipe & .SoundAlert.ToString
                 End With
                 sw.WriteLine(Astring)
             Next
@@ -372,7 +372,7 @@ Public Module Alarm
                 Panel_Alert.Dgv_MyAlert.Rows.Clear()
 
                 For i = 0 To LineStr.Length - 1
-                    AlertStr = Split(LineStr(i), z)
+                    AlertStr = Split(LineStr(i), SepPipe)
                     ' Lines with fewer than 9 fields are skipped. Missing fields 10 to 12 leave
                     ' the popup, email and sound options unset.
                     If AlertStr.Length >= 9 Then
@@ -387,7 +387,7 @@ Public Module Alarm
 
                             .TriggeredTime = AlertStr(4)
                             .SubmitTime = AlertStr(5)
-                            .AlertCondition = Replace(String.Join(z, AlertStr, 6, k + 1), "^^", vbCrLf)
+                            .AlertCondition = Replace(String.Join(SepPipe, AlertStr, 6, k + 1), "^^", vbCrLf)
                             .Reason = AlertStr(7 + k)
                             .ScriptType = AlertStr(8 + k)
                             If AlertStr.Length >= 10 Then .PopUpAlert = CBool(AlertStr(9 + k))

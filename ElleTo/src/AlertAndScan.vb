@@ -11,7 +11,7 @@ Module AlertAndScan
 
     ''' <summary>
     ''' The sender's text may hold several volume alert records separated by "^^^". Each record is
-    ''' split by yy into symbol, price, two volumes and a volume label. Blank records are skipped.
+    ''' split by SepComma into symbol, price, two volumes and a volume label. Blank records are skipped.
     ''' </summary>
     Public Sub ProcessAlertVolMsg(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim MsgIn As String, Items1() As String
@@ -27,7 +27,7 @@ Module AlertAndScan
             MsgIn = MsgLines(mmmm).Trim
             If MsgIn.Length = 0 Then Continue For
 
-            Items1 = Split(MsgIn, yy)
+            Items1 = Split(MsgIn, SepComma)
             AlertSymbol = Items1(0)
             If AlertSymbol Is Nothing Then AlertSymbol = ""
 
@@ -81,7 +81,7 @@ Module AlertAndScan
         System.Windows.Forms.Application.DoEvents()
 
         MsgIn = sender.ToString
-        MsgLines = Split(MsgIn, sss)
+        MsgLines = Split(MsgIn, SepCaret3)
         MinXVolAlertList.Clear()
         Panel_Alert.Dgv_Alert_Vol.Rows.Clear()
         ProcessAlertVolMsg(MsgIn, Nothing)
@@ -91,13 +91,13 @@ Module AlertAndScan
 
 
     ''' <summary>
-    ''' A read mark counts only when it was stored as the alert type plus z plus the current date,
+    ''' A read mark counts only when it was stored as the alert type plus SepPipe plus the current date,
     ''' so marks from other dates read as unread. A Nothing security gives False.
     ''' </summary>
     Public Function GetAlertRead(ByRef mSecurity As SecurityClass, ByVal AlertType As String) As Boolean
         GetAlertRead = False
         If mSecurity Is Nothing = False Then
-            If mSecurity.AlertViewedList.Contains(AlertType & z & CurrentDateLong.ToString) Then GetAlertRead = True
+            If mSecurity.AlertViewedList.Contains(AlertType & SepPipe & CurrentDateLong.ToString) Then GetAlertRead = True
         End If
     End Function
 

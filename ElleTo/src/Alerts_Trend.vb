@@ -62,7 +62,7 @@ Module Alerts_Trend
         ' Lets the startup label repaint before the blocking work below.
         Application.DoEvents()
         Dim Msg As String = sender.ToString
-        Dim msgList = Split(Msg, PublicVar_C.sss)
+        Dim msgList = Split(Msg, PublicVar_C.SepCaret3)
         Dim Alert_Date As String = ""
         Dim PxlTime As Long = 0 : Dim AlertPrice As Long : Dim Symbol_Alert As String = ""
         Dim NewsTitle As String = "" : Dim AlertType, VolXY, PxlUpDown As Long
@@ -97,7 +97,7 @@ Module Alerts_Trend
     ''' <summary>
     ''' Appends pattern alerts to AlertList_Pattern and to both alert grids. It has the EventHandler
     ''' signature so GetTrendAlert_Minute can queue it with BeginInvoke; sender carries the message
-    ''' text. Records are "^^^"-separated and their fields yy-separated: type, symbol, date, time,
+    ''' text. Records are "^^^"-separated and their fields SepComma-separated: type, symbol, date, time,
     ''' and so on.
     ''' </summary>
     Public Sub ProcessAlertMsg_Pattern(ByVal sender As Object, ByVal e As EventArgs)
@@ -112,7 +112,7 @@ Module Alerts_Trend
         For i = 0 To PatternAlertAllList.Length - 1
             PatternAlert = PatternAlertAllList(i).Trim
             If PatternAlert.Length = 0 Then Continue For
-            strList = Split(PatternAlert, yy)
+            strList = Split(PatternAlert, SepComma)
             AlertType = strList(0)
             Symbol_Alert = strList(1)
             Alert_Date = strList(2)
@@ -202,8 +202,8 @@ Module Alerts_Trend
                     ' This field order is what ProcessAlertMsg_Pattern parses: type, symbol,
                     ' price, update time, bar high, bar low, average bar length, 10-day volume
                     ' average, DnBarNum, UpBarNum.
-                    Dim str1 As String = TrendAlertType & yy & mSecurity.Symbol & yy & mSecurity.LastPrice & yy & mSecurity.LastUpDateTime & yy & .LastBarHigh & yy & .LastBarLow & yy & _
-                                         .Last10BarAvgLength & yy & mSecurity.Last10DaysVolAvg & yy & .DnBarNum & yy & .UpBarNum
+                    Dim str1 As String = TrendAlertType & SepComma & mSecurity.Symbol & SepComma & mSecurity.LastPrice & SepComma & mSecurity.LastUpDateTime & SepComma & .LastBarHigh & SepComma & .LastBarLow & SepComma & _
+                                         .Last10BarAvgLength & SepComma & mSecurity.Last10DaysVolAvg & SepComma & .DnBarNum & SepComma & .UpBarNum
                     ' BeginInvoke runs the grid update on the form's UI thread and returns without
                     ' waiting.
                     MainForm_ATM.BeginInvoke(New EventHandler(AddressOf ProcessAlertMsg_Pattern), str1)

@@ -54,7 +54,7 @@ Module AutoTrading
         Dim sw As New StreamWriter(FileName, False)
         For Each AutoOrder As Class_Order In AutoTradeList
             With AutoOrder
-                sw.WriteLine(String.Join(z, { .OrderIdAtom, .AccountName, .Symbol, .ExChange, .SubExChange, .OrderAction, .OrderType, .Duration,
+                sw.WriteLine(String.Join(SepPipe, { .OrderIdAtom, .AccountName, .Symbol, .ExChange, .SubExChange, .OrderAction, .OrderType, .Duration,
                     .OrderPrice, .QtyOrder, .QtyRemain, .OrderSubmitTime, .Submitted.ToString, .CheckCrossTrade.ToString,
                     Replace(.OrderOpenCondition, vbCrLf, "^^"), .ScriptType, .Reason}))
             End With
@@ -77,7 +77,7 @@ Module AutoTrading
             If Not File.Exists(FileName) Then Exit Sub
 
             For Each LineStr As String In File.ReadAllLines(FileName)
-                Dim Fld() As String = Split(LineStr, z)
+                Dim Fld() As String = Split(LineStr, SepPipe)
                 If Fld.Length < 17 Then Continue For
                 Dim AutoOrder As New Class_Order
                 With AutoOrder

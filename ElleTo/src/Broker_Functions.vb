@@ -9,7 +9,7 @@ Module Broker_Functions
     Public Sub SendAccountListToTradingPlatForm(ByRef C_BK As Ctrl_Broker, BKName As String)
         For Each MyAccount As Class_Account In C_BK.AccountList_BK
             With MyAccount
-                Dim msg As String = "Ctrl_" & BKName & z & "AccountSummary" & z & .AccountName & "," & .AccountNum & "," & .Currency & "," &
+                Dim msg As String = "Ctrl_" & BKName & SepPipe & "AccountSummary" & SepPipe & .AccountName & "," & .AccountNum & "," & .Currency & "," &
                     .NetEquity & "," & .CashBalance & "," & .PositonValue & "," & .BuyingPower
                 MainForm_ATM.BeginInvoke(New EventHandler(AddressOf ProcessAccountSummaryMsg), {msg})
             End With

@@ -18,7 +18,7 @@ Module CalendarAndHolidays
 
     Private Sub GetHolidayList(ByVal Msg As String, ByRef HolidayList As List(Of String))
         HolidayList.Clear()
-        For Each DateStr As String In Split(Msg, yy)
+        For Each DateStr As String In Split(Msg, SepComma)
             DateStr = Replace(DateStr.Trim, "-", "")
             If DateStr.Length = 8 AndAlso IsNumeric(DateStr) Then HolidayList.Add(DateStr)
         Next

@@ -228,54 +228,54 @@ Partial Public Class Ctrl_Broker
     End Function
 
     Public Sub SendAccountHoldingToTradingPlatform(ByRef myAccount As Class_Account)
-        Dim msg As String = "AccountHolding" & z & myAccount.AccountName
+        Dim msg As String = "AccountHolding" & SepPipe & myAccount.AccountName
         If myAccount.AccountHoldingList.Count > 0 Then
-            msg = msg & z
+            msg = msg & SepPipe
             Dim i As Integer
             For Each myHolding As Class_Holding In myAccount.AccountHoldingList
                 Dim str1 As String
                 If i = 0 Then
                     str1 = ""
                 Else
-                    str1 = xxx
+                    str1 = SepHash3
                 End If
                 i = i + 1
                 With myHolding
                     msg = msg & str1 &
-                     .AccountName & yy &
-                        .Symbol & yy &
-                         .Description & yy &
-                         .ExChange & yy &
-                          .TotalQty & yy &
-                        .SettledQty & yy &
-                        .MKTPrice & yy &
-                        .AvgCost & yy &
-                        .MKTValue & yy &
-                        .BookValue & yy &
+                     .AccountName & SepComma &
+                        .Symbol & SepComma &
+                         .Description & SepComma &
+                         .ExChange & SepComma &
+                          .TotalQty & SepComma &
+                        .SettledQty & SepComma &
+                        .MKTPrice & SepComma &
+                        .AvgCost & SepComma &
+                        .MKTValue & SepComma &
+                        .BookValue & SepComma &
                         .PLUnrealized
                 End With
             Next
 
         End If
 
-        ' The final layout is "Ctrl_<broker>" z "AccountHolding" z account, then z and the
-        ' holdings. Holdings are joined by xxx and their fields by yy. With no holdings, nothing
+        ' The final layout is "Ctrl_<broker>" SepPipe "AccountHolding" SepPipe account, then SepPipe and the
+        ' holdings. Holdings are joined by SepHash3 and their fields by SepComma. With no holdings, nothing
         ' follows the account name.
-        msg = "Ctrl_" & BKName & z & msg
+        msg = "Ctrl_" & BKName & SepPipe & msg
         MainForm_ATM.BeginInvoke(New EventHandler(AddressOf ProcessAccountHoldingMsg), {msg})
     End Sub
     Public Sub SendAccontOrderStatusMsgToTradingPlatform(ByRef myAccount As Class_Account)
 
-        Dim msg As String = "AccountOrderStatus" & z & myAccount.AccountName
+        Dim msg As String = "AccountOrderStatus" & SepPipe & myAccount.AccountName
         If myAccount.AccountOrderList.Count > 0 Then
-            msg = msg & z
+            msg = msg & SepPipe
             Dim i As Integer
             For Each myOrder As Class_Order In myAccount.AccountOrderList
                 Dim str1 As String
                 If i = 0 Then
                     str1 = ""
                 Else
-                    str1 = xxx
+                    str1 = SepHash3
                 End If
                 i = i + 1
                 With myOrder
@@ -285,20 +285,20 @@ Partial Public Class Ctrl_Broker
                         .QtyFilled = ""
                     End If
                     msg = msg & str1 &
-                        .AccountName & yy &
-                        .Symbol & yy &
-                        .ExChange & yy &
-                        .OrderAction & yy &
-                        .OrderType & yy &
-                        .Duration & yy &
-                        .OrderPrice & yy &
-                        .QtyOrder & yy &
-                        .QtyFilled & yy &
-                        .OrderExpireDate & yy &
-                        .LastUpdate & yy &
-                        .OrderStatus & yy &
-                        .OrderIdBroker & yy &
-                        .OrderSubmitTime & yy &
+                        .AccountName & SepComma &
+                        .Symbol & SepComma &
+                        .ExChange & SepComma &
+                        .OrderAction & SepComma &
+                        .OrderType & SepComma &
+                        .Duration & SepComma &
+                        .OrderPrice & SepComma &
+                        .QtyOrder & SepComma &
+                        .QtyFilled & SepComma &
+                        .OrderExpireDate & SepComma &
+                        .LastUpdate & SepComma &
+                        .OrderStatus & SepComma &
+                        .OrderIdBroker & SepComma &
+                        .OrderSubmitTime & SepComma &
                         .AvgFilledPrice
                 End With
             Next
@@ -306,7 +306,7 @@ Partial Public Class Ctrl_Broker
         End If
         ' This uses the same layout as holdings but with 15 fields per order. An empty order list
         ' ends the message at the account name.
-        msg = "Ctrl_" & BKName & z & msg
+        msg = "Ctrl_" & BKName & SepPipe & msg
         MainForm_ATM.BeginInvoke(New EventHandler(AddressOf ProcessAccountOrderStatusMsg), {msg})
     End Sub
 
@@ -506,7 +506,7 @@ Partial Public Class Ctrl_Broker
 
         ' This reuses S1 after the list insert, so the main window gets the same text behind the
         ' "Ctrl_<broker>" and "OrderStatusChangeInfo" headers.
-        S1 = "Ctrl_" & BKName & z & "OrderStatusChangeInfo" & z & S1
+        S1 = "Ctrl_" & BKName & SepPipe & "OrderStatusChangeInfo" & SepPipe & S1
         ' BeginInvoke queues the handler on the main form's UI thread and returns without waiting
         ' for it.
         MainForm_ATM.BeginInvoke(New EventHandler(AddressOf ProcessOrderStatusChangeInfoMsg), {S1})

@@ -396,11 +396,11 @@ Partial Public Class Ctrl_DetailWindow
 
         L1Timestamp = Now.ToString("yyyyMMdd HH:mm:ss")
 
-        ' Fields are joined with the yy separator, and the trailing fields are the same for every
+        ' Fields are joined with the SepComma separator, and the trailing fields are the same for every
         ' simulated trade.
-        MyTinfo = "T" & yy & "TD.TO" & yy & "Q" & yy & MyPrice & yy &
-            MyChange & yy & MyQty & yy &
-            L1Timestamp & yy & "0,0,2,1,0,Q,K"
+        MyTinfo = "T" & SepComma & "TD.TO" & SepComma & "Q" & SepComma & MyPrice & SepComma &
+            MyChange & SepComma & MyQty & SepComma &
+            L1Timestamp & SepComma & "0,0,2,1,0,Q,K"
 
         L1_C.ProcessL1Msg(MyTinfo)
 

@@ -12,11 +12,11 @@ Partial Public Class Ctrl_News
         If txtKeyWords.Text.Length > 0 Then
 
             strName = txtKeyWords.Text.Trim
-            If NameExistInStr(NewsAlertKeyWords, strName, z) = False Then
+            If NameExistInStr(NewsAlertKeyWords, strName, SepPipe) = False Then
                 ListBoxKeyWords.Items.Add(strName)
-                NewsAlertKeyWords = AddNameToString(NewsAlertKeyWords.Trim, strName, z)
+                NewsAlertKeyWords = AddNameToString(NewsAlertKeyWords.Trim, strName, SepPipe)
                 ' The array is rebuilt from the string each time so that the two never differ.
-                NewsKeyWords = Split(NewsAlertKeyWords, z)
+                NewsKeyWords = Split(NewsAlertKeyWords, SepPipe)
 
                 SaveNewsKeyWords(NewsAlertKeyWords)
 
@@ -32,12 +32,12 @@ Partial Public Class Ctrl_News
         If ListBoxKeyWords.SelectedItem IsNot Nothing Then
             strName = ListBoxKeyWords.SelectedItem.ToString
 
-            If NameExistInStr(NewsAlertKeyWords, strName, z) Then
-                NewsAlertKeyWords = RemoveNameFromString(NewsAlertKeyWords, strName, z)
+            If NameExistInStr(NewsAlertKeyWords, strName, SepPipe) Then
+                NewsAlertKeyWords = RemoveNameFromString(NewsAlertKeyWords, strName, SepPipe)
                 ' Line breaks are stripped before the string is split and saved.
                 NewsAlertKeyWords = Replace(NewsAlertKeyWords, vbCrLf, "")
 
-                NewsKeyWords = Split(NewsAlertKeyWords, z)
+                NewsKeyWords = Split(NewsAlertKeyWords, SepPipe)
                 ListBoxKeyWords.Items.Remove(strName)
 
                 SaveNewsKeyWords(NewsAlertKeyWords)
@@ -84,7 +84,7 @@ Partial Public Class Ctrl_News
                     ' The row is removed only after OK with a non-empty new symbol. The message
                     ' carries the former and the new symbol joined by a comma.
                     If strNew.Length > 0 And strNew <> "" Then
-                        strMsg = "NewsSymbolChg" & z & strFormer & "," & strNew
+                        strMsg = "NewsSymbolChg" & SepPipe & strFormer & "," & strNew
                         SendRTMsgToServer_DC(strMsg)
                         GridNewsSymbolChg.Rows.RemoveAt(i)
                     End If
@@ -112,9 +112,9 @@ Partial Public Class Ctrl_News
             ListBoxKeyWords.Items.Remove(NewsKey)
 
             If InStr(NewsAlertKeyWords, NewsKey) > 0 Then
-                NewsAlertKeyWords = RemoveNameFromString(NewsAlertKeyWords, NewsKey, z)
+                NewsAlertKeyWords = RemoveNameFromString(NewsAlertKeyWords, NewsKey, SepPipe)
                 NewsAlertKeyWords = Replace(NewsAlertKeyWords, vbCrLf, "")
-                NewsKeyWords = Split(NewsAlertKeyWords, z)
+                NewsKeyWords = Split(NewsAlertKeyWords, SepPipe)
 
                 SaveNewsKeyWords(NewsAlertKeyWords)
             End If

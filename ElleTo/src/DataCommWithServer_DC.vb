@@ -21,7 +21,7 @@ Module DataCommWithServer_DC
 
         With DataSocket_RT
             .SocketName = "DataSocket_RT"
-            .CommandSeprator = z
+            .CommandSeprator = SepPipe
             .IpServer = CommWith_Servers.DC.IP_W
             .PortServer = CommWith_Servers.DC.Port_User_Tcp
             .LocalId = User.UserName & "/" & User.PassWord & ":" & myIp.ToString & "_RT"
@@ -37,8 +37,8 @@ Module DataCommWithServer_DC
                 MainForm_ATM.BeginInvoke(New EventHandler(AddressOf ShowMsgSendToServer), msg)
             End If
 
-            ' Every outgoing message is prefixed with the user name and zz.
-            DataSocket_RT.SendMsgToServer(User.UserName & zz & msg)
+            ' Every outgoing message is prefixed with the user name and SepPipe2.
+            DataSocket_RT.SendMsgToServer(User.UserName & SepPipe2 & msg)
         Else
             ' When the socket is disconnected the message is discarded, and the exit handling runs
             ' on the UI thread.
@@ -110,7 +110,7 @@ Module DataCommWithServer_DC
             If (j > 0) Then
                 MsgType = Mid(msg, 1, j - 1)
                 msg = Mid(msg, j + DataSocket_RT.CommandSeprator.Length)
-                j = InStr(msg, z) '这一步分离信息类型代码和信息本体
+                j = InStr(msg, SepPipe) '这一步分离信息类型代码和信息本体
                 Dim MsgIden, MsgBody As String
                 If (j > 0) Then
                     MsgIden = Mid(msg, 1, j - 1)
@@ -644,9 +644,9 @@ Module DataCommWithServer_DC
 
     End Sub
     Public Sub SendReqRTMsg_DC(ByVal reqType As String, ByVal Symbol As String)
-        ' The request type and symbol are joined with z. The user-name prefix is added by
+        ' The request type and symbol are joined with SepPipe. The user-name prefix is added by
         ' SendRTMsgToServer_DC.
-        SendRTMsgToServer_DC(reqType & z & Symbol)
+        SendRTMsgToServer_DC(reqType & SepPipe & Symbol)
     End Sub
 
     Public Sub ProcessServerClock(sender As String, e As EventArgs)
@@ -663,8 +663,8 @@ Module DataCommWithServer_DC
     Dim fc As Integer
     Public Sub ProcessSWServerClock(sender As Object, e As EventArgs)
         Dim msg As String = sender.ToString
-        ' The body must hold a timestamp after the first z, or the message is ignored.
-        Dim s() As String = Split(msg, z)
+        ' The body must hold a timestamp after the first SepPipe, or the message is ignored.
+        Dim s() As String = Split(msg, SepPipe)
         If s.Length < 2 Then Exit Sub
         Dim dt As DateTime = GetTimeFromStamp(s(1), DayLightSavingTime)
         ' The hour is taken from the time formatted as 24-hour "HH:mm:ss". For example,

@@ -12,7 +12,7 @@ Module DataCommWithServer_HS_Http
     ''' stays in HSTReqWaitList.
     ''' </summary>
     Public Sub ReqHSTDataFromServer_Http(Url As String, Symbol As String, BarSize As String, StartDate As Long, EndDate As Long, TotalDays As Integer, TotalReqBarNum As Integer, ExtHrs As Boolean)
-        Dim ReqStr As String = User.UserName & zz & "ReqHST" & zz & Symbol & yy & BarSize & yy & StartDate & yy & EndDate & yy & TotalDays & yy & TotalReqBarNum & yy & ExtHrs.ToString
+        Dim ReqStr As String = User.UserName & SepPipe2 & "ReqHST" & SepPipe2 & Symbol & SepComma & BarSize & SepComma & StartDate & SepComma & EndDate & SepComma & TotalDays & SepComma & TotalReqBarNum & SepComma & ExtHrs.ToString
         Threading.Tasks.Task.Run(
             Sub()
                 Dim RspStr As String = WebFunctions.GetMyHttpRsp(Url, ReqStr, WebFunctions_C.MyHttpClient_C)

@@ -17,7 +17,7 @@ Public Module DataCommuWithBrokerClient
             .MyIp = myIp
             .MyPort = 5115
             .MaxClientNum = 10
-            .CommandSeprator = z
+            .CommandSeprator = SepPipe
         End With
 
     End Sub

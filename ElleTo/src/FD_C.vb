@@ -24,7 +24,7 @@ Module FD_C
         Next
     End Sub
     Public Sub ProcessFundamentalMsg(ByVal LineStr As String, ByVal IsSecList As Boolean)
-        Dim LineArrary() As String = Split(LineStr, PublicVar_C.yy)
+        Dim LineArrary() As String = Split(LineStr, PublicVar_C.SepComma)
         Try
             Dim i, Cnt As Integer
             Dim Symbol As String

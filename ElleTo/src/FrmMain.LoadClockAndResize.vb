@@ -295,7 +295,7 @@ Partial Public Class FrmMain
         If CurrentSec = "00" Or CurrentSec = "15" Or CurrentSec = "30" Or CurrentSec = "45" Then
             If CurrentSec <> PreSec Then
                 PreSec = CurrentSec
-                If DataSocket_RT.IsConnected Then Call SendRTMsgToServer_DC("HeartBeat" & z & CurrentSec) ' Send RT request
+                If DataSocket_RT.IsConnected Then Call SendRTMsgToServer_DC("HeartBeat" & SepPipe & CurrentSec) ' Send RT request
             End If
         End If
         '==========================================================

@@ -45,7 +45,7 @@ Public Class Frm_EditSecInfo
             Txt_NewCompanyName.Text = .CompanyName.Replace("^^", ",").Replace("^", ",")
             Txt_CompanyUrl.Text = .CompanyWebSite
 
-            Txt_SectorUser.Text = Replace(.SectorUser, z, ",")
+            Txt_SectorUser.Text = Replace(.SectorUser, SepPipe, ",")
             Txt_SectorServer.Text = Replace(Replace(.SectorServer, "^^", ","), "~", ",")
             Txt_SectorAtom.Text = Replace(Replace(.SectorAtom, "^^", ","), "~", ",")
             Txt_RelatedAtom.Text = Replace(Replace(.AtomRelated, "^^", ","), "~", ",")
@@ -239,7 +239,7 @@ Public Class Frm_EditSecInfo
             ' Full-width commas and "/" count as separators, and runs of commas collapse. For
             ' example, "A,,,,B" gives "A,,B" and then "A,B".
             MyStr = Txt_SectorUser.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ",")
-            If InStr(MyStr, ",") > 0 Then MyStr = Replace(MyStr, ",", z)
+            If InStr(MyStr, ",") > 0 Then MyStr = Replace(MyStr, ",", SepPipe)
             If MyStr Is Nothing Then .SectorUser = ""
             ' The sector change is saved only when the encoded text differs from the stored value.
             If .SectorUser <> MyStr Then
@@ -270,26 +270,26 @@ Public Class Frm_EditSecInfo
                 Else
                     .OtherSymbol = ""
                 End If
-                MyStr = Replace(Txt_SectorServer.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ","), ",", ss)
+                MyStr = Replace(Txt_SectorServer.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ","), ",", SepCaret2)
                 If MyStr IsNot Nothing Then
                     .SectorServer = MyStr
                 Else
                     .SectorServer = ""
                 End If
 
-                MyStr = Replace(Txt_SectorAtom.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ","), ",", ss)
+                MyStr = Replace(Txt_SectorAtom.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ","), ",", SepCaret2)
                 If MyStr IsNot Nothing Then
                     .SectorAtom = MyStr
                 Else
                     .SectorAtom = ""
                 End If
 
-                MyStr = Replace(Txt_RelatedAtom.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ","), ",", ss)
+                MyStr = Replace(Txt_RelatedAtom.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ","), ",", SepCaret2)
                 .AtomRelated = MyStr
 
-                ' This overwrites the "^^"-encoded MyRelated saved locally above with the ss
+                ' This overwrites the "^^"-encoded MyRelated saved locally above with the SepCaret2
                 ' encoding used for the server copy.
-                MyStr = Replace(Txt_RelatedUser.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ","), ",", ss)
+                MyStr = Replace(Txt_RelatedUser.Text.Trim.Replace("，", ",").Replace(",,,", ",").Replace(",,", ",").Replace("/", ","), ",", SepCaret2)
                 .MyRelated = MyStr
 
                 If TxtServerNotes.Text.Length > 0 Then

@@ -28,14 +28,14 @@ Module GeneralFunctions
 
             ' Removing from the old sectors before adding keeps a sector listed in both strings.
             ' Empty pieces from doubled separators are skipped.
-            Dim vcc() As String = Split(.SectorUser, z)
+            Dim vcc() As String = Split(.SectorUser, SepPipe)
             For i As Integer = 0 To vcc.Length - 1
                 If vcc(i).Length > 0 Then
                     SectorAndWatchList.DelSymbolFromSector(.Symbol, "SectorUser", vcc(i), DataDir_C & "\Sector\SectorUser.txt")
                 End If
             Next
             .SectorUser = ""
-            vcc = Split(SectorUserStr, z)
+            vcc = Split(SectorUserStr, SepPipe)
             For i As Integer = 0 To vcc.Length - 1
                 If vcc(i).Length > 0 Then
                     SectorAndWatchList.AddSymbolToSector(.Symbol, "SectorUser", vcc(i), DataDir_C & "\Sector\SectorUser.txt")
@@ -54,23 +54,23 @@ Module GeneralFunctions
             ' Strips the fixed list names below, then keeps only the text after the last backslash
             ' of each entry. Example: "A\B\Tech" and "Energy" give "Tech,Energy".
             If SectorUser IsNot Nothing Then
-                SectorUser = RemoveNameFromString(SectorUser, "近期涨幅CA", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期涨幅US", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期跌幅CA", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期跌幅US", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期放量CA", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期放量US", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期内买CA", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期内卖CA", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期内买US", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期内卖US", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期内部买入", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "近期放量", Z)
+                SectorUser = RemoveNameFromString(SectorUser, "近期涨幅CA", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期涨幅US", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期跌幅CA", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期跌幅US", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期放量CA", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期放量US", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期内买CA", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期内卖CA", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期内买US", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期内卖US", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期内部买入", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "近期放量", SepPipe)
 
-                SectorUser = RemoveNameFromString(SectorUser, "重点关注", Z)
-                SectorUser = RemoveNameFromString(SectorUser, "当日关注", Z)
+                SectorUser = RemoveNameFromString(SectorUser, "重点关注", SepPipe)
+                SectorUser = RemoveNameFromString(SectorUser, "当日关注", SepPipe)
             End If
-            Dim vv() As String = Split(SectorUser, Z)
+            Dim vv() As String = Split(SectorUser, SepPipe)
             For i As Integer = 0 To vv.Length - 1
                 Dim k As Integer = InStrRev(vv(i), "\")
                 Dim s2 As String
@@ -244,10 +244,10 @@ Module GeneralFunctions
             If AlertType <> "News" Then
                 If AlertType = "MyAlert" Then
 
-                ElseIf mSecurity.AlertViewedList.Contains(AlertType & z & CurrentDateLong.ToString) Then
+                ElseIf mSecurity.AlertViewedList.Contains(AlertType & SepPipe & CurrentDateLong.ToString) Then
 
                 Else
-                    mSecurity.AlertViewedList.Add(AlertType & z & CurrentDateLong.ToString)
+                    mSecurity.AlertViewedList.Add(AlertType & SepPipe & CurrentDateLong.ToString)
                 End If
 
             End If

@@ -182,7 +182,7 @@ Module Ini_Atom
 
 
         For bkInt = LineStartToRead To Line.Length - 1
-            SS = Split(Line(bkInt), yy)
+            SS = Split(Line(bkInt), SepComma)
             ' Rows with 60 or fewer fields are skipped.
             If SS.Length <= 60 Then Continue For
             SymbolS = SS(0).Trim
@@ -512,7 +512,7 @@ Module Ini_Atom
         End If
 
         For bkInt2 = LineStartToRead To Line.Length - 1
-            SS = Split(Line(bkInt2), yy)
+            SS = Split(Line(bkInt2), SepComma)
             If SS.Length < 6 Then Continue For
             SymbolS = SS(0).Trim
             If SymbolS.Length <= 3 Or InStr(SymbolS, " ") > 0 Then Continue For
@@ -758,7 +758,7 @@ Module Ini_Atom
     End Sub
     ''' <summary>
     ''' Restores saved layout. The first line of the file is skipped. Each later line is split on
-    ''' ssss into these fields: 0 form name, 1 the literal "Form", 2 to 5 left, top, width and
+    ''' SepCaret4 into these fields: 0 form name, 1 the literal "Form", 2 to 5 left, top, width and
     ''' height, 6 a "/" list of symbols or splitter values, 7 a "/" list of bar sizes, 8 visibility,
     ''' 10 window state, 12 a "/" list of grid splitter distances, 13 the chart count. Only forms in
     ''' FormsCollection.Forms whose name matches are touched. Panels are re-parented only when
@@ -777,7 +777,7 @@ Module Ini_Atom
         Dim FormName As String, ControlName As String, WholeString As String, LoadCtrlName As Boolean, Result() As String
         For JJJ = 1 To Tmp.Length - 1
             If Tmp.Length > 0 Then
-                Result = Split(Tmp(JJJ), ssss)
+                Result = Split(Tmp(JJJ), SepCaret4)
                 If Result.Length >= 2 Then
                     If Result(1) = "Form" Then
                         FormName = Result(0)
@@ -1112,7 +1112,7 @@ Module Ini_Atom
 
     ''' <summary>
     ''' Reads "&lt;exChange&gt;SecurityInfo.txt", for example "CASecurityInfo.txt", split on CRLF
-    ''' only. Each line is a symbol followed by flags and notes, separated by z. The progress bar is
+    ''' only. Each line is a symbol followed by flags and notes, separated by SepPipe. The progress bar is
     ''' updated every 200 lines.
     ''' </summary>
     Public Sub loadSecLocalInfo(ByVal exChange As String)
@@ -1133,7 +1133,7 @@ Module Ini_Atom
             Dim bkSecurity As SecurityClass
             For bkInt = 0 To line.Length - 1
                 If bkInt Mod 200 = 0 Then Frm_StartUp.ProgressBarStart.Value = bkInt
-                SS = Split(line(bkInt), z)
+                SS = Split(line(bkInt), SepPipe)
                 If SS.Length >= 4 Then
                     CurrentSymbol = SS(0)
                     If CurrentSymbol.Length <= 0 Then Continue For
@@ -1192,7 +1192,7 @@ Module Ini_Atom
             SymbolListArray.Clear()
             For bkInt = 0 To line.Length - 1
                 If bkInt Mod 200 = 0 Then Frm_StartUp.ProgressBarStart.Value = bkInt
-                SS = Split(line(bkInt), z)
+                SS = Split(line(bkInt), SepPipe)
                 If SS.Length >= 4 Then
                     CurrentSymbol = SS(0)
                     If CurrentSymbol.Length <= 0 Then Continue For
@@ -1200,7 +1200,7 @@ Module Ini_Atom
                         Dim bkInt2 As Integer, TmpArray() As String
                         Dim Repeat As Boolean = False
                         For bkInt2 = 0 To SymbolListArray.Count - 1
-                            TmpArray = SymbolListArray(bkInt2).Split(z)
+                            TmpArray = SymbolListArray(bkInt2).Split(SepPipe)
                             If TmpArray(0) = CurrentSymbol Then
                                 If SymbolListArray(bkInt2) <> line(bkInt) Then
                                     ChangedLine = 1
@@ -1250,7 +1250,7 @@ Module Ini_Atom
 
     ''' <summary>
     ''' Every SectorUser is cleared first, so the result reflects only the file. Each line is a
-    ''' sector name, then ssss, then symbols separated by z.
+    ''' sector name, then SepCaret4, then symbols separated by SepPipe.
     ''' </summary>
     Public Sub LoadSectorUserFromFileToSecurity()
         Dim bkInt As Integer, bkInt2 As Integer
@@ -1274,9 +1274,9 @@ Module Ini_Atom
 
             For bkInt = 0 To line.Count - 1
                 Frm_StartUp.ProgressBarStart.Value = bkInt
-                SS = Split(line(bkInt), ssss)
+                SS = Split(line(bkInt), SepCaret4)
                 If SS.Length < 2 Then Continue For
-                SymbolPart = Split(SS(1), z)
+                SymbolPart = Split(SS(1), SepPipe)
                 For bkInt2 = 0 To SymbolPart.Length - 1
                     Symbol = SymbolPart(bkInt2).Trim
                     If Symbol.Length = 0 Then Continue For
@@ -1287,11 +1287,11 @@ Module Ini_Atom
                     If bkSecurity Is Nothing Then Continue For
                     With bkSecurity
                         ' A symbol listed under several sectors collects all their names, joined
-                        ' by z.
+                        ' by SepPipe.
                         If .SectorUser.Length = 0 Then
                             .SectorUser = SS(0)
                         Else
-                            .SectorUser = AddNameToString(.SectorUser, SS(0), z)
+                            .SectorUser = AddNameToString(.SectorUser, SS(0), SepPipe)
                         End If
 
                     End With

@@ -40,7 +40,7 @@ Module InsiderTrading
             End With
 
             sDecentDifferent = 2
-            Strs = Split(sSend, z)
+            Strs = Split(sSend, SepPipe)
             If Strs.Length <= 0 Then Exit Sub
 
             sDecentDifferent = 3
@@ -176,11 +176,11 @@ Module InsiderTrading
         If MouseButton = "Left" AndAlso (mSecurity.InsiderInfoStr_1.Length <= 0 _
             Or InStr(mSecurity.InsiderInfoStr_1, "No data within", CompareMethod.Text) > 0 _
             Or InStr(mSecurity.InsiderInfoStr_1, "No insider info", CompareMethod.Text) > 0) Then
-            SendRTMsgToServer_DC("ReqSecInsiderInfo_CAInsider" & z & Symbol)
+            SendRTMsgToServer_DC("ReqSecInsiderInfo_CAInsider" & SepPipe & Symbol)
         ElseIf MouseButton = "Right" AndAlso (mSecurity.InsiderInfoStr_2.Length <= 0 _
             Or InStr(mSecurity.InsiderInfoStr_2, "No data within", CompareMethod.Text) > 0 _
             Or InStr(mSecurity.InsiderInfoStr_2, "No insider info", CompareMethod.Text) > 0) Then
-            SendRTMsgToServer_DC("ReqSecInsiderInfo_InsiderScreener" & z & Symbol)
+            SendRTMsgToServer_DC("ReqSecInsiderInfo_InsiderScreener" & SepPipe & Symbol)
         Else
             'Process the insider info here
             With mSecurity
@@ -222,7 +222,7 @@ Module InsiderTrading
         Dim chartItem As CandleChart
 
         With ttSec
-            If Not .AlertViewedList.Contains("Insider" & z & CurrentDateLong.ToString) Then .AlertViewedList.Add("Insider" & z & CurrentDateLong.ToString)
+            If Not .AlertViewedList.Contains("Insider" & SepPipe & CurrentDateLong.ToString) Then .AlertViewedList.Add("Insider" & SepPipe & CurrentDateLong.ToString)
 
             bResult = Replace(Replace(Strs(2), "~", vbLf), "^^", ",")
             If msgHostName = "CAInsider" Then

@@ -13,12 +13,12 @@ End Sub
 Public Sub DeleteSymbolFromSecList(ByVal LineStr As String)
     Dim strArray() As String
     Dim Symbol As String
-    strArray = Split(LineStr, yy)
+    strArray = Split(LineStr, SepComma)
     Symbol = strArray(0)
     If Symbol.Length > 0 Then
         Dim mSecurity As SecurityClass = GetSecurityFromSymbol(Symbol, True)
         Dim SecurityList As Concurrent.ConcurrentDictionary(Of String, SecurityClass)
-        ' The line must hold at least two fields split by yy, the second being the exchange; any
+        ' The line must hold at least two fields split by SepComma, the second being the exchange; any
         ' value other than "CA" goes to the US list.
         Dim Exchange As String = strArray(1)
         If Exchange = "CA" Then
@@ -79,7 +79,7 @@ Public Sub DeleteSecAtServerDB(ByVal Symbol As String)
         End If
         SecurityList.TryRemove(Symbol, mSecurity)
         SaveSecLocalInfo(mSecurity)
-        Dim rtStr As String = "DeleteSec" & z & Symbol & yy & "Delete"
+        Dim rtStr As String = "DeleteSec" & SepPipe & Symbol & SepComma & "Delete"
         SendRTMsgToServer_DC(rtStr)
     End If
 End Sub
@@ -95,14 +95,14 @@ Public Sub SaveSecLocalInfo(ByRef mSecurity As SecurityClass)
     With mSecurity
         ' Line breaks in notes and trade reason become "~" so each security stays on one line. The
         ' six empty fields keep OtherSymbol, MyRelated and TradeReason at fixed positions.
-        SecData = .Symbol & z & .NewsEnable & z & .TopActiveEnable & z & .LastVolAlertEnable & z & .TrendReversAlert & z & .UserNotes.Replace(vbCrLf, "~").Replace(vbLf, "~").Replace(",", "^").Replace("，", "^") & z & z & z & z & z & z & z & .OtherSymbol & z & .MyRelated & z & .TradeReason.Replace(vbCrLf, "~").Replace(vbLf, "~").Replace(",", "^").Replace("，", "^")
+        SecData = .Symbol & SepPipe & .NewsEnable & SepPipe & .TopActiveEnable & SepPipe & .LastVolAlertEnable & SepPipe & .TrendReversAlert & SepPipe & .UserNotes.Replace(vbCrLf, "~").Replace(vbLf, "~").Replace(",", "^").Replace("，", "^") & SepPipe & SepPipe & SepPipe & SepPipe & SepPipe & SepPipe & SepPipe & .OtherSymbol & SepPipe & .MyRelated & SepPipe & .TradeReason.Replace(vbCrLf, "~").Replace(vbLf, "~").Replace(",", "^").Replace("，", "^")
     End With
     If File.Exists(SecFilePath) Then
         SecDataArray = File.ReadAllLines(SecFilePath)
         With mSecurity
             Dim i As Integer
             For i = 0 To SecDataArray.Length - 1
-                LineArray = Split(SecDataArray(i), z)
+                LineArray = Split(SecDataArray(i), SepPipe)
                 ' Every line with this symbol is replaced, so duplicate lines all receive the new
                 ' data.
                 If LineArray(0) = mSecurity.Symbol Then IsFound = True : SecDataArray(i) = SecData

@@ -18,7 +18,7 @@ Module ModuleStrategy
     Public NewSTGAlertList As Collection = New Collection
 
     ''' <summary>
-    ''' Builds one save record with fields joined by yy. Returns "" for Nothing.
+    ''' Builds one save record with fields joined by SepComma. Returns "" for Nothing.
     ''' </summary>
     Public Function GetSTGLineStr(ByRef MySTG As Class_Strategy) As String
 
@@ -33,7 +33,7 @@ Module ModuleStrategy
             ' Line breaks become "~" and commas become "^^", so each condition fits on one line.
             ' Loading reverses this, so a literal "~" or "^^" in a condition comes back as a line
             ' break or a comma.
-            ss = .STGName & yy & .ScriptLanguage & yy & .Direction & yy & .BarSize & yy & .Repeat.ToString & yy & .RepeatTimes.ToString & yy & .ValidFrom & yy & .ValidTo & yy & .OpenConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & yy & .OpenOtherConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & yy & .StopConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & yy & .Target1ConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & yy & .Target2ConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & yy & .Charts
+            ss = .STGName & SepComma & .ScriptLanguage & SepComma & .Direction & SepComma & .BarSize & SepComma & .Repeat.ToString & SepComma & .RepeatTimes.ToString & SepComma & .ValidFrom & SepComma & .ValidTo & SepComma & .OpenConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & SepComma & .OpenOtherConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & SepComma & .StopConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & SepComma & .Target1ConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & SepComma & .Target2ConditionStr.Replace(vbCrLf, "~").Replace(",", "^^") & SepComma & .Charts
 
 
             'Open info type,open info ForeColor,open info fontsize,open info position,
@@ -41,15 +41,15 @@ Module ModuleStrategy
             'stop info type,stop info ForeColor,stop info fontsize,stop info position
             'taget1 info type,taget1 info ForeColor,taget1 info fontsize,taget1 info position
             'taget2 info type,taget2 info ForeColor,taget2 info fontsize,taget2 info position
-            Dim ss1 As String = .AlertInfo_Open.InfoText & yy & .AlertInfo_Open.InfoColor.ToArgb & yy & .AlertInfo_Open.InfoFontSize.ToString & yy & .AlertInfo_Open.InfoPosition & yy & .AlertInfo_Entry.InfoText & yy & .AlertInfo_Entry.InfoColor.ToArgb & yy & .AlertInfo_Entry.InfoFontSize.ToString & yy & .AlertInfo_Entry.InfoPosition & yy & .AlertInfo_Stop.InfoText & yy & .AlertInfo_Stop.InfoColor.ToArgb & yy & .AlertInfo_Stop.InfoFontSize.ToString & yy & .AlertInfo_Stop.InfoPosition & yy & .AlertInfo_TGT1.InfoText & yy & .AlertInfo_TGT1.InfoColor.ToArgb & yy & .AlertInfo_TGT1.InfoFontSize.ToString & yy & .AlertInfo_TGT1.InfoPosition & yy & .AlertInfo_TGT2.InfoText & yy & .AlertInfo_TGT2.InfoColor.ToArgb & yy & .AlertInfo_TGT2.InfoFontSize.ToString & yy & .AlertInfo_TGT2.InfoPosition & yy & .EmailAlert.ToString & yy & .Pswd & yy & .MaxBarNumBeforeN
+            Dim ss1 As String = .AlertInfo_Open.InfoText & SepComma & .AlertInfo_Open.InfoColor.ToArgb & SepComma & .AlertInfo_Open.InfoFontSize.ToString & SepComma & .AlertInfo_Open.InfoPosition & SepComma & .AlertInfo_Entry.InfoText & SepComma & .AlertInfo_Entry.InfoColor.ToArgb & SepComma & .AlertInfo_Entry.InfoFontSize.ToString & SepComma & .AlertInfo_Entry.InfoPosition & SepComma & .AlertInfo_Stop.InfoText & SepComma & .AlertInfo_Stop.InfoColor.ToArgb & SepComma & .AlertInfo_Stop.InfoFontSize.ToString & SepComma & .AlertInfo_Stop.InfoPosition & SepComma & .AlertInfo_TGT1.InfoText & SepComma & .AlertInfo_TGT1.InfoColor.ToArgb & SepComma & .AlertInfo_TGT1.InfoFontSize.ToString & SepComma & .AlertInfo_TGT1.InfoPosition & SepComma & .AlertInfo_TGT2.InfoText & SepComma & .AlertInfo_TGT2.InfoColor.ToArgb & SepComma & .AlertInfo_TGT2.InfoFontSize.ToString & SepComma & .AlertInfo_TGT2.InfoPosition & SepComma & .EmailAlert.ToString & SepComma & .Pswd & SepComma & .MaxBarNumBeforeN
 
-            Dim ss3 As String = .HasAvg5 & yy & .HasAvg15 & yy & .HasAvg50 & yy & .HasAvg100 & yy & .HasAvg200 & yy & .HasAV20 & yy & .HasAL5 & yy & .HasAL10 & yy & .HasAL20 & yy & .HasAL30
-            Dim ss4 As String = .PopUpAlert.ToString & yy & .SoundAlert.ToString
+            Dim ss3 As String = .HasAvg5 & SepComma & .HasAvg15 & SepComma & .HasAvg50 & SepComma & .HasAvg100 & SepComma & .HasAvg200 & SepComma & .HasAV20 & SepComma & .HasAL5 & SepComma & .HasAL10 & SepComma & .HasAL20 & SepComma & .HasAL30
+            Dim ss4 As String = .PopUpAlert.ToString & SepComma & .SoundAlert.ToString
 
             ' This order fixes the indices LoadStrategyListFromFile_1 reads: 0-13 in ss, 14-36 in
             ' ss1, 37-46 in ss3, 47-48 in ss4. New fields go at the end, where the loader's length
             ' checks make them optional.
-            ss = ss & yy & ss1 & yy & ss3 & yy & ss4
+            ss = ss & SepComma & ss1 & SepComma & ss3 & SepComma & ss4
 
         End With
 
@@ -108,7 +108,7 @@ Module ModuleStrategy
             For i = 0 To allLines.Length - 1
                 allLines(i) = FileAndString.Decrypt(allLines(i), Pswd)
 
-                parts = Split(allLines(i), yy)
+                parts = Split(allLines(i), SepComma)
                 ' Fields 0 to 33, up to the TGT2 position, are required, and shorter lines are
                 ' skipped without notice. A malformed number or boolean in any field throws out of
                 ' this method, and the remaining lines are not read.

@@ -33,7 +33,7 @@
 Module MsgSendToServer_DC
 
     Public Sub SendConnectReqToServer_DC()
-        SendRTMsgToServer_DC("Connect" & z & DataSocket_RT.LocalId)
+        SendRTMsgToServer_DC("Connect" & SepPipe & DataSocket_RT.LocalId)
     End Sub
 
     Public Sub SendUserInfoReqToServer_DC()
@@ -41,11 +41,11 @@ Module MsgSendToServer_DC
     End Sub
 
     Public Sub SendSecListCountReqToServer_DC(ByVal ExChange As String)
-        SendRTMsgToServer_DC("ReqSecListCount" & z & ExChange)
+        SendRTMsgToServer_DC("ReqSecListCount" & SepPipe & ExChange)
     End Sub
 
     Public Sub SendSecListReqToServer_DC(ByVal ExChange As String, ByVal ReqAll As Boolean)
-        SendRTMsgToServer_DC("ReqSecList" & z & ExChange & z & ReqAll.ToString)
+        SendRTMsgToServer_DC("ReqSecList" & SepPipe & ExChange & SepPipe & ReqAll.ToString)
     End Sub
 
     Public Sub SendVolAlertsListReqToServer_DC()
@@ -77,7 +77,7 @@ Module MsgSendToServer_DC
     ''' the same way (MsgFromServer_DC.ProcessAllNewsMsg).
     ''' </summary>
     Public Sub SendLastNewsIDToServer_DC()
-        SendRTMsgToServer_DC("LastNewsID_CA" & z & User.LastNewsId_CA)
+        SendRTMsgToServer_DC("LastNewsID_CA" & SepPipe & User.LastNewsId_CA)
     End Sub
 
     Public Sub SendDPScanListReqToServer_DC()
@@ -88,37 +88,37 @@ Module MsgSendToServer_DC
     ''' The answer to the server clock (SC): the same text the main clock sends every 15 seconds.
     ''' </summary>
     Public Sub SendHeartBeatToServer_DC()
-        SendRTMsgToServer_DC("HeartBeat" & z & MySetting.EasternTime.ToString("ss"))
+        SendRTMsgToServer_DC("HeartBeat" & SepPipe & MySetting.EasternTime.ToString("ss"))
     End Sub
 
     ''' <summary>
     ''' One symbol, or several joined by "/" as the callers build them.
     ''' </summary>
     Public Sub SendFDReqToServer_DC(ByVal Symbols As String)
-        SendRTMsgToServer_DC("ReqFD" & z & Symbols)
+        SendRTMsgToServer_DC("ReqFD" & SepPipe & Symbols)
     End Sub
 
     Public Sub SendNewsContentReqToServer_DC(ByVal ReqMsg As String)
-        SendRTMsgToServer_DC("ReqNewsContent" & z & ReqMsg)
+        SendRTMsgToServer_DC("ReqNewsContent" & SepPipe & ReqMsg)
     End Sub
 
     Public Sub SendNewsProcessedToServer_DC(ByVal NewsId As String, ByVal ExChange As String)
-        SendRTMsgToServer_DC("NewsProcessed" & z & ExChange & yy & NewsId)
+        SendRTMsgToServer_DC("NewsProcessed" & SepPipe & ExChange & SepComma & NewsId)
     End Sub
 
     Public Sub SendAlertTrendHSTSymReqToServer_DC(ByVal Symbol As String)
-        SendRTMsgToServer_DC("ReqAlertTrendHST_Sym" & z & Symbol)
+        SendRTMsgToServer_DC("ReqAlertTrendHST_Sym" & SepPipe & Symbol)
     End Sub
 
     Public Sub SendAlertTrendHSTDateReqToServer_DC(ByVal DateStr As String)
-        SendRTMsgToServer_DC("ReqAlertTrendHST_Date" & z & DateStr)
+        SendRTMsgToServer_DC("ReqAlertTrendHST_Date" & SepPipe & DateStr)
     End Sub
 
     ''' <summary>
     ''' Uploads the insider table that CanadianInsider took from the page the user browsed.
     ''' </summary>
     Public Sub SendTopInsiderStrToServer_DC()
-        SendRTMsgToServer_DC("TopInsiderStr" & z & CanadianInsider.HttpStr_Insider)
+        SendRTMsgToServer_DC("TopInsiderStr" & SepPipe & CanadianInsider.HttpStr_Insider)
     End Sub
 
     ''' <summary>
@@ -142,12 +142,12 @@ Module MsgSendToServer_DC
                 .Close_6MonthAgo, .High_6MonthAgo, .Low_6MonthAgo, .Perform_6Month, .Close_52Week, .High_52Week, .Low_52Week, .Perform_Year,
                 .Close_CalendarYear, .High_CalendarYear, .Low_CalendarYear, .Perform_YTD,
                 .Country, .InMainExchange, .EmplyeesNum, .HQLocation, .PhoneNum, .KeyManagementList, Replace(.Description, ",", "~"), .Description_Atom}
-            SendRTMsgToServer_DC("UpdateSecInfo" & z & String.Join(yy, Fields))
+            SendRTMsgToServer_DC("UpdateSecInfo" & SepPipe & String.Join(SepComma, Fields))
         End With
     End Sub
 
     Public Sub SendInfoFeedBackToServer_DC(ByVal InfoFeedBack As Object)
-        SendRTMsgToServer_DC("InfoFeedBack" & z & InfoFeedBack.ToString)
+        SendRTMsgToServer_DC("InfoFeedBack" & SepPipe & InfoFeedBack.ToString)
     End Sub
 
 End Module

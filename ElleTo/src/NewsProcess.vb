@@ -22,9 +22,9 @@ Module NewsProcess
         Dim Ticker As String
         For n = 0 To MsgArray.Length - 1
             MsgStr = MsgArray(n)
-            NewsArray = Split(MsgStr, z, , CompareMethod.Binary)
-            'NewsID + z + Symbol + z + ExChange + z + NewsTimePrice + z + TimePublished + z
-            'TimeReceived + z + NewsTitle + z + NewsLink + z + Processed
+            NewsArray = Split(MsgStr, SepPipe, , CompareMethod.Binary)
+            'NewsID + SepPipe + Symbol + SepPipe + ExChange + SepPipe + NewsTimePrice + SepPipe + TimePublished + SepPipe
+            'TimeReceived + SepPipe + NewsTitle + SepPipe + NewsLink + SepPipe + Processed
             If NewsArray.Length < 9 Then GoTo NextN
             NewsP = New NewsClass
             With NewsP
@@ -142,7 +142,7 @@ NextN:
                     End If
                 End If
 
-                NewsKeyValue = .Symbol & z & .NewsId
+                NewsKeyValue = .Symbol & SepPipe & .NewsId
                 Dim IsSedar As Boolean = SharedFunctions.IsSedar(.NewsTitle)
                 If Not nList.Contains(NewsKeyValue) Then
                     nList.Add(News, NewsKeyValue)
@@ -203,7 +203,7 @@ NextN:
     End Sub
     Sub ProcessLastNewsMsg(LineStr As String)
         LineStr = Mid(LineStr, 3, LineStr.Length - 2)
-        Dim InfoArray() As String = Split(LineStr, z, , CompareMethod.Binary)
+        Dim InfoArray() As String = Split(LineStr, SepPipe, , CompareMethod.Binary)
         Dim Symbol As String = InfoArray(0)
         Dim mSecurity As SecurityClass = GetSecurityFromSymbol(Symbol, False)
         If InfoArray.Length >= 9 Then
@@ -230,7 +230,7 @@ NextN:
         Dim SymbolNewsArray() As String
         SymbolNewsStr = ""
         LineStr = sender.ToString
-        LineStrArray = Split(LineStr, z, , CompareMethod.Binary)
+        LineStrArray = Split(LineStr, SepPipe, , CompareMethod.Binary)
         If LineStrArray.Length < 9 Then Exit Sub
 
         News = New NewsClass
@@ -582,7 +582,7 @@ NextN:
         Dim filePath As String = DataDir_C & "\News\News_KeyWords.txt"
         If File.Exists(filePath) Then
             NewsAlertKeyWords = File.ReadAllText(filePath).Trim
-            NewsKeyWords = Split(NewsAlertKeyWords, z, , CompareMethod.Binary)
+            NewsKeyWords = Split(NewsAlertKeyWords, SepPipe, , CompareMethod.Binary)
             For Each Keyword In NewsKeyWords
                 Panel_News.ListBoxKeyWords.Items.Add(Keyword.Trim)
             Next
@@ -616,8 +616,8 @@ NextN:
             For Each News In NewsList
                 If News.Read Then iiii = 1
                 With News
-                    NewsJoinStr = .NewsId & z & .Symbol & z & .ExChange & z & .NewsTimePrice & z & .NewsSource & z &
-                        .TimePublished & z & .TimeGetNews & z & .NewsTitle & z & .NewsLink & z & .Read & z & .Important & z & .Visible & z & .KeyWord & z & .Processed.ToString
+                    NewsJoinStr = .NewsId & SepPipe & .Symbol & SepPipe & .ExChange & SepPipe & .NewsTimePrice & SepPipe & .NewsSource & SepPipe &
+                        .TimePublished & SepPipe & .TimeGetNews & SepPipe & .NewsTitle & SepPipe & .NewsLink & SepPipe & .Read & SepPipe & .Important & SepPipe & .Visible & SepPipe & .KeyWord & SepPipe & .Processed.ToString
                     lineStream.WriteLine(NewsJoinStr)
                 End With
             Next
@@ -660,7 +660,7 @@ NextN:
             For l = SkippedL To FileArr.Length - 1
                 If l Mod 100 = 0 Then Frm_StartUp.ProgressBarStart.Value = l - SkippedL
                 If FileArr(l).Trim.Length = 0 Then Continue For
-                NewsArr = Split(FileArr(l), z, , CompareMethod.Binary)
+                NewsArr = Split(FileArr(l), SepPipe, , CompareMethod.Binary)
                 If NewsArr.Length < 13 Then Continue For
                 News = New NewsClass()
                 With News

@@ -113,11 +113,11 @@ Module OrderProcess
                 If PlaceType.ToUpper = "NEW" Then
                     ' Field order here is the message layout the broker client parses. NewOrder
                     ' ends with OrderIdAtom, which ProcessNewOrderStatusMsg later matches.
-                    Msg = "NewOrder" & PublicVar_C.yy & .AccountName & PublicVar_C.yy & .Symbol & PublicVar_C.yy & .ExChange & PublicVar_C.yy & .SubExChange & PublicVar_C.yy & .OrderAction & PublicVar_C.yy & .QtyOrder & PublicVar_C.yy & .OrderType & PublicVar_C.yy & .OrderPrice & PublicVar_C.yy & .Duration & PublicVar_C.yy & .OrderSubmitTime & PublicVar_C.yy & .OrderIdAtom
+                    Msg = "NewOrder" & PublicVar_C.SepComma & .AccountName & PublicVar_C.SepComma & .Symbol & PublicVar_C.SepComma & .ExChange & PublicVar_C.SepComma & .SubExChange & PublicVar_C.SepComma & .OrderAction & PublicVar_C.SepComma & .QtyOrder & PublicVar_C.SepComma & .OrderType & PublicVar_C.SepComma & .OrderPrice & PublicVar_C.SepComma & .Duration & PublicVar_C.SepComma & .OrderSubmitTime & PublicVar_C.SepComma & .OrderIdAtom
                 ElseIf PlaceType.ToUpper = "MODIFY" Then
-                    Msg = "ModifyOrder" & PublicVar_C.yy & .AccountName & PublicVar_C.yy & .Symbol & PublicVar_C.yy & .ExChange & PublicVar_C.yy & .SubExChange & PublicVar_C.yy & .OrderAction & PublicVar_C.yy & .QtyOrder & PublicVar_C.yy & .OrderType & PublicVar_C.yy & .OrderPrice & PublicVar_C.yy & .Duration & PublicVar_C.yy & .OrderStatus & PublicVar_C.yy & .QtyRemain & PublicVar_C.yy & .OrderIdBroker & PublicVar_C.yy & .OrderSubmitTime
+                    Msg = "ModifyOrder" & PublicVar_C.SepComma & .AccountName & PublicVar_C.SepComma & .Symbol & PublicVar_C.SepComma & .ExChange & PublicVar_C.SepComma & .SubExChange & PublicVar_C.SepComma & .OrderAction & PublicVar_C.SepComma & .QtyOrder & PublicVar_C.SepComma & .OrderType & PublicVar_C.SepComma & .OrderPrice & PublicVar_C.SepComma & .Duration & PublicVar_C.SepComma & .OrderStatus & PublicVar_C.SepComma & .QtyRemain & PublicVar_C.SepComma & .OrderIdBroker & PublicVar_C.SepComma & .OrderSubmitTime
                 ElseIf PlaceType.ToUpper = "CANCEL" Then
-                    Msg = "CancelOrder" & PublicVar_C.yy & .AccountName & PublicVar_C.yy & .Symbol & PublicVar_C.yy & .SubExChange & PublicVar_C.yy & .OrderStatus & PublicVar_C.yy & .OrderIdBroker & PublicVar_C.yy & .OrderAction
+                    Msg = "CancelOrder" & PublicVar_C.SepComma & .AccountName & PublicVar_C.SepComma & .Symbol & PublicVar_C.SepComma & .SubExChange & PublicVar_C.SepComma & .OrderStatus & PublicVar_C.SepComma & .OrderIdBroker & PublicVar_C.SepComma & .OrderAction
                 Else
                     ' Any other PlaceType gives an empty message, which still goes to the send
                     ' step below.
@@ -140,7 +140,7 @@ Module OrderProcess
     End Sub
     Public Sub ProcessNewOrderStatusMsg(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Msg As String = sender.ToString.Trim
-        Dim Data() As String = Split(Msg, PublicVar_C.z)
+        Dim Data() As String = Split(Msg, PublicVar_C.SepPipe)
         ' The third field is a comma list: atom id, broker id, status, then text. Data needs at
         ' least 3 parts, and the loop below reads three list entries even when the length check
         ' fails.

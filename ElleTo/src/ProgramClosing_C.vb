@@ -50,7 +50,7 @@ Module ProgramClosing_C
     End Sub
     ''' <summary>
     ''' Overwrites FileName with a header line and then one line per form in FormsCollection.Forms.
-    ''' Fields are joined by ssss ("^^^^") and follow the header's column order.
+    ''' Fields are joined by SepCaret4 ("^^^^") and follow the header's column order.
     ''' </summary>
     Public Sub SaveFormAndControlSettings(ByVal FileName As String)
 
@@ -147,7 +147,7 @@ Module ProgramClosing_C
             ' The Checked column is always "False". The SeperateWindow column receives the form's
             ' visibility.
             With thisForm
-                tem_Str = .Name & ssss & "Form" & ssss & .Left & ssss & .Top & ssss & .Width & ssss & .Height & ssss & tem_Symbol & ssss & tem_BarSize & ssss & .Visible & ssss & "False" & ssss & .WindowState & ssss & tem_Visible & ssss & tem_SplitDistance & ssss & tem_ChartNum
+                tem_Str = .Name & SepCaret4 & "Form" & SepCaret4 & .Left & SepCaret4 & .Top & SepCaret4 & .Width & SepCaret4 & .Height & SepCaret4 & tem_Symbol & SepCaret4 & tem_BarSize & SepCaret4 & .Visible & SepCaret4 & "False" & SepCaret4 & .WindowState & SepCaret4 & tem_Visible & SepCaret4 & tem_SplitDistance & SepCaret4 & tem_ChartNum
             End With
 
             myFile.WriteLine(tem_Str)

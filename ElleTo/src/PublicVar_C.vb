@@ -46,19 +46,19 @@ Module PublicVar_C
     Public EasternTime As DateTime
     Public Initialzoom As Integer = 75
     ''' <summary>
-    ''' Separators of growing length. ssss ("^^^^") delimits the columns of the window settings
+    ''' Separators of growing length. SepCaret4 ("^^^^") delimits the columns of the window settings
     ''' file.
     ''' </summary>
-    Public s As String = "^"
-    Public ss As String = "^^"
-    Public sss As String = "^^^"
-    Public ssss As String = "^^^^"
-    Public yy As String = ","
-    Public xx As String = "##"
-    Public xxx As String = "###"
-    Public z As String = "|"
-    Public zz As String = "||"
-    Public zzz As String = "|||"
+    Public SepCaret As String = "^"
+    Public SepCaret2 As String = "^^"
+    Public SepCaret3 As String = "^^^"
+    Public SepCaret4 As String = "^^^^"
+    Public SepComma As String = ","
+    Public SepHash2 As String = "##"
+    Public SepHash3 As String = "###"
+    Public SepPipe As String = "|"
+    Public SepPipe2 As String = "||"
+    Public SepPipe3 As String = "|||"
     ''' <summary>
     ''' ASCII control characters 31, 30 and 29: the unit, record and group separators.
     ''' </summary>

@@ -38,7 +38,7 @@ Module SectorAndWatchList
     End Sub
 
     ''' <summary>
-    ''' Each file line is "path" + ssss + "symbols". The path is split on "\" into nested nodes, and
+    ''' Each file line is "path" + SepCaret4 + "symbols". The path is split on "\" into nested nodes, and
     ''' an existing node with the same text at that level is reused. Example: "Tech\Chips" and
     ''' "Tech\Cloud" give one "Tech" node with two children.
     ''' </summary>
@@ -52,7 +52,7 @@ Module SectorAndWatchList
         For i = 0 To SectorFileStr.Length - 1
             Dim mLine As String = SectorFileStr(i).Trim
             If mLine.Length <= 0 Then Continue For
-            Dim s() As String = Split(mLine, PublicVar_C.ssss)
+            Dim s() As String = Split(mLine, PublicVar_C.SepCaret4)
             Dim SectorName As String = s(0)
             If SectorName.Length <= 0 Then Continue For
             Dim BK() As String = Split(SectorName, "\")
@@ -101,7 +101,7 @@ Module SectorAndWatchList
                 ' not yet visited; AA and B start with the same lines in the same order.
                 For Idx = B.Length - 1 To 0 Step -1
                     If (B(Idx).Length <= 0) Then Continue For
-                    Dim mSectorStr() As String = Split(B(Idx), PublicVar_C.ssss)
+                    Dim mSectorStr() As String = Split(B(Idx), PublicVar_C.SepCaret4)
                     Dim bContainsSecName As Boolean = False
                     ' A line matches the old path exactly or as its descendant. Comparing against
                     ' the old path plus "\" keeps "Tech" from matching "Technology", and the
@@ -116,13 +116,13 @@ Module SectorAndWatchList
                         If (NodeFullPath_New.Length = 0) Then
                             AA.RemoveAt(Idx)
                         Else
-                            AA(Idx) = mNewPath + PublicVar_C.ssss + mSectorStr(1)
+                            AA(Idx) = mNewPath + PublicVar_C.SepCaret4 + mSectorStr(1)
                         End If
                         ' Only SectorUser.txt is mirrored into each security's SectorUser
                         ' property. Other lists live only in their files.
                         If CurrentSectorFile = DataDir_C + "\Sector\SectorUser.txt" Then
                             If mSectorStr(1) IsNot Nothing AndAlso mSectorStr.Length > 0 Then
-                                Dim mSymbols() As String = Split(mSectorStr(1), PublicVar_C.z)
+                                Dim mSymbols() As String = Split(mSectorStr(1), PublicVar_C.SepPipe)
                                 For k As Integer = 0 To mSymbols.Count - 1
                                     Dim mSymbol As String = mSymbols(k)
                                     If mSymbol.Length > 0 Then
@@ -140,7 +140,7 @@ Module SectorAndWatchList
                 ' Renaming a path that is not in the file adds it as a new sector with no symbols.
                 ' Deleting a path that is not there changes nothing.
                 If Not bHasNodeNow And NodeFullPath_New.Length > 0 Then
-                    AA.Add(NodeFullPath_New + PublicVar_C.ssss)
+                    AA.Add(NodeFullPath_New + PublicVar_C.SepCaret4)
                 End If
                 B = AA.ToArray(GetType(String))
                 Dim sw As New StreamWriter(CurrentSectorFile, False)
@@ -152,7 +152,7 @@ Module SectorAndWatchList
             Else
                 ' The file is empty here, so the new path becomes its only sector, with an empty
                 ' symbol list.
-                File.AppendAllText(CurrentSectorFile, NodeFullPath_New + PublicVar_C.ssss)
+                File.AppendAllText(CurrentSectorFile, NodeFullPath_New + PublicVar_C.SepCaret4)
             End If
         ElseIf CurrentSectorList = "SectorAtom" Then
             If NodeFullPath_New.Length <= 0 Then
@@ -178,11 +178,11 @@ Module SectorAndWatchList
         With mSecurity
             If .SectorUser IsNot Nothing Then
                 If SectorToRemove IsNot Nothing AndAlso SectorToRemove.Length > 0 Then
-                    .SectorUser = RemoveNameFromString(.SectorUser, SectorToRemove, z)
+                    .SectorUser = RemoveNameFromString(.SectorUser, SectorToRemove, SepPipe)
                 End If
                 If SectorToAdd IsNot Nothing Then
                     If SectorToAdd.Length > 0 Then
-                        .SectorUser = AddNameToString(.SectorUser, SectorToAdd, z)
+                        .SectorUser = AddNameToString(.SectorUser, SectorToAdd, SepPipe)
                     End If
                 End If
             End If
@@ -223,7 +223,7 @@ Module SectorAndWatchList
 
             Dim mSecurity As SecurityClass = GetSecurityFromSymbol(Symbol, False)
             With mSecurity
-                .SectorAtom = RemoveNameFromString(.SectorAtom, SectorName, ss)
+                .SectorAtom = RemoveNameFromString(.SectorAtom, SectorName, SepCaret2)
             End With
             SendUpdateSecInfoToServer_DC(mSecurity)
             Exit Sub
@@ -235,7 +235,7 @@ Module SectorAndWatchList
                 Dim CC As New StreamWriter(SectorFile, False)
                 For I = 0 To BB.Length - 1
                     If BB(I).Length = 0 Then Continue For
-                    Dim B() As String = Split(BB(I), PublicVar_C.ssss)
+                    Dim B() As String = Split(BB(I), PublicVar_C.SepCaret4)
                     Dim bFound As Boolean = False
 
                     ' Matching ignores case and includes descendants, so removing a symbol from a
@@ -251,8 +251,8 @@ Module SectorAndWatchList
                     If Not bFound Then
                         CC.WriteLine(BB(I))
                     Else
-                        B(1) = RemoveNameFromString(B(1), Symbol, PublicVar_C.z)
-                        BB(I) = B(0) + PublicVar_C.ssss + B(1)
+                        B(1) = RemoveNameFromString(B(1), Symbol, PublicVar_C.SepPipe)
+                        BB(I) = B(0) + PublicVar_C.SepCaret4 + B(1)
                         If SectorFile = DataDir_C + "\Sector\SectorUser.txt" Then
                             Dim mSecurity As SecurityClass = GetSecurityFromSymbol(Symbol, False)
                             UpdateSectorUserProperty(mSecurity, B(0), "")
@@ -286,7 +286,7 @@ Module SectorAndWatchList
 
             Dim mSecurity As SecurityClass = GetSecurityFromSymbol(Symbol, False)
             With mSecurity
-                .SectorAtom = AddNameToString(.SectorAtom, SectorName, PublicVar_C.ss)
+                .SectorAtom = AddNameToString(.SectorAtom, SectorName, PublicVar_C.SepCaret2)
             End With
             SendUpdateSecInfoToServer_DC(mSecurity)
             Exit Sub
@@ -306,18 +306,18 @@ Module SectorAndWatchList
             Dim bFound As Boolean = False
             For i As Integer = 0 To B.Length - 1
                 If B(i).Trim.Length = 0 Then Continue For
-                Dim A() As String = Split(B(i), PublicVar_C.ssss)
+                Dim A() As String = Split(B(i), PublicVar_C.SepCaret4)
                 ' This match is exact and case-sensitive, unlike the delete, which ignores case. A
                 ' sector with a matching name in different case is appended as a new line.
                 If A(0) = SectorName Then
                     bFound = True
-                    A(1) = AddNameToString(A(1), Symbol, PublicVar_C.z)
-                    B(i) = SectorName & PublicVar_C.ssss & A(1)
+                    A(1) = AddNameToString(A(1), Symbol, PublicVar_C.SepPipe)
+                    B(i) = SectorName & PublicVar_C.SepCaret4 & A(1)
                 End If
                 C.WriteLine(B(i))
             Next
             If Not bFound Then
-                C.WriteLine(SectorName & PublicVar_C.ssss & Symbol)
+                C.WriteLine(SectorName & PublicVar_C.SepCaret4 & Symbol)
             End If
             C.Flush()
             C.Close()
@@ -348,15 +348,15 @@ Module SectorAndWatchList
         Dim bFound As Boolean = False
         For i As Integer = 0 To B.Length - 1
             If B(i).Trim.Length = 0 Then Continue For
-            A = Split(B(i).Trim, PublicVar_C.ssss)
+            A = Split(B(i).Trim, PublicVar_C.SepCaret4)
             If A(0) = SectorName Then
                 bFound = True
-                B(i) = SectorName & PublicVar_C.ssss & Symbols
+                B(i) = SectorName & PublicVar_C.SepCaret4 & Symbols
             End If
             C.WriteLine(B(i))
         Next
         If Not bFound Then
-            C.WriteLine(SectorName & PublicVar_C.ssss & Symbols)
+            C.WriteLine(SectorName & PublicVar_C.SepCaret4 & Symbols)
         End If
         C.Flush()
         C.Close()
@@ -522,7 +522,7 @@ Module SectorAndWatchList
         Dim mSectorList As New List(Of String)
         For I = 0 To BB.Length - 1
             If BB(I).Trim.Length = 0 Then Continue For
-            Dim mSectorStr() As String = Split(BB(I), PublicVar_C.ssss)
+            Dim mSectorStr() As String = Split(BB(I), PublicVar_C.SepCaret4)
             ' A line with a path shorter than the sector name can be neither the sector nor a
             ' descendant of it.
             If mSectorStr(0).Length < SectorName.Length Then Continue For
@@ -539,7 +539,7 @@ Module SectorAndWatchList
 
             If bFound Then
                 If mSectorStr(1).Length > 0 Then
-                    Dim mSymbols() As String = Split(mSectorStr(1), PublicVar_C.z)
+                    Dim mSymbols() As String = Split(mSectorStr(1), PublicVar_C.SepPipe)
                     For j = 0 To mSymbols.Length - 1
                         Symbol = mSymbols(j).Trim
                         If Symbol.Length <= 0 Then Continue For

@@ -1,6 +1,6 @@
 Module Settings_Chart
     ''' <summary>
-    ''' Overwrites the file with one "Key" &amp; ss &amp; value line per setting; keys must match
+    ''' Overwrites the file with one "Key" &amp; SepCaret2 &amp; value line per setting; keys must match
     ''' the Case labels in LoadChartSetting. Colours are stored as signed ARGB integers, e.g. opaque
     ''' white is -1.
     ''' </summary>
@@ -10,30 +10,30 @@ Module Settings_Chart
 
 
         With MainForm_ATM
-            outfile.WriteLine("ChartImage" & ss & .Txt_ChartBackGroundImg.Text.Trim)
-            outfile.WriteLine("ChartBackColor" & ss & .Lbl_ChartBackColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("UpBarColor" & ss & .Lbl_UpBarColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("DnBarColor" & ss & .Lbl_DnBarColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("BarBorderColor" & ss & .Lbl_BarBoarderColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("VolumeColor" & ss & .Lbl_ColorVolume.BackColor.ToArgb.ToString)
-            outfile.WriteLine("Avg1Color" & ss & .Lbl_Color_Avg1.BackColor.ToArgb.ToString)
-            outfile.WriteLine("Avg2Color" & ss & .Lbl_Color_Avg2.BackColor.ToArgb.ToString)
-            outfile.WriteLine("Avg3Color" & ss & .Lbl_Color_Avg3.BackColor.ToArgb.ToString)
-            outfile.WriteLine("Avg4Color" & ss & .Lbl_Color_Avg4.BackColor.ToArgb.ToString)
-            outfile.WriteLine("Avg5Color" & ss & .Lbl_Color_Avg5.BackColor.ToArgb.ToString)
+            outfile.WriteLine("ChartImage" & SepCaret2 & .Txt_ChartBackGroundImg.Text.Trim)
+            outfile.WriteLine("ChartBackColor" & SepCaret2 & .Lbl_ChartBackColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("UpBarColor" & SepCaret2 & .Lbl_UpBarColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("DnBarColor" & SepCaret2 & .Lbl_DnBarColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("BarBorderColor" & SepCaret2 & .Lbl_BarBoarderColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("VolumeColor" & SepCaret2 & .Lbl_ColorVolume.BackColor.ToArgb.ToString)
+            outfile.WriteLine("Avg1Color" & SepCaret2 & .Lbl_Color_Avg1.BackColor.ToArgb.ToString)
+            outfile.WriteLine("Avg2Color" & SepCaret2 & .Lbl_Color_Avg2.BackColor.ToArgb.ToString)
+            outfile.WriteLine("Avg3Color" & SepCaret2 & .Lbl_Color_Avg3.BackColor.ToArgb.ToString)
+            outfile.WriteLine("Avg4Color" & SepCaret2 & .Lbl_Color_Avg4.BackColor.ToArgb.ToString)
+            outfile.WriteLine("Avg5Color" & SepCaret2 & .Lbl_Color_Avg5.BackColor.ToArgb.ToString)
 
-            outfile.WriteLine("ChartTextColor" & ss & .Lbl_ChartTextColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("HeaderBackColor" & ss & .Lbl_Color_HeaderBack.BackColor.ToArgb.ToString)
-            outfile.WriteLine("BarInfoBackColor" & ss & .Lbl_Color_BarInfoBack.BackColor.ToArgb.ToString)
-            outfile.WriteLine("BarInfoTextColor" & ss & .Lbl_Color_BarInfoText.BackColor.ToArgb.ToString)
+            outfile.WriteLine("ChartTextColor" & SepCaret2 & .Lbl_ChartTextColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("HeaderBackColor" & SepCaret2 & .Lbl_Color_HeaderBack.BackColor.ToArgb.ToString)
+            outfile.WriteLine("BarInfoBackColor" & SepCaret2 & .Lbl_Color_BarInfoBack.BackColor.ToArgb.ToString)
+            outfile.WriteLine("BarInfoTextColor" & SepCaret2 & .Lbl_Color_BarInfoText.BackColor.ToArgb.ToString)
 
-            outfile.WriteLine("DaySplitColor" & ss & .Lbl_DaySplitColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("ExtMktBackColor" & ss & .Lbl_ExMKTColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("BBDColor" & ss & .Lbl_BBDColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("BBMColor" & ss & .Lbl_BBDMColor.BackColor.ToArgb.ToString)
-            outfile.WriteLine("RSIColor" & ss & .Lbl_RSIColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("DaySplitColor" & SepCaret2 & .Lbl_DaySplitColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("ExtMktBackColor" & SepCaret2 & .Lbl_ExMKTColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("BBDColor" & SepCaret2 & .Lbl_BBDColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("BBMColor" & SepCaret2 & .Lbl_BBDMColor.BackColor.ToArgb.ToString)
+            outfile.WriteLine("RSIColor" & SepCaret2 & .Lbl_RSIColor.BackColor.ToArgb.ToString)
 
-            outfile.WriteLine("ChartBackColor_Thumbnail" & ss & .Lbl_ChartBackColor_Abr.BackColor.ToArgb.ToString)
+            outfile.WriteLine("ChartBackColor_Thumbnail" & SepCaret2 & .Lbl_ChartBackColor_Abr.BackColor.ToArgb.ToString)
         End With
         outfile.Flush()
         outfile.Close()
@@ -58,7 +58,7 @@ Module Settings_Chart
             Dim aData As String()
 
             For i As Integer = 0 To lines.Length - 1
-                aData = Split(lines(i), ss)
+                aData = Split(lines(i), SepCaret2)
                 If aData.Length < 2 Then Continue For
                 With MainForm_ATM
 

@@ -28,7 +28,7 @@ Module TradeProcess
 
         Dim ClientByMMID As String = ""
 
-        StrArr = Split(LineStr, PublicVar_C.z)
+        StrArr = Split(LineStr, PublicVar_C.SepPipe)
         MsgHead = StrArr(0)
 
 

@@ -51,7 +51,7 @@ Module TopListScan_User
             ' Blank lines and lines with an empty first cell are skipped, so they disappear from
             ' the rewritten file. Every other line is written back trimmed.
             If LineTrim.Length <= 0 Then Continue For
-            LineArr = Split(LineTrim, PublicVar_C.ssss)
+            LineArr = Split(LineTrim, PublicVar_C.SepCaret4)
             SecStrCopy = ""
             Dim CellStr As String = LineArr(0)
 
@@ -94,7 +94,7 @@ Module TopListScan_User
 
                 ' The line is rebuilt from the sector name and the kept entries only. Any cells
                 ' after the second are not written back.
-                LineTrim = CellStr + PublicVar_C.ssss + SecStrCopy
+                LineTrim = CellStr + PublicVar_C.SepCaret4 + SecStrCopy
             End If
             If LineStr.Length = 0 Then
                 LineStr = LineTrim

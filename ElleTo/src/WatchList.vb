@@ -20,7 +20,7 @@ Module WatchList
             If allLine(A).Trim.Length = 0 Then
                 Continue For
             End If
-            StrArr = Split(allLine(A), PublicVar_C.ssss)
+            StrArr = Split(allLine(A), PublicVar_C.SepCaret4)
             If StrArr(0) = "ER_Today" Or StrArr(0) = "ER_OneWeek" Then
                 iiii = 1
                 Continue For
@@ -31,7 +31,7 @@ Module WatchList
         outF.Close()
     End Sub
     ''' <summary>
-    ''' Each line is a list type and its symbols, joined by PublicVar_C.ssss. Lines with no
+    ''' Each line is a list type and its symbols, joined by PublicVar_C.SepCaret4. Lines with no
     ''' separator or an empty type are skipped. Flags are only set here, never cleared.
     ''' </summary>
     Sub GetSecurityInWatchList()
@@ -50,10 +50,10 @@ Module WatchList
             If S.Length = 0 Then
                 Continue For
             End If
-            If Not InStr(S, PublicVar_C.ssss) > 0 Then
+            If Not InStr(S, PublicVar_C.SepCaret4) > 0 Then
                 Continue For
             End If
-            StrArr = Split(S, PublicVar_C.ssss)
+            StrArr = Split(S, PublicVar_C.SepCaret4)
 
             ListType = StrArr(0)
             If ListType.Length <= 0 Then
@@ -61,7 +61,7 @@ Module WatchList
             End If
             ' StrArr(1) exists because the separator was found above.
             If StrArr(1).Length > 0 Then
-                StrArr2 = Split(StrArr(1), PublicVar_C.z)
+                StrArr2 = Split(StrArr(1), PublicVar_C.SepPipe)
                 Dim AllStock As New List(Of String)
                 For B = 0 To StrArr2.Length - 1
                     Dim Symbol As String = StrArr2(B).Trim

@@ -16,7 +16,7 @@ Public Module ProgramWindow
     ' The data folder of a run and the data link's separator, as the start-up sets them.
     Public Sub Ready(UI As MainWindow)
         UI.Run(Sub()
-                   DataCommWithServer_DC.DataSocket_RT.CommandSeprator = PublicVar_C.z
+                   DataCommWithServer_DC.DataSocket_RT.CommandSeprator = PublicVar_C.SepPipe
                    PublicVar_C.AppPath = Path.Combine(Path.GetTempPath(), "ElleTo-Alerts-" & Process.GetCurrentProcess().Id) & "/"
                    PublicVar_C.DataDir_C = PublicVar_C.AppPath & "AtomTraderData"
                    If Closer IsNot Nothing Then Return
@@ -34,7 +34,7 @@ Public Module ProgramWindow
     End Sub
 
     Public Sub FromServer(Iden As String, Body As String)
-        DataCommWithServer_DC.GotRTMsgFromServer_DC("DataSocket_RT", "X" & PublicVar_C.z & Iden & PublicVar_C.z & Body)
+        DataCommWithServer_DC.GotRTMsgFromServer_DC("DataSocket_RT", "X" & PublicVar_C.SepPipe & Iden & PublicVar_C.SepPipe & Body)
         For i = 1 To 3
             Application.DoEvents()
         Next
