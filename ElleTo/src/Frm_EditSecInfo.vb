@@ -181,34 +181,16 @@ Public Class Frm_EditSecInfo
     End Sub
 
     ''' <summary>
-    ''' Both checks run before any field is written, so an invalid date or ratio leaves the security
-    ''' unchanged.
+    ''' Its caller checks the inputs first (SecInputValid), before anything is renamed, so the
+    ''' plan date and ratio written here are valid.
     ''' </summary>
     Sub SaveSecInfoChange(ByRef mSecurity As SecurityClass)
         Dim MyRealValue As String
         Dim dateString As String
-        Dim formats() As String = {"yyyy-MM-dd", "yyyy/MM/dd", "yyyyMMdd"}
-        Dim resultDate As DateTime
 
         dateString = Txt_RS_Plan_Date.Text.Trim
-        ' An empty plan date is accepted and saved as empty.
-        If dateString.Length > 0 Then
-            If Not DateTime.TryParseExact(dateString, formats, System.Globalization.CultureInfo.InvariantCulture, DateTimeStyles.None, resultDate) Then
-                MessageBox.Show("RS Plan Date format is invalid. Please use YYYY-MM-DD or YYYY/MM/DD format.")
-                Exit Sub
-            End If
-        End If
-
-        ' A full-width colon is accepted. For example, "1：10" becomes "1:10" and splits into "1"
-        ' and "10".
+        ' A full-width colon is accepted. For example, "1：10" becomes "1:10".
         MyRealValue = Txt_RS_Ratio.Text.Trim.Replace("：", ":")
-        If MyRealValue.Length > 0 Then
-            Dim parts As String() = MyRealValue.Split(":"c)
-            If parts.Length <> 2 OrElse Not IsNumeric(parts(0)) OrElse Not IsNumeric(parts(1)) Then
-                MessageBox.Show("RS Plan Ratio format is invalid. Please use 'X:Y' format where X and Y are numbers.")
-                Exit Sub
-            End If
-        End If
 
         With mSecurity
             If TxtUserNotes.Text.Length > 0 Then
@@ -341,16 +323,29 @@ Public Class Frm_EditSecInfo
 
     End Sub
 
+    ''' <summary>
+    ''' Checks the plan date, the plan ratio and an editor's DD completed date before the save
+    ''' renames or writes anything; the first invalid one shows its message and returns False.
+    ''' </summary>
     Private Function SecInputValid() As Boolean
-        Dim parsed As DateTime
-        Dim planDate As String = Txt_RS_Plan_Date.Text.Trim
-        If planDate.Length > 0 AndAlso Not DateTime.TryParseExact(planDate, {"yyyy-MM-dd", "yyyy/MM/dd", "yyyyMMdd"}, CultureInfo.InvariantCulture, DateTimeStyles.None, parsed) Then
-            MessageBox.Show("RS Plan Date format is invalid. Please use YYYY-MM-DD or YYYY/MM/DD format.")
-            Return False
+        Dim dateString As String
+        Dim formats() As String = {"yyyy-MM-dd", "yyyy/MM/dd", "yyyyMMdd"}
+        Dim resultDate As DateTime
+
+        dateString = Txt_RS_Plan_Date.Text.Trim
+        ' An empty plan date is accepted and saved as empty.
+        If dateString.Length > 0 Then
+            If Not DateTime.TryParseExact(dateString, formats, System.Globalization.CultureInfo.InvariantCulture, DateTimeStyles.None, resultDate) Then
+                MessageBox.Show("RS Plan Date format is invalid. Please use YYYY-MM-DD or YYYY/MM/DD format.")
+                Return False
+            End If
         End If
-        Dim ratio As String = Txt_RS_Ratio.Text.Trim.Replace("：", ":")
-        If ratio.Length > 0 Then
-            Dim parts As String() = ratio.Split(":"c)
+
+        ' A full-width colon is accepted. For example, "1：10" becomes "1:10" and splits into "1"
+        ' and "10".
+        Dim MyRealValue As String = Txt_RS_Ratio.Text.Trim.Replace("：", ":")
+        If MyRealValue.Length > 0 Then
+            Dim parts As String() = MyRealValue.Split(":"c)
             If parts.Length <> 2 OrElse Not IsNumeric(parts(0)) OrElse Not IsNumeric(parts(1)) Then
                 MessageBox.Show("RS Plan Ratio format is invalid. Please use 'X:Y' format where X and Y are numbers.")
                 Return False
