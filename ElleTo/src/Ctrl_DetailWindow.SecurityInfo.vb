@@ -86,15 +86,7 @@ Partial Public Class Ctrl_DetailWindow
                 .LinkVisited = False
             End With
         Next
-        If CtrlGrid_Related IsNot Nothing Then
-            Dim relSymbols As String = ""
-            Dim relColNum As Integer = Get_ColumnNum("Symbol", CtrlGrid_Related.MyDgv)
-            For j = 0 To CtrlGrid_Related.MyDgv.RowCount - 1
-                relSymbols &= "," & GetCellContentInDgvRow(CtrlGrid_Related.MyDgv, j, "Symbol", relColNum)
-            Next
-            TryCancelL1Data(relSymbols, CtrlGrid_Related.MyDgv.Tag.ToString, 2)
-            CtrlGrid_Related.MyDgv.Rows.Clear()
-        End If
+        If CtrlGrid_Related IsNot Nothing Then ClearRelatedGrid()
         MyOldSymbol = mSecurity.Symbol
         i = CInt(Strings.Right(Name, 1))
         MySecurity = mSecurity
@@ -183,10 +175,12 @@ Partial Public Class Ctrl_DetailWindow
         End Try
     End Sub
 
-    Sub ShowSecRelated(ByRef mSecurity As SecurityClass)
-        Dim oldSymbol As String, tagStr As String, ColNum As Integer, mySec As SecurityClass, i As Integer
-        Dim myRelatedList As String(), allShowingSymbols As String = ""
-        TabNewsAndOthers.SelectedTab = TabPage_Related
+    ''' <summary>
+    ''' Cancels the quotes of the related grid's symbols, then empties the grid.
+    ''' </summary>
+    Private Sub ClearRelatedGrid()
+        Dim oldSymbol As String, tagStr As String, ColNum As Integer, i As Integer
+        Dim allShowingSymbols As String = ""
         tagStr = CtrlGrid_Related.MyDgv.Tag.ToString
         ColNum = Get_ColumnNum("Symbol", CtrlGrid_Related.MyDgv)
         If CtrlGrid_Related.MyDgv.RowCount > 0 Then
@@ -202,6 +196,14 @@ Partial Public Class Ctrl_DetailWindow
         TryCancelL1Data(allShowingSymbols, tagStr, 2)
 
         CtrlGrid_Related.MyDgv.Rows.Clear()
+    End Sub
+
+    Sub ShowSecRelated(ByRef mSecurity As SecurityClass)
+        Dim oldSymbol As String, ColNum As Integer, mySec As SecurityClass, i As Integer
+        Dim myRelatedList As String(), allShowingSymbols As String = ""
+        TabNewsAndOthers.SelectedTab = TabPage_Related
+        ColNum = Get_ColumnNum("Symbol", CtrlGrid_Related.MyDgv)
+        ClearRelatedGrid()
 
         ' Related symbols are stored "^^"-separated, and AtomRelated rows are added before
         ' MyRelated rows.
