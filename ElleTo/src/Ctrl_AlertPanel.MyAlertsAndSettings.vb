@@ -297,10 +297,11 @@ Partial Public Class Ctrl_AlertPanel
                 End If
                 Dim SymName As String = SharedFunctions.GetCellContentInDgvRow(PublicVar_C.CurrentDgv_LoopShow, PublicVar_C.LoopShow_RowIndex, "Symbol", PublicVar_C.LoopShowListSymbolCol)
                 Dim sec As SecurityClass = PublicVar_C.GetSecurityFromSymbol(SymName, False)
-                ' Moves forward past rows that are hidden or whose security has LoopDetailShow
-                ' off. It stops at the last row without wrapping, so the row it lands on may still
-                ' be hidden, which is why the row is checked again before it is shown.
-                Do While .Rows(PublicVar_C.LoopShow_RowIndex).Visible = False Or sec.LoopDetailShow = False
+                ' Moves forward past rows that are hidden, whose symbol has no security, or whose
+                ' security has LoopDetailShow off. It stops at the last row without wrapping, so the
+                ' row it lands on may still be hidden, which is why the row is checked again before
+                ' it is shown.
+                Do While .Rows(PublicVar_C.LoopShow_RowIndex).Visible = False OrElse sec Is Nothing OrElse sec.LoopDetailShow = False
                     If PublicVar_C.LoopShow_RowIndex < .Rows.Count - 1 Then
                         PublicVar_C.LoopShow_RowIndex += 1
                     Else
