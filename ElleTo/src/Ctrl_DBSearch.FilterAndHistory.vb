@@ -119,10 +119,9 @@ Partial Public Class Ctrl_DBSearch
                 MessageBox.Show("请输入正确的Sedar日期范围。")
                 Return
             End If
-            ' Dashes and slashes are stripped so the date is compared as a plain run of digits.
-            ' The digit order as typed must match the order SedarDate is stored in, or the
-            ' comparison will not line up.
-            SQL += " AND SedarDate >= " & Txt_SedarDate_MIn.Text.Replace("-", "").Replace("/", "") & " AND SedarDate <= " & Txt_SedarDate_Max.Text.Replace("-", "").Replace("/", "")
+            ' The dates are compared as yyyyMMdd digits, the form SedarDate is stored in, so
+            ' "2024-1-5" is 20240105.
+            SQL += " AND SedarDate >= " & CDate(Txt_SedarDate_MIn.Text).ToString("yyyyMMdd") & " AND SedarDate <= " & CDate(Txt_SedarDate_Max.Text).ToString("yyyyMMdd")
         End If
         If Chk_CashAsset.Checked Then
             If Not IsNumeric(Txt_CashAsset_Min.Text) Or Not IsNumeric(Txt_CashAsset_Max.Text) Then

@@ -73,8 +73,13 @@ Public Class Jobs_Lists
                        ' The filter form takes a price typed with a thousands separator.
                        .Chk_SymbolFilter.Checked = True : .Txt_SymbolInclude.Text = "CA.DB" : .Txt_LastPrice_Max.Text = "1,000"
                        Press(.Btn_DBSearch_Filter)
-                       .Chk_SymbolFilter.Checked = False
                        Assert.Equal({"CA.DBA", "CA.DBB"}, Symbols(.DgvSecList_DB).OrderBy(Function(X) X))
+                       ' A Sedar date range typed without leading zeros.
+                       SecurityList_CA("CA.DBA").Sedar.SedarDate = 20240105 : SecurityList_CA("CA.DBB").Sedar.SedarDate = 20231231
+                       .Chk_SedarDate.Checked = True : .Txt_SedarDate_MIn.Text = "2024-1-5" : .Txt_SedarDate_Max.Text = "2024-12-31"
+                       Press(.Btn_DBSearch_Filter)
+                       .Chk_SymbolFilter.Checked = False : .Chk_SedarDate.Checked = False
+                       Assert.Equal({"CA.DBA"}, Symbols(.DgvSecList_DB))
                    End With
                End Sub)
     End Sub
