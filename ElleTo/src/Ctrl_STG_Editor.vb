@@ -31,12 +31,14 @@ Public Class Ctrl_STG_Editor
         End If
 
         ' Every history in AllHSTList that carries a strategy of this name leaves real-time mode
-        ' before CreateSTG runs. Only the chart loop below switches IsRealTime back on, so a
-        ' history not reached through a chart stays off.
+        ' before CreateSTG runs. The chart loop below switches a chart's history back on, and the
+        ' histories that were real-time are switched back on after it.
+        Dim PausedHSTs As New List(Of Class_HST)
         If ModuleStrategy.StrategyList.ContainsKey(strName) Then
             For Each hst As Class_HST In PublicVar_C.AllHSTList
                 For Each sSTG As Class_Strategy In hst.STG_List
                     If sSTG.STGName = strName Then
+                        If hst.IsRealTime Then PausedHSTs.Add(hst)
                         hst.IsRealTime = False
                     End If
                 Next
@@ -72,6 +74,9 @@ Public Class Ctrl_STG_Editor
                 End If
             Next
         End If
+        For Each hst As Class_HST In PausedHSTs
+            hst.IsRealTime = True
+        Next
 
         If STG IsNot Nothing Then
             ModuleStrategy.ShowSTGInGrid(STG)

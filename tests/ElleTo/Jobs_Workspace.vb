@@ -112,8 +112,9 @@ Public Class Jobs_Workspace
         End With
     End Sub
 
-    ' A strategy made in the editor is listed and saved (encrypted); loaded back it is listed
-    ' again, and a click on its row shows it in the editor.
+    ' A strategy made in the editor is listed and saved (encrypted), and saved again it leaves a
+    ' history that runs it live; loaded back it is listed again, and a click on its row shows it in
+    ' the editor.
     <Fact>
     Public Sub StrategySavedInTheEditorLoadsBackAndShowsOnClick()
         UI.Run(Sub()
@@ -122,6 +123,16 @@ Public Class Jobs_Workspace
                                                SaveStrategy("UpDayWs", "C(n) > O(n)")
                                                Assert.Equal("UpDayWs", .Dgv_StrategyList.Item(1, 0).Value)
                                                Assert.DoesNotContain("C(n) > O(n)", File.ReadAllText(PublicVar_C.DataDir_C & "\Strategy\StrategyList.txt"))
+                                               ' A history no chart shows runs it live, and stays live when it is saved again.
+                                               Dim HST As New Class_HST With {.IsRealTime = True}
+                                               HST.STG_List.Add(StrategyList("UpDayWs"))
+                                               AllHSTList.Add(HST, "US.OFFWS^^^D")
+                                               Try
+                                                   SaveStrategy("UpDayWs", "C(n) > O(n)")
+                                               Finally
+                                                   AllHSTList.Remove("US.OFFWS^^^D")
+                                               End Try
+                                               Assert.True(HST.IsRealTime)
 
                                                Press(.Btn_LoadSTGList)
                                                Assert.Equal("C(n) > O(n)", StrategyList("UpDayWs").OpenConditionStr)
