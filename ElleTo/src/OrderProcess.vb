@@ -74,10 +74,10 @@ Module OrderProcess
                             Dim IsCrossTrade As Boolean = False
                             ' A market order counts as a possible cross if an own order rests at
                             ' the current quote or the quantity exceeds the top-level size.
-                            ' Example: with ask 10.50 for 300, a market buy of 500 qualifies. Only
-                            ' the spelling "MKT" is tested here, and AndAlso skips the quote
+                            ' Example: with ask 10.50 for 300, a market buy of 500 qualifies. Both
+                            ' spellings "Market" and "MKT" are tested, and AndAlso skips the quote
                             ' fields when the security is Nothing.
-                            IsCrossTrade = (.OrderType = "MKT" And TmpSecurity IsNot Nothing) AndAlso ((.OrderAction.ToUpper = "BUY" And (TmpSecurity.AskPrice.ToString = TmpOrder.OrderPrice Or .QtyOrder > TmpSecurity.AskSize)) Or (.OrderAction.ToUpper = "SELL" And (TmpSecurity.BidPrice.ToString = TmpOrder.OrderPrice Or .QtyOrder > TmpSecurity.BidSize)))
+                            IsCrossTrade = ((.OrderType = "Market" Or .OrderType = "MKT") And TmpSecurity IsNot Nothing) AndAlso ((.OrderAction.ToUpper = "BUY" And (TmpSecurity.AskPrice.ToString = TmpOrder.OrderPrice Or .QtyOrder > TmpSecurity.AskSize)) Or (.OrderAction.ToUpper = "SELL" And (TmpSecurity.BidPrice.ToString = TmpOrder.OrderPrice Or .QtyOrder > TmpSecurity.BidSize)))
                             ' A conflict needs the same symbol, the opposite side, and either the
                             ' same price or the market-order condition above.
                             If TmpOrder.OrderPrice = .OrderPrice Or IsCrossTrade Then

@@ -12,6 +12,7 @@ Public Class BrokerClientTests
 
     Public Sub New(UI As MainWindow)
         Me.UI = UI
+        ProgramWindow.Ready(UI)
     End Sub
 
     <Fact>
@@ -56,6 +57,20 @@ Public Class BrokerClientTests
                 Assert.Equal("0,u1|NewOrder,BC_1,US.ABC,US,,BUY,10,LMT,1.5,GTC,20240115093000000,M20240115093000000", Receive())
                 Send("NewOrderStatus|M20240115093000000,B77,Submitted")
                 IBJobTests.WaitFor(Function() Order.OrderStatus = "Submitted" AndAlso Order.OrderIdBroker = "B77", "the order status")
+
+                ' A market sell that would meet that resting buy at the bid is held back.
+                Account.AllAccountOrderList_ATM.Add(Order)
+                GetSecurityFromSymbol("US.ABC", True).BidPrice = 1.5
+                AtomSettings.OrderSettings.OrderMKTNeedConfirmation = False
+                Dim Sell As New Class_Order With {.AccountName = "BC_1", .Symbol = "US.ABC", .ExChange = "US", .OrderAction = "SELL", .OrderType = "Market",
+                    .OrderPrice = "0", .QtyOrder = "10", .Duration = "DAY", .OrderSubmitTime = "20240115093100000", .OrderIdAtom = "M20240115093100000"}
+                Try
+                    OrderProcess.PlaceOrder(Sell, "New")
+                Finally
+                    Account.AllAccountOrderList_ATM.Remove(Order)
+                End Try
+                Assert.Equal("CrossTradeRejected", Sell.OrderStatus)
+                Assert.Contains("This maybe a CrossTrade!", ProgramWindow.Boxes)
 
                 Send("Exit|")
                 IBJobTests.WaitFor(Function() Not BrokerClientList.ContainsKey(ClientId), "the client's exit")
