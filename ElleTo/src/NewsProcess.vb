@@ -199,6 +199,7 @@ NextN:
                 End If
             End With
         Catch ex As Exception
+            FileOperation_C.SaveToLog("Sub ProcessNews " & NewsKeyValue & ": " & ex.Message)
         End Try
     End Sub
     Sub ProcessLastNewsMsg(LineStr As String)
