@@ -295,59 +295,63 @@ Line_Exit:
         AccNum = AccountName.Replace("NB_", "")
         If AccNum Is Nothing Then AccNum = ""
 
-        Dim requrl = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/orders?acctNo=" & AccNum
+        Try
+            Dim requrl = My.Settings.BrokerSite_NB_Api & "/orion-api/v1/1/orders?acctNo=" & AccNum
 
-        With WebFunctions_C.MyHttpClient_C.DefaultRequestHeaders
-            .Clear()
-            .Add("Accept", "application/json, text/plain, */*")
-            .Add("Accept-Encoding", "gzip, deflate, br")
-            .Add("Accept-Language", "n-US,en;q=0.9,zh-CN;q=0.8,zh;q=0.7")
-            .Host = "iiroc.investments.apis.bnc.ca"
-            .Add("Referer", "https://client.bnc.ca/")
-            .Add("Origin", "https://client.bnc.ca")
-            .Add("Nbfg-Api-Lang", "en")
-            Dim secuach As String = ""
-            secuach = <s>"Not?A_Brand";v="8", "Chromium";v="108", "Google Chrome";v="108"</s>
-            .Add("sec-ch-ua", secuach)
-            .Add("sec-ch-ua-mobile", "?0")
-            .Add("sec-ch-ua-platform", "Windows")
-            .Add("Sec-Fetch-Dest", "empty")
-            .Add("Sec-Fetch-Mode", "cors")
-            .Add("Sec-Fetch-Site", "same-site")
-            .Add("Cookie", BK.CookieStr)
-            .Add("x-client-hash", Broker_NB.cfg.NBDB_X_Client_Hash)
-            .Add("x-client-version", Broker_NB.cfg.NBDB_X_Client_Version)
-            .Add("UserAgent", Broker_NB.cfg.NBDB_User_Agent)
-            .Add("X-Request-ID", GetCorrelationID_Random)
+            With WebFunctions_C.MyHttpClient_C.DefaultRequestHeaders
+                .Clear()
+                .Add("Accept", "application/json, text/plain, */*")
+                .Add("Accept-Encoding", "gzip, deflate, br")
+                .Add("Accept-Language", "n-US,en;q=0.9,zh-CN;q=0.8,zh;q=0.7")
+                .Host = "iiroc.investments.apis.bnc.ca"
+                .Add("Referer", "https://client.bnc.ca/")
+                .Add("Origin", "https://client.bnc.ca")
+                .Add("Nbfg-Api-Lang", "en")
+                Dim secuach As String = ""
+                secuach = <s>"Not?A_Brand";v="8", "Chromium";v="108", "Google Chrome";v="108"</s>
+                .Add("sec-ch-ua", secuach)
+                .Add("sec-ch-ua-mobile", "?0")
+                .Add("sec-ch-ua-platform", "Windows")
+                .Add("Sec-Fetch-Dest", "empty")
+                .Add("Sec-Fetch-Mode", "cors")
+                .Add("Sec-Fetch-Site", "same-site")
+                .Add("Cookie", BK.CookieStr)
+                .Add("x-client-hash", Broker_NB.cfg.NBDB_X_Client_Hash)
+                .Add("x-client-version", Broker_NB.cfg.NBDB_X_Client_Version)
+                .Add("UserAgent", Broker_NB.cfg.NBDB_User_Agent)
+                .Add("X-Request-ID", GetCorrelationID_Random)
 
-            .Add("Authorization", "Bearer " & BK.Token_Auth)
+                .Add("Authorization", "Bearer " & BK.Token_Auth)
 
 
-        End With
-        WebFunctions_C.HttpReqMessage_C = New System.Net.Http.HttpRequestMessage
-        With WebFunctions_C.HttpReqMessage_C
-            .Method = System.Net.Http.HttpMethod.Get
-            .Version = New System.Version(2, 0)
-            .RequestUri = New Uri(requrl)
-        End With
-        Dim httpResponse = Await WebFunctions_C.MyHttpClient_C.SendAsync(WebFunctions_C.HttpReqMessage_C)
-        Dim rspstr As String = Await httpResponse.Content.ReadAsStringAsync
+            End With
+            WebFunctions_C.HttpReqMessage_C = New System.Net.Http.HttpRequestMessage
+            With WebFunctions_C.HttpReqMessage_C
+                .Method = System.Net.Http.HttpMethod.Get
+                .Version = New System.Version(2, 0)
+                .RequestUri = New Uri(requrl)
+            End With
+            Dim httpResponse = Await WebFunctions_C.MyHttpClient_C.SendAsync(WebFunctions_C.HttpReqMessage_C)
+            Dim rspstr As String = Await httpResponse.Content.ReadAsStringAsync
 
-        GetCookieFromHeaders(httpResponse, BK.CookieCollection, BK.Domain, BK.CookieStr)
+            GetCookieFromHeaders(httpResponse, BK.CookieCollection, BK.Domain, BK.CookieStr)
 
-        If rspstr.Length <= 0 Or InStr(rspstr, "Unauthorized") > 0 Then
-            Broker_NB_Error.ProcessError_NBDB()
-            BK.CheckingOrders = False
-            GoTo Line_Exit
-        End If
+            If rspstr.Length <= 0 Or InStr(rspstr, "Unauthorized") > 0 Then
+                Broker_NB_Error.ProcessError_NBDB()
+                BK.CheckingOrders = False
+                GoTo Line_Exit
+            End If
 
-        BK.HttpRspStr_OrderStatus = rspstr
+            BK.HttpRspStr_OrderStatus = rspstr
 
-        ' Stops here for names not in the account list, because the processing step indexes that
-        ' list directly.
-        If Not PublicVar_C.C_NB.AccountList_BK.Contains("NB_" & AccNum) Then GoTo Line_Exit
-        ProcessNBOrderStatusStr_Http(AccNum, BK)
+            ' Stops here for names not in the account list, because the processing step indexes that
+            ' list directly.
+            If Not PublicVar_C.C_NB.AccountList_BK.Contains("NB_" & AccNum) Then GoTo Line_Exit
+            ProcessNBOrderStatusStr_Http(AccNum, BK)
 
+        Catch ex As Exception
+            iiii = 1
+        End Try
 Line_Exit:
     End Sub
 
