@@ -370,7 +370,7 @@ Module L2_C
                                 ' takes the new size and change time, keeps its price and
                                 ' OrderTimeStamp, and stays listed even if the size drops below
                                 ' ShareDiv.
-                                If .Item(index).BrokerCode = Level2Order.BrokerCode And
+                                If .Item(index).BrokerCode.TrimEnd("*"c) = Level2Order.BrokerCode And
                                    .Item(index).OrderID = Level2Order.OrderID Then
                                     .Item(index).Shares = Shares
                                     .Item(index).OrderLastChgTimeStamp = Level2Order.OrderLastChgTimeStamp
@@ -420,7 +420,7 @@ Module L2_C
                             targetList = mSecurity.L2_O.AskOrderList
                         End If
                         For Each L2Order In targetList
-                            If L2Order.OrderID = OrderID And L2Order.BrokerCode = BrokerCode Then
+                            If L2Order.OrderID = OrderID And L2Order.BrokerCode.TrimEnd("*"c) = BrokerCode Then
                                 If BrokerCode = BrokerExCode Then
                                     BrokerExOrderChanged(BrokerExCode, OrderID, OrderSide, L2Order, mSecurity, "C")
                                 End If
@@ -458,7 +458,7 @@ Module L2_C
                         End If
                         With targetList
                             For index = 0 To .Count - 1
-                                If .Item(index).BrokerCode = BrokerCode And .Item(index).OrderID = OrderID Then
+                                If .Item(index).BrokerCode.TrimEnd("*"c) = BrokerCode And .Item(index).OrderID = OrderID Then
                                     ' Only the price changes. OrderTimeStamp stays, so the re-sort
                                     ' places the order by its original time among orders at the
                                     ' new price.
@@ -509,7 +509,7 @@ Module L2_C
                         End If
                         With targetList
                             For index = 0 To .Count - 1
-                                If .Item(index).BrokerCode = BrokerCode And .Item(index).OrderID = OrderID Then
+                                If .Item(index).BrokerCode.TrimEnd("*"c) = BrokerCode And .Item(index).OrderID = OrderID Then
                                     .Item(index).Price = OrderPrice
                                     Exit For
                                 End If
@@ -664,7 +664,8 @@ Module L2_C
                             .OrderID = OrderStrs(itemCount - 2).Trim
                             .OrderTimeStamp = CLng(OrderStrs(itemCount - 1))
                             ' Order IDs shorter than 10 characters get "*" appended to the broker
-                            ' code, and later lookups by broker code see that marked code.
+                            ' code; the change and delete messages carry the code without it, so
+                            ' their lookups drop the mark.
                             If .OrderID.Length < 10 Then
                                 .BrokerCode = .BrokerCode + "*"
                             End If

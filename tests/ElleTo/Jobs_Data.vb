@@ -377,6 +377,12 @@ Public Class Jobs_Data
                        Assert.Equal({"1.25", "500", "2"}, {1, 2, 3}.Select(Function(c) CStr(L2.Grid_BidByPrice.Item(c, 0).Value)))
                        Assert.Equal({"1.26", "400", "3"}, {1, 2, 3}.Select(Function(c) CStr(L2.Grid_AskByPrice.Item(c, 0).Value)))
                        Assert.Equal("1.3", CStr(L2.Grid_AskByPrice.Item(1, 4).Value))
+                       ' A by-order bid whose short order id marks its broker "7*" leaves with the delete for broker 7.
+                       FromServer("L2_O", "DBT,LTWO,CA,S,1.25,500,7,1727962262,12345,1727962262,,,,,0")
+                       Dim Bids = GetSecurityFromSymbol("CA.LTWO", False).L2_O.BidOrderList
+                       Assert.Equal({"7*"}, Bids.Select(Function(O) O.BrokerCode))
+                       FromServer("L2_O", "DR,LTWO,CA,B,7,12345,1727962263")
+                       Assert.Empty(Bids)
                        ' A batch of trades whose first is of a symbol not asked for still brings the next.
                        FromServer("TL", "TL,CA.NOTASKED,2,0,100,1727962262,1,2,TSX,0,,,^^TL,CA.LTWO,1.25,0,700,1727962262,1,2,TSX,0,,,")
                        Assert.Equal({700L}, GetSecurityFromSymbol("CA.LTWO", False).ExcOrderList.Select(Function(T) T.Shares))
