@@ -67,8 +67,13 @@ Module ScriptModule
         End If
 
         Dim sc As Object = Activator.CreateInstance(scriptControlType)
-        scriptControlType.InvokeMember("Language", Reflection.BindingFlags.SetProperty, Nothing, sc, New Object() {"VBScript"})
-        Dim AA As String = scriptControlType.InvokeMember("Eval", Reflection.BindingFlags.InvokeMethod, Nothing, sc, New Object() {OrderCondition})
-        Return AA
+        Try
+            scriptControlType.InvokeMember("Language", Reflection.BindingFlags.SetProperty, Nothing, sc, New Object() {ScriptType})
+            scriptControlType.InvokeMember("AddObject", Reflection.BindingFlags.InvokeMethod, Nothing, sc, New Object() {"S", mSecurity, True})
+            OKCondition = CBool(scriptControlType.InvokeMember("Eval", Reflection.BindingFlags.InvokeMethod, Nothing, sc, New Object() {OrderCondition}))
+            Return OKCondition.ToString & ":Valid"
+        Catch ex As Exception
+            Return OKCondition.ToString & ":Invalid"
+        End Try
     End Function
 End Module
