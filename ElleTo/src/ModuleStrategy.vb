@@ -486,7 +486,7 @@ Module ModuleStrategy
         GetStrFromList(Bars, f1, MySTG)
 
         ' The XElement only carries a multi-line string, and assigning it to a String below takes
-        ' its text. Doubled quotes are VB escapes, so the script sees Split(f1.T_Str, ",").
+        ' its text. Doubled quotes are VB escapes, so the script sees Split(f1.T_Str, ";").
         ' Main(k) sizes each series to k+1 entries and copies bar j into index j. A series whose
         ' Has flag is False is never dimensioned, so conditions must not use it.
         Dim xe As System.Xml.Linq.XElement = New System.Xml.Linq.XElement("s")
@@ -495,22 +495,22 @@ Module ModuleStrategy
         Dim n,T(),V(),H(),L(),O(),C(),M5(),M15(),M50(),M100(),M200(),AL5(),AL10(),AL20(),AL30(),AV20(),Last,LastSZ,Bid,BidSZ,Ask,AskSZ,Volume,High,Low,Open,Close
         Sub Main(k)
             Dim T1,V1,H1,L1,O1,C1,M5_1,M15_1,M50_1,M100_1,M200_1,AL5_1,AL10_1,AL20_1,AL30_1,AV20_1
-            T1=Split(f1.T_Str, "","")
-            V1=Split(f1.V_Str,"","")
-            H1=Split(f1.H_Str,"","")
-            L1=Split(f1.L_Str, "","")
-            O1=Split(f1.O_Str, "","")
-            C1=Split(f1.C_Str, "","")
-            If STG.HasAvg5 Then M5_1=Split(f1.M5_Str, "","")
-            If STG.HasAvg15 Then M15_1=Split(f1.M15_Str, "","")
-            If STG.HasAvg50 Then M50_1=Split(f1.M50_Str, "","")
-            If STG.HasAvg100 Then M100_1=Split(f1.M100_Str, "","")
-            If STG.HasAvg200 Then M200_1=Split(f1.M200_Str, "","")
-            If STG.HasAL5 Then AL5_1=Split(f1.AL5_Str, "","")
-            If STG.HasAL10 Then AL10_1=Split(f1.AL10_Str, "","")
-            If STG.HasAL20 Then AL20_1=Split(f1.AL20_Str, "","")
-            If STG.HasAL30 Then AL30_1=Split(f1.AL30_Str, "","")
-            If STG.HasAV20 Then AV20_1=Split(f1.AV20_Str, "","")
+            T1=Split(f1.T_Str, "";"")
+            V1=Split(f1.V_Str,"";"")
+            H1=Split(f1.H_Str,"";"")
+            L1=Split(f1.L_Str, "";"")
+            O1=Split(f1.O_Str, "";"")
+            C1=Split(f1.C_Str, "";"")
+            If STG.HasAvg5 Then M5_1=Split(f1.M5_Str, "";"")
+            If STG.HasAvg15 Then M15_1=Split(f1.M15_Str, "";"")
+            If STG.HasAvg50 Then M50_1=Split(f1.M50_Str, "";"")
+            If STG.HasAvg100 Then M100_1=Split(f1.M100_Str, "";"")
+            If STG.HasAvg200 Then M200_1=Split(f1.M200_Str, "";"")
+            If STG.HasAL5 Then AL5_1=Split(f1.AL5_Str, "";"")
+            If STG.HasAL10 Then AL10_1=Split(f1.AL10_Str, "";"")
+            If STG.HasAL20 Then AL20_1=Split(f1.AL20_Str, "";"")
+            If STG.HasAL30 Then AL30_1=Split(f1.AL30_Str, "";"")
+            If STG.HasAV20 Then AV20_1=Split(f1.AV20_Str, "";"")
              
             'm=ubound(T1)
             'Msgbox(ubound(H1))
@@ -735,6 +735,8 @@ Module ModuleStrategy
 
                 Catch ex As Exception
                     Dim ee = ex
+                    ' A bar whose condition cannot be judged does not match, whatever the bar before gave.
+                    MySTG.OpenCondition = False
                     iiii = 1
                 End Try
 
@@ -815,9 +817,10 @@ Module ModuleStrategy
 
     End Sub
     ''' <summary>
-    ''' Builds one comma-joined string per series, with item i taken from Bars(i), and Main in the
-    ''' script splits them back by index. Values are formatted with the current culture, so a comma
-    ''' decimal separator shifts every index. A series whose Has flag is False is left unset in f1.
+    ''' Builds one semicolon-joined string per series, with item i taken from Bars(i), and Main in
+    ''' the script splits them back by index. Values are formatted with the current culture, which
+    ''' the script reads them in, so a comma decimal separator stays inside its item. A series whose
+    ''' Has flag is False is left unset in f1.
     ''' </summary>
     Public Sub GetStrFromList(ByRef Bars As List(Of Class_BarData), ByRef f1 As Class_SC_Strs, ByRef MySTG As Class_Strategy)
 
@@ -864,22 +867,22 @@ Module ModuleStrategy
                 If MySTG.HasAL30 Then AL30_s.Append(Bars(i).AL30.ToString)
                 If MySTG.HasAV20 Then AV20_s.Append(Bars(i).AV20.ToString)
             Else
-                t_s.Append("," & Bars(i).StartTime.ToString)
-                v_s.Append("," & Bars(i).Volume.ToString)
-                h_s.Append("," & Bars(i).High.ToString)
-                l_s.Append("," & Bars(i).Low.ToString)
-                o_s.Append("," & Bars(i).Open.ToString)
-                c_s.Append("," & Bars(i).Close.ToString)
-                If MySTG.HasAvg5 Then M5_s.Append("," & Bars(i).Avg1.ToString)
-                If MySTG.HasAvg15 Then M15_s.Append("," & Bars(i).Avg2.ToString)
-                If MySTG.HasAvg50 Then M50_s.Append("," & Bars(i).Avg3.ToString)
-                If MySTG.HasAvg100 Then M100_s.Append("," & Bars(i).Avg4.ToString)
-                If MySTG.HasAvg200 Then M200_s.Append("," & Bars(i).Avg5.ToString)
-                If MySTG.HasAL5 Then AL5_s.Append("," & Bars(i).AL5.ToString)
-                If MySTG.HasAL10 Then AL10_s.Append("," & Bars(i).AL10.ToString)
-                If MySTG.HasAL20 Then AL20_s.Append("," & Bars(i).AL20.ToString)
-                If MySTG.HasAL30 Then AL30_s.Append("," & Bars(i).AL30.ToString)
-                If MySTG.HasAV20 Then AV20_s.Append("," & Bars(i).AV20.ToString)
+                t_s.Append(";" & Bars(i).StartTime.ToString)
+                v_s.Append(";" & Bars(i).Volume.ToString)
+                h_s.Append(";" & Bars(i).High.ToString)
+                l_s.Append(";" & Bars(i).Low.ToString)
+                o_s.Append(";" & Bars(i).Open.ToString)
+                c_s.Append(";" & Bars(i).Close.ToString)
+                If MySTG.HasAvg5 Then M5_s.Append(";" & Bars(i).Avg1.ToString)
+                If MySTG.HasAvg15 Then M15_s.Append(";" & Bars(i).Avg2.ToString)
+                If MySTG.HasAvg50 Then M50_s.Append(";" & Bars(i).Avg3.ToString)
+                If MySTG.HasAvg100 Then M100_s.Append(";" & Bars(i).Avg4.ToString)
+                If MySTG.HasAvg200 Then M200_s.Append(";" & Bars(i).Avg5.ToString)
+                If MySTG.HasAL5 Then AL5_s.Append(";" & Bars(i).AL5.ToString)
+                If MySTG.HasAL10 Then AL10_s.Append(";" & Bars(i).AL10.ToString)
+                If MySTG.HasAL20 Then AL20_s.Append(";" & Bars(i).AL20.ToString)
+                If MySTG.HasAL30 Then AL30_s.Append(";" & Bars(i).AL30.ToString)
+                If MySTG.HasAV20 Then AV20_s.Append(";" & Bars(i).AV20.ToString)
             End If
 
         Next

@@ -111,29 +111,29 @@ Module Strategy_Examples
         AtomDn = (i3 Or (i3b And flg5)) And flg3
     End Sub
     Sub Main(k)     'Use When Main(i) is called from the Class 
-        Dim T_Str As Object = Split(f1.T_Str, ",")    'The Structure Reads 1MSep20,1MSep20,1MSep20,1MSep20,1MSep20
-        Dim V_Str As Object = Split(f1.V_Str, ",")    'The Object reads only 20200901
-        Dim H_Str As Object = Split(f1.H_Str, ",")    'make sure you match your objects to the strings and wich component of the string you want.
-        Dim L_Str As Object = Split(f1.L_Str, ",")
-        Dim O_Str As Object = Split(f1.O_Str, ",")
-        Dim C_Str As Object = Split(f1.C_Str, ",")
+        Dim T_Str As Object = Split(f1.T_Str, ";")    'The Structure Reads 1MSep20;1MSep20;1MSep20;1MSep20;1MSep20
+        Dim V_Str As Object = Split(f1.V_Str, ";")    'The Object reads only 20200901
+        Dim H_Str As Object = Split(f1.H_Str, ";")    'make sure you match your objects to the strings and wich component of the string you want.
+        Dim L_Str As Object = Split(f1.L_Str, ";")
+        Dim O_Str As Object = Split(f1.O_Str, ";")
+        Dim C_Str As Object = Split(f1.C_Str, ";")
         Dim M5_Str As Object, M15_Str As Object, M50_Str As Object
         Dim M100_Str As Object, M200_Str As Object
         Dim AL5_Str As Object, AL10_Str As Object, AL20_Str As Object, AL30_Str As Object
         Dim AV20_Str As Object
         ' The same flags gate the split, sizing and filling. A flag must not change between Main
         ' and UpdateNewBar, or the matching array is left unsized.
-        If STG.HasAvg5 = True Then M5_Str = Split(f1.M5_Str, ",")
-        If STG.HasAvg15 = True Then M15_Str = Split(f1.M15_Str, ",")
-        If STG.HasAvg50 = True Then M50_Str = Split(f1.M50_Str, ",")
-        If STG.HasAvg100 = True Then M100_Str = Split(f1.M100_Str, ",")
-        If STG.HasAvg200 = True Then M200_Str = Split(f1.M200_Str, ",")
-        If STG.HasAL5 = True Then AL5_Str = Split(f1.AL5_Str, ",")
-        If STG.HasAL10 = True Then AL10_Str = Split(f1.AL10_Str, ",")
-        If STG.HasAL20 = True Then AL20_Str = Split(f1.AL20_Str, ",")
-        If STG.HasAL30 = True Then AL30_Str = Split(f1.AL30_Str, ",")
-        If STG.HasAV20 = True Then AV20_Str = Split(f1.AV20_Str, ",")
-        ' Gives k + 1 slots, 0..k. Each string must hold at least k + 1 comma-separated fields.
+        If STG.HasAvg5 = True Then M5_Str = Split(f1.M5_Str, ";")
+        If STG.HasAvg15 = True Then M15_Str = Split(f1.M15_Str, ";")
+        If STG.HasAvg50 = True Then M50_Str = Split(f1.M50_Str, ";")
+        If STG.HasAvg100 = True Then M100_Str = Split(f1.M100_Str, ";")
+        If STG.HasAvg200 = True Then M200_Str = Split(f1.M200_Str, ";")
+        If STG.HasAL5 = True Then AL5_Str = Split(f1.AL5_Str, ";")
+        If STG.HasAL10 = True Then AL10_Str = Split(f1.AL10_Str, ";")
+        If STG.HasAL20 = True Then AL20_Str = Split(f1.AL20_Str, ";")
+        If STG.HasAL30 = True Then AL30_Str = Split(f1.AL30_Str, ";")
+        If STG.HasAV20 = True Then AV20_Str = Split(f1.AV20_Str, ";")
+        ' Gives k + 1 slots, 0..k. Each string must hold at least k + 1 semicolon-separated fields.
         ReDim T(k), V(k), H(k), L(k), O(k), C(k)                         'Sizing
         If STG.HasAvg5 = True Then ReDim M5(k)
         If STG.HasAvg15 = True Then ReDim M15(k)

@@ -67,6 +67,25 @@ Public Class Jobs_Entitlements
                 Assert.Equal("US.ENTL", AutoTradeList.Last().Symbol)
                 Transfer()
                 Assert.Equal({2}, HST.BarAlertList.Select(Function(a) a.BarNum_Alert))
+                ' A bar whose condition cannot be judged (1 \ 0 on 300 shares) after a matching bar does not match.
+                HST.STG_List(0).OpenConditionStr = "C(n) > O(n) And 1 \ (V(n) - 300) >= 0"
+                Bars(2).Volume = 400
+                Bars.Add(New Class_BarData With {.StartTime = "20200104", .Open = 10, .Close = 11, .High = 12, .Low = 8, .Volume = 300})
+                Transfer()
+                Assert.Equal({2}, HST.BarAlertList.Select(Function(a) a.BarNum_Alert))
+                ' Prices written with a decimal comma reach the script whole.
+                HST.STG_List(0).OpenConditionStr = "C(n) > O(n)"
+                For Each B In Bars
+                    B.Open = 10.5F : B.Close = 10.75F
+                Next
+                Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                Try
+                    Transfer()
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = Culture
+                End Try
+                Assert.Equal({2, 3}, HST.BarAlertList.Select(Function(a) a.BarNum_Alert))
             Finally
                 User.CanMyAlert = "F" : User.CanAutoTrade = "F" : User.CanSTG_Chart = "F"
                 AllHSTList.Remove("US.ENTL^^^D")
